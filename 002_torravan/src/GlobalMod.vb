@@ -276,4 +276,23 @@ Public Module GlobalMod
     Public Sub PrzeladujParametry()
         OdczytParametrow()
     End Sub
+
+    ''' <summary>Ids of the shop's parameters (Param(id)) that the pages name.</summary>
+    Public Enum ParametrySystemu
+        CzyZablokowacSklep = 8
+        NazwaPlikuRegulaminu = 10
+        ID_firmy = 11
+        Login = 25
+        LogoNaStronieGlownej = 29
+        Ikona = 29
+        TrybTechniczny = 32
+        CzySesjeLokalne = 53
+    End Enum
+
+    ''' <summary>Ids of the events that DodajZdarzenie logs (the subjects in Email.Temat).</summary>
+    Public Enum ZdarzeniaSystemowe
+        OperatorSklepuKonczySesje = 2
+        WyslanoZamowienie = 7
+        PrzeslanoMaile = 8
+    End Enum
 End Module

@@ -33,3 +33,13 @@ Public Class Log
         End Try
     End Sub
 End Class
+
+''' <summary>
+''' The admin pages' log: the same App_Data/log.txt entry as Log.Zapisz, with the warehouse version
+''' the application keeps.
+''' </summary>
+Public Class admlog
+    Public Shared Sub Log(ByVal wiadomosc As String, ByVal info As String)
+        Global.torravan.Log.Zapisz(wiadomosc, HttpContext.Current.Application("vbazamag"), info)
+    End Sub
+End Class

@@ -10,9 +10,7 @@ Partial Public Class sklep
     ''' <summary>
     ''' Passed to every reload of the list, together with the sort expression.
     ''' </summary>
-    Private Property GridViewSortDirection() As String
 
-    Private Property GridViewSortExpression() As String
 
 
     ''' <summary>

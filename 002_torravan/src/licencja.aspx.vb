@@ -88,7 +88,7 @@ Public Partial Class licencja
       Dim da As New SqlDataAdapter
       Dim cnn As SqlConnection = Conn
       Dim cmd As New SqlCommand("SH_SelectLicencja", cnn)
-      cmd.CommandType = Data.CommandType.StoredProcedure
+      cmd.CommandType = System.Data.CommandType.StoredProcedure
       da.SelectCommand = cmd
       Dim dtTemp As New DataTable
 
@@ -263,7 +263,7 @@ Public Partial Class licencja
     Dim cnn As SqlConnection = Conn
     Dim da As New SqlDataAdapter
     Dim cmd As New SqlCommand("SH_SelectWersja", cnn)
-    cmd.CommandType = Data.CommandType.StoredProcedure
+    cmd.CommandType = System.Data.CommandType.StoredProcedure
     da.SelectCommand = cmd
     Dim dt As New DataTable
 
@@ -287,7 +287,7 @@ Public Partial Class licencja
 
     Dim cnn As SqlConnection = Conn
     Dim cmd As New SqlCommand("SH_SelectParametr", cnn)
-    cmd.CommandType = Data.CommandType.StoredProcedure
+    cmd.CommandType = System.Data.CommandType.StoredProcedure
 
     Dim parId As SqlParameter = New SqlParameter("@id_parametru", System.Data.SqlDbType.Decimal, 9)
     parId.Value = parametr

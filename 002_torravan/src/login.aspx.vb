@@ -87,7 +87,7 @@ Partial Class login
         mycommand.Parameters.Add(parhaslo)
 
         Dim parczy_rabat_na_zam As New SqlParameter("@czy_rabat_na_zam", SqlDbType.VarChar, 50)
-        parczy_rabat_na_zam.Value = get_Param(42)
+        parczy_rabat_na_zam.Value = Param(42)
         mycommand.Parameters.Add(parczy_rabat_na_zam)
 
         Dim paridu As New SqlParameter("@id_uzytkownika", SqlDbType.Decimal, 9)
@@ -404,7 +404,7 @@ Partial Class login
             ' When parameter 32 is "TAK", only non-admin logins go to tech.aspx, because the admin
             ' branch has already redirected. Passing True ends the request, so no session keys are
             ' written.
-            If get_Param(32) = "TAK" Then
+            If Param(32) = "TAK" Then
                 System.Web.HttpContext.Current.Response.Redirect("~/tech.aspx", True)
             End If
 
@@ -429,7 +429,7 @@ Partial Class login
             System.Web.HttpContext.Current.Session.Add("Uzytkownik", arrwyniki(10))              'nazwa_uzytkownika
             ' Magazyn comes from parameter 16, not from the login result. OdczytIdNiepotwKoszyka
             ' and OdczytIdNiepotwKoszyka2 pass it on as @id_magazynu.
-            System.Web.HttpContext.Current.Session.Add("Magazyn", get_Param(16))                     'Nazwa defaultowego magazynu
+            System.Web.HttpContext.Current.Session.Add("Magazyn", Param(16))                     'Nazwa defaultowego magazynu
             System.Web.HttpContext.Current.Session.Add("CzyStanRealizacji", arrwyniki(11))       'czy_stan_realizacji
             System.Web.HttpContext.Current.Session.Add("CzyGrupyCen", arrwyniki(12))             'czy_grupy_cen
             System.Web.HttpContext.Current.Session.Add("IdKlienta", arrwyniki(13))               'id_klienta

@@ -339,7 +339,7 @@ Public Class podgladzam
         cmd.Parameters.Add(idParametrParameter)
 
         Dim wartoscParametrParameter As New SqlParameter("@wartosc_parametru", SqlDbType.VarChar, 50)
-        wartoscParametrParameter.Direction = Data.ParameterDirection.Output
+        wartoscParametrParameter.Direction = System.Data.ParameterDirection.Output
         cmd.Parameters.Add(wartoscParametrParameter)
 
         Try
@@ -465,7 +465,7 @@ Public Class podgladzam
         Dim idKoszykaParameter As New SqlParameter("@id_koszyka", SqlDbType.Decimal, 12)
         ' The new or current cart id comes back through this output parameter. NULL is mapped to 0
         ' below.
-        idKoszykaParameter.Direction = Data.ParameterDirection.Output
+        idKoszykaParameter.Direction = System.Data.ParameterDirection.Output
         cmd.Parameters.Add(idKoszykaParameter)
 
         Try

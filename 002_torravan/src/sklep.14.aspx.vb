@@ -25,16 +25,16 @@ Partial Public Class sklep
         cmd.CommandType = CommandType.StoredProcedure
 
         ' The warehouse list is used only when multi-warehouse mode is "TAK" and the list has
-        ' items. Otherwise it falls back to get_Param(16).
+        ' items. Otherwise it falls back to Param(16).
         Dim magazyny As SqlParameter = New SqlParameter("@id_magazynu", SqlDbType.Decimal, 18)
         If System.Web.HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
             If dlMagazyny.Items.Count = 0 Then
-                magazyny.Value = GlobalMod.get_Param(16)
+                magazyny.Value = GlobalMod.Param(16)
             Else
                 magazyny.Value = dlMagazyny.SelectedValue
             End If
         Else
-            magazyny.Value = GlobalMod.get_Param(16)
+            magazyny.Value = GlobalMod.Param(16)
         End If
         cmd.Parameters.Add(magazyny)
 
@@ -136,7 +136,7 @@ Partial Public Class sklep
         lWybKatTxt.Visible = False
         lZamiennik.Visible = True
         lZamiennik.Text = "Lista zamienników dla artykułu: "
-        If GlobalMod.get_Param(17) = "NIE" Then
+        If GlobalMod.Param(17) = "NIE" Then
             lWybKat.Text = lNazwaArt.Text
         Else
             lWybKat.Text = lNazwaArt.Text
@@ -180,7 +180,7 @@ Partial Public Class sklep
         lWybKatTxt.Visible = False
         lZamiennik.Visible = True
         lZamiennik.Text = "Lista artykułów powiązanych z "
-        If GlobalMod.get_Param(17) = "NIE" Then
+        If GlobalMod.Param(17) = "NIE" Then
             lWybKat.Text = lNazwaArt.Text
         Else
             lWybKat.Text = lNazwaArt.Text
@@ -235,7 +235,7 @@ Partial Public Class sklep
                     If System.Web.HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
                         DodajKoszyk(idSesji, dlMagazyny.SelectedValue)
                     Else
-                        DodajKoszyk(idSesji, GlobalMod.get_Param(16))
+                        DodajKoszyk(idSesji, GlobalMod.Param(16))
                     End If
                     idKoszyka = OdczytIdKoszyka(idSesji)
                     HttpContext.Current.Session.Add("idKoszyka", idKoszyka)
@@ -248,10 +248,10 @@ Partial Public Class sklep
                     End If
                     temp = dlJednostka.SelectedValue.ToString()
                     Dim value4() As String = temp.Split(CType(";", Char))
-                    ' With get_Param(49) = "W", the unit and its divisibility come from the
+                    ' With Param(49) = "W", the unit and its divisibility come from the
                     ' dropdown. Otherwise they come from the lJednostka attributes "id" and
                     ' "podzielna".
-                    If GlobalMod.get_Param(49) = "W" Then
+                    If GlobalMod.Param(49) = "W" Then
                         Dim tempPodzielna As Byte = value4(4)
                         If tempPodzielna = 0 Then
                             ' For a non-divisible unit the quantity is converted to Integer.
@@ -311,7 +311,7 @@ Partial Public Class sklep
                 Else
                     temp = dlJednostka.SelectedValue.ToString()
                     Dim value4() As String = temp.Split(CType(";", Char))
-                    If GlobalMod.get_Param(49) = "W" Then
+                    If GlobalMod.Param(49) = "W" Then
                         Dim tempPodzielna As Byte = value4(4)
                         If tempPodzielna = 0 Then
                             DodajDoKoszyka(idKoszyka, id_art, CType(tbIlosc.Text, Integer), value(0))
@@ -368,7 +368,7 @@ Partial Public Class sklep
                 idSesji = ZapiszSesje(id_klienta, ip)
                 HttpContext.Current.Session.Add("IP", ip)
                 HttpContext.Current.Session.Add("idSesji", idSesji)
-                DodajKoszyk(idSesji, GlobalMod.get_Param(16))
+                DodajKoszyk(idSesji, GlobalMod.Param(16))
                 idKoszyka = OdczytIdKoszyka(idSesji)
                 HttpContext.Current.Session.Add("idKoszyka", idKoszyka)
                 ' A logged-in user's cart gets the user id attached. A guest is shown message 3
@@ -382,7 +382,7 @@ Partial Public Class sklep
                 DodajZdarzenie(3)
                 temp = dlJednostka.SelectedValue.ToString()
                 Dim value4() As String = temp.Split(CType(";", Char))
-                If GlobalMod.get_Param(49) = "W" Then
+                If GlobalMod.Param(49) = "W" Then
                     Dim tempPodzielna As Byte = value4(4)
                     If tempPodzielna = 0 Then
                         DodajDoKoszyka(OdczytIdKoszyka(System.Web.HttpContext.Current.Session("idSesji")), id_art, CType(tbIlosc.Text, Integer), value(0))
@@ -490,9 +490,9 @@ Partial Public Class sklep
             lBrutto.Text = tabela.Rows(0).Item("CENA_BRUTTO")
         End If
 
-        ' With get_Param(68) = "TAK", zero stock blocks adding: the add button is hidden,
+        ' With Param(68) = "TAK", zero stock blocks adding: the add button is hidden,
         ' imgZabron is shown and the quantity box is cleared and disabled.
-        If GlobalMod.get_Param(68) = "TAK" Then
+        If GlobalMod.Param(68) = "TAK" Then
             If CInt(tabela.Rows(0).Item("DOSTEPNE")) = 0 Then
                 bDodajArt.Visible = False
                 imgZabron.Visible = True
@@ -505,13 +505,13 @@ Partial Public Class sklep
             End If
         End If
         If System.Web.HttpContext.Current.Session("CzyStany") = "TAK" Then
-            ' get_Param(31) selects how stock is shown: "0" the plain value, "1" DOSTEPNE_MASK,
+            ' Param(31) selects how stock is shown: "0" the plain value, "1" DOSTEPNE_MASK,
             ' "2" DOSTEPNE_TN. Any other value leaves lDostepne unchanged.
-            If GlobalMod.get_Param(31) = "0" Then
+            If GlobalMod.Param(31) = "0" Then
                 lDostepne.Text = tabela.Rows(0).Item("DOSTEPNE").ToString
-            ElseIf GlobalMod.get_Param(31) = "1" Then
+            ElseIf GlobalMod.Param(31) = "1" Then
                 lDostepne.Text = tabela.Rows(0).Item("DOSTEPNE_MASK").ToString
-            ElseIf GlobalMod.get_Param(31) = "2" Then
+            ElseIf GlobalMod.Param(31) = "2" Then
                 lDostepne.Text = tabela.Rows(0).Item("DOSTEPNE_TN").ToString
             End If
         End If
@@ -524,7 +524,7 @@ Partial Public Class sklep
     Public Function CzyPokazacRabat(ByVal wart As String) As String
         Try
             If CType(wart, Decimal) <> 0 Then
-                If get_Param(60) = "LISTA" Then
+                If Param(60) = "LISTA" Then
                     Return wart
                 Else
                     Return " " & wart & "%"

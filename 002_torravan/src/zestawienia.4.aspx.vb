@@ -319,10 +319,10 @@ Partial Public Class zestawienia
         param1.Value = idSesji
         comm.Parameters.Add(param1)
         Dim param2 As New SqlParameter("@sufix_nr_zam", SqlDbType.VarChar, 50)
-        param2.Value = get_Param(5)
+        param2.Value = Param(5)
         comm.Parameters.Add(param2)
         Dim param4 As New SqlParameter("@czy_rez_auto", SqlDbType.Char, 3)
-        param4.Value = get_Param(15)
+        param4.Value = Param(15)
         comm.Parameters.Add(param4)
         Try
             Conn.Open()
@@ -343,23 +343,23 @@ Partial Public Class zestawienia
         param6.Value = idSesji
         comm.Parameters.Add(param6)
         Dim param3 As New SqlParameter("@id_kontr_detal", SqlDbType.VarChar, 50)
-        param3.Value = get_Param(4)
+        param3.Value = Param(4)
         comm.Parameters.Add(param3)
         Dim param1 As New SqlParameter("@baza_mag", SqlDbType.VarChar, 50)
         param1.Value = bazamag
         comm.Parameters.Add(param1)
         Dim param7 As New SqlParameter("@id_firmy_mag", SqlDbType.VarChar, 2)
-        param7.Value = get_Param(11)
+        param7.Value = Param(11)
         comm.Parameters.Add(param7)
 
         Dim param2 As New SqlParameter("@flaga_user", SqlDbType.TinyInt, 2)
         param2.Direction = ParameterDirection.Output
         comm.Parameters.Add(param2)
         Dim param4 As New SqlParameter("@czy_kazdy_kontr ", SqlDbType.VarChar, 3)
-        param4.Value = get_Param(40)
+        param4.Value = Param(40)
         comm.Parameters.Add(param4)
         Dim param5 As New SqlParameter("@id_uprawnien_default ", SqlDbType.VarChar, 50)
-        param5.Value = get_Param(50)
+        param5.Value = Param(50)
         comm.Parameters.Add(param5)
 
         Try
@@ -389,16 +389,16 @@ Partial Public Class zestawienia
         param1.Value = bazamag
         comm.Parameters.Add(param1)
         Dim param3 As New SqlParameter("@id_firmy_mag", SqlDbType.VarChar, 2)
-        param3.Value = get_Param(11)
+        param3.Value = Param(11)
         comm.Parameters.Add(param3)
         Dim param2 As New SqlParameter("@czy_kazdy_kontr", SqlDbType.VarChar, 3)
-        param2.Value = get_Param(40)
+        param2.Value = Param(40)
         comm.Parameters.Add(param2)
         Dim param4 As New SqlParameter("@id_kontr_detal", SqlDbType.VarChar, 50)
-        param4.Value = get_Param(4)
+        param4.Value = Param(4)
         comm.Parameters.Add(param4)
         Dim param5 As New SqlParameter("@czy_zamowienia_bufor", SqlDbType.VarChar, 50)
-        param5.Value = get_Param(52)
+        param5.Value = Param(52)
         comm.Parameters.Add(param5)
 
         Dim param7 As New SqlParameter("@numer", SqlDbType.VarChar, 20)
@@ -477,36 +477,36 @@ Partial Public Class zestawienia
             body += stopka & vbNewLine
         End If
         body += "-----" & vbNewLine
-        body += "Ta wiadomość została wygenerowana automatycznie przez system " & get_Param(22) & ". Nie odpowiadaj na nią."
+        body += "Ta wiadomość została wygenerowana automatycznie przez system " & Param(22) & ". Nie odpowiadaj na nią."
 
         Dim mail As New System.Net.Mail.MailMessage
         Dim smtpMail As New System.Net.Mail.SmtpClient
         Dim creds As New System.Net.NetworkCredential
         Try
-            mail.From = New System.Net.Mail.MailAddress(get_Param(6), get_Param(22))
+            mail.From = New System.Net.Mail.MailAddress(Param(6), Param(22))
             mail.BodyEncoding = System.Text.Encoding.GetEncoding("utf-8")
             mail.To.Add(New System.Net.Mail.MailAddress(OdczytajEmail(idSesji)))
             mail.IsBodyHtml = False
             mail.SubjectEncoding = System.Text.Encoding.GetEncoding("utf-8")
-            mail.Subject = get_Param(22) & " - informacja o założeniu konta użytkownika"
+            mail.Subject = Param(22) & " - informacja o założeniu konta użytkownika"
             mail.Body = body
 
             'wysyłanie e-maila
-            If get_Param(27) = "TAK" Then
-                creds.UserName = get_Param(25)
-                creds.Password = get_Param(26)
+            If Param(27) = "TAK" Then
+                creds.UserName = Param(25)
+                creds.Password = Param(26)
 
                 smtpMail.UseDefaultCredentials = False
                 smtpMail.Credentials = creds
-                smtpMail.Host = get_Param(7)
-                smtpMail.Port = get_Param(28)
-                smtpMail.EnableSsl = IIf(get_Param(74) = "TAK", True, False)
+                smtpMail.Host = Param(7)
+                smtpMail.Port = Param(28)
+                smtpMail.EnableSsl = IIf(Param(74) = "TAK", True, False)
                 smtpMail.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
                 smtpMail.Send(mail)
             Else
-                smtpMail.Host = get_Param(7)
-                smtpMail.Port = get_Param(28)
-                smtpMail.EnableSsl = IIf(get_Param(74) = "TAK", True, False)
+                smtpMail.Host = Param(7)
+                smtpMail.Port = Param(28)
+                smtpMail.EnableSsl = IIf(Param(74) = "TAK", True, False)
                 smtpMail.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
                 smtpMail.Send(mail)
             End If
