@@ -50,9 +50,9 @@ Public Class anuluj_aspx
     '''<remarks>
     '''Auto-generated property.
     '''</remarks>
-    Protected Shadows ReadOnly Property ApplicationInstance() As Global.ASP.global_asax
+    Protected Shadows ReadOnly Property ApplicationInstance() As _global_asax
         Get
-            Return CType(Me.Context.ApplicationInstance, Global.ASP.global_asax)
+            Return CType(Me.Context.ApplicationInstance, _global_asax)
         End Get
     End Property
 

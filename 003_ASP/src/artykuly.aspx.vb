@@ -58,11 +58,11 @@ Namespace ASP
             End Get
         End Property
 
-        Protected ReadOnly Property ApplicationInstance() As global_asax
+        Protected ReadOnly Property ApplicationInstance() As _global_asax
             Get
                 ' The cast throws InvalidCastException if the running application object is not
-                ' global_asax.
-                Return CType(Me.Context.ApplicationInstance, global_asax)
+                ' _global_asax.
+                Return CType(Me.Context.ApplicationInstance, _global_asax)
             End Get
         End Property
 

@@ -10,7 +10,7 @@ Namespace ASP
     ''' IRequiresSessionState gives the page read and write access to session state.
     ''' </summary>
     Public Class admin_artykuly2_aspx
-        Inherits Artykuly2
+        Inherits torravan.Artykuly2
         Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>

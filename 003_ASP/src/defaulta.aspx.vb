@@ -62,9 +62,9 @@ Namespace ASP
         ''' The cast throws InvalidCastException if the running application object is not a
         ''' _global_asax.
         ''' </summary>
-        Protected ReadOnly Property ApplicationInstance() As Global._global_asax
+        Protected ReadOnly Property ApplicationInstance() As _global_asax
             Get
-                Return CType(Me.Context.ApplicationInstance, Global._global_asax)
+                Return CType(Me.Context.ApplicationInstance, _global_asax)
             End Get
         End Property
 

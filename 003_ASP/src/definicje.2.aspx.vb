@@ -5,7 +5,7 @@ Imports AjaxControlToolkit
 
 Namespace ASP
     Partial Public Class admin_definicje_aspx
-        Inherits Definicje
+        Inherits torravan.Definicje
         Implements System.Web.SessionState.IRequiresSessionState
 
         <DebuggerNonUserCode()>

@@ -47,9 +47,9 @@ Namespace ASP
             End Get
         End Property
 
-        Protected ReadOnly Property ApplicationInstance() As global_asax
+        Protected ReadOnly Property ApplicationInstance() As _global_asax
             Get
-                Return CType(Me.Context.ApplicationInstance, global_asax)
+                Return CType(Me.Context.ApplicationInstance, _global_asax)
             End Get
         End Property
 

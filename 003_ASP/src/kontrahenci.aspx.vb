@@ -59,11 +59,11 @@ Namespace ASP
         '''<summary>
         '''ApplicationInstance property.
         '''</summary>
-        Protected ReadOnly Property ApplicationInstance() As Global.ASP._global_asax
+        Protected ReadOnly Property ApplicationInstance() As _global_asax
             Get
                 ' The cast requires the application instance to be of the global.asax type; any
                 ' other instance throws on access.
-                Return CType(Me.Context.ApplicationInstance, Global.ASP._global_asax)
+                Return CType(Me.Context.ApplicationInstance, _global_asax)
             End Get
         End Property
 

@@ -71,10 +71,10 @@ Public Class admin_koszyki_aspx
     '''<remarks>
     '''Auto-generated property.
     '''</remarks>
-    Protected Shadows ReadOnly Property ApplicationInstance() As Global.ASP._global_asax
+    Protected Shadows ReadOnly Property ApplicationInstance() As _global_asax
         Get
             ' This cast requires the running application object to be the Global.asax class.
-            Return CType(Me.Context.ApplicationInstance,Global.ASP._global_asax)
+            Return CType(Me.Context.ApplicationInstance,_global_asax)
         End Get
     End Property
 

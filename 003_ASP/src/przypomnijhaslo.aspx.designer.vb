@@ -25,9 +25,9 @@ Partial Public Class przypomnijhaslo_aspx
     '''<summary>
     '''ApplicationInstance property.
     '''</summary>
-    Protected ReadOnly Property ApplicationInstance() As Global._global_asax
+    Protected ReadOnly Property ApplicationInstance() As _global_asax
         Get
-            Return CType(Me.Context.ApplicationInstance,Global._global_asax)
+            Return CType(Me.Context.ApplicationInstance,_global_asax)
         End Get
     End Property
 End Class

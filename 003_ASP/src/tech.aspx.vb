@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class tech_aspx
-    Inherits torravan.TechBasePage
+    Inherits torravan.tech
     Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean

@@ -45,9 +45,9 @@ Public Class uzytkownikzmiana_aspx
     '''<summary>
     '''ApplicationInstance property.
     '''</summary>
-    Protected Shadows ReadOnly Property ApplicationInstance() As Global._global_asax
+    Protected Shadows ReadOnly Property ApplicationInstance() As _global_asax
         Get
-            Return CType(Me.Context.ApplicationInstance, Global._global_asax)
+            Return CType(Me.Context.ApplicationInstance, _global_asax)
         End Get
     End Property
 

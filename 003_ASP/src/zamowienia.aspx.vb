@@ -17,7 +17,7 @@ Namespace ASP
 ''' </summary>
 <CompilerGlobalScope()>
 Public Class zamowienia_aspx
-Inherits zamowienia
+Inherits torravan.zamowienia
 Implements IRequiresSessionState
 
     ''' <summary>
@@ -66,10 +66,10 @@ Implements IRequiresSessionState
         End Get
     End Property
 
-    Protected ReadOnly Property ApplicationInstance() As global_asax
+    Protected ReadOnly Property ApplicationInstance() As _global_asax
         Get
-            ' Same cast rule for the application instance, which must be of type global_asax.
-            Return CType(Me.Context.ApplicationInstance, global_asax)
+            ' Same cast rule for the application instance, which must be of type _global_asax.
+            Return CType(Me.Context.ApplicationInstance, _global_asax)
         End Get
     End Property
 

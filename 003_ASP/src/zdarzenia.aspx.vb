@@ -59,9 +59,9 @@ Namespace ASP
         ''' <summary>
         ''' Exposes the running application instance as the application class type.
         ''' </summary>
-        Protected ReadOnly Property ApplicationInstance() As Global.ASP._global_asax
+        Protected ReadOnly Property ApplicationInstance() As _global_asax
             Get
-                Return CType(Me.Context.ApplicationInstance, Global.ASP._global_asax)
+                Return CType(Me.Context.ApplicationInstance, _global_asax)
             End Get
         End Property
 

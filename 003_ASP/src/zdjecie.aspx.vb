@@ -39,9 +39,9 @@ Public Class zdjecie_aspx
         End Get
     End Property
 
-    Protected ReadOnly Property ApplicationInstance() As Global._global_asax
+    Protected ReadOnly Property ApplicationInstance() As _global_asax
         Get
-            Return CType(Me.Context.ApplicationInstance, Global._global_asax)
+            Return CType(Me.Context.ApplicationInstance, _global_asax)
         End Get
     End Property
 

@@ -30,10 +30,9 @@ End Enum
 
 ''' <summary>Common part of the extenders: the control they extend and their client state.</summary>
 Public MustInherit Class ExtenderControlBase
-    Inherits Control
+    Inherits ExtenderControl
     Implements IPostBackDataHandler
 
-    Public Property TargetControlID As String
     Public Property Enabled As Boolean = True
     Public Property ClientState As String
 
@@ -65,6 +64,14 @@ Public MustInherit Class ExtenderControlBase
 
     Public Sub RaisePostDataChangedEvent() Implements IPostBackDataHandler.RaisePostDataChangedEvent
     End Sub
+
+    Protected Overrides Function GetScriptDescriptors(targetControl As Control) As IEnumerable(Of ScriptDescriptor)
+        Return New ScriptDescriptor() {}
+    End Function
+
+    Protected Overrides Function GetScriptReferences() As IEnumerable(Of ScriptReference)
+        Return New ScriptReference() {}
+    End Function
 
     Protected Function FindTarget(id As String) As Control
         If String.IsNullOrEmpty(id) OrElse NamingContainer Is Nothing Then Return Nothing
@@ -120,6 +127,7 @@ Public Class FilteredTextBoxExtender
     Public Property FilterType As FilterTypes = FilterTypes.Custom
     Public Property FilterMode As FilterModes = FilterModes.ValidChars
     Public Property ValidChars As String
+    Public Property InvalidChars As String
 End Class
 
 Public Class AlwaysVisibleControlExtender
