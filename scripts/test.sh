@@ -1,9 +1,11 @@
 #!/usr/bin/env bash
-# The README's test command: installs what is needed, builds everything, runs the tests under Mono.
+# The README's test command: installs what is needed, builds everything, starts the whole program
+# (scripts/start.sh) and runs the tests under Mono against it.
 set -e
 cd "$(dirname "$0")/.."
 bash scripts/install.sh
 bash scripts/build.sh
+bash scripts/start.sh
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/*/tools/net472 | tail -1)
 set +e
 MONO_IOMAP=all mono "$runner/xunit.console.exe" tests/bin/Debug/net48/tests.dll | tee /tmp/xunit.out

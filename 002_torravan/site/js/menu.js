@@ -1,0 +1,1 @@
+/* Placeholder for the menu script the masters include; no page calls into it. */
