@@ -14,9 +14,9 @@ Public Class _default
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Init
         'sprawdzenie wersji licencji
         If Application("wersjaOk") = "N" Then
-            Web.HttpContext.Current.Response.Redirect("~/Info/blad.aspx?id=N", False)
+            Web.HttpContext.Current.Response.Redirect("~/Info/blad.aspx?id=N")
         ElseIf Application("wersjaOk") = "X" Then
-            Web.HttpContext.Current.Response.Redirect("~/Info/blad.aspx?id=X", False)
+            Web.HttpContext.Current.Response.Redirect("~/Info/blad.aspx?id=X")
         End If
     End Sub
 
