@@ -14,6 +14,11 @@ runsql() { # database script
   { echo "SET sql_mode=MSSQL;"; echo "DELIMITER ;;"; sed 's/\r$//; s/^[Gg][Oo][ \t]*$/;;/' "$2"; echo ";;"; } |
     mariadb --default-character-set=utf8mb4 "$1"
 }
+# The warehouse database stand-in first: the shop's first start replicates from it.
+if [ -z "$(mariadb -N -e "SHOW TABLES FROM MAGAZYN LIKE 'artykul'")" ]; then
+  runsql MAGAZYN stubs/Magazyn/magazyn.sql
+fi
+runsql master stubs/Magazyn/master.sql
 if [ -z "$(mariadb -N -e "SHOW TABLES FROM torravan LIKE 'wersja'")" ]; then
   runsql torravan 004_preinstall/sql/install.sql
 fi

@@ -71,14 +71,18 @@ Public Class Site
         p.WaitForExit()
     End Sub
 
-    ''' <summary>A statement on the shop database through the SQL Server stand-in.</summary>
-    Public Shared Sub Sql(polecenie As String, ParamArray parametry() As SqlParameter)
+    ''' <summary>
+    ''' A statement on the shop database through the SQL Server stand-in; a name alone calls that
+    ''' stored procedure. Returns the first column of the first row, if any.
+    ''' </summary>
+    Public Shared Function Sql(polecenie As String, ParamArray parametry() As SqlParameter) As Object
         Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=torravan;User Id=sa;Password=Torravan1!")
             cn.Open()
             Using cmd As New SqlCommand(polecenie, cn)
+                If Not polecenie.Contains(" ") Then cmd.CommandType = CommandType.StoredProcedure
                 cmd.Parameters.AddRange(parametry)
-                cmd.ExecuteNonQuery()
+                Return cmd.ExecuteScalar()
             End Using
         End Using
-    End Sub
+    End Function
 End Class

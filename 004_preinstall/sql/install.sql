@@ -39,13 +39,6 @@ CREATE TABLE BAZA_MAG (
 )
 GO
 
--- The scheduled jobs of the shop (the replication job, as a MariaDB event). Application_Start
--- counts its rows to see whether the replication job exists.
-CREATE TABLE P_ScheduledJobs (
-    JOB_NAME VARCHAR(128) NOT NULL PRIMARY KEY
-)
-GO
-
 -- The shop's parameters. GlobalMod.Param(n) reads row n-1 of SH_SelectParametry, so the ids run
 -- from 1 without gaps, including the ids no longer used.
 CREATE TABLE PARAMETRY (
@@ -138,7 +131,9 @@ GO
 -- Default rows
 -- ---------------------------------------------------------------------------------------------
 
-INSERT INTO WERSJA (NR_WERSJI, DATA_WYDANIA, CZY_REPLIKACJA) VALUES ('2014.1.1', '2014-01-01', NULL)
+-- CZY_REPLIKACJA TAK: a fresh database has no copy of the warehouse data yet, so the first
+-- application start runs the replication at once (Global.asax AktualizujPoUpdate).
+INSERT INTO WERSJA (NR_WERSJI, DATA_WYDANIA, CZY_REPLIKACJA) VALUES ('2014.1.1', '2014-01-01', 'TAK')
 GO
 
 INSERT INTO BAZA_MAG (BAZA_MAG) VALUES (NULL)
@@ -150,8 +145,10 @@ INSERT INTO LICENCJA (NR_LICENCJI, KOD_INSTALACYJNY, NIP, ADRES_EMAIL, KOD_AKTYW
 VALUES ('', '', '', '', '')
 GO
 
--- Parameter 11 (company id in the warehouse program) is empty: Application_Start starts the
--- replication only when it is set.
+-- Parameter 11 is the company id in the warehouse database (FIRMA 1 of the stand-in): with it
+-- and bazamag set, Application_Start creates the replication job. Parameters 4 (retail
+-- contractor), 16 (default warehouse) and 50 (default permission group) name rows that exist:
+-- KONTRAHENT 1 and MAGAZYN 1 in the warehouse, GRUPY_UPRAWNIEN 1 here.
 INSERT INTO PARAMETRY (ID_PARAMETRU, OPIS_PARAMETRU_KROTKI, WARTOSC_PARAMETRU, WARTOSC_PARAMETRU_DEFAULT, OPIS_PARAMETRU) VALUES
 (1, 'Minimalna wartość zamówienia', '0', '0', 'Minimalna wartość koszyka, od której można wysłać zamówienie (0 - bez ograniczenia)'),
 (2, 'Ilość dni na autoryzację zamówienia', '7', '7', 'Po tylu dniach nieautoryzowane zamówienie jest automatycznie usuwane'),
@@ -163,7 +160,7 @@ INSERT INTO PARAMETRY (ID_PARAMETRU, OPIS_PARAMETRU_KROTKI, WARTOSC_PARAMETRU, W
 (8, 'Tryb B2B', 'NIE', 'NIE', 'TAK - sklep jest dostępny tylko dla zalogowanych klientów'),
 (9, 'Parametr nieużywany', '', '', 'Parametr nieużywany'),
 (10, 'Plik regulaminu', 'regulamin.pdf', '', 'Nazwa pliku regulaminu sklepu w katalogu Obrazki'),
-(11, 'ID firmy w Magu', '', '', 'Identyfikator firmy w bazie programu magazynowego; replikacja działa tylko, gdy jest podany'),
+(11, 'ID firmy w Magu', '1', '1', 'Identyfikator firmy w bazie programu magazynowego; replikacja działa tylko, gdy jest podany'),
 (12, 'Rodzaj kategorii', 'KJ', 'KJ', 'KJ - kategorie jednopoziomowe, KW - kategorie wielopoziomowe'),
 (13, 'Poziom cen', '', '', 'Poziom ceny z Maga proponowany przy dodawaniu artykułów do oferty'),
 (14, 'Towary niedostępne', 'TAK', 'TAK', 'Czy pokazywać w ofercie towary o zerowym stanie'),
@@ -468,5 +465,839 @@ BEGIN
     ELSE
         SET uzytkownik = 'Gość';
     END IF;
+END
+GO
+
+-- =============================================================================================
+-- Area S2: warehouse data and replication
+-- =============================================================================================
+--
+-- The warehouse (ERP) database is the one named in BAZA_MAG (the setting bazamag; MAGAZYN here,
+-- a stand-in in stubs/Magazyn). The shop reaches it through views MAGV_<table> (one per
+-- warehouse table, SELECT * FROM <bazamag>.<table>), which RT_PolaczMagazyn creates in this
+-- database when the first replication runs or the warehouse database changes; the shop's own
+-- procedures may read them (and insert orders through MAGV_ZAMOWIENIE and
+-- MAGV_POZYCJA_ZAMOWIENIA) without naming the warehouse database.
+--
+-- Replication (SH_UpdateTowaryMag) copies the warehouse tables of the company in parameter 11
+-- into the tables MAG_<table> below (same columns as the warehouse table) and refreshes the
+-- offered articles (TOWARY) from them; SH_InsertCennikiIndywidualne builds the contractors'
+-- price lists (CENNIKI_INDYWIDUALNE). The replication job is two MariaDB events made by
+-- SH_UtworzReplikacje: REPLIKACJA every parameter-54 minutes and REPLIKACJA_PELNA (with the price
+-- lists) daily at parameter 72 (HH:MM), both calling RT_Replikacja. P_ScheduledJobs lists them,
+-- SH_JobStart / SH_JobStop enable and disable them. A replication holds the named lock
+-- '<database>.replikacja' while it runs (RT_CzyTrwaReplikacja) and records its outcome in
+-- REPLIKACJA_STAN (SH_SelectInfoReplikacji).
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- The scheduled jobs of the shop: the replication events of the session's current database (the
+-- shop database the caller is connected to). Application_Start counts its rows to see whether
+-- the replication job exists; STATUS is ENABLED or DISABLED (SH_JobStart / SH_JobStop).
+CREATE VIEW P_ScheduledJobs AS
+SELECT e.EVENT_NAME AS JOB_NAME, e.STATUS, e.INTERVAL_VALUE, e.INTERVAL_FIELD, e.STARTS, e.LAST_EXECUTED
+FROM information_schema.EVENTS e
+WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME IN ('REPLIKACJA', 'REPLIKACJA_PELNA')
+GO
+
+-- State of the replication; one row. BAZA_MAG: the warehouse database the MAGV_ views read.
+-- STATUS: W TOKU, OK or BLAD (BLAD holds the error message) for the last run, which started at
+-- POCZATEK and ended at KONIEC.
+CREATE TABLE REPLIKACJA_STAN (
+    BAZA_MAG VARCHAR(50) NULL,
+    POCZATEK DATETIME NULL,
+    KONIEC DATETIME NULL,
+    STATUS VARCHAR(10) NULL,
+    BLAD VARCHAR(4000) NULL
+)
+GO
+
+INSERT INTO REPLIKACJA_STAN (BAZA_MAG, POCZATEK, KONIEC, STATUS, BLAD) VALUES (NULL, NULL, NULL, NULL, NULL)
+GO
+
+-- Permission groups of the shop's users (TAK / NIE per right). Group 1 is the default group of new
+-- users (parameter 50).
+CREATE TABLE GRUPY_UPRAWNIEN (
+    ID_GRUPY INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    NAZWA_GRUPY VARCHAR(50) NOT NULL,
+    CZY_MAGAZYNY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_STANY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ZAMOWIENIA CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_WSZYSTKIE_ZAMOWIENIA CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_STAN_REALIZACJI CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_FAKTURY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ROZRACHUNKI CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_MAILING CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ZABLOKOWANY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_CENY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_WZ CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_EXPORT_TXT CHAR(3) NOT NULL DEFAULT 'NIE'
+)
+GO
+
+INSERT INTO GRUPY_UPRAWNIEN (ID_GRUPY, NAZWA_GRUPY, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
+VALUES (1, 'Klienci', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
+GO
+
+-- The articles the shop offers: one row per warehouse article (ID_ARTYKULU of MAG_ARTYKUL, so an
+-- index offered from two warehouses is two rows). The offer settings are the shop's own
+-- (articles admin): ID_CENY the price level sold at, CZY_NOWOSC / NOWOSC_DO novelty,
+-- RODZAJ_PROMOCJI P promotion or W sale (used while the warehouse has a promotion price,
+-- CZY_PROMOCJA 1), ZAWSZE_DOSTEPNY shown as available whatever the stock.
+-- The other columns are refreshed from the warehouse copy by every replication (RT_OdswiezTowary):
+-- AKTYWNY 0 when the article is gone from the warehouse; NAZWA_DLUGA index and name; OPIS the
+-- field chosen by parameter 37, JEST_OPIS 1 when it is not empty; JEST_ZDJECIE the number of
+-- pictures; ID_JEDNOSTKI / JM / PODZIELNA the unit sold in (parameter 49: M stock unit, D default
+-- sales unit, W stock unit with the others to choose), PRZELICZNIK stock units per that unit;
+-- prices (CENA_NETTO / CENA_BRUTTO at level ID_CENY, CENA_PROMOCJI_N / _B until PROMOCJA_DO),
+-- STAN and DOSTEPNE (stock less reservations) in that unit; CZY_ZAMIENNIKI / CZY_WIAZANE 1 when
+-- the article has substitutes / related articles; PRG_LOJAL / PRG_ILOSC loyalty points.
+CREATE TABLE TOWARY (
+    ID_ARTYKULU INT NOT NULL PRIMARY KEY,
+    ID_MAGAZYNU INT NOT NULL,
+    ID_CENY INT NOT NULL,
+    CZY_NOWOSC TINYINT NOT NULL DEFAULT 0,
+    NOWOSC_DO DATETIME NULL,
+    RODZAJ_PROMOCJI CHAR(1) NULL,
+    ZAWSZE_DOSTEPNY TINYINT NOT NULL DEFAULT 0,
+    DATA_DODANIA DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+    AKTYWNY TINYINT NOT NULL DEFAULT 0,
+    INDEKS_KATALOGOWY VARCHAR(20) NULL,
+    INDEKS_HANDLOWY VARCHAR(20) NULL,
+    NAZWA VARCHAR(100) NULL,
+    NAZWA2 VARCHAR(100) NULL,
+    NAZWA_DLUGA VARCHAR(125) NULL,
+    KOD_KRESKOWY VARCHAR(20) NULL,
+    PRODUCENT VARCHAR(60) NULL,
+    OPIS VARCHAR(2000) NULL,
+    JEST_OPIS TINYINT NOT NULL DEFAULT 0,
+    JEST_ZDJECIE INT NOT NULL DEFAULT 0,
+    ID_KATEGORII INT NULL,
+    KOD_TREE VARCHAR(30) NULL,
+    ID_JEDNOSTKI INT NULL,
+    JM VARCHAR(10) NULL,
+    PODZIELNA TINYINT NOT NULL DEFAULT 0,
+    PRZELICZNIK DECIMAL(14,4) NOT NULL DEFAULT 1,
+    KOD_VAT VARCHAR(5) NULL,
+    CENA_NETTO DECIMAL(14,2) NULL,
+    CENA_BRUTTO DECIMAL(14,2) NULL,
+    STAN DECIMAL(14,3) NOT NULL DEFAULT 0,
+    DOSTEPNE DECIMAL(14,3) NOT NULL DEFAULT 0,
+    CZY_PROMOCJA TINYINT NOT NULL DEFAULT 0,
+    CENA_PROMOCJI_N DECIMAL(14,2) NULL,
+    CENA_PROMOCJI_B DECIMAL(14,2) NULL,
+    PROMOCJA_DO DATETIME NULL,
+    CZY_ZAMIENNIKI TINYINT NOT NULL DEFAULT 0,
+    CZY_WIAZANE TINYINT NOT NULL DEFAULT 0,
+    PRG_LOJAL TINYINT NOT NULL DEFAULT 0,
+    PRG_ILOSC DECIMAL(10,2) NOT NULL DEFAULT 0,
+    DATA_AKTUALIZACJI DATETIME NULL,
+    KEY IX_TOWARY_MAGAZYN (ID_MAGAZYNU),
+    KEY IX_TOWARY_INDEKS (INDEKS_KATALOGOWY)
+)
+GO
+
+-- Contractors' own prices of the offered articles, in the unit the article is sold in (built by
+-- SH_InsertCennikiIndywidualne for contractors with a price level, a discount or individual
+-- prices): the individual price, else the price at the contractor's level, else the shop price
+-- less the contractor's discount. RABAT_PROC: the difference to the shop price in percent.
+CREATE TABLE CENNIKI_INDYWIDUALNE (
+    ID_KONTRAHENTA INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    RABAT_PROC DECIMAL(7,2) NOT NULL DEFAULT 0,
+    PRIMARY KEY (ID_KONTRAHENTA, ID_ARTYKULU)
+)
+GO
+
+-- Copies of the warehouse tables (filled by replication, company of parameter 11 only); each has
+-- the columns of its warehouse table, described in stubs/Magazyn/magazyn.sql.
+CREATE TABLE MAG_MAGAZYN (
+    ID_MAGAZYNU INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    SYMBOL VARCHAR(10) NOT NULL,
+    NAZWA VARCHAR(60) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_CENA (
+    ID_CENY INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    NAZWA VARCHAR(40) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_JEDNOSTKA (
+    ID_JEDNOSTKI INT NOT NULL PRIMARY KEY,
+    SKROT VARCHAR(10) NOT NULL,
+    NAZWA VARCHAR(40) NOT NULL,
+    PODZIELNA TINYINT NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE MAG_KATEGORIA_ARTYKULU (
+    ID_KATEGORII INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    NAZWA VARCHAR(60) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_KATEGORIA_ARTYKULU_TREE (
+    ID_KATEGORII_TREE INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    KOD_TREE VARCHAR(30) NOT NULL,
+    NAZWA VARCHAR(60) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_ARTYKUL (
+    ID_ARTYKULU INT NOT NULL PRIMARY KEY,
+    ID_MAGAZYNU INT NOT NULL,
+    ID_KATEGORII INT NULL,
+    ID_KATEGORII_TREE INT NULL,
+    INDEKS_KATALOGOWY VARCHAR(20) NOT NULL,
+    INDEKS_HANDLOWY VARCHAR(20) NULL,
+    NAZWA VARCHAR(100) NOT NULL,
+    NAZWA2 VARCHAR(100) NULL,
+    KOD_KRESKOWY VARCHAR(20) NULL,
+    PRODUCENT VARCHAR(60) NULL,
+    OPIS VARCHAR(2000) NULL,
+    UWAGI VARCHAR(1000) NULL,
+    OSTRZEZENIE VARCHAR(1000) NULL,
+    ID_JEDNOSTKI INT NOT NULL,
+    ID_JEDNOSTKI_SPRZ INT NULL,
+    ID_CENY_DOM INT NOT NULL,
+    KOD_VAT VARCHAR(5) NOT NULL,
+    STAN DECIMAL(14,3) NOT NULL DEFAULT 0,
+    ZAREZERWOWANO DECIMAL(14,3) NOT NULL DEFAULT 0,
+    PRG_LOJAL TINYINT NOT NULL DEFAULT 0,
+    PRG_ILOSC DECIMAL(10,2) NOT NULL DEFAULT 0,
+    KEY IX_MAG_ARTYKUL_MAGAZYN (ID_MAGAZYNU)
+)
+GO
+
+CREATE TABLE MAG_JEDNOSTKA_ARTYKULU (
+    ID_ARTYKULU INT NOT NULL,
+    ID_JEDNOSTKI INT NOT NULL,
+    PRZELICZNIK DECIMAL(14,4) NOT NULL DEFAULT 1,
+    PRIMARY KEY (ID_ARTYKULU, ID_JEDNOSTKI)
+)
+GO
+
+CREATE TABLE MAG_CENA_ARTYKULU (
+    ID_ARTYKULU INT NOT NULL,
+    ID_CENY INT NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NULL,
+    PRIMARY KEY (ID_ARTYKULU, ID_CENY)
+)
+GO
+
+CREATE TABLE MAG_PROMOCJA (
+    ID_PROMOCJI INT NOT NULL PRIMARY KEY,
+    ID_ARTYKULU INT NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    DATA_OD DATETIME NOT NULL,
+    DATA_DO DATETIME NOT NULL
+)
+GO
+
+CREATE TABLE MAG_ZAMIENNIK (
+    ID_ARTYKULU INT NOT NULL,
+    ID_ZAMIENNIKA INT NOT NULL,
+    PRIMARY KEY (ID_ARTYKULU, ID_ZAMIENNIKA)
+)
+GO
+
+CREATE TABLE MAG_ARTYKUL_POWIAZANY (
+    ID_ARTYKULU INT NOT NULL,
+    ID_POWIAZANEGO INT NOT NULL,
+    PRIMARY KEY (ID_ARTYKULU, ID_POWIAZANEGO)
+)
+GO
+
+CREATE TABLE MAG_ZDJECIE_ARTYKULU (
+    ID_BLOBA INT NOT NULL PRIMARY KEY,
+    ID_ARTYKULU INT NOT NULL,
+    NAZWA_PLIKU VARCHAR(100) NOT NULL,
+    ROZSZERZENIE VARCHAR(5) NOT NULL,
+    ZDJECIE LONGBLOB NULL
+)
+GO
+
+CREATE TABLE MAG_GRUPA_KONTRAHENTOW (
+    ID_GRUPY INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    NAZWA VARCHAR(60) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_KLASYFIKACJA_KONTRAHENTOW (
+    ID_KLASYFIKACJI INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    NAZWA VARCHAR(60) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_KONTRAHENT (
+    ID_KONTRAHENTA INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    ID_GRUPY INT NULL,
+    ID_KLASYFIKACJI INT NULL,
+    NAZWA VARCHAR(100) NOT NULL,
+    NAZWA_PELNA VARCHAR(250) NULL,
+    NIP VARCHAR(13) NULL,
+    KOD_POCZTOWY VARCHAR(10) NULL,
+    MIEJSCOWOSC VARCHAR(60) NULL,
+    ULICA_LOKAL VARCHAR(100) NULL,
+    ADRES_EMAIL VARCHAR(100) NULL,
+    TELEFON VARCHAR(30) NULL,
+    ID_CENY INT NULL,
+    RABAT DECIMAL(5,2) NOT NULL DEFAULT 0,
+    CZY_ZABLOKOWANY TINYINT NOT NULL DEFAULT 0,
+    FORMA_PLATNOSCI VARCHAR(30) NULL,
+    TERMIN_PLATNOSCI INT NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE MAG_CENNIK_INDYWIDUALNY (
+    ID_KONTRAHENTA INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    PRIMARY KEY (ID_KONTRAHENTA, ID_ARTYKULU)
+)
+GO
+
+CREATE TABLE MAG_ZAMOWIENIE (
+    ID_ZAMOWIENIA INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    ID_MAGAZYNU INT NOT NULL,
+    ID_KONTRAHENTA INT NOT NULL,
+    NUMER VARCHAR(30) NOT NULL,
+    DATA DATETIME NOT NULL,
+    NR_ZAMOWIENIA_KLIENTA VARCHAR(30) NULL,
+    STAN_REALIZ VARCHAR(20) NOT NULL DEFAULT 'przyjęte',
+    WARTOSC_NETTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    WARTOSC_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    UWAGI VARCHAR(1000) NULL,
+    BUFOR TINYINT NOT NULL DEFAULT 0,
+    REZERWACJA TINYINT NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE MAG_POZYCJA_ZAMOWIENIA (
+    ID_POZYCJI_ZAMOWIENIA INT NOT NULL PRIMARY KEY,
+    ID_ZAMOWIENIA INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    ZAMOWIONO DECIMAL(14,3) NOT NULL,
+    ZREALIZOWANO DECIMAL(14,3) NOT NULL DEFAULT 0,
+    JEDNOSTKA VARCHAR(10) NOT NULL,
+    PRZELICZNIK DECIMAL(14,4) NOT NULL DEFAULT 1,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    KOD_VAT VARCHAR(5) NOT NULL,
+    RABAT DECIMAL(5,2) NOT NULL DEFAULT 0,
+    OPIS VARCHAR(500) NULL,
+    KEY IX_MAG_POZYCJA_ZAMOWIENIA (ID_ZAMOWIENIA)
+)
+GO
+
+CREATE TABLE MAG_DOKUMENT_HANDLOWY (
+    ID_DOKUMENTU_HANDLOWEGO INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    ID_MAGAZYNU INT NOT NULL,
+    ID_KONTRAHENTA INT NOT NULL,
+    ID_ZAMOWIENIA INT NULL,
+    NUMER VARCHAR(30) NOT NULL,
+    DATA DATETIME NOT NULL,
+    FORMA_PLATNOSCI VARCHAR(30) NOT NULL,
+    TERMIN_PLATNOSCI DATETIME NOT NULL,
+    WARTOSC_NETTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    WARTOSC_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    NR_ZAMOWIENIA_KLIENTA VARCHAR(30) NULL,
+    PUNKTY DECIMAL(10,2) NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE MAG_POZYCJA_DOKUMENTU_HANDLOWEGO (
+    ID_POZYCJI INT NOT NULL PRIMARY KEY,
+    ID_DOKUMENTU_HANDLOWEGO INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    ILOSC DECIMAL(14,3) NOT NULL,
+    JEDNOSTKA VARCHAR(10) NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    KOD_VAT VARCHAR(5) NOT NULL,
+    RABAT DECIMAL(5,2) NOT NULL DEFAULT 0,
+    KEY IX_MAG_POZYCJA_DOKUMENTU_HANDLOWEGO (ID_DOKUMENTU_HANDLOWEGO)
+)
+GO
+
+CREATE TABLE MAG_ZAPLATA (
+    ID_ZAPLATY INT NOT NULL PRIMARY KEY,
+    ID_DOKUMENTU_HANDLOWEGO INT NOT NULL,
+    DATA DATETIME NOT NULL,
+    KWOTA DECIMAL(14,2) NOT NULL
+)
+GO
+
+CREATE TABLE MAG_DOKUMENT_MAGAZYNOWY (
+    ID_DOK_MAGAZYNOWEGO INT NOT NULL PRIMARY KEY,
+    ID_FIRMY INT NOT NULL,
+    ID_MAGAZYNU INT NOT NULL,
+    ID_KONTRAHENTA INT NOT NULL,
+    ID_DOKUMENTU_HANDLOWEGO INT NULL,
+    NUMER VARCHAR(30) NOT NULL,
+    DATA DATETIME NOT NULL,
+    WARTOSC_NETTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    WARTOSC_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO (
+    ID_POZYCJI INT NOT NULL PRIMARY KEY,
+    ID_DOK_MAGAZYNOWEGO INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    ILOSC DECIMAL(14,3) NOT NULL,
+    JEDNOSTKA VARCHAR(10) NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NOT NULL,
+    CENA_BRUTTO DECIMAL(14,2) NOT NULL,
+    KOD_VAT VARCHAR(5) NOT NULL,
+    RABAT DECIMAL(5,2) NOT NULL DEFAULT 0,
+    KEY IX_MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO (ID_DOK_MAGAZYNOWEGO)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- (Re)creates the views MAGV_<table> over the warehouse database baza_mag when they read another
+-- database, are missing, or wymus is 1. The database name is the only text put into the SQL.
+CREATE PROCEDURE RT_PolaczMagazyn (
+    IN baza_mag VARCHAR(50),
+    IN wymus TINYINT
+)
+BEGIN
+    DECLARE tabele VARCHAR(1000) DEFAULT 'WERSJA_BAZY,FIRMA,MAGAZYN,CENA,JEDNOSTKA,KATEGORIA_ARTYKULU,KATEGORIA_ARTYKULU_TREE,ARTYKUL,JEDNOSTKA_ARTYKULU,CENA_ARTYKULU,PROMOCJA,ZAMIENNIK,ARTYKUL_POWIAZANY,ZDJECIE_ARTYKULU,GRUPA_KONTRAHENTOW,KLASYFIKACJA_KONTRAHENTOW,KONTRAHENT,CENNIK_INDYWIDUALNY,ZAMOWIENIE,POZYCJA_ZAMOWIENIA,DOKUMENT_HANDLOWY,POZYCJA_DOKUMENTU_HANDLOWEGO,ZAPLATA,DOKUMENT_MAGAZYNOWY,POZYCJA_DOKUMENTU_MAGAZYNOWEGO';
+    DECLARE tabela VARCHAR(64);
+    DECLARE polecenie VARCHAR(500);
+    IF NOT EXISTS (SELECT 1 FROM information_schema.SCHEMATA s WHERE s.SCHEMA_NAME = baza_mag) THEN
+        SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 50000, MESSAGE_TEXT = 'Nie ma bazy programu magazynowego podanej w ustawieniach (bazamag).';
+    END IF;
+    IF IFNULL(wymus, 0) = 1
+       OR NOT EXISTS (SELECT 1 FROM REPLIKACJA_STAN r WHERE r.BAZA_MAG = baza_mag)
+       OR (SELECT COUNT(*) FROM information_schema.VIEWS v
+           WHERE v.TABLE_SCHEMA = DATABASE() AND v.TABLE_NAME LIKE 'magv\_%') < 25 THEN
+        WHILE tabele <> '' DO
+            SET tabela = SUBSTRING_INDEX(tabele, ',', 1);
+            SET tabele = SUBSTRING(tabele, LENGTH(tabela) + 2);
+            SET polecenie = CONCAT('CREATE OR REPLACE SQL SECURITY INVOKER VIEW MAGV_', tabela,
+                                   ' AS SELECT * FROM `', REPLACE(baza_mag, '`', '``'), '`.', tabela);
+            PREPARE widok FROM polecenie;
+            EXECUTE widok;
+            DEALLOCATE PREPARE widok;
+        END WHILE;
+        UPDATE REPLIKACJA_STAN r SET r.BAZA_MAG = baza_mag;
+    END IF;
+END
+GO
+
+-- Copies the warehouse tables of the company in parameter 11 into the MAG_ tables. Pictures are
+-- copied with their data only when they are kept in the database (gdzie_obrazki B). Runs inside
+-- the caller's transaction.
+CREATE PROCEDURE RT_KopiujMagazyn (
+    IN gdzie_obrazki CHAR(1)
+)
+BEGIN
+    DECLARE firma INT;
+    SET firma = (SELECT CAST(NULLIF(TRIM(p.WARTOSC_PARAMETRU), '') AS SIGNED) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 11);
+    IF firma IS NULL THEN
+        SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 50000, MESSAGE_TEXT = 'Nie podano identyfikatora firmy w Magu (parametr 11).';
+    END IF;
+
+    DELETE FROM MAG_MAGAZYN;
+    INSERT INTO MAG_MAGAZYN SELECT * FROM MAGV_MAGAZYN v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_CENA;
+    INSERT INTO MAG_CENA SELECT * FROM MAGV_CENA v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_JEDNOSTKA;
+    INSERT INTO MAG_JEDNOSTKA SELECT * FROM MAGV_JEDNOSTKA v;
+    DELETE FROM MAG_KATEGORIA_ARTYKULU;
+    INSERT INTO MAG_KATEGORIA_ARTYKULU SELECT * FROM MAGV_KATEGORIA_ARTYKULU v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_KATEGORIA_ARTYKULU_TREE;
+    INSERT INTO MAG_KATEGORIA_ARTYKULU_TREE SELECT * FROM MAGV_KATEGORIA_ARTYKULU_TREE v WHERE v.ID_FIRMY = firma;
+
+    DELETE FROM MAG_ARTYKUL;
+    INSERT INTO MAG_ARTYKUL SELECT * FROM MAGV_ARTYKUL v WHERE v.ID_MAGAZYNU IN (SELECT m.ID_MAGAZYNU FROM MAG_MAGAZYN m);
+    DELETE FROM MAG_JEDNOSTKA_ARTYKULU;
+    INSERT INTO MAG_JEDNOSTKA_ARTYKULU SELECT * FROM MAGV_JEDNOSTKA_ARTYKULU v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+    DELETE FROM MAG_CENA_ARTYKULU;
+    INSERT INTO MAG_CENA_ARTYKULU SELECT * FROM MAGV_CENA_ARTYKULU v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+    DELETE FROM MAG_PROMOCJA;
+    INSERT INTO MAG_PROMOCJA SELECT * FROM MAGV_PROMOCJA v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+    DELETE FROM MAG_ZAMIENNIK;
+    INSERT INTO MAG_ZAMIENNIK SELECT * FROM MAGV_ZAMIENNIK v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+    DELETE FROM MAG_ARTYKUL_POWIAZANY;
+    INSERT INTO MAG_ARTYKUL_POWIAZANY SELECT * FROM MAGV_ARTYKUL_POWIAZANY v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+    DELETE FROM MAG_ZDJECIE_ARTYKULU;
+    INSERT INTO MAG_ZDJECIE_ARTYKULU (ID_BLOBA, ID_ARTYKULU, NAZWA_PLIKU, ROZSZERZENIE, ZDJECIE)
+    SELECT v.ID_BLOBA, v.ID_ARTYKULU, v.NAZWA_PLIKU, v.ROZSZERZENIE, CASE WHEN IFNULL(gdzie_obrazki, 'B') = 'B' THEN v.ZDJECIE END
+    FROM MAGV_ZDJECIE_ARTYKULU v WHERE v.ID_ARTYKULU IN (SELECT a.ID_ARTYKULU FROM MAG_ARTYKUL a);
+
+    DELETE FROM MAG_GRUPA_KONTRAHENTOW;
+    INSERT INTO MAG_GRUPA_KONTRAHENTOW SELECT * FROM MAGV_GRUPA_KONTRAHENTOW v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_KLASYFIKACJA_KONTRAHENTOW;
+    INSERT INTO MAG_KLASYFIKACJA_KONTRAHENTOW SELECT * FROM MAGV_KLASYFIKACJA_KONTRAHENTOW v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_KONTRAHENT;
+    INSERT INTO MAG_KONTRAHENT SELECT * FROM MAGV_KONTRAHENT v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_CENNIK_INDYWIDUALNY;
+    INSERT INTO MAG_CENNIK_INDYWIDUALNY SELECT * FROM MAGV_CENNIK_INDYWIDUALNY v WHERE v.ID_KONTRAHENTA IN (SELECT k.ID_KONTRAHENTA FROM MAG_KONTRAHENT k);
+
+    DELETE FROM MAG_ZAMOWIENIE;
+    INSERT INTO MAG_ZAMOWIENIE SELECT * FROM MAGV_ZAMOWIENIE v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_POZYCJA_ZAMOWIENIA;
+    INSERT INTO MAG_POZYCJA_ZAMOWIENIA SELECT * FROM MAGV_POZYCJA_ZAMOWIENIA v WHERE v.ID_ZAMOWIENIA IN (SELECT z.ID_ZAMOWIENIA FROM MAG_ZAMOWIENIE z);
+    DELETE FROM MAG_DOKUMENT_HANDLOWY;
+    INSERT INTO MAG_DOKUMENT_HANDLOWY SELECT * FROM MAGV_DOKUMENT_HANDLOWY v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_POZYCJA_DOKUMENTU_HANDLOWEGO;
+    INSERT INTO MAG_POZYCJA_DOKUMENTU_HANDLOWEGO SELECT * FROM MAGV_POZYCJA_DOKUMENTU_HANDLOWEGO v WHERE v.ID_DOKUMENTU_HANDLOWEGO IN (SELECT d.ID_DOKUMENTU_HANDLOWEGO FROM MAG_DOKUMENT_HANDLOWY d);
+    DELETE FROM MAG_ZAPLATA;
+    INSERT INTO MAG_ZAPLATA SELECT * FROM MAGV_ZAPLATA v WHERE v.ID_DOKUMENTU_HANDLOWEGO IN (SELECT d.ID_DOKUMENTU_HANDLOWEGO FROM MAG_DOKUMENT_HANDLOWY d);
+    DELETE FROM MAG_DOKUMENT_MAGAZYNOWY;
+    INSERT INTO MAG_DOKUMENT_MAGAZYNOWY SELECT * FROM MAGV_DOKUMENT_MAGAZYNOWY v WHERE v.ID_FIRMY = firma;
+    DELETE FROM MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO;
+    INSERT INTO MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO SELECT * FROM MAGV_POZYCJA_DOKUMENTU_MAGAZYNOWEGO v WHERE v.ID_DOK_MAGAZYNOWEGO IN (SELECT d.ID_DOK_MAGAZYNOWEGO FROM MAG_DOKUMENT_MAGAZYNOWY d);
+END
+GO
+
+-- Refreshes the warehouse columns of the offered articles (TOWARY) from the MAG_ copies: all of
+-- them, or only tylko_artykul when it is given (for the articles admin adding one article).
+-- pole_opisu: OPIS, UWAGI or OSTRZEZENIE (parameter 37); obsluga_jm: M, D or W (parameter 49).
+CREATE PROCEDURE RT_OdswiezTowary (
+    IN pole_opisu VARCHAR(50),
+    IN obsluga_jm CHAR(1),
+    IN tylko_artykul INT
+)
+BEGIN
+    UPDATE TOWARY t
+    JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+    LEFT JOIN MAG_JEDNOSTKA_ARTYKULU ja ON ja.ID_ARTYKULU = a.ID_ARTYKULU
+        AND ja.ID_JEDNOSTKI = CASE WHEN obsluga_jm = 'D' THEN IFNULL(a.ID_JEDNOSTKI_SPRZ, a.ID_JEDNOSTKI) ELSE a.ID_JEDNOSTKI END
+    LEFT JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = IFNULL(ja.ID_JEDNOSTKI, a.ID_JEDNOSTKI)
+    LEFT JOIN MAG_CENA_ARTYKULU c ON c.ID_ARTYKULU = a.ID_ARTYKULU AND c.ID_CENY = t.ID_CENY
+    LEFT JOIN (SELECT p.ID_ARTYKULU, MIN(p.CENA_NETTO) AS CENA_NETTO, MIN(p.CENA_BRUTTO) AS CENA_BRUTTO, MAX(p.DATA_DO) AS DATA_DO
+               FROM MAG_PROMOCJA p WHERE NOW() BETWEEN p.DATA_OD AND p.DATA_DO
+               GROUP BY p.ID_ARTYKULU) p ON p.ID_ARTYKULU = a.ID_ARTYKULU
+    LEFT JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+    SET t.AKTYWNY = 1,
+        t.ID_MAGAZYNU = a.ID_MAGAZYNU,
+        t.INDEKS_KATALOGOWY = a.INDEKS_KATALOGOWY,
+        t.INDEKS_HANDLOWY = a.INDEKS_HANDLOWY,
+        t.NAZWA = a.NAZWA,
+        t.NAZWA2 = a.NAZWA2,
+        t.NAZWA_DLUGA = CONCAT(a.INDEKS_KATALOGOWY, ' ', a.NAZWA),
+        t.KOD_KRESKOWY = a.KOD_KRESKOWY,
+        t.PRODUCENT = a.PRODUCENT,
+        t.OPIS = CASE pole_opisu WHEN 'UWAGI' THEN a.UWAGI WHEN 'OSTRZEZENIE' THEN a.OSTRZEZENIE ELSE a.OPIS END,
+        t.JEST_ZDJECIE = (SELECT COUNT(*) FROM MAG_ZDJECIE_ARTYKULU z WHERE z.ID_ARTYKULU = a.ID_ARTYKULU),
+        t.ID_KATEGORII = a.ID_KATEGORII,
+        t.KOD_TREE = kt.KOD_TREE,
+        t.ID_JEDNOSTKI = j.ID_JEDNOSTKI,
+        t.JM = j.SKROT,
+        t.PODZIELNA = IFNULL(j.PODZIELNA, 0),
+        t.PRZELICZNIK = IFNULL(ja.PRZELICZNIK, 1),
+        t.KOD_VAT = a.KOD_VAT,
+        t.CENA_NETTO = ROUND(c.CENA_NETTO * IFNULL(ja.PRZELICZNIK, 1), 2),
+        t.CENA_BRUTTO = ROUND(c.CENA_BRUTTO * IFNULL(ja.PRZELICZNIK, 1), 2),
+        t.STAN = a.STAN / IFNULL(ja.PRZELICZNIK, 1),
+        t.DOSTEPNE = GREATEST(a.STAN - a.ZAREZERWOWANO, 0) / IFNULL(ja.PRZELICZNIK, 1),
+        t.CZY_PROMOCJA = CASE WHEN p.ID_ARTYKULU IS NULL THEN 0 ELSE 1 END,
+        t.CENA_PROMOCJI_N = ROUND(p.CENA_NETTO * IFNULL(ja.PRZELICZNIK, 1), 2),
+        t.CENA_PROMOCJI_B = ROUND(p.CENA_BRUTTO * IFNULL(ja.PRZELICZNIK, 1), 2),
+        t.PROMOCJA_DO = p.DATA_DO,
+        t.CZY_ZAMIENNIKI = CASE WHEN EXISTS (SELECT 1 FROM MAG_ZAMIENNIK zm WHERE zm.ID_ARTYKULU = a.ID_ARTYKULU) THEN 1 ELSE 0 END,
+        t.CZY_WIAZANE = CASE WHEN EXISTS (SELECT 1 FROM MAG_ARTYKUL_POWIAZANY pw WHERE pw.ID_ARTYKULU = a.ID_ARTYKULU) THEN 1 ELSE 0 END,
+        t.PRG_LOJAL = a.PRG_LOJAL,
+        t.PRG_ILOSC = a.PRG_ILOSC,
+        t.DATA_AKTUALIZACJI = NOW()
+    WHERE tylko_artykul IS NULL OR t.ID_ARTYKULU = tylko_artykul;
+
+    UPDATE TOWARY t
+    SET t.JEST_OPIS = CASE WHEN TRIM(IFNULL(t.OPIS, '')) = '' THEN 0 ELSE 1 END,
+        t.CZY_NOWOSC = CASE WHEN t.NOWOSC_DO < NOW() THEN 0 ELSE t.CZY_NOWOSC END
+    WHERE tylko_artykul IS NULL OR t.ID_ARTYKULU = tylko_artykul;
+
+    -- Articles gone from the warehouse stay offered but inactive and unavailable.
+    UPDATE TOWARY t
+    SET t.AKTYWNY = 0, t.STAN = 0, t.DOSTEPNE = 0, t.CZY_PROMOCJA = 0, t.DATA_AKTUALIZACJI = NOW()
+    WHERE (tylko_artykul IS NULL OR t.ID_ARTYKULU = tylko_artykul)
+      AND NOT EXISTS (SELECT 1 FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = t.ID_ARTYKULU);
+END
+GO
+
+-- The replication (Global.asax, techniczna "replikacja", the replication events): copies the
+-- warehouse database baza_mag into the MAG_ tables and refreshes the offered articles, in one
+-- transaction, holding the lock '<database>.replikacja' (a second run waits up to a minute, then
+-- fails). The outcome goes to REPLIKACJA_STAN; an error is also passed on to the caller.
+CREATE PROCEDURE SH_UpdateTowaryMag (
+    IN baza_mag VARCHAR(50),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1)
+)
+BEGIN
+    IF IFNULL(GET_LOCK(CONCAT(DATABASE(), '.replikacja'), 60), 0) = 0 THEN
+        SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 50000, MESSAGE_TEXT = 'Trwa replikacja bazy danych, spróbuj za chwilę.';
+    END IF;
+    BEGIN
+        DECLARE blad VARCHAR(4000);
+        DECLARE EXIT HANDLER FOR SQLEXCEPTION
+        BEGIN
+            GET DIAGNOSTICS CONDITION 1 blad = MESSAGE_TEXT;
+            ROLLBACK;
+            UPDATE REPLIKACJA_STAN r SET r.KONIEC = NOW(), r.STATUS = 'BLAD', r.BLAD = blad;
+            DO RELEASE_LOCK(CONCAT(DATABASE(), '.replikacja'));
+            RESIGNAL;
+        END;
+        UPDATE REPLIKACJA_STAN r SET r.POCZATEK = NOW(), r.KONIEC = NULL, r.STATUS = 'W TOKU', r.BLAD = NULL;
+        IF TRIM(IFNULL(baza_mag, '')) = '' THEN
+            SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 50000, MESSAGE_TEXT = 'Nie podano bazy programu magazynowego (bazamag).';
+        END IF;
+        CALL RT_PolaczMagazyn(baza_mag, 0);
+        START TRANSACTION;
+        CALL RT_KopiujMagazyn(gdzie_obrazki);
+        CALL RT_OdswiezTowary(IFNULL(pole_opisu, 'OPIS'), IFNULL(obsluga_jm, 'M'), NULL);
+        COMMIT;
+        UPDATE REPLIKACJA_STAN r SET r.KONIEC = NOW(), r.STATUS = 'OK';
+        DO RELEASE_LOCK(CONCAT(DATABASE(), '.replikacja'));
+    END;
+END
+GO
+
+-- Rebuilds the contractors' price lists (CENNIKI_INDYWIDUALNE) from the MAG_ copies and the
+-- offered articles.
+CREATE PROCEDURE SH_InsertCennikiIndywidualne ()
+BEGIN
+    DECLARE EXIT HANDLER FOR SQLEXCEPTION
+    BEGIN
+        ROLLBACK;
+        RESIGNAL;
+    END;
+    START TRANSACTION;
+    DELETE FROM CENNIKI_INDYWIDUALNE;
+    INSERT INTO CENNIKI_INDYWIDUALNE (ID_KONTRAHENTA, ID_ARTYKULU, CENA_NETTO, CENA_BRUTTO, RABAT_PROC)
+    SELECT x.ID_KONTRAHENTA, x.ID_ARTYKULU, x.CENA_NETTO, x.CENA_BRUTTO,
+           CASE WHEN x.CENA_SKLEPU > 0 THEN ROUND(100 * (x.CENA_SKLEPU - x.CENA_NETTO) / x.CENA_SKLEPU, 2) ELSE 0 END
+    FROM (SELECT k.ID_KONTRAHENTA, t.ID_ARTYKULU, t.CENA_NETTO AS CENA_SKLEPU,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ROUND(ci.CENA_NETTO * t.PRZELICZNIK, 2)
+                      WHEN cp.ID_ARTYKULU IS NOT NULL THEN ROUND(cp.CENA_NETTO * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_NETTO * (100 - k.RABAT) / 100, 2) END AS CENA_NETTO,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ROUND(ci.CENA_BRUTTO * t.PRZELICZNIK, 2)
+                      WHEN cp.ID_ARTYKULU IS NOT NULL THEN ROUND(cp.CENA_BRUTTO * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_BRUTTO * (100 - k.RABAT) / 100, 2) END AS CENA_BRUTTO
+          FROM MAG_KONTRAHENT k
+          JOIN TOWARY t ON t.AKTYWNY = 1 AND t.CENA_NETTO IS NOT NULL
+          LEFT JOIN MAG_CENNIK_INDYWIDUALNY ci ON ci.ID_KONTRAHENTA = k.ID_KONTRAHENTA AND ci.ID_ARTYKULU = t.ID_ARTYKULU
+          LEFT JOIN MAG_CENA_ARTYKULU cp ON cp.ID_ARTYKULU = t.ID_ARTYKULU AND cp.ID_CENY = k.ID_CENY
+          WHERE k.ID_CENY IS NOT NULL OR k.RABAT <> 0
+             OR EXISTS (SELECT 1 FROM MAG_CENNIK_INDYWIDUALNY c2 WHERE c2.ID_KONTRAHENTA = k.ID_KONTRAHENTA)) x;
+    COMMIT;
+END
+GO
+
+-- Runs one replication with the shop's settings (the events' body, SH_RebuildReplication): the
+-- warehouse database from BAZA_MAG, parameters 37 and 49; pelna 1 also rebuilds the price lists.
+-- Does nothing while bazamag or parameter 11 is empty.
+CREATE PROCEDURE RT_Replikacja (
+    IN pelna TINYINT
+)
+BEGIN
+    DECLARE baza VARCHAR(50);
+    DECLARE firma VARCHAR(50);
+    DECLARE opis VARCHAR(50);
+    DECLARE jm CHAR(1);
+    DECLARE obrazki CHAR(1);
+    SET baza = (SELECT MAX(b.BAZA_MAG) FROM BAZA_MAG b);
+    SET firma = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 11);
+    IF TRIM(IFNULL(baza, '')) <> '' AND TRIM(IFNULL(firma, '')) <> '' THEN
+        SET opis = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 37);
+        SET jm = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 49);
+        CALL SH_GdzieObrazki(baza, firma, obrazki);
+        CALL SH_UpdateTowaryMag(baza, opis, obrazki, jm);
+        IF pelna = 1 THEN
+            CALL SH_InsertCennikiIndywidualne();
+        END IF;
+    END IF;
+END
+GO
+
+-- The job's schedule from the parameters: every co_ile minutes (parameter 54, 30 when it is not
+-- a number of at least 1), anchored today at parameter 72 (HH:MM, 03:00 when it is not a time).
+CREATE PROCEDURE RT_HarmonogramReplikacji (
+    OUT co_ile INT,
+    OUT poczatek DATETIME
+)
+BEGIN
+    SET co_ile = (SELECT CAST(TRIM(p.WARTOSC_PARAMETRU) AS SIGNED) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 54);
+    IF IFNULL(co_ile, 0) < 1 THEN
+        SET co_ile = 30;
+    END IF;
+    SET poczatek = (SELECT STR_TO_DATE(CONCAT(CURRENT_DATE, ' ', TRIM(p.WARTOSC_PARAMETRU)), '%Y-%m-%d %H:%i')
+                    FROM PARAMETRY p WHERE p.ID_PARAMETRU = 72);
+    IF poczatek IS NULL THEN
+        SET poczatek = TIMESTAMP(CURRENT_DATE, '03:00:00');
+    END IF;
+END
+GO
+
+-- Creates (again) the replication job: the events REPLIKACJA (every parameter-54 minutes) and
+-- REPLIKACJA_PELNA (daily at parameter 72), enabled.
+CREATE PROCEDURE SH_UtworzReplikacje ()
+BEGIN
+    DECLARE co_ile INT;
+    DECLARE poczatek DATETIME;
+    CALL RT_HarmonogramReplikacji(co_ile, poczatek);
+    DROP EVENT IF EXISTS REPLIKACJA;
+    PREPARE zdarzenie FROM 'CREATE EVENT REPLIKACJA ON SCHEDULE EVERY ? MINUTE STARTS ? ON COMPLETION PRESERVE ENABLE COMMENT ''Torravan: replikacja danych z bazy magazynowej'' DO CALL RT_Replikacja(0)';
+    EXECUTE zdarzenie USING co_ile, poczatek;
+    DROP EVENT IF EXISTS REPLIKACJA_PELNA;
+    PREPARE zdarzenie FROM 'CREATE EVENT REPLIKACJA_PELNA ON SCHEDULE EVERY 1 DAY STARTS ? ON COMPLETION PRESERVE ENABLE COMMENT ''Torravan: pełna replikacja z cennikami indywidualnymi'' DO CALL RT_Replikacja(1)';
+    EXECUTE zdarzenie USING poczatek;
+    DEALLOCATE PREPARE zdarzenie;
+END
+GO
+
+-- Enables the replication job, with the interval now in parameter 54 (the configuration page
+-- saves it between SH_JobStop and SH_JobStart). Does nothing when there is no job.
+CREATE PROCEDURE SH_JobStart ()
+BEGIN
+    DECLARE co_ile INT;
+    DECLARE poczatek DATETIME;
+    IF EXISTS (SELECT 1 FROM information_schema.EVENTS e WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME = 'REPLIKACJA') THEN
+        CALL RT_HarmonogramReplikacji(co_ile, poczatek);
+        PREPARE zdarzenie FROM 'ALTER EVENT REPLIKACJA ON SCHEDULE EVERY ? MINUTE STARTS ? ENABLE';
+        EXECUTE zdarzenie USING co_ile, poczatek;
+        DEALLOCATE PREPARE zdarzenie;
+    END IF;
+    IF EXISTS (SELECT 1 FROM information_schema.EVENTS e WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME = 'REPLIKACJA_PELNA') THEN
+        ALTER EVENT REPLIKACJA_PELNA ENABLE;
+    END IF;
+END
+GO
+
+-- Disables the replication job (a run already going on finishes). Does nothing when there is no
+-- job.
+CREATE PROCEDURE SH_JobStop ()
+BEGIN
+    IF EXISTS (SELECT 1 FROM information_schema.EVENTS e WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME = 'REPLIKACJA') THEN
+        ALTER EVENT REPLIKACJA DISABLE;
+    END IF;
+    IF EXISTS (SELECT 1 FROM information_schema.EVENTS e WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME = 'REPLIKACJA_PELNA') THEN
+        ALTER EVENT REPLIKACJA_PELNA DISABLE;
+    END IF;
+END
+GO
+
+-- 1 while a replication runs (it holds the lock '<database>.replikacja'). The callers declare
+-- the output as Bit.
+CREATE PROCEDURE RT_CzyTrwaReplikacja (
+    OUT trwa BOOLEAN
+)
+BEGIN
+    SET trwa = IS_USED_LOCK(CONCAT(DATABASE(), '.replikacja')) IS NOT NULL;
+END
+GO
+
+-- Technical page "odbudowa replikacji": links the warehouse database again, creates the job
+-- again and runs a full replication now.
+CREATE PROCEDURE SH_RebuildReplication ()
+BEGIN
+    DECLARE baza VARCHAR(50);
+    SET baza = (SELECT MAX(b.BAZA_MAG) FROM BAZA_MAG b);
+    IF TRIM(IFNULL(baza, '')) <> '' THEN
+        CALL RT_PolaczMagazyn(baza, 1);
+    END IF;
+    CALL SH_UtworzReplikacje();
+    CALL RT_Replikacja(1);
+END
+GO
+
+-- Replication state for the admin pages, one line each: the last replication, the next run of
+-- the job, the status; error is TAK (with error_msg) when the last run failed or broke off.
+CREATE PROCEDURE SH_SelectInfoReplikacji (
+    OUT last_date_autoreplikacja VARCHAR(250),
+    OUT next_date_autoreplikacja VARCHAR(250),
+    OUT status_replikacji VARCHAR(250),
+    OUT error_msg VARCHAR(4000),
+    OUT error CHAR(3)
+)
+BEGIN
+    DECLARE zadania INT;
+    DECLARE nastepna DATETIME;
+    DECLARE poczatek DATETIME;
+    DECLARE koniec DATETIME;
+    DECLARE stan VARCHAR(10);
+    DECLARE blad VARCHAR(4000);
+    SELECT COUNT(*),
+           MIN(CASE WHEN z.STATUS <> 'ENABLED' THEN NULL
+                    WHEN z.STARTS > NOW() THEN z.STARTS
+                    ELSE z.STARTS + INTERVAL (FLOOR(TIMESTAMPDIFF(SECOND, z.STARTS, NOW()) / z.SEKUNDY) + 1) * z.SEKUNDY SECOND END)
+    INTO zadania, nastepna
+    FROM (SELECT e.STATUS, e.STARTS,
+                 CAST(e.INTERVAL_VALUE AS SIGNED) * CASE e.INTERVAL_FIELD WHEN 'DAY' THEN 86400 WHEN 'HOUR' THEN 3600 ELSE 60 END AS SEKUNDY
+          FROM information_schema.EVENTS e
+          WHERE e.EVENT_SCHEMA = DATABASE() AND e.EVENT_NAME IN ('REPLIKACJA', 'REPLIKACJA_PELNA')) z;
+    SELECT r.POCZATEK, r.KONIEC, r.STATUS, r.BLAD INTO poczatek, koniec, stan, blad FROM REPLIKACJA_STAN r LIMIT 1;
+
+    SET last_date_autoreplikacja = CONCAT('Ostatnia replikacja: ',
+        IFNULL(DATE_FORMAT(IFNULL(koniec, poczatek), '%Y-%m-%d %H:%i:%s'), 'jeszcze nie wykonana'));
+    SET next_date_autoreplikacja = CONCAT('Następna replikacja: ',
+        CASE WHEN zadania = 0 THEN 'brak zadania replikacji'
+             WHEN nastepna IS NULL THEN 'zadanie replikacji wyłączone'
+             WHEN @@event_scheduler <> 'ON' THEN CONCAT(DATE_FORMAT(nastepna, '%Y-%m-%d %H:%i:%s'), ' (harmonogram serwera wyłączony)')
+             ELSE DATE_FORMAT(nastepna, '%Y-%m-%d %H:%i:%s') END);
+    SET status_replikacji = CONCAT('Status replikacji: ',
+        CASE WHEN IS_USED_LOCK(CONCAT(DATABASE(), '.replikacja')) IS NOT NULL THEN 'w toku'
+             WHEN stan = 'OK' THEN 'zakończona poprawnie'
+             WHEN stan = 'BLAD' THEN 'zakończona błędem'
+             WHEN stan = 'W TOKU' THEN 'przerwana'
+             ELSE 'nie uruchamiana' END);
+    SET error = CASE WHEN IS_USED_LOCK(CONCAT(DATABASE(), '.replikacja')) IS NULL AND stan IN ('BLAD', 'W TOKU') THEN 'TAK' ELSE 'NIE' END;
+    SET error_msg = CASE WHEN error = 'TAK' THEN IFNULL(blad, 'Replikacja została przerwana.') ELSE '' END;
+END
+GO
+
+-- Version of the warehouse database (one row, NULL when it cannot be read).
+CREATE PROCEDURE SH_SelectWersjaMag ()
+BEGIN
+    DECLARE wersja VARCHAR(20) DEFAULT NULL;
+    DECLARE baza VARCHAR(50);
+    DECLARE CONTINUE HANDLER FOR SQLEXCEPTION SET wersja = NULL;
+    SET baza = (SELECT MAX(b.BAZA_MAG) FROM BAZA_MAG b);
+    IF TRIM(IFNULL(baza, '')) <> '' THEN
+        CALL RT_PolaczMagazyn(baza, 0);
+        SET wersja = (SELECT MAX(w.NR_WERSJI) FROM MAGV_WERSJA_BAZY w);
+    END IF;
+    SELECT wersja AS NR_WERSJI;
+END
+GO
+
+-- Pending replication refresh set by the installer's update (WERSJA.CZY_REPLIKACJA; not empty:
+-- pending), read at application start.
+CREATE PROCEDURE SH_SelectWersjaReplikacja ()
+BEGIN
+    SELECT w.CZY_REPLIKACJA FROM WERSJA w;
+END
+GO
+
+-- Clears the pending replication refresh.
+CREATE PROCEDURE SH_UpdateWersjaReplikacja ()
+BEGIN
+    UPDATE WERSJA w SET w.CZY_REPLIKACJA = NULL;
 END
 GO
