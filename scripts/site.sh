@@ -35,6 +35,7 @@ descriptor 8 /Global.asax ASP._global_asax
 
 # Blank pictures for every one the pages and masters name.
 gif='GIF89a\x01\x00\x01\x00\x80\x00\x00\xff\xff\xff\x00\x00\x00!\xf9\x04\x01\x00\x00\x00\x00,\x00\x00\x00\x00\x01\x00\x01\x00\x00\x02\x02D\x01\x00;'
-grep -rhoE "Obrazki/[A-Za-z0-9_]+\.(gif|png|jpg)" --include=*.vb 002_torravan/src 003_ASP/src | sort -u |
+# logo.gif is the logo the default parameter 29 names.
+{ grep -rhoE "Obrazki/[A-Za-z0-9_]+\.(gif|png|jpg)" --include=*.vb 002_torravan/src 003_ASP/src; echo Obrazki/logo.gif; } | sort -u |
   while read -r img; do [ -f "$site/$img" ] || printf "$gif" > "$site/$img"; done
 echo "site laid out in $site/"
