@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Net
-
 ''' <summary>
 ''' Drives the running site (scripts/start.sh) over HTTP as a browser does: one cookie container a
 ''' visitor, redirects read, not followed. Also changes the settings or the database and restarts

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' J1 and J15: the start path and the information pages, against the site the start command runs.
 ''' Each test that changes settings or the database restores them and restarts the server.

@@ -19,11 +19,6 @@
 ' An argument naming an existing file is an assembly even when it starts with "/" (a Linux path).
 ' Exit code 0 when the install (or uninstall) went through, 1 when it failed.
 
-Imports System.ComponentModel
-Imports System.Configuration.Install
-Imports System.IO
-Imports System.Reflection
-
 Module InstallUtil
 
     Function Main(ByVal args As String()) As Integer

@@ -15,13 +15,6 @@
 '   default instance answering on TCP port 1433 of the loopback address. It does not broadcast to
 '   the network (SQL Browser on UDP 1434) as SMO does when localOnly is False.
 
-Imports System.Collections.Generic
-Imports System.Data.SqlClient
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
-Imports System.Text.RegularExpressions
-
 Namespace Microsoft.SqlServer.Management.Common
 
     Public Class ServerConnection

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Text
-
 ''' <summary>
 ''' Builds the pages' string resource as a Win32 .res file, which the compiler embeds in the pages
 ''' assembly (project property Win32Resource).

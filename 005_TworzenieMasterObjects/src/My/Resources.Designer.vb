@@ -5,8 +5,6 @@
 Option Strict On
 Option Explicit On
 
-Imports System
-
 Namespace My.Resources
 
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
