@@ -4,7 +4,8 @@
 ''' the web server, so that Application_Start reads them again.
 ''' </summary>
 Public Class Site
-    Public Const Adres As String = "http://127.0.0.1:8080"
+    Public Shared ReadOnly Adres As String = "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("TORRAVAN_PORT"), "8080")
+    Public Shared ReadOnly Baza As String = If(Environment.GetEnvironmentVariable("TORRAVAN_DB"), "torravan")
     Public ReadOnly Ciasteczka As New CookieContainer()
 
     Public Shared ReadOnly Property Katalog As String
@@ -73,7 +74,7 @@ Public Class Site
     ''' stored procedure. Returns the first column of the first row, if any.
     ''' </summary>
     Public Shared Function Sql(polecenie As String, ParamArray parametry() As SqlParameter) As Object
-        Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=torravan;User Id=sa;Password=Torravan1!")
+        Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=" & Baza & ";User Id=sa;Password=Torravan1!")
             cn.Open()
             Using cmd As New SqlCommand(polecenie, cn)
                 If Not polecenie.Contains(" ") Then cmd.CommandType = CommandType.StoredProcedure
