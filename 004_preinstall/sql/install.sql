@@ -148,7 +148,7 @@ GO
 -- Parameter 11 is the company id in the warehouse database (FIRMA 1 of the stand-in): with it
 -- and bazamag set, Application_Start creates the replication job. Parameters 4 (retail
 -- contractor), 16 (default warehouse) and 50 (default permission group) name rows that exist:
--- KONTRAHENT 1 and MAGAZYN 1 in the warehouse, GRUPY_UPRAWNIEN 1 here.
+-- KONTRAHENT 1 and MAGAZYN 1 in the warehouse, GRUPY_UPRAWNIEN 2 here.
 INSERT INTO PARAMETRY (ID_PARAMETRU, OPIS_PARAMETRU_KROTKI, WARTOSC_PARAMETRU, WARTOSC_PARAMETRU_DEFAULT, OPIS_PARAMETRU) VALUES
 (1, 'Minimalna wartość zamówienia', '0', '0', 'Minimalna wartość koszyka, od której można wysłać zamówienie (0 - bez ograniczenia)'),
 (2, 'Ilość dni na autoryzację zamówienia', '7', '7', 'Po tylu dniach nieautoryzowane zamówienie jest automatycznie usuwane'),
@@ -199,7 +199,7 @@ INSERT INTO PARAMETRY (ID_PARAMETRU, OPIS_PARAMETRU_KROTKI, WARTOSC_PARAMETRU, W
 (47, 'Drzewo kategorii w przeglądarce', 'TAK', 'TAK', 'Czy rozwijać drzewo kategorii bez odświeżania strony'),
 (48, 'Numer zamówienia z Maga', 'TAK', 'TAK', 'Czy pokazywać numer zamówienia nadany w Magu'),
 (49, 'Jednostki sprzedaży', 'M', 'M', 'M - tylko jednostka magazynowa, D - domyślna jednostka sprzedaży, W - do wyboru przez użytkownika'),
-(50, 'Domyślna grupa uprawnień', '1', '1', 'Grupa uprawnień nadawana nowym użytkownikom'),
+(50, 'Domyślna grupa uprawnień', '2', '2', 'Grupa uprawnień nadawana nowym użytkownikom'),
 (51, 'Uwagi do pozycji koszyka', 'TAK', 'TAK', 'Czy klient może dopisać uwagi do pozycji koszyka'),
 (52, 'Zamówienia do bufora', 'TAK', 'TAK', 'Czy zamówienia internetowe są zapisywane w Magu do bufora'),
 (53, 'Sesje lokalne', 'TAK', 'TAK', 'Czy uwzględniać w zestawieniach sesje z adresów lokalnych'),
@@ -517,8 +517,9 @@ GO
 INSERT INTO REPLIKACJA_STAN (BAZA_MAG, POCZATEK, KONIEC, STATUS, BLAD) VALUES (NULL, NULL, NULL, NULL, NULL)
 GO
 
--- Permission groups of the shop's users (TAK / NIE per right). Group 1 is the default group of new
--- users (parameter 50).
+-- Permission groups of the shop's users (TAK / NIE per right). Group 1 is the administrators' group
+-- (the sign-in pages send a user of group 1 to the admin pages); group 2 is the default group of
+-- new users (parameter 50).
 CREATE TABLE GRUPY_UPRAWNIEN (
     ID_GRUPY INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
     NAZWA_GRUPY VARCHAR(50) NOT NULL,
@@ -538,7 +539,8 @@ CREATE TABLE GRUPY_UPRAWNIEN (
 GO
 
 INSERT INTO GRUPY_UPRAWNIEN (ID_GRUPY, NAZWA_GRUPY, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
-VALUES (1, 'Klienci', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
+VALUES (1, 'Administrator', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK'),
+       (2, 'Klienci', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
 GO
 
 -- The articles the shop offers: one row per warehouse article (ID_ARTYKULU of MAG_ARTYKUL, so an
@@ -1305,6 +1307,100 @@ GO
 -- =============================================================================================
 -- Area S3: sign-in (users, clients, client groups)
 -- =============================================================================================
+--
+-- The shop's users sign in with LOGIN and HASLO (SH_LogowanieUzytkownika). A user of permission
+-- group 1 is an administrator (user 1, the admin pages); the others are customers, each bound to a
+-- client (KLIENCI), which is made from a warehouse contractor (ID_KONTRAHENTA, MAG_KONTRAHENT) or
+-- stands alone (a client without a contractor). A client's group (GRUPY_KLIENTOW) holds the
+-- settings its users get at sign-in.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- Client groups and their settings (TAK / NIE): CZY_GRUPY_CEN prices of the client's price level,
+-- CZY_RABATY the contractor's discount, CZY_POKAZYWAC_RABAT discount shown, CZY_BLOKADA_SPRZEDAZY
+-- sales blocked (KOMUNIKATY 7); TERMIN_REAL_ZAM days to fulfil an order.
+CREATE TABLE GRUPY_KLIENTOW (
+    ID_GRUPY_KLIENTOW INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    NAZWA_GRUPY VARCHAR(50) NOT NULL,
+    CZY_GRUPY_CEN CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_RABATY CHAR(3) NOT NULL DEFAULT 'NIE',
+    TERMIN_REAL_ZAM INT NOT NULL DEFAULT 0,
+    CZY_POKAZYWAC_RABAT CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_BLOKADA_SPRZEDAZY CHAR(3) NOT NULL DEFAULT 'NIE'
+)
+GO
+
+-- Clients: the contractor's data as the shop knows it (copied from MAG_KONTRAHENT when the client is
+-- made or updated from the warehouse), ID_CENY the contractor's price level, RABAT its discount in
+-- percent. ID_GRUPY_KLIENTOW is a row of GRUPY_KLIENTOW (NULL: no group).
+CREATE TABLE KLIENCI (
+    ID_KLIENTA INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_KONTRAHENTA INT NULL,
+    ID_GRUPY_KLIENTOW INT NULL,
+    ID_CENY INT NULL,
+    RABAT DECIMAL(5,2) NOT NULL DEFAULT 0,
+    NAZWA VARCHAR(100) NOT NULL,
+    NAZWA_PELNA VARCHAR(250) NULL,
+    NIP VARCHAR(30) NULL,
+    KOD_POCZTOWY VARCHAR(10) NULL,
+    MIEJSCOWOSC VARCHAR(60) NULL,
+    ULICA_LOKAL VARCHAR(100) NULL,
+    ADRES_EMAIL VARCHAR(100) NULL,
+    TELEFON VARCHAR(30) NULL
+)
+GO
+
+-- Users. The rights (TAK / NIE) are the permission group's, copied to the user when the group is
+-- given and editable per user. ID_KLIENTA is a row of KLIENCI (NULL for the administrator), ID_GRUPY
+-- a row of GRUPY_UPRAWNIEN. KLUCZ is the key of a password reminder link (NULL: none).
+CREATE TABLE UZYTKOWNICY (
+    ID_UZYTKOWNIKA INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_KLIENTA INT NULL,
+    ID_GRUPY INT NULL,
+    LOGIN VARCHAR(50) NOT NULL UNIQUE,
+    HASLO VARCHAR(20) NOT NULL,
+    IMIE_U VARCHAR(30) NULL,
+    NAZWISKO_U VARCHAR(50) NULL,
+    EMAIL_U VARCHAR(50) NULL,
+    TELEFON_U VARCHAR(30) NULL,
+    CZY_MAGAZYNY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_STANY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ZAMOWIENIA CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_WSZYSTKIE_ZAMOWIENIA CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_STAN_REALIZACJI CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_FAKTURY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ROZRACHUNKI CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_MAILING CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_ZABLOKOWANY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_CENY CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_WZ CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_EXPORT_TXT CHAR(3) NOT NULL DEFAULT 'NIE',
+    KLUCZ VARCHAR(15) NULL
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Default rows
+-- ---------------------------------------------------------------------------------------------
+
+INSERT INTO GRUPY_KLIENTOW (ID_GRUPY_KLIENTOW, NAZWA_GRUPY, CZY_GRUPY_CEN, CZY_RABATY, TERMIN_REAL_ZAM, CZY_POKAZYWAC_RABAT, CZY_BLOKADA_SPRZEDAZY) VALUES
+(1, 'Odbiorcy hurtowi', 'TAK', 'TAK', 3, 'TAK', 'NIE'),
+(2, 'Odbiorcy detaliczni', 'NIE', 'NIE', 7, 'NIE', 'NIE')
+GO
+
+-- Client 1 is the warehouse's contractor 2 (BUDMAX, price level 2).
+INSERT INTO KLIENCI (ID_KLIENTA, ID_KONTRAHENTA, ID_GRUPY_KLIENTOW, ID_CENY, RABAT, NAZWA, NAZWA_PELNA, NIP, KOD_POCZTOWY, MIEJSCOWOSC, ULICA_LOKAL, ADRES_EMAIL, TELEFON) VALUES
+(1, 2, 1, 2, 0, 'BUDMAX', 'BUDMAX Sp. z o.o.', '5271234567', '02-001', 'Warszawa', 'ul. Budowlana 12', 'biuro@budmax.example', '22 111 22 33')
+GO
+
+-- User 1 is the administrator (login admin, password Admin123); user 2 a customer of client 1
+-- (login klient@budmax.example, password Klient123). Both are in the README.
+INSERT INTO UZYTKOWNICY (ID_UZYTKOWNIKA, ID_KLIENTA, ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U, EMAIL_U, TELEFON_U, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT) VALUES
+(1, NULL, 1, 'admin', 'Admin123', 'Administrator', 'Sklepu', 'sklep@torravan.local', NULL, 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK'),
+(2, 1, 2, 'klient@budmax.example', 'Klient123', 'Jan', 'Nowak', 'klient@budmax.example', '600 100 200', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
+GO
 
 
 -- =============================================================================================
