@@ -1345,6 +1345,465 @@ GO
 -- =============================================================================================
 -- Area A3: articles admin
 -- =============================================================================================
+--
+-- The articles admin (Admin/artykuly.aspx) chooses which warehouse articles the shop offers:
+-- a row of TOWARY is an offered article, with its price level (ID_CENY) and offer settings; the
+-- warehouse columns are filled at once by RT_OdswiezTowary and then by every replication. The
+-- lists read the warehouse copies (MAG_ tables). Admin/artykuly2.aspx attaches offered articles to
+-- more nodes of the category tree than their own (TOWARY_KAT_TREE), which the catalogue may read.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- Further category tree nodes (KOD_TREE of MAG_KATEGORIA_ARTYKULU_TREE) an offered article is
+-- shown under, besides the node of its own warehouse category.
+CREATE TABLE TOWARY_KAT_TREE (
+    ID_ARTYKULU INT NOT NULL,
+    KOD_TREE VARCHAR(30) NOT NULL,
+    PRIMARY KEY (ID_ARTYKULU, KOD_TREE)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- 1 when a warehouse article lies in the chosen category: single-level categories (KJ) by id,
+-- 0 all; the multi-level tree by code, the node and all below it, '' all.
+CREATE FUNCTION RT_CzyWKategorii (
+    kategorie_artykulow VARCHAR(50),
+    id_kategorii DECIMAL(14,0),
+    kod_tree VARCHAR(30),
+    kategoria_artykulu INT,
+    kod_tree_artykulu VARCHAR(30)
+) RETURNS TINYINT DETERMINISTIC
+RETURN CASE WHEN kategorie_artykulow = 'KJ' THEN IFNULL(id_kategorii, 0) = 0 OR kategoria_artykulu = id_kategorii
+            ELSE TRIM(IFNULL(kod_tree, '')) = '' OR kod_tree_artykulu LIKE CONCAT(TRIM(kod_tree), '%') END
+GO
+
+-- Warehouses of the company (articles admin, definitions).
+CREATE PROCEDURE SH_SelectMagazynMag (
+    IN baza_mag VARCHAR(50),
+    IN id_firmy_mag VARCHAR(50)
+)
+BEGIN
+    SELECT m.ID_MAGAZYNU, m.NAZWA FROM MAG_MAGAZYN m ORDER BY m.ID_MAGAZYNU;
+END
+GO
+
+-- Single-level categories that have articles in the warehouse.
+CREATE PROCEDURE SH_SelectKategoriaMagazynMag (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(9,0)
+)
+BEGIN
+    SELECT k.ID_KATEGORII, k.NAZWA FROM MAG_KATEGORIA_ARTYKULU k
+    WHERE EXISTS (SELECT 1 FROM MAG_ARTYKUL a WHERE a.ID_KATEGORII = k.ID_KATEGORII AND a.ID_MAGAZYNU = id_magazynu)
+    ORDER BY k.NAZWA;
+END
+GO
+
+-- Price levels that every article of the warehouse has a price at (one level can serve them
+-- all); none when some article lacks every level.
+CREATE PROCEDURE SH_SelectCenyMag (
+    IN baza_mag VARCHAR(50),
+    IN id_firmy_mag VARCHAR(2),
+    IN id_wybranego_magazynu DECIMAL(12,0)
+)
+BEGIN
+    SELECT c.ID_CENY, c.NAZWA FROM MAG_CENA c
+    WHERE NOT EXISTS (SELECT 1 FROM MAG_ARTYKUL a
+                      WHERE a.ID_MAGAZYNU = id_wybranego_magazynu
+                        AND NOT EXISTS (SELECT 1 FROM MAG_CENA_ARTYKULU ca WHERE ca.ID_ARTYKULU = a.ID_ARTYKULU AND ca.ID_CENY = c.ID_CENY))
+    ORDER BY c.ID_CENY;
+END
+GO
+
+-- Price levels one article has a price at, and the level the shop sells it at when that one has
+-- none (with an empty name: the level to change).
+CREATE PROCEDURE SH_SelectCenyMagDlaArt (
+    IN baza_mag VARCHAR(50),
+    IN id_artykulu DECIMAL(12,0)
+)
+BEGIN
+    SELECT c.ID_CENY, c.NAZWA FROM MAG_CENA c
+    JOIN MAG_CENA_ARTYKULU ca ON ca.ID_CENY = c.ID_CENY AND ca.ID_ARTYKULU = id_artykulu
+    UNION
+    SELECT t.ID_CENY, '' FROM TOWARY t
+    WHERE t.ID_ARTYKULU = id_artykulu
+      AND NOT EXISTS (SELECT 1 FROM MAG_CENA c2 JOIN MAG_CENA_ARTYKULU ca2 ON ca2.ID_CENY = c2.ID_CENY
+                      WHERE ca2.ID_ARTYKULU = t.ID_ARTYKULU AND c2.ID_CENY = t.ID_CENY)
+    ORDER BY 1;
+END
+GO
+
+-- Offered articles still in the warehouse whose price level has no price there (the level was
+-- disconnected): one row each (ID_ARTYKULU) and their number.
+CREATE PROCEDURE SH_CheckZgodnoscCen (
+    OUT ile DECIMAL(12,0),
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT t.ID_ARTYKULU FROM TOWARY t
+    JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+    WHERE NOT EXISTS (SELECT 1 FROM MAG_CENA c JOIN MAG_CENA_ARTYKULU ca ON ca.ID_CENY = c.ID_CENY
+                      WHERE ca.ID_ARTYKULU = t.ID_ARTYKULU AND c.ID_CENY = t.ID_CENY)
+    ORDER BY t.ID_ARTYKULU;
+    SET ile = FOUND_ROWS();
+END
+GO
+
+-- One page of the warehouse's articles for the articles admin, with their offer settings when
+-- offered. Filter tylko_nie_zaznaczone: W all, N not offered, Z offered, F / NF with / without
+-- pictures, P on promotion in the warehouse, D always available, C offered with a price level that
+-- has no price. ilosc_rekordow: the articles found, ilosc_rekordow_sklep: those of them offered.
+CREATE PROCEDURE SH_SelectArtykulMagAdm (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(18,0),
+    IN gdzie_obrazki CHAR(1),
+    IN wyszukaj_wg VARCHAR(20),
+    IN string VARCHAR(20),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_kategorii DECIMAL(14,0),
+    IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30),
+    IN nr_strony DECIMAL(12,0),
+    IN sortuj_po VARCHAR(20),
+    IN sort_kierunek VARCHAR(4),
+    IN tylko_nie_zaznaczone CHAR(3),
+    OUT ilosc_rekordow DECIMAL(10,0),
+    OUT ilosc_rekordow_sklep DECIMAL(10,0)
+)
+BEGIN
+    DECLARE ile INT DEFAULT GREATEST(IFNULL(CAST(ilosc_wierszy_tabel AS SIGNED), 20), 1);
+    DECLARE od INT DEFAULT (GREATEST(IFNULL(nr_strony, 1), 1) - 1) * ile;
+    DROP TEMPORARY TABLE IF EXISTS lista_adm;
+    CREATE TEMPORARY TABLE lista_adm AS
+    SELECT x.* FROM (
+        SELECT a.ID_ARTYKULU, t.ID_ARTYKULU AS ID_ARTYKULU_SKLEP, t.ID_CENY AS ID_CENY_SKLEP, a.ID_CENY_DOM,
+               IFNULL(t.CZY_NOWOSC, 0) AS CZY_NOWOSC, t.NOWOSC_DO,
+               CASE WHEN EXISTS (SELECT 1 FROM MAG_PROMOCJA p WHERE p.ID_ARTYKULU = a.ID_ARTYKULU AND NOW() BETWEEN p.DATA_OD AND p.DATA_DO) THEN 1 ELSE 0 END AS CZY_PROMOCJA,
+               IFNULL(t.RODZAJ_PROMOCJI, 'P') AS RODZAJ_PROMOCJI, IFNULL(t.ZAWSZE_DOSTEPNY, 0) AS ZAWSZE_DOSTEPNY,
+               a.INDEKS_KATALOGOWY, a.NAZWA, a.NAZWA2, a.INDEKS_HANDLOWY, CONCAT(a.INDEKS_KATALOGOWY, ' ', a.NAZWA) AS NAZWA_DLUGA,
+               (SELECT COUNT(*) FROM MAG_ZDJECIE_ARTYKULU z WHERE z.ID_ARTYKULU = a.ID_ARTYKULU) AS JEST_ZDJECIE,
+               CASE WHEN t.ID_ARTYKULU IS NOT NULL AND NOT EXISTS (SELECT 1 FROM MAG_CENA c JOIN MAG_CENA_ARTYKULU ca ON ca.ID_CENY = c.ID_CENY
+                                                                   WHERE ca.ID_ARTYKULU = a.ID_ARTYKULU AND c.ID_CENY = t.ID_CENY) THEN 1 ELSE 0 END AS BLEDNA_CENA
+        FROM MAG_ARTYKUL a
+        LEFT JOIN TOWARY t ON t.ID_ARTYKULU = a.ID_ARTYKULU
+        LEFT JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+        WHERE a.ID_MAGAZYNU = id_magazynu
+          AND RT_CzyWKategorii(kategorie_artykulow, id_kategorii, kod_tree, a.ID_KATEGORII, kt.KOD_TREE) = 1
+          AND (CASE wyszukaj_wg WHEN 'NAZWA2' THEN a.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN a.INDEKS_KATALOGOWY
+                                WHEN 'INDEKS_HANDLOWY' THEN a.INDEKS_HANDLOWY ELSE a.NAZWA END) LIKE CONCAT('%', IFNULL(string, ''), '%')
+    ) x
+    WHERE CASE TRIM(tylko_nie_zaznaczone)
+              WHEN 'N' THEN x.ID_ARTYKULU_SKLEP IS NULL
+              WHEN 'Z' THEN x.ID_ARTYKULU_SKLEP IS NOT NULL
+              WHEN 'F' THEN x.JEST_ZDJECIE > 0
+              WHEN 'NF' THEN x.JEST_ZDJECIE = 0
+              WHEN 'P' THEN x.CZY_PROMOCJA = 1
+              WHEN 'D' THEN x.ZAWSZE_DOSTEPNY = 1
+              WHEN 'C' THEN x.BLEDNA_CENA = 1
+              ELSE 1 END;
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM lista_adm);
+    SET ilosc_rekordow_sklep = (SELECT COUNT(*) FROM lista_adm l WHERE l.ID_ARTYKULU_SKLEP IS NOT NULL);
+    SELECT l.ID_ARTYKULU, l.ID_ARTYKULU_SKLEP, l.ID_CENY_SKLEP, l.ID_CENY_DOM, l.CZY_NOWOSC, l.NOWOSC_DO, l.CZY_PROMOCJA,
+           l.RODZAJ_PROMOCJI, l.ZAWSZE_DOSTEPNY, l.INDEKS_KATALOGOWY, l.NAZWA, l.NAZWA2, l.INDEKS_HANDLOWY, l.JEST_ZDJECIE
+    FROM lista_adm l
+    ORDER BY CASE WHEN sort_kierunek <> 'DESC' THEN CASE sortuj_po WHEN 'JEST_ZDJECIE' THEN l.JEST_ZDJECIE WHEN 'CZY_NOWOSC' THEN l.CZY_NOWOSC END END,
+             CASE WHEN sort_kierunek <> 'DESC' THEN CASE sortuj_po WHEN 'NAZWA2' THEN l.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN l.INDEKS_KATALOGOWY
+                  WHEN 'INDEKS_HANDLOWY' THEN l.INDEKS_HANDLOWY WHEN 'NAZWA_DLUGA' THEN l.NAZWA_DLUGA ELSE l.NAZWA END END,
+             CASE WHEN sort_kierunek = 'DESC' THEN CASE sortuj_po WHEN 'JEST_ZDJECIE' THEN l.JEST_ZDJECIE WHEN 'CZY_NOWOSC' THEN l.CZY_NOWOSC END END DESC,
+             CASE WHEN sort_kierunek = 'DESC' THEN CASE sortuj_po WHEN 'NAZWA2' THEN l.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN l.INDEKS_KATALOGOWY
+                  WHEN 'INDEKS_HANDLOWY' THEN l.INDEKS_HANDLOWY WHEN 'NAZWA_DLUGA' THEN l.NAZWA_DLUGA ELSE l.NAZWA END END DESC,
+             l.ID_ARTYKULU
+    LIMIT od, ile;
+    DROP TEMPORARY TABLE lista_adm;
+END
+GO
+
+-- One page of the warehouse's offered articles for linking them to the category tree, with their
+-- own tree node (KOD_TREE). A tree node finds the articles below it by their own node or a link.
+-- Filter: W all, F / NF with / without pictures, P promotion, D always available, DP linked.
+CREATE PROCEDURE SH_SelectArtykulMagAdm2 (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(18,0),
+    IN gdzie_obrazki CHAR(1),
+    IN wyszukaj_wg VARCHAR(20),
+    IN string VARCHAR(20),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_kategorii DECIMAL(14,0),
+    IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30),
+    IN nr_strony DECIMAL(12,0),
+    IN sortuj_po VARCHAR(20),
+    IN sort_kierunek VARCHAR(4),
+    IN tylko_nie_zaznaczone CHAR(3),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    DECLARE ile INT DEFAULT GREATEST(IFNULL(CAST(ilosc_wierszy_tabel AS SIGNED), 20), 1);
+    DECLARE od INT DEFAULT (GREATEST(IFNULL(nr_strony, 1), 1) - 1) * ile;
+    DROP TEMPORARY TABLE IF EXISTS lista_adm2;
+    CREATE TEMPORARY TABLE lista_adm2 AS
+    SELECT t.ID_ARTYKULU, t.NAZWA, t.NAZWA2, t.INDEKS_KATALOGOWY, t.INDEKS_HANDLOWY, t.NAZWA_DLUGA, t.JEST_ZDJECIE,
+           t.CZY_NOWOSC, t.NOWOSC_DO, t.CZY_PROMOCJA, t.RODZAJ_PROMOCJI, t.ZAWSZE_DOSTEPNY, t.KOD_TREE
+    FROM TOWARY t
+    WHERE t.ID_MAGAZYNU = id_magazynu AND t.AKTYWNY = 1
+      AND (RT_CzyWKategorii(kategorie_artykulow, id_kategorii, kod_tree, t.ID_KATEGORII, t.KOD_TREE) = 1
+           OR (kategorie_artykulow <> 'KJ' AND EXISTS (SELECT 1 FROM TOWARY_KAT_TREE k WHERE k.ID_ARTYKULU = t.ID_ARTYKULU
+                                                       AND RT_CzyWKategorii(kategorie_artykulow, 0, kod_tree, NULL, k.KOD_TREE) = 1)))
+      AND (CASE wyszukaj_wg WHEN 'NAZWA2' THEN t.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN t.INDEKS_KATALOGOWY
+                            WHEN 'INDEKS_HANDLOWY' THEN t.INDEKS_HANDLOWY ELSE t.NAZWA END) LIKE CONCAT('%', IFNULL(string, ''), '%')
+      AND CASE TRIM(tylko_nie_zaznaczone)
+              WHEN 'F' THEN t.JEST_ZDJECIE > 0
+              WHEN 'NF' THEN t.JEST_ZDJECIE = 0
+              WHEN 'P' THEN t.CZY_PROMOCJA = 1
+              WHEN 'D' THEN t.ZAWSZE_DOSTEPNY = 1
+              WHEN 'DP' THEN EXISTS (SELECT 1 FROM TOWARY_KAT_TREE k WHERE k.ID_ARTYKULU = t.ID_ARTYKULU)
+              ELSE 1 END;
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM lista_adm2);
+    SELECT l.ID_ARTYKULU, l.NAZWA, l.NAZWA2, l.INDEKS_KATALOGOWY, l.INDEKS_HANDLOWY, l.JEST_ZDJECIE, l.CZY_NOWOSC, l.NOWOSC_DO,
+           l.CZY_PROMOCJA, l.RODZAJ_PROMOCJI, l.ZAWSZE_DOSTEPNY, l.KOD_TREE
+    FROM lista_adm2 l
+    ORDER BY CASE WHEN sort_kierunek <> 'DESC' THEN CASE sortuj_po WHEN 'JEST_ZDJECIE' THEN l.JEST_ZDJECIE WHEN 'CZY_NOWOSC' THEN l.CZY_NOWOSC WHEN 'ID_ARTYKULU' THEN l.ID_ARTYKULU END END,
+             CASE WHEN sort_kierunek <> 'DESC' THEN CASE sortuj_po WHEN 'NAZWA2' THEN l.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN l.INDEKS_KATALOGOWY
+                  WHEN 'INDEKS_HANDLOWY' THEN l.INDEKS_HANDLOWY WHEN 'NAZWA_DLUGA' THEN l.NAZWA_DLUGA ELSE l.NAZWA END END,
+             CASE WHEN sort_kierunek = 'DESC' THEN CASE sortuj_po WHEN 'JEST_ZDJECIE' THEN l.JEST_ZDJECIE WHEN 'CZY_NOWOSC' THEN l.CZY_NOWOSC WHEN 'ID_ARTYKULU' THEN l.ID_ARTYKULU END END DESC,
+             CASE WHEN sort_kierunek = 'DESC' THEN CASE sortuj_po WHEN 'NAZWA2' THEN l.NAZWA2 WHEN 'INDEKS_KATALOGOWY' THEN l.INDEKS_KATALOGOWY
+                  WHEN 'INDEKS_HANDLOWY' THEN l.INDEKS_HANDLOWY WHEN 'NAZWA_DLUGA' THEN l.NAZWA_DLUGA ELSE l.NAZWA END END DESC,
+             l.ID_ARTYKULU
+    LIMIT od, ile;
+    DROP TEMPORARY TABLE lista_adm2;
+END
+GO
+
+-- Offers one article (bZapisz): price level, novelty for ile_dni_nowosc days (parameter 46),
+-- promotion type, always available; its warehouse columns are filled at once.
+CREATE PROCEDURE SH_InsertTowar (
+    IN id_artykulu DECIMAL(9,0),
+    IN id_ceny DECIMAL(9,0),
+    IN id_magazynu DECIMAL(9,0),
+    IN czy_nowosc TINYINT,
+    IN ile_dni_nowosc VARCHAR(50),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1),
+    IN baza_mag VARCHAR(50),
+    IN rodzaj_promocji VARCHAR(1),
+    IN zawsze_dostepny TINYINT
+)
+BEGIN
+    INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY, CZY_NOWOSC, NOWOSC_DO, RODZAJ_PROMOCJI, ZAWSZE_DOSTEPNY, DATA_DODANIA)
+    VALUES (id_artykulu, id_magazynu, id_ceny, IFNULL(czy_nowosc, 0),
+            CASE WHEN czy_nowosc = 1 THEN NOW() + INTERVAL IFNULL(CAST(ile_dni_nowosc AS SIGNED), 30) DAY END,
+            rodzaj_promocji, IFNULL(zawsze_dostepny, 0), NOW());
+    CALL RT_OdswiezTowary(pole_opisu, obsluga_jm, id_artykulu);
+END
+GO
+
+-- Changes one offered article (bZapisz); a novelty set now runs ile_dni_nowosc days from today,
+-- one already set keeps its end.
+CREATE PROCEDURE SH_UpdateTowar (
+    IN id_artykulu DECIMAL(9,0),
+    IN id_ceny DECIMAL(9,0),
+    IN czy_nowosc TINYINT,
+    IN ile_dni_nowosc VARCHAR(50),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1),
+    IN baza_mag VARCHAR(50),
+    IN rodzaj_promocji VARCHAR(1),
+    IN zawsze_dostepny TINYINT
+)
+BEGIN
+    UPDATE TOWARY t
+    SET t.NOWOSC_DO = CASE WHEN czy_nowosc <> 1 THEN NULL
+                           WHEN t.CZY_NOWOSC = 1 AND t.NOWOSC_DO IS NOT NULL THEN t.NOWOSC_DO
+                           ELSE NOW() + INTERVAL IFNULL(CAST(ile_dni_nowosc AS SIGNED), 30) DAY END,
+        t.ID_CENY = id_ceny, t.CZY_NOWOSC = IFNULL(czy_nowosc, 0), t.RODZAJ_PROMOCJI = rodzaj_promocji,
+        t.ZAWSZE_DOSTEPNY = IFNULL(zawsze_dostepny, 0)
+    WHERE t.ID_ARTYKULU = id_artykulu;
+    CALL RT_OdswiezTowary(pole_opisu, obsluga_jm, id_artykulu);
+END
+GO
+
+-- Takes one article out of the offer, with its links to the category tree.
+CREATE PROCEDURE SH_DeleteTowar (
+    IN id_artykulu DECIMAL(9,0)
+)
+BEGIN
+    DELETE FROM TOWARY_KAT_TREE WHERE TOWARY_KAT_TREE.ID_ARTYKULU = id_artykulu;
+    DELETE FROM TOWARY WHERE TOWARY.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+-- Offers the warehouse's articles that are not offered yet from the category (and below it), at
+-- price level id_ceny_dom or, with czy_ceny_dom_art TAK, at each article's default level.
+CREATE PROCEDURE SH_InsertArtykulyAdmZKategorii (
+    IN baza_mag VARCHAR(50),
+    IN id_kategorii DECIMAL(14,0),
+    IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    IN id_ceny_dom VARCHAR(50),
+    IN czy_ceny_dom_art VARCHAR(50),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY, DATA_DODANIA)
+    SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, CASE WHEN czy_ceny_dom_art = 'TAK' THEN a.ID_CENY_DOM ELSE CAST(id_ceny_dom AS SIGNED) END, NOW()
+    FROM MAG_ARTYKUL a
+    LEFT JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+    WHERE a.ID_MAGAZYNU = id_wybranego_magazynu
+      AND RT_CzyWKategorii(kategorie_artykulow, id_kategorii, kod_tree, a.ID_KATEGORII, kt.KOD_TREE) = 1
+      AND NOT EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_ARTYKULU = a.ID_ARTYKULU);
+    SET ilosc_rekordow = ROW_COUNT();
+    CALL RT_OdswiezTowary(pole_opisu, obsluga_jm, NULL);
+END
+GO
+
+-- Takes the warehouse's articles of the category (and below it) out of the offer.
+CREATE PROCEDURE SH_DeleteArtykulyAdmZKategorii (
+    IN baza_mag VARCHAR(50),
+    IN id_kategorii DECIMAL(14,0),
+    IN kod_tree VARCHAR(30),
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    IN kategorie_artykulow VARCHAR(50),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    DELETE t FROM TOWARY t
+    JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+    LEFT JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+    WHERE a.ID_MAGAZYNU = id_wybranego_magazynu
+      AND RT_CzyWKategorii(kategorie_artykulow, id_kategorii, kod_tree, a.ID_KATEGORII, kt.KOD_TREE) = 1;
+    SET ilosc_rekordow = ROW_COUNT();
+    DELETE FROM TOWARY_KAT_TREE WHERE NOT EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_ARTYKULU = TOWARY_KAT_TREE.ID_ARTYKULU);
+END
+GO
+
+-- Sets the price level of the offered articles of the category (and below it): id_ceny_dom or,
+-- with czy_ceny_dom_art TAK, each article's default level. Counts the articles changed.
+CREATE PROCEDURE SH_UpdateCenyZKategorii (
+    IN baza_mag VARCHAR(50),
+    IN id_kategorii DECIMAL(14,0),
+    IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_ceny_dom VARCHAR(50),
+    IN czy_ceny_dom_art VARCHAR(50),
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    OUT ilosc_rekordow DECIMAL(10,0),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1)
+)
+BEGIN
+    UPDATE TOWARY t
+    JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+    LEFT JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+    SET t.ID_CENY = CASE WHEN czy_ceny_dom_art = 'TAK' THEN a.ID_CENY_DOM ELSE CAST(id_ceny_dom AS SIGNED) END
+    WHERE a.ID_MAGAZYNU = id_wybranego_magazynu
+      AND RT_CzyWKategorii(kategorie_artykulow, id_kategorii, kod_tree, a.ID_KATEGORII, kt.KOD_TREE) = 1;
+    SET ilosc_rekordow = ROW_COUNT();
+    CALL RT_OdswiezTowary(pole_opisu, obsluga_jm, NULL);
+END
+GO
+
+-- Offers every article of the warehouse not offered yet (bDodajMagazyn), as
+-- SH_InsertArtykulyAdmZKategorii does; the description field and units from parameters 37, 49.
+CREATE PROCEDURE SH_InsertArtykulyAdmZMagazynu (
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    IN id_ceny_dom VARCHAR(50),
+    IN czy_ceny_dom_art VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    CALL SH_InsertArtykulyAdmZKategorii(NULL, 0, '', 'KJ', id_wybranego_magazynu, id_ceny_dom, czy_ceny_dom_art,
+        (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 37), gdzie_obrazki,
+        (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 49), ilosc_rekordow);
+END
+GO
+
+-- Takes every article of the warehouse out of the offer (bUsunMagazyn).
+CREATE PROCEDURE SH_DeleteArtykulyAdmZMagazynu (
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    CALL SH_DeleteArtykulyAdmZKategorii(NULL, 0, '', id_wybranego_magazynu, 'KJ', ilosc_rekordow);
+END
+GO
+
+-- Synchronisation (bSynch): the warehouse's articles marked in the warehouse program as active in
+-- external systems (table ARTYKUL_SYSTEMY_ZEWNETRZNE of the warehouse database baza_mag) become
+-- the offer of the warehouse: the others are taken out, the marked ones not offered yet are added
+-- as SH_InsertArtykulyAdmZKategorii does. Returns the number of articles offered now.
+CREATE PROCEDURE SH_InsertArtykulyAdmWgMaga (
+    IN baza_mag VARCHAR(50),
+    IN id_ceny_dom VARCHAR(50),
+    IN czy_ceny_dom_art VARCHAR(50),
+    IN id_wybranego_magazynu DECIMAL(14,0),
+    OUT ilosc_rekordow DECIMAL(10,0),
+    IN pole_opisu VARCHAR(50),
+    IN gdzie_obrazki CHAR(1),
+    IN obsluga_jm CHAR(1)
+)
+BEGIN
+    DROP TEMPORARY TABLE IF EXISTS art_zewn;
+    CREATE TEMPORARY TABLE art_zewn (ID_ARTYKULU INT NOT NULL PRIMARY KEY);
+    PREPARE zewn FROM CONCAT('INSERT INTO art_zewn SELECT s.ID_ARTYKULU FROM `', REPLACE(baza_mag, '`', '``'), '`.ARTYKUL_SYSTEMY_ZEWNETRZNE s');
+    EXECUTE zewn;
+    DEALLOCATE PREPARE zewn;
+    DELETE t FROM TOWARY t
+    WHERE t.ID_MAGAZYNU = id_wybranego_magazynu AND NOT EXISTS (SELECT 1 FROM art_zewn z WHERE z.ID_ARTYKULU = t.ID_ARTYKULU);
+    DELETE FROM TOWARY_KAT_TREE WHERE NOT EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_ARTYKULU = TOWARY_KAT_TREE.ID_ARTYKULU);
+    INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY, DATA_DODANIA)
+    SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, CASE WHEN czy_ceny_dom_art = 'TAK' THEN a.ID_CENY_DOM ELSE CAST(id_ceny_dom AS SIGNED) END, NOW()
+    FROM MAG_ARTYKUL a JOIN art_zewn z ON z.ID_ARTYKULU = a.ID_ARTYKULU
+    WHERE a.ID_MAGAZYNU = id_wybranego_magazynu AND NOT EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_ARTYKULU = a.ID_ARTYKULU);
+    DROP TEMPORARY TABLE art_zewn;
+    CALL RT_OdswiezTowary(pole_opisu, obsluga_jm, NULL);
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM TOWARY t WHERE t.ID_MAGAZYNU = id_wybranego_magazynu);
+END
+GO
+
+-- Tree nodes an article is shown under: its own (from its warehouse category) and its links.
+CREATE PROCEDURE SH_SelectKatTreeDlaArtykulu (
+    IN id_artykulu VARCHAR(14)
+)
+BEGIN
+    SELECT kt.KOD_TREE FROM MAG_ARTYKUL a
+    JOIN MAG_KATEGORIA_ARTYKULU_TREE kt ON kt.ID_KATEGORII_TREE = a.ID_KATEGORII_TREE
+    WHERE a.ID_ARTYKULU = id_artykulu
+    UNION
+    SELECT k.KOD_TREE FROM TOWARY_KAT_TREE k WHERE k.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+CREATE PROCEDURE SH_PodlaczArtDoKatTree (
+    IN id_artykulu DECIMAL(14,0),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    INSERT IGNORE INTO TOWARY_KAT_TREE (ID_ARTYKULU, KOD_TREE) VALUES (id_artykulu, TRIM(kod_tree));
+END
+GO
+
+CREATE PROCEDURE SH_OdlaczArtOdKatTree (
+    IN id_artykulu DECIMAL(14,0),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    DELETE FROM TOWARY_KAT_TREE WHERE TOWARY_KAT_TREE.ID_ARTYKULU = id_artykulu AND TOWARY_KAT_TREE.KOD_TREE = TRIM(kod_tree);
+END
+GO
+
 
 
 -- =============================================================================================

@@ -13,7 +13,7 @@
 -- Articles are kept per warehouse: the same catalogue index in two warehouses is two ARTYKUL rows.
 
 DROP TABLE IF EXISTS WERSJA_BAZY, FIRMA, MAGAZYN, CENA, JEDNOSTKA, KATEGORIA_ARTYKULU,
-    KATEGORIA_ARTYKULU_TREE, ARTYKUL, JEDNOSTKA_ARTYKULU, CENA_ARTYKULU, PROMOCJA, ZAMIENNIK,
+    KATEGORIA_ARTYKULU_TREE, ARTYKUL, ARTYKUL_SYSTEMY_ZEWNETRZNE, JEDNOSTKA_ARTYKULU, CENA_ARTYKULU, PROMOCJA, ZAMIENNIK,
     ARTYKUL_POWIAZANY, ZDJECIE_ARTYKULU, GRUPA_KONTRAHENTOW, KLASYFIKACJA_KONTRAHENTOW, KONTRAHENT,
     CENNIK_INDYWIDUALNY, ZAMOWIENIE, POZYCJA_ZAMOWIENIA, DOKUMENT_HANDLOWY,
     POZYCJA_DOKUMENTU_HANDLOWEGO, ZAPLATA, DOKUMENT_MAGAZYNOWY, POZYCJA_DOKUMENTU_MAGAZYNOWEGO
@@ -108,6 +108,13 @@ CREATE TABLE ARTYKUL (
     PRG_LOJAL TINYINT NOT NULL DEFAULT 0,
     PRG_ILOSC DECIMAL(10,2) NOT NULL DEFAULT 0,
     KEY IX_ARTYKUL_MAGAZYN (ID_MAGAZYNU)
+)
+GO
+
+-- Articles marked "Artykuł aktywny w systemach zewnętrznych" (the shop's synchronisation offers
+-- them).
+CREATE TABLE ARTYKUL_SYSTEMY_ZEWNETRZNE (
+    ID_ARTYKULU INT NOT NULL PRIMARY KEY
 )
 GO
 
@@ -400,6 +407,9 @@ INSERT INTO ARTYKUL (ID_ARTYKULU, ID_MAGAZYNU, ID_KATEGORII, ID_KATEGORII_TREE, 
 (201, 3, 2, 3, 'PIL-TAR-190', 'E-2004', 'Pilarka tarczowa 190 mm', 'egzemplarz powystawowy', '5901234200049', 'VoltPro', 'Pilarka tarczowa 1400 W z prowadnicą równoległą.', NULL, 'Używaj osłony tarczy.', 1, NULL, 1, '23', 1, 0, 0, 0),
 (202, 3, 3, 5, 'LAK-BEZ-075', 'B-3003', 'Lakier bezbarwny do drewna 0,75 l', 'końcówka serii', '5901234300039', 'Kolorit', 'Lakier poliuretanowy do mebli i boazerii.', NULL, 'Produkt łatwopalny.', 1, NULL, 1, '23', 9, 0, 0, 0),
 (203, 3, 4, 7, 'PRZ-5G-3M', 'L-4004', 'Przedłużacz 5 gniazd 3 m', 'uszkodzone opakowanie', '5901234400043', 'Elektromix', 'Listwa zasilająca z wyłącznikiem podświetlanym.', NULL, NULL, 1, NULL, 1, '23', 4, 0, 0, 0)
+GO
+
+INSERT INTO ARTYKUL_SYSTEMY_ZEWNETRZNE (ID_ARTYKULU) VALUES (1), (2), (6), (10), (14), (16), (101), (102)
 GO
 
 -- Every article in its stock unit, and the extra units: wkręty in packs of 100, przewód in coils
