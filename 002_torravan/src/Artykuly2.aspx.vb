@@ -23,6 +23,11 @@ Public Class Artykuly2
     ''' </summary>
     Dim domyslneSortowanie As String = UstawDomyslneSortowanie()
     Dim param62 As String = Param(62)
+    ''' <summary>
+    ''' Mono's TreeView raises TreeNodeCheckChanged also when the page itself sets a node's Checked.
+    ''' The boxes the user ticked or unticked are raised while the post data is read, before Load.
+    ''' </summary>
+    Dim poZaladowaniu As Boolean = False
 
 
     ''' <summary>
@@ -50,6 +55,7 @@ Public Class Artykuly2
     ''' selected node. The search list follows, because OdczytArtykulow reads its selection.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        poZaladowaniu = True
         If Not Page.IsPostBack Then
 
             ViewState("aktualnaStrona") = 1
@@ -1038,6 +1044,7 @@ Public Class Artykuly2
     End Function
 
     Public Sub tvKategorie_onTreeNodeCheckChanged(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.TreeNodeEventArgs)
+        If poZaladowaniu Then Exit Sub
 
         ' e.Node.Value is the node's KOD_TREE, so the category is named by its code, not by a
         ' numeric ID.
