@@ -1264,9 +1264,9 @@ Public Class Artykuly
                 ' The link is the shop base address from parameter 23, then "/sklep.aspx?id=" with
                 ' the URL-encoded INDEKS_KATALOGOWY, then "&mag=" with the selected warehouse id.
                 ' It is filled only while cbLinki is ticked.
-                tbLink.Text = GlobalMod.Param(23) & "/sklep.aspx?id=" & System.Web.HttpUtility.UrlEncode(Klucze(e.Row).Values("INDEKS_KATALOGOWY").ToString()) & "&mag=" & dlMagazyny.SelectedValue
+                tbLink.Text = GlobalMod.Param(23) & "/sklep.aspx?id=" & System.Web.HttpUtility.UrlEncode(Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString()) & "&mag=" & dlMagazyny.SelectedValue
             End If
-            Dim idArt As String = Klucze(e.Row).Values("ID_ARTYKULU").ToString()
+            Dim idArt As String = Klucze(gvArtykuly, e.Row).Values("ID_ARTYKULU").ToString()
 
             'NajczĹstsza przyczyna błędnych cen jest odłączenie w WF-MAgu magazynu/firum/cen, które kiedyĹ były podłączone
             'Wtedy w MM-ie w RFMsklep.magazyn powstaĹ«y taki sam rekord tylko ze puste nazwy
@@ -1282,10 +1282,10 @@ Public Class Artykuly
             Next
 
 
-            Dim idArtSklep As String = Klucze(e.Row).Values("ID_ARTYKULU_SKLEP").ToString()
+            Dim idArtSklep As String = Klucze(gvArtykuly, e.Row).Values("ID_ARTYKULU_SKLEP").ToString()
 
-            Dim PoziomCenySklep As String = Klucze(e.Row)("ID_CENY_SKLEP").ToString()
-            Dim PoziomCenyDom As String = Klucze(e.Row)("ID_CENY_DOM").ToString()
+            Dim PoziomCenySklep As String = Klucze(gvArtykuly, e.Row)("ID_CENY_SKLEP").ToString()
+            Dim PoziomCenyDom As String = Klucze(gvArtykuly, e.Row)("ID_CENY_DOM").ToString()
 
             ' Mono's GridView makes no cells for hidden columns (column 9 while parameter 31 is not 2),
             ' so a hidden, unticked box stands for the one in the hidden cell.
@@ -1295,10 +1295,10 @@ Public Class Artykuly
             ' The "always available" flag is read only when parameter 31 is 2. Otherwise
             ' czyZawszeDostepnyDb stays 0.
             If czyStanyMask = 2 Then
-                If IsDBNull(Klucze(e.Row)("ZAWSZE_DOSTEPNY")) Then
+                If IsDBNull(Klucze(gvArtykuly, e.Row)("ZAWSZE_DOSTEPNY")) Then
                     czyZawszeDostepnyDb = 0
                 Else
-                    czyZawszeDostepnyDb = CInt(Klucze(e.Row)("ZAWSZE_DOSTEPNY"))
+                    czyZawszeDostepnyDb = CInt(Klucze(gvArtykuly, e.Row)("ZAWSZE_DOSTEPNY"))
                 End If
 
                 If czyZawszeDostepnyDb = 1 Then
@@ -1309,13 +1309,13 @@ Public Class Artykuly
             End If
 
 
-            Dim czyNowoscSklep As Decimal = CDec(Klucze(e.Row)("CZY_NOWOSC"))
+            Dim czyNowoscSklep As Decimal = CDec(Klucze(gvArtykuly, e.Row)("CZY_NOWOSC"))
             Dim czyPromocjaSklep As Decimal
 
-            If IsDBNull(Klucze(e.Row)("CZY_PROMOCJA")) Then
+            If IsDBNull(Klucze(gvArtykuly, e.Row)("CZY_PROMOCJA")) Then
                 czyPromocjaSklep = 0
             Else
-                czyPromocjaSklep = CDec(Klucze(e.Row)("CZY_PROMOCJA"))
+                czyPromocjaSklep = CDec(Klucze(gvArtykuly, e.Row)("CZY_PROMOCJA"))
             End If
 
             ' One query per bound row, so the page size decides how many run per request. An empty
@@ -1348,7 +1348,7 @@ Public Class Artykuly
                     End If
 
                     If czyPromocjaSklep = 1 Then
-                        dlpw.SelectedValue = Klucze(e.Row)("RODZAJ_PROMOCJI")
+                        dlpw.SelectedValue = Klucze(gvArtykuly, e.Row)("RODZAJ_PROMOCJI")
                     Else
                         ' A hidden promotion list tells bZapisz that the article has no promotion
                         ' type to send.
@@ -1395,7 +1395,7 @@ Public Class Artykuly
                     End If
 
                     If czyPromocjaSklep = 1 Then
-                        dlpw.SelectedValue = Klucze(e.Row)("RODZAJ_PROMOCJI")
+                        dlpw.SelectedValue = Klucze(gvArtykuly, e.Row)("RODZAJ_PROMOCJI")
                     Else
                         dlpw.Visible = False
                     End If
@@ -1404,19 +1404,6 @@ Public Class Artykuly
             '------- Row level checkbox processing stop
         End If
     End Sub
-
-    ''' <summary>
-    ''' The keys of a row. Mono's GridView adds a row's DataKey only after its RowCreated and
-    ''' RowDataBound, so while the grid is being bound they are read from the row's data item.
-    ''' </summary>
-    Private Function Klucze(ByVal wiersz As GridViewRow) As DataKey
-        If wiersz.DataItem Is Nothing Then Return gvArtykuly.DataKeys(wiersz.RowIndex)
-        Dim wartosci As New System.Collections.Specialized.OrderedDictionary
-        For Each nazwa As String In gvArtykuly.DataKeyNames
-            wartosci(nazwa) = DataBinder.Eval(wiersz.DataItem, nazwa)
-        Next
-        Return New DataKey(wartosci, gvArtykuly.DataKeyNames)
-    End Function
 
     Protected Sub gvArtykuly_RowCreated(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvArtykuly.RowCreated
 
@@ -1461,8 +1448,8 @@ Public Class Artykuly
         ElseIf e.Row.RowType = DataControlRowType.DataRow Then
             ' Cell 6 gets a hover tooltip with the novelty end date NOWOSC_DO. tooltip() and
             ' exit() are scripts on the page.
-            If CBool(Klucze(e.Row)("CZY_NOWOSC")) Then
-                e.Row.Cells(6).Attributes.Add("onmouseover", " tooltip('Nowość do " & Klucze(e.Row)("NOWOSC_DO") & "');")
+            If CBool(Klucze(gvArtykuly, e.Row)("CZY_NOWOSC")) Then
+                e.Row.Cells(6).Attributes.Add("onmouseover", " tooltip('Nowość do " & Klucze(gvArtykuly, e.Row)("NOWOSC_DO") & "');")
                 e.Row.Cells(6).Attributes.Add("onmouseout", " exit();")
 
 

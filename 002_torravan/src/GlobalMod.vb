@@ -295,4 +295,16 @@ Public Module GlobalMod
         WyslanoZamowienie = 7
         PrzeslanoMaile = 8
     End Enum
+    ''' <summary>
+    ''' The keys of a grid's row. Mono's GridView adds a row's DataKey only after its RowCreated and
+    ''' RowDataBound, so while the grid is being bound they are read from the row's data item.
+    ''' </summary>
+    Public Function Klucze(ByVal grid As System.Web.UI.WebControls.GridView, ByVal wiersz As System.Web.UI.WebControls.GridViewRow) As System.Web.UI.WebControls.DataKey
+        If wiersz.DataItem Is Nothing Then Return grid.DataKeys(wiersz.RowIndex)
+        Dim wartosci As New System.Collections.Specialized.OrderedDictionary
+        For Each nazwa As String In grid.DataKeyNames
+            wartosci(nazwa) = System.Web.UI.DataBinder.Eval(wiersz.DataItem, nazwa)
+        Next
+        Return New System.Web.UI.WebControls.DataKey(wartosci, grid.DataKeyNames)
+    End Function
 End Module
