@@ -1381,6 +1381,13 @@ CREATE TABLE UZYTKOWNICY (
 )
 GO
 
+-- The technical message shown on ~/tech.aspx while parameter 32 is TAK; one row (edited in
+-- Definicje, SH_UpdateKomunikatTech).
+CREATE TABLE KOMUNIKAT_TECH (
+    KOMUNIKAT_TECH VARCHAR(500) NOT NULL
+)
+GO
+
 -- ---------------------------------------------------------------------------------------------
 -- Default rows
 -- ---------------------------------------------------------------------------------------------
@@ -1400,6 +1407,146 @@ GO
 INSERT INTO UZYTKOWNICY (ID_UZYTKOWNIKA, ID_KLIENTA, ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U, EMAIL_U, TELEFON_U, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT) VALUES
 (1, NULL, 1, 'admin', 'Admin123', 'Administrator', 'Sklepu', 'sklep@torravan.local', NULL, 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK'),
 (2, 1, 2, 'klient@budmax.example', 'Klient123', 'Jan', 'Nowak', 'klient@budmax.example', '600 100 200', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
+GO
+
+INSERT INTO KOMUNIKAT_TECH (KOMUNIKAT_TECH) VALUES ('Trwa przerwa techniczna. Sklep będzie dostępny wkrótce.
+Przepraszamy za utrudnienia.')
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- Signs a user in: login and password (the password case-sensitive) of UZYTKOWNICY. Unknown
+-- credentials leave every output NULL. Otherwise the user's id, name, permission group and rights,
+-- and for a customer the client's data: its group's settings, the discount (when
+-- czy_rabat_na_zam, parameter 42, is TAK), the debt (unpaid invoices of the contractor) and the
+-- loyalty points. Sales are blocked when the client's group or the contractor blocks them;
+-- promotions are shown unless the client buys at its price level and parameter 41 is NIE.
+-- baza_mag is not needed: the contractor's data is read from the shop's copy (MAG_ tables).
+CREATE PROCEDURE SH_LogowanieUzytkownika (
+    IN baza_mag VARCHAR(50),
+    IN login VARCHAR(50),
+    IN haslo VARCHAR(20),
+    IN czy_rabat_na_zam VARCHAR(50),
+    OUT id_uzytkownika DECIMAL(9,0),
+    OUT uzytkownik VARCHAR(81),
+    OUT id_grupy DECIMAL(9,0),
+    OUT czy_magazyny VARCHAR(3),
+    OUT czy_stany VARCHAR(3),
+    OUT czy_zamowienia VARCHAR(3),
+    OUT czy_wszystkie_zamowienia VARCHAR(3),
+    OUT czy_faktury VARCHAR(3),
+    OUT czy_rozrachunki VARCHAR(3),
+    OUT czy_rabaty VARCHAR(3),
+    OUT czy_zablokowany VARCHAR(3),
+    OUT czy_stan_realizacji VARCHAR(3),
+    OUT czy_grupy_cen VARCHAR(3),
+    OUT czy_ceny VARCHAR(3),
+    OUT id_klienta DECIMAL(9,0),
+    OUT zadluzenie DECIMAL(14,2),
+    OUT limit_kupiecki DECIMAL(14,2),
+    OUT rabat_kontr DECIMAL(12,2),
+    OUT czy_wz VARCHAR(3),
+    OUT czy_pokazywac_rabat VARCHAR(3),
+    OUT czy_program_lojal VARCHAR(50),
+    OUT rodz_prg_lojal VARCHAR(200),
+    OUT kontr_lojal_pkt INT,
+    OUT czy_blokada_sprzedazy VARCHAR(3),
+    OUT czy_promo VARCHAR(3),
+    OUT czy_export_txt VARCHAR(3)
+)
+BEGIN
+    DECLARE id_kontrahenta INT;
+    SELECT u.ID_UZYTKOWNIKA, TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, ''))), u.ID_GRUPY,
+           u.CZY_MAGAZYNY, u.CZY_STANY, u.CZY_ZAMOWIENIA, u.CZY_WSZYSTKIE_ZAMOWIENIA, u.CZY_FAKTURY,
+           u.CZY_ROZRACHUNKI, u.CZY_ZABLOKOWANY, u.CZY_STAN_REALIZACJI, u.CZY_CENY, u.CZY_WZ,
+           u.CZY_EXPORT_TXT, u.ID_KLIENTA, k.ID_KONTRAHENTA,
+           IFNULL(g.CZY_RABATY, 'NIE'), IFNULL(g.CZY_GRUPY_CEN, 'NIE'), IFNULL(g.CZY_POKAZYWAC_RABAT, 'NIE'),
+           IFNULL(g.CZY_BLOKADA_SPRZEDAZY, 'NIE'),
+           CASE WHEN czy_rabat_na_zam = 'TAK' THEN IFNULL(k.RABAT, 0) ELSE 0 END
+    INTO id_uzytkownika, uzytkownik, id_grupy,
+         czy_magazyny, czy_stany, czy_zamowienia, czy_wszystkie_zamowienia, czy_faktury,
+         czy_rozrachunki, czy_zablokowany, czy_stan_realizacji, czy_ceny, czy_wz,
+         czy_export_txt, id_klienta, id_kontrahenta,
+         czy_rabaty, czy_grupy_cen, czy_pokazywac_rabat,
+         czy_blokada_sprzedazy,
+         rabat_kontr
+    FROM UZYTKOWNICY u
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_KLIENTOW g ON g.ID_GRUPY_KLIENTOW = k.ID_GRUPY_KLIENTOW
+    WHERE u.LOGIN = login AND BINARY u.HASLO = BINARY haslo
+    LIMIT 1;
+    IF id_uzytkownika IS NOT NULL THEN
+        IF EXISTS (SELECT 1 FROM MAG_KONTRAHENT m WHERE m.ID_KONTRAHENTA = id_kontrahenta AND m.CZY_ZABLOKOWANY = 1) THEN
+            SET czy_blokada_sprzedazy = 'TAK';
+        END IF;
+        SET zadluzenie = IFNULL((SELECT SUM(d.WARTOSC_BRUTTO - IFNULL((SELECT SUM(z.KWOTA) FROM MAG_ZAPLATA z
+                                                                       WHERE z.ID_DOKUMENTU_HANDLOWEGO = d.ID_DOKUMENTU_HANDLOWEGO), 0))
+                                 FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_KONTRAHENTA = id_kontrahenta), 0);
+        SET kontr_lojal_pkt = IFNULL((SELECT SUM(d.PUNKTY) FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_KONTRAHENTA = id_kontrahenta), 0);
+        SET czy_program_lojal = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 69);
+        SET czy_promo = CASE WHEN czy_grupy_cen = 'TAK'
+                             THEN IFNULL((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 41), 'NIE')
+                             ELSE 'TAK' END;
+    END IF;
+END
+GO
+
+-- Whether the user has an open session: a message when it has, NULL when not.
+CREATE PROCEDURE SH_IfIstniejeZalogowanyUser (
+    IN id_uzytkownika DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_UZYTKOWNIKA = id_uzytkownika AND s.DATA_ZAKONCZENIA IS NULL) THEN
+        SET komunikat = 'Użytkownik jest już zalogowany; poprzednia sesja zostanie zakończona.';
+    END IF;
+END
+GO
+
+-- Ends every open session of the user (a second sign-in of the same user ends the first one).
+CREATE PROCEDURE RT_DeleteSesjaUser (
+    IN id_uzytkownika DECIMAL(18,0)
+)
+BEGIN
+    UPDATE SESJE s SET s.DATA_ZAKONCZENIA = NOW()
+    WHERE s.ID_UZYTKOWNIKA = id_uzytkownika AND s.DATA_ZAKONCZENIA IS NULL;
+END
+GO
+
+-- TRUE while the session is open, FALSE when it has ended (or is unknown).
+CREATE PROCEDURE SH_IfIstniejeSesja (
+    IN id_sesji VARCHAR(50),
+    OUT komunikat VARCHAR(5)
+)
+BEGIN
+    SET komunikat = CASE WHEN EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = id_sesji AND s.DATA_ZAKONCZENIA IS NULL)
+                         THEN 'TRUE' ELSE 'FALSE' END;
+END
+GO
+
+-- Numbers of all sessions and of the open ones; with czy_sesje_lokalne NIE (parameter 53) the
+-- sessions from local addresses (127.x, ::1 stored as 1, 10.x, 192.168.x) are not counted.
+CREATE PROCEDURE SH_LicznikSesji (
+    OUT licznik_sesji DECIMAL(18,0),
+    OUT licznik_sesji_akytwnych DECIMAL(18,0),
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT COUNT(*), IFNULL(SUM(s.DATA_ZAKONCZENIA IS NULL), 0)
+    INTO licznik_sesji, licznik_sesji_akytwnych
+    FROM SESJE s
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') = '1' OR s.NUMER_IP LIKE '127.%' OR s.NUMER_IP LIKE '10.%' OR s.NUMER_IP LIKE '192.168.%');
+END
+GO
+
+CREATE PROCEDURE SH_SelectKomunikatTech ()
+BEGIN
+    SELECT t.KOMUNIKAT_TECH FROM KOMUNIKAT_TECH t;
+END
 GO
 
 
