@@ -1,0 +1,151 @@
+''' <summary>
+''' J2, J3 and J16: customers, the B2B page, the technical page and the admin sign in and out, with
+''' the default accounts of the shop database script. Settings changed here are restored.
+''' </summary>
+<Collection("site")>
+Public Class SignInTests
+
+    Private Const Klient As String = "klient@budmax.example"
+    Private Const HasloKlienta As String = "Klient123"
+
+    Private Shared Sub Parametr(id As Integer, wartosc As String)
+        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=@id",
+                 New SqlParameter("@w", wartosc), New SqlParameter("@id", id))
+    End Sub
+
+    ''' <summary>Posts the sign-in form of a page; the fields of a content page carry the master's prefix.</summary>
+    Private Shared Function Zaloguj(s As Site, strona As String, login As String, haslo As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Dim pola = Site.UkrytePola(s.Pobierz(strona).Tresc)
+        Dim prefiks = If(strona = "/login.aspx", "", "ctl00$ContentDane$")
+        pola(prefiks & "tbLogin") = login
+        pola(prefiks & "tbHaslo") = haslo
+        pola(prefiks & "bZaloguj") = "Zaloguj"
+        Return s.Pobierz(strona, pola)
+    End Function
+
+    Private Shared Function Postback(s As Site, strona As String, cel As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Dim pola = Site.UkrytePola(s.Pobierz(strona).Tresc)
+        pola("__EVENTTARGET") = cel
+        pola("__EVENTARGUMENT") = ""
+        Return s.Pobierz(strona, pola)
+    End Function
+
+    Private Shared Function Sciezka(adres As String) As String
+        Return New Uri(New Uri(Site.Adres), adres).PathAndQuery
+    End Function
+
+    Private Shared Function OtwarteSesje(idUzytkownika As Integer) As Long
+        Return CLng(Site.Sql("SELECT COUNT(*) FROM SESJE WHERE ID_UZYTKOWNIKA=@u AND DATA_ZAKONCZENIA IS NULL", New SqlParameter("@u", idUzytkownika)))
+    End Function
+
+    <Fact>
+    Public Sub WrongPasswordOrBlockedAccountGivesPageMessage()
+        ' The password is compared case-sensitively.
+        Dim odp = Zaloguj(New Site(), "/login.aspx", Klient, HasloKlienta.ToLower())
+        Assert.Equal(200, odp.Status)
+        Assert.Contains("Nieprawidłowe dane logowania", odp.Tresc)
+        Assert.Contains("Nieprawidłowe dane logowania", Zaloguj(New Site(), "/login.aspx", "", "").Tresc)
+        Try
+            Site.Sql("UPDATE UZYTKOWNICY SET CZY_ZABLOKOWANY='TAK' WHERE ID_UZYTKOWNIKA=2")
+            odp = Zaloguj(New Site(), "/login.aspx", Klient, HasloKlienta)
+            Assert.Equal(200, odp.Status)
+            Assert.Contains("Twoje konto jest zablokowane", odp.Tresc)
+            Assert.Equal(0L, OtwarteSesje(2))
+        Finally
+            Site.Sql("UPDATE UZYTKOWNICY SET CZY_ZABLOKOWANY='NIE' WHERE ID_UZYTKOWNIKA=2")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TechnicalModeShowsMessageAndLetsOnlyAdminIn()
+        Try
+            Parametr(32, "TAK")
+            Site.Restartuj()
+            Dim s As New Site()
+            Assert.Equal("/tech.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
+            Assert.Contains("Trwa przerwa techniczna", s.Pobierz("/tech.aspx").Tresc)
+            ' A customer stays on the technical page.
+            Dim odp = Zaloguj(s, "/tech.aspx", Klient, HasloKlienta)
+            Assert.Equal(200, odp.Status)
+            Assert.Equal(0L, OtwarteSesje(2))
+            Assert.Equal("/Admin/defaulta.aspx", Sciezka(Zaloguj(s, "/tech.aspx", "admin", "Admin123").Przekierowanie))
+            Assert.Equal(200, s.Pobierz("/Admin/defaulta.aspx").Status)
+            Postback(s, "/Admin/defaulta.aspx", "ctl00$ContentLogin$lbWyloguj")
+        Finally
+            Parametr(32, "NIE")
+            Site.Restartuj()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AdminSignsInToAdminMasterAndOut()
+        Dim s As New Site()
+        Assert.Equal("/Admin/defaulta.aspx", Sciezka(Zaloguj(s, "/login.aspx", "admin", "Admin123").Przekierowanie))
+        Dim strona = s.Pobierz("/Admin/defaulta.aspx").Tresc
+        Assert.Contains(">2014.1.1<", strona)
+        Assert.Contains("Ostatnia replikacja", strona)
+        Assert.Contains("Licznik sesji [wszystkie: ", strona)
+        Assert.Contains("uzytkownicy.aspx", strona)
+        Assert.Equal(1L, OtwarteSesje(1))
+        Assert.Equal("/default.aspx", Sciezka(Postback(s, "/Admin/defaulta.aspx", "ctl00$ContentLogin$lbWyloguj").Przekierowanie))
+        Assert.Equal(0L, OtwarteSesje(1))
+        ' The ended session leaves the admin pages.
+        Assert.NotEqual(200, s.Pobierz("/Admin/defaulta.aspx").Status)
+    End Sub
+
+    <Fact>
+    Public Sub SignInGivesClientGroupSettingsDiscountAndSalesBlock()
+        Dim Wywolaj = Function(rabatNaZam As String) As Dictionary(Of String, Object)
+                          Dim wyj = {"id_uzytkownika", "id_grupy", "id_klienta", "czy_grupy_cen", "czy_pokazywac_rabat", "rabat_kontr", "czy_blokada_sprzedazy", "czy_promo"}
+                          Dim pars As New List(Of SqlParameter) From {
+                              New SqlParameter("@login", Klient), New SqlParameter("@haslo", HasloKlienta),
+                              New SqlParameter("@czy_rabat_na_zam", rabatNaZam)}
+                          For Each n In wyj
+                              pars.Add(New SqlParameter("@" & n, SqlDbType.VarChar, 50) With {.Direction = ParameterDirection.Output})
+                          Next
+                          Site.Sql("SH_LogowanieUzytkownika", pars.ToArray())
+                          Return pars.Skip(3).ToDictionary(Function(p) p.ParameterName.Substring(1), Function(p) p.Value)
+                      End Function
+        Try
+            Site.Sql("UPDATE KLIENCI SET RABAT=5 WHERE ID_KLIENTA=1")
+            Dim w = Wywolaj("NIE")
+            Assert.Equal("2", w("id_uzytkownika").ToString())
+            Assert.Equal("2", w("id_grupy").ToString())
+            Assert.Equal("1", w("id_klienta").ToString())
+            Assert.Equal("TAK", w("czy_grupy_cen"))
+            Assert.Equal("TAK", w("czy_pokazywac_rabat"))
+            Assert.Equal(0D, CDec(w("rabat_kontr")))
+            Assert.Equal("NIE", w("czy_blokada_sprzedazy"))
+            ' Group prices: promotions only as parameter 41 says (NIE by default).
+            Assert.Equal("NIE", w("czy_promo"))
+            Assert.Equal(5D, CDec(Wywolaj("TAK")("rabat_kontr")))
+            ' The contractor blocked in the warehouse blocks the client's sales.
+            Site.Sql("UPDATE MAG_KONTRAHENT SET CZY_ZABLOKOWANY=1 WHERE ID_KONTRAHENTA=2")
+            Assert.Equal("TAK", Wywolaj("NIE")("czy_blokada_sprzedazy"))
+        Finally
+            Site.Sql("UPDATE KLIENCI SET RABAT=0 WHERE ID_KLIENTA=1")
+            Site.Sql("UPDATE MAG_KONTRAHENT SET CZY_ZABLOKOWANY=0 WHERE ID_KONTRAHENTA=2")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SessionCounterLeavesOutLocalSessionsWhenAsked()
+        Dim id = Site.Sql("SELECT UUID()").ToString()
+        Dim Licz = Function(lokalne As String) As Decimal()
+                       Dim wszystkie As New SqlParameter("@licznik_sesji", SqlDbType.Decimal) With {.Direction = ParameterDirection.Output}
+                       Dim aktywne As New SqlParameter("@licznik_sesji_akytwnych", SqlDbType.Decimal) With {.Direction = ParameterDirection.Output}
+                       Site.Sql("SH_LicznikSesji", wszystkie, aktywne, New SqlParameter("@czy_sesje_lokalne", lokalne))
+                       Return {CDec(wszystkie.Value), CDec(aktywne.Value)}
+                   End Function
+        Try
+            Dim przed = Licz("NIE"), przedWszystkie = Licz("TAK")
+            Site.Sql("INSERT INTO SESJE (ID_SESJI, NUMER_IP, DATA_SESJI) VALUES (@id, '127.0.0.1', NOW()), (CONCAT(@id, 'z'), '203.0.113.9', NOW())", New SqlParameter("@id", id))
+            Dim po = Licz("NIE")
+            Assert.Equal(przed(0) + 1, po(0))
+            Assert.Equal(przed(1) + 1, po(1))
+            Assert.Equal(przedWszystkie(0) + 2, Licz("TAK")(0))
+        Finally
+            Site.Sql("DELETE FROM SESJE WHERE ID_SESJI IN (@id, CONCAT(@id, 'z'))", New SqlParameter("@id", id))
+        End Try
+    End Sub
+End Class
