@@ -5,5 +5,5 @@ if [ -z "$SKIP_APT" ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq \
     mono-complete mono-fastcgi-server4 nginx mariadb-server python3-aiosmtpd \
-    xvfb xauth imagemagick >/dev/null
+    xvfb xauth imagemagick openssl >/dev/null
 fi

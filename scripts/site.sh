@@ -33,6 +33,17 @@ for f in 003_ASP/src/*.vb; do
 done | while read -r vpath cls; do descriptor 3 "$vpath" "ASP.$cls"; done
 descriptor 8 /Global.asax ASP._global_asax
 
+# The installer's database scripts (Installer.Update reads bin/install.bin and bin/update<version>.bin
+# with its Decrypt): DES-CBC with PKCS7 padding, the key the first 8 bytes of the SHA-1 of its
+# CreateKey text, the IV its Vector. Its Decrypt returns the text before the last block or two are
+# flushed, so each script ends in blank lines. install.bin creates the database it fills.
+bin() { # output script...
+  { cat "${@:2}"; printf '\n%24s\n' ''; } | openssl enc -des-cbc -provider legacy -provider default \
+    -K "$(printf CHANGEME | sha1sum | cut -c1-16)" -iv 124413EE8815DD41 -out "$site/bin/$1"
+}
+bin install.bin <(printf 'CREATE DATABASE TORRAVAN\nGO\nUSE TORRAVAN\nGO\n') 004_preinstall/sql/install.sql
+for f in 004_preinstall/sql/update*.sql; do bin "$(basename "$f" .sql).bin" "$f"; done
+
 # Blank pictures for every one the pages and masters name.
 gif='GIF89a\x01\x00\x01\x00\x80\x00\x00\xff\xff\xff\x00\x00\x00!\xf9\x04\x01\x00\x00\x00\x00,\x00\x00\x00\x00\x01\x00\x01\x00\x00\x02\x02D\x01\x00;'
 # logo.gif is the logo the default parameter 29 names.

@@ -146,6 +146,7 @@ Public Class instancje
         End If
 
         Instalka()
+        testok = "OK"
 
     End Sub
 

@@ -6,7 +6,8 @@
 #                 127.0.0.1 only); a data directory made without that setting is moved aside to
 #                 /var/lib/mysql.old-<time> and made anew with mariadb-install-db
 #   db.sh start   (setup if not done yet) start MariaDB, create the SQL Server logins as MariaDB
-#                 accounts and the empty databases TORRAVAN, master, MAGAZYN, start TdsServer.exe
+#                 accounts and the empty databases TORRAVAN, master, MAGAZYN, master's system tables
+#                 (master.sql), start TdsServer.exe
 #   db.sh stop    stop TdsServer.exe and MariaDB
 # Logs: /tmp/torravan-mariadb.log, /tmp/torravan-tds.log. Env: TDS_PORT (default 1433).
 set -e
@@ -63,6 +64,7 @@ start() {
   done
   sql+="CREATE DATABASE IF NOT EXISTS TORRAVAN; CREATE DATABASE IF NOT EXISTS master; CREATE DATABASE IF NOT EXISTS MAGAZYN;"
   mariadb -uroot -e "$sql"
+  mariadb -uroot master < "$here/master.sql"
   if ! answers "$port"; then
     exe=$(ls -t "$here"/bin/*/net48/TdsServer.exe 2>/dev/null | head -1)
     [ -n "$exe" ] || { echo "TdsServer.exe is not built: dotnet build stubs/TdsServer/TdsServer.vbproj"; exit 1; }

@@ -1,0 +1,2 @@
+-- Update step 9 of the installer (Installer.Update), run in master: brings the shop database to 2009.1.5.
+UPDATE [TORRAVAN].[dbo].[WERSJA] SET NR_WERSJI = '2009.1.5'

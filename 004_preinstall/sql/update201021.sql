@@ -1,0 +1,2 @@
+-- Update step 16 of the installer (Installer.Update), run in master: brings the shop database to 2010.2.1.
+UPDATE [TORRAVAN].[dbo].[WERSJA] SET NR_WERSJI = '2010.2.1'

@@ -1,0 +1,2 @@
+-- Update step 17 of the installer (Installer.Update), run in master: brings the shop database to 2011.1.1.
+UPDATE [TORRAVAN].[dbo].[WERSJA] SET NR_WERSJI = '2011.1.1'
