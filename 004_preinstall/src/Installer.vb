@@ -990,7 +990,7 @@ Imports System.Windows.Forms
             pliki = Directory.GetFiles(sciezka & "Obrazki")
 
             For Each element As String In pliki
-                Dim bazfile As String() = element.Split("\")
+                Dim bazfile As String() = element.Split("\"c, "/"c)
                 Dim plik As String = bazfile(bazfile.Length - 1)
                 ' True overwrites a file of the same name if two backups land in the same folder.
                 File.Copy(element, folderkopii & "\" & plik, True)
