@@ -1310,6 +1310,598 @@ GO
 -- =============================================================================================
 -- Area S4: catalogue
 -- =============================================================================================
+--
+-- The catalogue (sklep.aspx and the picture pages) reads the offered articles (TOWARY, active,
+-- of one warehouse) with the prices of the signed-in customer: the client (KLIENCI) of a
+-- contractor with a price list in CENNIKI_INDYWIDUALNE gets those prices, else the client's own
+-- price level (KLIENCI.ID_CENY), else the shop price less the client's discount (KLIENCI.RABAT);
+-- guests and users without price groups (czy_grupy_cen NIE) get the shop price. Promotions show
+-- when czy_promo is not NIE (and, for price groups, parameter 41 is TAK). A list procedure fills
+-- the session's temporary table TMP_ARTYKULY (RT_ArtykulyKlienta), removes what its filters
+-- exclude, and RT_StronaArtykulow returns one page of it, sorted. The article fields
+-- (POLA_WYSZUKIWANIA.NAZWA_POLA_MAG) are read by RT_PoleTowaru. The category trees are the
+-- warehouse's (MAG_KATEGORIA_ARTYKULU, MAG_KATEGORIA_ARTYKULU_TREE, 3 characters a level).
+
+-- The text of one article field by its warehouse name (NULL for a name that is not a field).
+CREATE FUNCTION RT_PoleTowaru (
+    id_artykulu INT,
+    pole VARCHAR(50)
+) RETURNS VARCHAR(2000)
+READS SQL DATA
+BEGIN
+    RETURN (SELECT CASE UPPER(pole)
+                       WHEN 'NAZWA' THEN t.NAZWA WHEN 'NAZWA2' THEN t.NAZWA2 WHEN 'NAZWA_DLUGA' THEN t.NAZWA_DLUGA
+                       WHEN 'INDEKS_KATALOGOWY' THEN t.INDEKS_KATALOGOWY WHEN 'INDEKS_HANDLOWY' THEN t.INDEKS_HANDLOWY
+                       WHEN 'KOD_KRESKOWY' THEN t.KOD_KRESKOWY WHEN 'PRODUCENT' THEN t.PRODUCENT WHEN 'OPIS' THEN t.OPIS
+                       WHEN 'JM' THEN t.JM WHEN 'KOD_VAT' THEN t.KOD_VAT WHEN 'UWAGI' THEN a.UWAGI
+                       WHEN 'OSTRZEZENIE' THEN a.OSTRZEZENIE END
+            FROM TOWARY t LEFT JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+            WHERE t.ID_ARTYKULU = id_artykulu);
+END
+GO
+
+-- Fills TMP_ARTYKULY with the active offered articles of warehouse id_magazynu (all warehouses
+-- when NULL) at the customer's prices, in the columns the list, the card and the article window
+-- read by position (ID_ARTYKULU 0 ... RODZAJ_PROMOCJI 29), then RABAT, OPIS and what the filters
+-- need.
+CREATE PROCEDURE RT_ArtykulyKlienta (
+    IN id_magazynu INT,
+    IN id_klienta INT,
+    IN czy_promo VARCHAR(3),
+    IN czy_grupy_cen VARCHAR(3)
+)
+BEGIN
+    DECLARE kontrahent INT DEFAULT NULL;
+    DECLARE poziom INT DEFAULT NULL;
+    DECLARE rabat DECIMAL(5,2) DEFAULT 0;
+    DECLARE promocje TINYINT;
+    DECLARE prog DECIMAL(14,3);
+    SET promocje = CASE WHEN IFNULL(czy_promo, '') = 'NIE' THEN 0
+                        WHEN IFNULL(czy_grupy_cen, 'NIE') = 'TAK' AND (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 41) <> 'TAK' THEN 0
+                        ELSE 1 END;
+    SET prog = IFNULL((SELECT CAST(NULLIF(TRIM(p.WARTOSC_PARAMETRU), '') AS DECIMAL(14,3)) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 61), 0);
+    IF IFNULL(czy_grupy_cen, 'NIE') = 'TAK' AND IFNULL(id_klienta, 0) > 0 THEN
+        SELECT k.ID_KONTRAHENTA, k.ID_CENY, IFNULL(k.RABAT, 0) INTO kontrahent, poziom, rabat
+        FROM KLIENCI k WHERE k.ID_KLIENTA = id_klienta;
+    END IF;
+    DROP TEMPORARY TABLE IF EXISTS TMP_ARTYKULY;
+    CREATE TEMPORARY TABLE TMP_ARTYKULY AS
+    SELECT x.ID_ARTYKULU, x.INDEKS_KATALOGOWY, x.INDEKS_HANDLOWY, x.ID_MAGAZYNU, x.NAZWA, x.NAZWA_DLUGA,
+           CAST(NULL AS CHAR(2000)) AS POLE_1, CAST(NULL AS CHAR(2000)) AS POLE_2,
+           x.ID_JEDNOSTKI, x.JM, x.PRZELICZNIK, x.PODZIELNA, x.DOSTEPNE,
+           CASE WHEN x.DOSTEPNE > prog THEN CONCAT('> ', TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM prog)))
+                ELSE TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM x.DOSTEPNE)) END AS DOSTEPNE_MASK,
+           CASE WHEN x.DOSTEPNE > 0 OR x.ZAWSZE_DOSTEPNY = 1 THEN 'TAK' ELSE 'NIE' END AS DOSTEPNE_TN,
+           x.CENA_NETTO, x.CENA_BRUTTO, x.KOD_VAT, x.PROMOCJA_DO, x.JEST_OPIS,
+           x.CZY_PROMOCJA, x.CENA_PROMOCJI_N, x.CENA_PROMOCJI_B, x.JEST_ZDJECIE, x.CZY_NOWOSC,
+           x.CZY_ZAMIENNIKI, x.CZY_WIAZANE, x.PRG_LOJAL, x.PRG_ILOSC, x.RODZAJ_PROMOCJI,
+           CASE WHEN x.CENA_SKLEPU > 0 AND x.CENA_NETTO < x.CENA_SKLEPU
+                THEN ROUND(100 * (x.CENA_SKLEPU - x.CENA_NETTO) / x.CENA_SKLEPU, 2) ELSE 0 END AS RABAT,
+           x.OPIS, x.ID_KATEGORII, x.KOD_TREE, x.ZAWSZE_DOSTEPNY
+    FROM (SELECT t.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.INDEKS_HANDLOWY, t.ID_MAGAZYNU, t.NAZWA, t.NAZWA_DLUGA,
+                 t.ID_JEDNOSTKI, t.JM, t.PRZELICZNIK, t.PODZIELNA, t.DOSTEPNE, t.ZAWSZE_DOSTEPNY, t.KOD_VAT,
+                 t.CENA_NETTO AS CENA_SKLEPU,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ci.CENA_NETTO
+                      WHEN c.ID_ARTYKULU IS NOT NULL THEN ROUND(c.CENA_NETTO * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_NETTO * (100 - rabat) / 100, 2) END AS CENA_NETTO,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ci.CENA_BRUTTO
+                      WHEN c.ID_ARTYKULU IS NOT NULL THEN ROUND(IFNULL(c.CENA_BRUTTO, c.CENA_NETTO * (100 + IFNULL(CAST(NULLIF(t.KOD_VAT, '') AS DECIMAL(5,2)), 0)) / 100) * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_BRUTTO * (100 - rabat) / 100, 2) END AS CENA_BRUTTO,
+                 t.PROMOCJA_DO, t.JEST_OPIS,
+                 CASE WHEN promocje = 1 THEN t.CZY_PROMOCJA ELSE 0 END AS CZY_PROMOCJA,
+                 CASE WHEN promocje = 1 AND t.CZY_PROMOCJA = 1 THEN t.CENA_PROMOCJI_N END AS CENA_PROMOCJI_N,
+                 CASE WHEN promocje = 1 AND t.CZY_PROMOCJA = 1 THEN t.CENA_PROMOCJI_B END AS CENA_PROMOCJI_B,
+                 CASE WHEN t.JEST_ZDJECIE > 0 THEN 1 ELSE 0 END AS JEST_ZDJECIE,
+                 CASE WHEN t.CZY_NOWOSC = 1 AND (t.NOWOSC_DO IS NULL OR t.NOWOSC_DO >= NOW()) THEN 1 ELSE 0 END AS CZY_NOWOSC,
+                 t.CZY_ZAMIENNIKI, t.CZY_WIAZANE, t.PRG_LOJAL, t.PRG_ILOSC,
+                 IFNULL(t.RODZAJ_PROMOCJI, 'P') AS RODZAJ_PROMOCJI, t.OPIS, t.ID_KATEGORII, t.KOD_TREE
+          FROM TOWARY t
+          LEFT JOIN CENNIKI_INDYWIDUALNE ci ON ci.ID_KONTRAHENTA = kontrahent AND ci.ID_ARTYKULU = t.ID_ARTYKULU
+          LEFT JOIN MAG_CENA_ARTYKULU c ON c.ID_ARTYKULU = t.ID_ARTYKULU AND c.ID_CENY = poziom
+          WHERE t.AKTYWNY = 1 AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu)) x;
+    UPDATE TMP_ARTYKULY a
+    SET a.POLE_1 = RT_PoleTowaru(a.ID_ARTYKULU, (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1)),
+        a.POLE_2 = RT_PoleTowaru(a.ID_ARTYKULU, (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1 OFFSET 1));
+END
+GO
+
+-- Removes from TMP_ARTYKULY what the catalogue's filters exclude: unavailable articles
+-- (czy_niedostepne_towary NIE, pokaz_tylko_dostepne TAK), the category (KJ: id_kategorii, 0 all;
+-- KW: the branch kod_tree, empty all), the check boxes (promotions, sales, novelties, loyalty
+-- points, discounts) and, with ile_dni_historii above 0, what the customer's contractor did not
+-- buy in that many days.
+CREATE PROCEDURE RT_FiltrujArtykuly (
+    IN czy_niedostepne_towary VARCHAR(3),
+    IN pokaz_tylko_dostepne VARCHAR(3),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_kategorii INT,
+    IN kod_tree VARCHAR(30),
+    IN tylko_promocje VARCHAR(3),
+    IN tylko_wyprzedaze VARCHAR(3),
+    IN tylko_nowosci VARCHAR(3),
+    IN tylko_prg_lojal VARCHAR(3),
+    IN tylko_rabaty VARCHAR(3),
+    IN ile_dni_historii INT,
+    IN id_klienta INT
+)
+BEGIN
+    DECLARE kontrahent INT DEFAULT NULL;
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE ((IFNULL(czy_niedostepne_towary, 'TAK') = 'NIE' OR IFNULL(pokaz_tylko_dostepne, 'NIE') = 'TAK') AND a.DOSTEPNE_TN = 'NIE')
+       OR (IFNULL(kategorie_artykulow, 'KJ') = 'KW' AND IFNULL(kod_tree, '') <> '' AND IFNULL(a.KOD_TREE, '') NOT LIKE CONCAT(kod_tree, '%'))
+       OR (IFNULL(kategorie_artykulow, 'KJ') <> 'KW' AND IFNULL(id_kategorii, 0) <> 0 AND IFNULL(a.ID_KATEGORII, 0) <> id_kategorii)
+       OR (tylko_promocje = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI <> 'W'))
+       OR (tylko_wyprzedaze = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI = 'W'))
+       OR (tylko_nowosci = 'TAK' AND a.CZY_NOWOSC <> 1)
+       OR (tylko_prg_lojal = 'TAK' AND a.PRG_LOJAL <> 1)
+       OR (tylko_rabaty = 'TAK' AND a.RABAT <= 0);
+    IF IFNULL(ile_dni_historii, 0) > 0 THEN
+        IF IFNULL(id_klienta, 0) > 0 THEN
+            SET kontrahent = (SELECT k.ID_KONTRAHENTA FROM KLIENCI k WHERE k.ID_KLIENTA = id_klienta);
+        END IF;
+        DELETE a FROM TMP_ARTYKULY a
+        WHERE NOT EXISTS (SELECT 1 FROM MAG_DOKUMENT_HANDLOWY d
+                          JOIN MAG_POZYCJA_DOKUMENTU_HANDLOWEGO p ON p.ID_DOKUMENTU_HANDLOWEGO = d.ID_DOKUMENTU_HANDLOWEGO
+                          WHERE d.ID_KONTRAHENTA = kontrahent AND p.ID_ARTYKULU = a.ID_ARTYKULU
+                            AND d.DATA >= CURRENT_DATE - INTERVAL ile_dni_historii DAY);
+    END IF;
+END
+GO
+
+-- Keeps in TMP_ARTYKULY the articles whose field wyszukaj_wg holds tekst; wyszukaj_wg NULL: any
+-- field that can be searched (POLA_WYSZUKIWANIA.CZY_UDOSTEPNIAC). An empty text keeps all.
+CREATE PROCEDURE RT_SzukajArtykulow (
+    IN wyszukaj_wg VARCHAR(50),
+    IN tekst VARCHAR(100)
+)
+BEGIN
+    IF TRIM(IFNULL(tekst, '')) <> '' THEN
+        IF wyszukaj_wg IS NULL THEN
+            DELETE a FROM TMP_ARTYKULY a
+            WHERE NOT EXISTS (SELECT 1 FROM POLA_WYSZUKIWANIA p WHERE p.CZY_UDOSTEPNIAC = 1
+                                AND RT_PoleTowaru(a.ID_ARTYKULU, p.NAZWA_POLA_MAG) LIKE CONCAT('%', TRIM(tekst), '%'));
+        ELSE
+            DELETE a FROM TMP_ARTYKULY a
+            WHERE IFNULL(RT_PoleTowaru(a.ID_ARTYKULU, wyszukaj_wg), '') NOT LIKE CONCAT('%', TRIM(tekst), '%');
+        END IF;
+    END IF;
+END
+GO
+
+-- One page (nr_strony from 1, ilosc_wierszy rows) of TMP_ARTYKULY sorted by sortuj_po (a column
+-- of the list or an article field) in direction sort_kierunek (ASC / DESC), then by name; the
+-- number of all rows in ilosc_rekordow.
+CREATE PROCEDURE RT_StronaArtykulow (
+    IN nr_strony INT,
+    IN ilosc_wierszy VARCHAR(30),
+    IN sortuj_po VARCHAR(50),
+    IN sort_kierunek VARCHAR(4),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    DECLARE wiersze INT;
+    DECLARE od INT;
+    DECLARE pole VARCHAR(50);
+    DECLARE malejaco TINYINT;
+    SET wiersze = IFNULL(CAST(NULLIF(TRIM(ilosc_wierszy), '') AS SIGNED), 20);
+    IF wiersze < 1 THEN SET wiersze = 20; END IF;
+    SET od = (GREATEST(IFNULL(nr_strony, 1), 1) - 1) * wiersze;
+    SET pole = UPPER(IFNULL(NULLIF(TRIM(sortuj_po), ''), 'NAZWA'));
+    SET malejaco = CASE WHEN UPPER(IFNULL(sort_kierunek, 'ASC')) = 'DESC' THEN 1 ELSE 0 END;
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM TMP_ARTYKULY);
+    SELECT s.* FROM (
+        SELECT a.*,
+               CASE pole WHEN 'CENA_NETTO' THEN a.CENA_NETTO WHEN 'CENA_BRUTTO' THEN a.CENA_BRUTTO
+                         WHEN 'DOSTEPNE' THEN a.DOSTEPNE WHEN 'DOSTEPNE_MASK' THEN a.DOSTEPNE WHEN 'DOSTEPNE_TN' THEN a.DOSTEPNE
+                         WHEN 'ID_ARTYKULU' THEN a.ID_ARTYKULU WHEN 'RABAT' THEN a.RABAT WHEN 'PRG_ILOSC' THEN a.PRG_ILOSC
+                         WHEN 'CENA_PROMOCJI_B' THEN a.CENA_PROMOCJI_B WHEN 'CENA_PROMOCJI_N' THEN a.CENA_PROMOCJI_N END AS KLUCZ_N,
+               CASE pole WHEN 'POLE_1' THEN a.POLE_1 WHEN 'POLE_2' THEN a.POLE_2 WHEN 'JEST_OPIS' THEN a.OPIS
+                         ELSE RT_PoleTowaru(a.ID_ARTYKULU, pole) END AS KLUCZ_T
+        FROM TMP_ARTYKULY a) s
+    ORDER BY CASE WHEN malejaco = 0 THEN s.KLUCZ_N END ASC, CASE WHEN malejaco = 1 THEN s.KLUCZ_N END DESC,
+             CASE WHEN malejaco = 0 THEN s.KLUCZ_T END ASC, CASE WHEN malejaco = 1 THEN s.KLUCZ_T END DESC,
+             s.NAZWA, s.ID_ARTYKULU
+    LIMIT od, wiersze;
+END
+GO
+
+-- The article list (sklep.aspx): search in the field wyszukaj_wg within the chosen category.
+CREATE PROCEDURE SH_SelectArtykulUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(IFNULL(wyszukaj_wg, 'NAZWA'), string);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The start list: the whole offer of the warehouse with the check box filters.
+CREATE PROCEDURE SH_SelectArtykulUserAll (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, 0, '',
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- Search in every field that can be searched, within the chosen category.
+CREATE PROCEDURE SH_SelectArtykulUserAnywhere (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(NULL, string);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The article id_artykulu with its substitutes (MAG_ZAMIENNIK) offered in the warehouse.
+CREATE PROCEDURE SH_SelectZamiennikiUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN id_artykulu DECIMAL(14,0), IN tylko_prg_lojal CHAR(3)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE a.ID_ARTYKULU <> id_artykulu
+      AND NOT EXISTS (SELECT 1 FROM MAG_ZAMIENNIK z WHERE z.ID_ARTYKULU = id_artykulu AND z.ID_ZAMIENNIKA = a.ID_ARTYKULU);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, 'NIE', kategorie_artykulow, 0, '', 'NIE', 'NIE', 'NIE', 'NIE', 'NIE', 0, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The article id_artykulu with its related articles (MAG_ARTYKUL_POWIAZANY) offered in the
+-- warehouse.
+CREATE PROCEDURE SH_SelectArtPowiazaneUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN id_artykulu DECIMAL(14,0), IN tylko_prg_lojal CHAR(3)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE a.ID_ARTYKULU <> id_artykulu
+      AND NOT EXISTS (SELECT 1 FROM MAG_ARTYKUL_POWIAZANY p WHERE p.ID_ARTYKULU = id_artykulu AND p.ID_POWIAZANEGO = a.ID_ARTYKULU);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, 'NIE', kategorie_artykulow, 0, '', 'NIE', 'NIE', 'NIE', 'NIE', 'NIE', 0, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The export file: the list as the filters choose it (all pages), one row an article: the
+-- exported fields (POLA_WYSZUKIWANIA.CZY_EKSPORT_TXT) joined by separator, the unit and the
+-- prices; naglowek_final is the header line. wyszukaj_wg empty: search in every field.
+CREATE PROCEDURE SH_SelectArtykulEksport (
+    IN czy_niedostepne_towary CHAR(3), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1), IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3),
+    IN tylko_rabaty VARCHAR(3), IN id_magazynu DECIMAL(18,0), IN czy_promo CHAR(3), IN czy_grupy_cen VARCHAR(3),
+    IN baza_mag VARCHAR(50), IN id_klienta DECIMAL(14,0), OUT ilosc_rekordow DECIMAL(12,0), IN `separator` CHAR(1),
+    OUT naglowek_final VARCHAR(2000), IN ile_dni_historii INT
+)
+BEGIN
+    DECLARE sep CHAR(1);
+    SET sep = IFNULL(NULLIF(`separator`, ''), ';');
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(NULLIF(wyszukaj_wg, ''), string);
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM TMP_ARTYKULY);
+    SET naglowek_final = CONCAT(IFNULL(REPLACE((SELECT GROUP_CONCAT(IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) ORDER BY p.ID_POLA SEPARATOR '\t')
+                                                FROM POLA_WYSZUKIWANIA p WHERE p.CZY_EKSPORT_TXT = 1), '\t', sep), 'Nazwa'),
+                                sep, 'Jm', sep, 'Cena netto', sep, 'Cena brutto');
+    SELECT IFNULL(REPLACE((SELECT GROUP_CONCAT(REPLACE(IFNULL(RT_PoleTowaru(a.ID_ARTYKULU, p.NAZWA_POLA_MAG), ''), sep, ' ') ORDER BY p.ID_POLA SEPARATOR '\t')
+                           FROM POLA_WYSZUKIWANIA p WHERE p.CZY_EKSPORT_TXT = 1), '\t', sep), a.NAZWA) AS POLA,
+           a.JM, a.CENA_NETTO, a.CENA_BRUTTO
+    FROM TMP_ARTYKULY a
+    ORDER BY a.NAZWA, a.ID_ARTYKULU;
+END
+GO
+
+-- The article window: the article of index indeks_katalogowy in the warehouse, in the list's
+-- columns (read by position).
+CREATE PROCEDURE SH_SelectArtykulUserKarta (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(14,0),
+    IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3),
+    IN indeks_katalogowy VARCHAR(20),
+    IN id_klienta DECIMAL(14,0),
+    IN id_uzytkownika DECIMAL(9,0),
+    IN id_sesji VARCHAR(50)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    SELECT a.* FROM TMP_ARTYKULY a WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy ORDER BY a.ID_ARTYKULU LIMIT 1;
+END
+GO
+
+-- Prices and stock of an article in the unit id_jednostki (the article window's unit list).
+CREATE PROCEDURE SH_SelectCenaDlaJednostki (
+    IN baza_mag VARCHAR(50),
+    IN id_artykulu DECIMAL(14,0),
+    IN czy_promo CHAR(3),
+    IN id_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3),
+    IN id_jednostki DECIMAL(14,0)
+)
+BEGIN
+    DECLARE przelicznik DECIMAL(14,4);
+    DECLARE magazyn INT;
+    SET magazyn = (SELECT t.ID_MAGAZYNU FROM TOWARY t WHERE t.ID_ARTYKULU = id_artykulu);
+    CALL RT_ArtykulyKlienta(magazyn, id_klienta, czy_promo, czy_grupy_cen);
+    SET przelicznik = IFNULL((SELECT CASE WHEN j.ID_JEDNOSTKI = a.ID_JEDNOSTKI THEN 1 ELSE j.PRZELICZNIK END
+                              FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA_ARTYKULU j ON j.ID_ARTYKULU = a.ID_ARTYKULU
+                              WHERE a.ID_ARTYKULU = id_artykulu AND j.ID_JEDNOSTKI = id_jednostki), 1);
+    SELECT a.CZY_PROMOCJA AS CZY_PROMO,
+           ROUND(a.CENA_NETTO / a.PRZELICZNIK * przelicznik, 2) AS CENA_NETTO,
+           ROUND(a.CENA_BRUTTO / a.PRZELICZNIK * przelicznik, 2) AS CENA_BRUTTO,
+           ROUND(a.CENA_PROMOCJI_N / a.PRZELICZNIK * przelicznik, 2) AS CENA_PROMOCJI_N,
+           ROUND(a.CENA_PROMOCJI_B / a.PRZELICZNIK * przelicznik, 2) AS CENA_PROMOCJI_B,
+           ROUND(a.DOSTEPNE * a.PRZELICZNIK / przelicznik, 3) AS DOSTEPNE, a.DOSTEPNE_MASK, a.DOSTEPNE_TN
+    FROM TMP_ARTYKULY a WHERE a.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+-- The units an article is sold in: id, abbreviation, abbreviation (shown), stock units per unit,
+-- divisible; the stock unit first, its abbreviation also in nazwa_jedn_podst.
+CREATE PROCEDURE SH_SelectJednostkiDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN id_artykulu DECIMAL(18,0),
+    OUT nazwa_jedn_podst VARCHAR(20)
+)
+BEGIN
+    SET nazwa_jedn_podst = (SELECT j.SKROT FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = a.ID_JEDNOSTKI
+                            WHERE a.ID_ARTYKULU = id_artykulu);
+    SELECT j.ID_JEDNOSTKI, j.SKROT, j.SKROT AS NAZWA, CAST(1 AS DECIMAL(14,4)) AS PRZELICZNIK, j.PODZIELNA
+    FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = a.ID_JEDNOSTKI
+    WHERE a.ID_ARTYKULU = id_artykulu
+    UNION ALL
+    SELECT j.ID_JEDNOSTKI, j.SKROT, j.SKROT, ja.PRZELICZNIK, j.PODZIELNA
+    FROM MAG_ARTYKUL a
+    JOIN MAG_JEDNOSTKA_ARTYKULU ja ON ja.ID_ARTYKULU = a.ID_ARTYKULU AND ja.ID_JEDNOSTKI <> a.ID_JEDNOSTKI
+    JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = ja.ID_JEDNOSTKI
+    WHERE a.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+-- Numbers of promotions, sales, novelties and (for price groups) discounted articles offered in
+-- the warehouse: the list hides the check boxes that would find nothing.
+CREATE PROCEDURE SH_SelectCzyFiltry (
+    IN id_magazynu DECIMAL(18,0),
+    OUT ilosc_promocji INT,
+    OUT ilosc_wyprzedazy INT,
+    OUT ilosc_nowosci INT,
+    IN id_klienta DECIMAL(14,0),
+    IN czy_grupy_cen VARCHAR(3),
+    OUT ilosc_rabatow INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, NULL, czy_grupy_cen);
+    SELECT SUM(a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI <> 'W'), SUM(a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI = 'W'),
+           SUM(a.CZY_NOWOSC = 1), SUM(a.RABAT > 0)
+    INTO ilosc_promocji, ilosc_wyprzedazy, ilosc_nowosci, ilosc_rabatow
+    FROM TMP_ARTYKULY a;
+END
+GO
+
+-- The single-level categories with offered articles in the warehouse.
+CREATE PROCEDURE SH_SelectDistinctKategoria (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(9,0)
+)
+BEGIN
+    SELECT k.ID_KATEGORII AS id_kategorii, k.NAZWA AS nazwa
+    FROM MAG_KATEGORIA_ARTYKULU k
+    WHERE EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_KATEGORII = k.ID_KATEGORII AND t.AKTYWNY = 1
+                    AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu))
+    ORDER BY k.NAZWA;
+END
+GO
+
+-- The warehouses with offered articles.
+CREATE PROCEDURE SH_SelectDistinctMagazyn (
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT m.ID_MAGAZYNU, m.NAZWA
+    FROM MAG_MAGAZYN m
+    WHERE EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_MAGAZYNU = m.ID_MAGAZYNU AND t.AKTYWNY = 1)
+    ORDER BY m.ID_MAGAZYNU;
+END
+GO
+
+-- The multi-level category tree: the main branch (KOD_TREE empty, named by parameter 62) and the
+-- warehouse's tree below it; with kod_tree, that branch and what lies below it.
+CREATE PROCEDURE SH_SelectKategoriaTreeMag (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu VARCHAR(18),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    SELECT '' AS KOD_TREE, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
+    FROM DUAL WHERE IFNULL(kod_tree, '') = ''
+    UNION ALL
+    SELECT k.KOD_TREE, k.NAZWA
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    WHERE k.KOD_TREE LIKE CONCAT(IFNULL(kod_tree, ''), '%')
+    ORDER BY 1;
+END
+GO
+
+-- The path to a branch of the tree: the main branch (POZIOM 0) and each branch above kod_tree.
+CREATE PROCEDURE SH_SelectPathTree (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu VARCHAR(18),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    SELECT 0 AS POZIOM, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
+    UNION ALL
+    SELECT LENGTH(k.KOD_TREE) DIV 3, k.NAZWA
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    WHERE k.KOD_TREE <> '' AND IFNULL(kod_tree, '') LIKE CONCAT(k.KOD_TREE, '%')
+    ORDER BY 1;
+END
+GO
+
+-- The start filters of the catalogue and the numbers of rows (KONFIGURATOR).
+CREATE PROCEDURE SH_SelectKonfigurator ()
+BEGIN
+    SELECT k.ID_ZAPISU, k.WARTOSC FROM KONFIGURATOR k ORDER BY k.ID_ZAPISU;
+END
+GO
+
+-- Fields shown in the list besides the name (at most two are used): id, column alias, field,
+-- name shown.
+CREATE PROCEDURE SH_SelectPolaListyArtkulow ()
+BEGIN
+    SELECT p.ID_POLA, CONCAT('POLE_', ROW_NUMBER() OVER (ORDER BY p.ID_POLA)) AS POLE, p.NAZWA_POLA_MAG, p.NAZWA_POLA_TORRAVAN
+    FROM POLA_WYSZUKIWANIA p
+    WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA'
+    ORDER BY p.ID_POLA;
+END
+GO
+
+-- Fields the customer may search by; the last entry (empty value) searches every one of them.
+CREATE PROCEDURE SH_SelectPolaWyszukiwaniaDostepne ()
+BEGIN
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+          FROM POLA_WYSZUKIWANIA p WHERE p.CZY_UDOSTEPNIAC = 1
+          UNION ALL
+          SELECT 2147483647, '', 'Wszystkie pola') x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- What the card view can be sorted by: the list's fields and the name, the prices (unless the
+-- user's permission group hides them) and the stock (when the group shows it; guests: parameter
+-- 14).
+CREATE PROCEDURE SH_SelectPolaWyszukiwaniaSortujPo (
+    IN id_uzytkownika DECIMAL(12,0)
+)
+BEGIN
+    DECLARE ceny VARCHAR(3) DEFAULT 'TAK';
+    DECLARE stany VARCHAR(3) DEFAULT 'NIE';
+    IF id_uzytkownika IS NOT NULL THEN
+        SELECT g.CZY_CENY, g.CZY_STANY INTO ceny, stany
+        FROM UZYTKOWNICY u JOIN GRUPY_UPRAWNIEN g ON g.ID_GRUPY = u.ID_GRUPY
+        WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+    END IF;
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+          FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 OR p.NAZWA_POLA_MAG = 'NAZWA'
+          UNION ALL SELECT 1000001, 'CENA_NETTO', 'Cena netto' FROM DUAL WHERE ceny <> 'NIE'
+          UNION ALL SELECT 1000002, 'CENA_BRUTTO', 'Cena brutto' FROM DUAL WHERE ceny <> 'NIE'
+          UNION ALL SELECT 1000003, 'DOSTEPNE', 'Dostępność' FROM DUAL WHERE stany = 'TAK') x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- The article window's description: the fields shown in the window (POLA_WYSZUKIWANIA
+-- CZY_POKAZYWAC_OKNO) and the description, as field, name shown, value; with czy_program_lojal
+-- TAK also the loyalty points.
+CREATE PROCEDURE SH_SelectOpisDlaArtykulu (
+    IN id_magazynu DECIMAL(14,0),
+    IN indeks_katalogowy VARCHAR(20),
+    IN czy_program_lojal VARCHAR(50)
+)
+BEGIN
+    DECLARE artykul INT;
+    SET artykul = (SELECT MIN(t.ID_ARTYKULU) FROM TOWARY t
+                   WHERE t.INDEKS_KATALOGOWY = indeks_katalogowy AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu));
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN, x.WARTOSC
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN,
+                 IFNULL(RT_PoleTowaru(artykul, p.NAZWA_POLA_MAG), '') AS WARTOSC
+          FROM POLA_WYSZUKIWANIA p
+          WHERE artykul IS NOT NULL AND (p.CZY_POKAZYWAC_OKNO = 1 OR p.NAZWA_POLA_MAG = 'OPIS')
+          UNION ALL
+          SELECT 2147483647, 'PRG_ILOSC', 'Punkty', CAST(t.PRG_ILOSC AS CHAR)
+          FROM TOWARY t WHERE t.ID_ARTYKULU = artykul AND czy_program_lojal = 'TAK' AND t.PRG_LOJAL = 1) x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- The pictures of the article of index indeks_katalogowy (the first such article with pictures):
+-- picture (kept in the database: gdzie_obrazki B), file name, extension; by ID_BLOBA or
+-- NAZWA_PLIKU (parameter 70) in direction sort_kierunek (parameter 71).
+CREATE PROCEDURE SH_SelectObrazkiDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    IN sortuj_po VARCHAR(10),
+    IN sort_kierunek VARCHAR(4)
+)
+BEGIN
+    SELECT z.ZDJECIE, z.NAZWA_PLIKU, z.ROZSZERZENIE
+    FROM MAG_ZDJECIE_ARTYKULU z
+    WHERE z.ID_ARTYKULU = (SELECT MIN(a.ID_ARTYKULU) FROM MAG_ARTYKUL a
+                           WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy
+                             AND EXISTS (SELECT 1 FROM MAG_ZDJECIE_ARTYKULU z2 WHERE z2.ID_ARTYKULU = a.ID_ARTYKULU))
+    ORDER BY CASE WHEN UPPER(sort_kierunek) = 'DESC' THEN NULL WHEN UPPER(sortuj_po) = 'NAZWA_PLIKU' THEN z.NAZWA_PLIKU END ASC,
+             CASE WHEN UPPER(sort_kierunek) = 'DESC' AND UPPER(sortuj_po) = 'NAZWA_PLIKU' THEN z.NAZWA_PLIKU END DESC,
+             CASE WHEN UPPER(sort_kierunek) = 'DESC' THEN z.ID_BLOBA END DESC,
+             z.ID_BLOBA ASC;
+END
+GO
+
+-- The thumbnail of one picture: the same rows as SH_SelectObrazkiDlaArtykulu (the page takes row
+-- nr, the first without it).
+CREATE PROCEDURE SH_SelectObrazekDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    IN sortuj_po VARCHAR(10),
+    IN sort_kierunek VARCHAR(4)
+)
+BEGIN
+    CALL SH_SelectObrazkiDlaArtykulu(baza_mag, indeks_katalogowy, gdzie_obrazki, sortuj_po, sort_kierunek);
+END
+GO
+
+-- The number of pictures of the article of index indeks_katalogowy.
+CREATE PROCEDURE SH_SelectLiczbaObrazkowDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    OUT ilosc_obrazkow INT
+)
+BEGIN
+    SET ilosc_obrazkow = IFNULL((SELECT MAX(x.ILOSC) FROM (SELECT COUNT(*) AS ILOSC FROM MAG_ZDJECIE_ARTYKULU z
+                                 JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = z.ID_ARTYKULU
+                                 WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy GROUP BY a.ID_ARTYKULU) x), 0);
+END
+GO
 
 
 -- =============================================================================================
