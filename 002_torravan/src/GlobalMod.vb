@@ -113,19 +113,6 @@ Public Module GlobalMod
     ''' and row 16 is Param(17). NAZWA_DLUGA is chosen only when Param(60) is "LISTA", the default
     ''' field is "NAZWA", Param(34) is not "TAK" and Param(17) is "TAK".
     ''' </summary>
-    ''' <summary>
-    ''' The DataKey of a grid row. Mono's GridView adds a row's key only after RowCreated and
-    ''' RowDataBound, so while the grid binds the key is read from the row's data item.
-    ''' </summary>
-    Public Function KluczWiersza(ByVal grid As GridView, ByVal row As GridViewRow) As DataKey
-        If row.DataItem Is Nothing Then Return grid.DataKeys(row.RowIndex)
-        Dim wartosci As New OrderedDictionary
-        For Each nazwa As String In grid.DataKeyNames
-            wartosci(nazwa) = DataBinder.Eval(row.DataItem, nazwa)
-        Next
-        Return New DataKey(wartosci, grid.DataKeyNames)
-    End Function
-
     Public Function DomyslneSortowanie()
         Dim pole As String = dtParametry.Rows(42)(2)
         If dtParametry.Rows(59)(2) = "LISTA" Then

@@ -63,7 +63,7 @@ Partial Class sklep
                 e.Row.Cells(3).Attributes.Add("onmouseout", " exit();window.document.body.style.cursor = 'default';this.style.color='';")
                 ' PanelClick receives the update panel's client ID and the row's catalogue index,
                 ' which select the details to load.
-                e.Row.Cells(3).Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                e.Row.Cells(3).Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
 
                 'jesli nie ma przedstawiania zamiennikow i powiazan jest zasolniete to zasłoń cały panel zamienniki
                 If GlobalMod.Param(67) = "NIE" And GlobalMod.Param(58) = "NIE" Then
@@ -72,12 +72,12 @@ Partial Class sklep
 
                     Dim lPokazTxt As Label = CType(e.Row.FindControl("lPokazTxt"), System.Web.UI.WebControls.Label)
                     ' Only a value of 1 counts as set; any other value is treated as false.
-                    If KluczWiersza(gvArtykuly, e.Row).Item("CZY_WIAZANE") = 1 Then
+                    If Klucze(gvArtykuly, e.Row).Item("CZY_WIAZANE") = 1 Then
                         czyPowiazane = True
                     Else
                         czyPowiazane = False
                     End If
-                    If KluczWiersza(gvArtykuly, e.Row).Item("CZY_ZAMIENNIKI") = 1 Then
+                    If Klucze(gvArtykuly, e.Row).Item("CZY_ZAMIENNIKI") = 1 Then
                         czyZamienniki = True
                     Else
                         czyZamienniki = False
@@ -147,12 +147,12 @@ Partial Class sklep
                     ' In the classic layout these controls have IDs ending in wPanel, which is 1
                     ' or 2, so both template variants can share the code.
                     Dim lPokazTxt As Label = CType(e.Row.FindControl("lPokazTxt" & wPanel), System.Web.UI.WebControls.Label)
-                    If KluczWiersza(gvArtykuly, e.Row).Item("CZY_WIAZANE") = 1 Then
+                    If Klucze(gvArtykuly, e.Row).Item("CZY_WIAZANE") = 1 Then
                         czyPowiazane = True
                     Else
                         czyPowiazane = False
                     End If
-                    If KluczWiersza(gvArtykuly, e.Row).Item("CZY_ZAMIENNIKI") = 1 Then
+                    If Klucze(gvArtykuly, e.Row).Item("CZY_ZAMIENNIKI") = 1 Then
                         czyZamienniki = True
                     Else
                         czyZamienniki = False
@@ -211,7 +211,7 @@ Partial Class sklep
 
             iNowosc = CType(e.Row.FindControl("iNew"), System.Web.UI.WebControls.Image)
             ' Only CZY_NOWOSC = 1 shows the new-item marker with its tooltip.
-            If KluczWiersza(gvArtykuly, e.Row).Item("CZY_NOWOSC") = 1 Then
+            If Klucze(gvArtykuly, e.Row).Item("CZY_NOWOSC") = 1 Then
                 iNowosc.Visible = True
                 iNowosc.Attributes.Add("onmouseover", " tooltip('Nowość');")
                 iNowosc.Attributes.Add("onmouseout", " exit();")
@@ -220,7 +220,7 @@ Partial Class sklep
             End If
             'art niepodzielny
 
-            If KluczWiersza(gvArtykuly, e.Row).Item("PODZIELNA") = 0 Then
+            If Klucze(gvArtykuly, e.Row).Item("PODZIELNA") = 0 Then
                 ' PODZIELNA = 0 marks an item that cannot be split. Its extra valid characters are
                 ' cleared, so the quantity box accepts only what the extender's filter type
                 ' allows.
@@ -230,25 +230,25 @@ Partial Class sklep
             Dim bPokaz As Image = CType(e.Row.FindControl("bPokaz"), System.Web.UI.WebControls.Image)
             ' The details click handlers are added when the row has a picture, a description, or
             ' when CzyLinki converts to a number above zero. Otherwise the icon is simply hidden.
-            If KluczWiersza(gvArtykuly, e.Row).Item("JEST_ZDJECIE") <> 0 OrElse KluczWiersza(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 OrElse CDec(CzyLinki) > 0 Then 'jezeli jest zdjecie nie musimy sprawdzac pliku bo to blad taki moga byc artykuly bez indeksu 
+            If Klucze(gvArtykuly, e.Row).Item("JEST_ZDJECIE") <> 0 OrElse Klucze(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 OrElse CDec(CzyLinki) > 0 Then 'jezeli jest zdjecie nie musimy sprawdzac pliku bo to blad taki moga byc artykuly bez indeksu 
                 'wypelnianie komórki ze zdjęciem danymi siwykaz na 1 poz i na drugiej opis
                 'wersja standardowa pokazuje panel opiusua i zdjecia
                 If GlobalMod.Param(34) = "TAK" Then
                     cellNazwOpis.Attributes.Add("onmouseover", " tooltip('Kliknij aby zobaczyć szczegóły');window.document.body.style.cursor = 'pointer';this.style.color='#E87B14';")
                     cellNazwOpis.Attributes.Add("onmouseout", " exit();window.document.body.style.cursor = 'default';this.style.color='';")
-                    cellNazwOpis.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                    cellNazwOpis.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
                 Else
                     e.Row.Cells(wPanel).Attributes.Add("onmouseover", " tooltip('Kliknij aby zobaczyć szczegóły');window.document.body.style.cursor = 'pointer';this.style.color='#E87B14';")
                     e.Row.Cells(wPanel).Attributes.Add("onmouseout", " exit();window.document.body.style.cursor = 'default';this.style.color='';")
-                    e.Row.Cells(wPanel).Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                    e.Row.Cells(wPanel).Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
                 End If
 
-                If KluczWiersza(gvArtykuly, e.Row).Item("JEST_ZDJECIE") <> 0 Then
+                If Klucze(gvArtykuly, e.Row).Item("JEST_ZDJECIE") <> 0 Then
 
                     iZdjecie = CType(e.Row.FindControl("imgZdjecie"), System.Web.UI.WebControls.Image)
                     'wypelnianie komórki ze zdjęciem danymi siwykaz
 
-                    If KluczWiersza(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 Then
+                    If Klucze(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 Then
                         Dim wOpis As Integer
                         ' Param(36) is the snippet length in characters; a value of 0 leaves lOpis
                         ' unset.
@@ -257,7 +257,7 @@ Partial Class sklep
                         ' for a picture with a description, foto.gif for a picture only, and
                         ' opis.gif otherwise.
                         If GlobalMod.Param(34) = "NIE" Then 'jeśli wersja klasyczna pokazuj panel z nazwą i opisem
-                            bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                            bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
 
                             bPokaz.ImageUrl = "~/Obrazki/fotoopis.gif"
                             bPokaz.Attributes.Add("onmouseover", "tooltip('Kliknij aby zobaczyć szczegóły');")
@@ -270,22 +270,22 @@ Partial Class sklep
                                 ' Otherwise, or when Param(73) is anything else, the picture comes
                                 ' from zdjeciemini.aspx. This file check runs once per rendered
                                 ' row.
-                                Dim SciezkaD As String = Current.Server.MapPath("~/Obrazki/mini/" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg") 'This is the path of the file.
+                                Dim SciezkaD As String = Current.Server.MapPath("~/Obrazki/mini/" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg") 'This is the path of the file.
                                 Dim FileExist As Boolean
                                 FileExist = File.Exists(SciezkaD)
                                 If FileExist Then
-                                    iZdjecie.ImageUrl = "~/Obrazki/mini/" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg"
+                                    iZdjecie.ImageUrl = "~/Obrazki/mini/" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg"
                                 Else
-                                    iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
+                                    iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
                                 End If
                             Else
-                                iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
+                                iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
                             End If
                             Dim cellOpis As Panel = CType(e.Row.FindControl("cellOpis"), System.Web.UI.WebControls.Panel)
                             cellOpis.Visible = True
                             'odczyt opisu
                             Dim lOpis As Label = CType(e.Row.FindControl("lOpis"), System.Web.UI.WebControls.Label)
-                            Dim dtOp As DataTable = OdczytajOpis(KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY"), KluczWiersza(gvArtykuly, e.Row).Item("ID_MAGAZYNU"))
+                            Dim dtOp As DataTable = OdczytajOpis(Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY"), Klucze(gvArtykuly, e.Row).Item("ID_MAGAZYNU"))
                             ' poz starts at 0 on every call, so the search always runs. If no row
                             ' has "OPIS" in column 0, row 0 is used.
                             If poz = 0 Then
@@ -317,30 +317,30 @@ Partial Class sklep
                         End If
                     Else
                         If GlobalMod.Param(34) = "NIE" Then
-                            bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                            bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
                             bPokaz.ImageUrl = "~/Obrazki/foto.gif"
                             bPokaz.Attributes.Add("onmouseover", "tooltip('Kliknij aby zobaczyć szczegóły');")
                             bPokaz.Attributes.Add("onmouseout", "exit();")
                         Else
                             If GlobalMod.Param(73) = "NIE" Then
-                                Dim SciezkaD As String = Current.Server.MapPath("~/Obrazki/mini/" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg") 'This is the path of the file.
+                                Dim SciezkaD As String = Current.Server.MapPath("~/Obrazki/mini/" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg") 'This is the path of the file.
                                 Dim FileExist As Boolean
                                 FileExist = File.Exists(SciezkaD)
                                 If FileExist Then
-                                    iZdjecie.ImageUrl = "~/Obrazki/mini/" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg"
+                                    iZdjecie.ImageUrl = "~/Obrazki/mini/" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY") & "/" & "1.jpg"
                                 Else
-                                    iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
+                                    iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
                                 End If
                             Else
-                                iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
+                                iZdjecie.ImageUrl = "~/zdjeciemini.aspx?id=" & Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY")
                             End If
                         End If
                     End If
 
                     'wyswietlanie jesli jest opis a nie ma zdjęcia
-                ElseIf KluczWiersza(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 Then
+                ElseIf Klucze(gvArtykuly, e.Row).Item("JEST_OPIS") <> 0 Then
                     If GlobalMod.Param(34) = "NIE" Then
-                        bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                        bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
                         bPokaz.ImageUrl = "~/Obrazki/opis.gif"
                         bPokaz.Attributes.Add("onmouseover", "tooltip('Kliknij aby zobaczyć szczegóły');")
                         bPokaz.Attributes.Add("onmouseout", "exit();")
@@ -359,7 +359,7 @@ Partial Class sklep
                         cellOpis.Visible = True
                         'odczyt opisu
                         Dim lOpis As Label = CType(e.Row.FindControl("lOpis"), System.Web.UI.WebControls.Label)
-                        Dim dtOp As DataTable = OdczytajOpis(KluczWiersza(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY"), KluczWiersza(gvArtykuly, e.Row).Item("ID_MAGAZYNU"))
+                        Dim dtOp As DataTable = OdczytajOpis(Klucze(gvArtykuly, e.Row).Item("INDEKS_KATALOGOWY"), Klucze(gvArtykuly, e.Row).Item("ID_MAGAZYNU"))
                         If poz1 = 0 Then
                             If dtOp.Rows.Count > 0 Then
                                 'odczyt pozycji opisu
@@ -386,7 +386,7 @@ Partial Class sklep
                 Else
                     'wyswietlanie jesli nie ma ani opisu ani nie ma zdjecia
                     If GlobalMod.Param(34) = "NIE" Then
-                        bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
+                        bPokaz.Attributes.Add("onclick", "move();PanelClick('" & upArtykul.ClientID & "','" & Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString & "');")
                         bPokaz.ImageUrl = "~/Obrazki/opis.gif"
                         bPokaz.Attributes.Add("onmouseover", "tooltip('Kliknij aby zobaczyć szczegóły');")
                         bPokaz.Attributes.Add("onmouseout", "exit();")
@@ -436,7 +436,7 @@ Partial Class sklep
                 ' Availability blocking applies only when Param(68) is "TAK" and the row's
                 ' DOSTEPNE is 0. Otherwise the controls keep their template state.
                 If GlobalMod.Param(68) = "TAK" Then 'blokowanie dostepnosci
-                    If KluczWiersza(gvArtykuly, e.Row).Item("DOSTEPNE") = 0 Then
+                    If Klucze(gvArtykuly, e.Row).Item("DOSTEPNE") = 0 Then
                         bDodaj.Visible = False
                         Dim Zabron As Image = CType(e.Row.FindControl("imgZabron"), System.Web.UI.WebControls.Image)
                         Zabron.Visible = True
@@ -448,18 +448,18 @@ Partial Class sklep
 
 
             iPromocja = CType(e.Row.FindControl("iFoto"), System.Web.UI.WebControls.Image)
-            If KluczWiersza(gvArtykuly, e.Row).Item("CZY_PROMOCJA") = 1 Then
+            If Klucze(gvArtykuly, e.Row).Item("CZY_PROMOCJA") = 1 Then
                 ' Only RODZAJ_PROMOCJI = "P" counts as a promotion; every other value is treated
                 ' as a clearance sale. Both cases strike through columns 14 and 15, so those
                 ' indexes must follow the grid's column order.
-                If KluczWiersza(gvArtykuly, e.Row).Item("RODZAJ_PROMOCJI") = "P" Then
-                    iPromocja.Attributes.Add("onmouseover", "tooltip('<b>Cena promocyjna</b><BR> do " & KluczWiersza(gvArtykuly, e.Row).Values("PROMOCJA_DO").ToString & "<br>netto: " & KluczWiersza(gvArtykuly, e.Row).Values("CENA_PROMOCJI_N").ToString & "<br>brutto: " & KluczWiersza(gvArtykuly, e.Row).Values("CENA_PROMOCJI_B").ToString & "');")
+                If Klucze(gvArtykuly, e.Row).Item("RODZAJ_PROMOCJI") = "P" Then
+                    iPromocja.Attributes.Add("onmouseover", "tooltip('<b>Cena promocyjna</b><BR> do " & Klucze(gvArtykuly, e.Row).Values("PROMOCJA_DO").ToString & "<br>netto: " & Klucze(gvArtykuly, e.Row).Values("CENA_PROMOCJI_N").ToString & "<br>brutto: " & Klucze(gvArtykuly, e.Row).Values("CENA_PROMOCJI_B").ToString & "');")
                     iPromocja.Attributes.Add("onmouseout", "exit();")
                     e.Row.Cells(14).CssClass = "przekresl"
                     e.Row.Cells(15).CssClass = "przekresl"
                 Else 'wyprzedaz
                     iPromocja.ImageUrl = "~/Obrazki/wyprzedaz.gif"
-                    iPromocja.Attributes.Add("onmouseover", "tooltip('<b>Cena wyprzedaży</b><BR> netto: " & KluczWiersza(gvArtykuly, e.Row).Values("CENA_PROMOCJI_N").ToString & "<br>brutto: " & KluczWiersza(gvArtykuly, e.Row).Values("CENA_PROMOCJI_B").ToString & "');")
+                    iPromocja.Attributes.Add("onmouseover", "tooltip('<b>Cena wyprzedaży</b><BR> netto: " & Klucze(gvArtykuly, e.Row).Values("CENA_PROMOCJI_N").ToString & "<br>brutto: " & Klucze(gvArtykuly, e.Row).Values("CENA_PROMOCJI_B").ToString & "');")
                     iPromocja.Attributes.Add("onmouseout", "exit();")
                     e.Row.Cells(14).CssClass = "przekresl"
                     e.Row.Cells(15).CssClass = "przekresl"
@@ -472,10 +472,10 @@ Partial Class sklep
             If Current.Session("CzyProgLojal") = "TAK" And Current.Session("RodzProgLojal") = "Punkty za artykuły" AndAlso Current.Session("CzyFaktury") = "TAK" Then
                 ' Both PRG_ILOSC and PRG_LOJAL must be above zero; the tooltip shows PRG_ILOSC as
                 ' the number of points.
-                If KluczWiersza(gvArtykuly, e.Row).Item("PRG_ILOSC") > 0 And KluczWiersza(gvArtykuly, e.Row).Item("PRG_LOJAL") > 0 Then
+                If Klucze(gvArtykuly, e.Row).Item("PRG_ILOSC") > 0 And Klucze(gvArtykuly, e.Row).Item("PRG_LOJAL") > 0 Then
                     Dim iPkt As Web.UI.WebControls.Image = CType(e.Row.FindControl("iPkt"), System.Web.UI.WebControls.Image)
                     iPkt.Visible = True
-                    iPkt.Attributes.Add("onmouseover", "tooltip('Ilość punktów za zakup: <b> " & KluczWiersza(gvArtykuly, e.Row).Values("PRG_ILOSC") & "</b>');")
+                    iPkt.Attributes.Add("onmouseover", "tooltip('Ilość punktów za zakup: <b> " & Klucze(gvArtykuly, e.Row).Values("PRG_ILOSC") & "</b>');")
                     iPkt.Attributes.Add("onmouseout", "exit();")
 
                 Else

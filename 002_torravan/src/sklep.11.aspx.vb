@@ -10,11 +10,11 @@ Partial Public Class sklep
 
     Private Sub gvArtykuly_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvArtykuly.RowDataBound
         If e.Row.RowType = DataControlRowType.DataRow Then
-            Dim idArtykulu As String = KluczWiersza(gvArtykuly, e.Row).Values("ID_ARTYKULU").ToString
+            Dim idArtykulu As String = Klucze(gvArtykuly, e.Row).Values("ID_ARTYKULU").ToString
             Dim pNazwa As Panel = CType(e.Row.Cells(4).Controls(1), Panel)
             ' The click passes the article panel's client id and the row's catalogue index to page
             ' script.
-            pNazwa.Attributes.Add("onClick", "move();PanelClick('" + upArtykul.ClientID + "','" + KluczWiersza(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString() + "');")
+            pNazwa.Attributes.Add("onClick", "move();PanelClick('" + upArtykul.ClientID + "','" + Klucze(gvArtykuly, e.Row).Values("INDEKS_KATALOGOWY").ToString() + "');")
 
             'obsługa listy rozwijalnej jednostek
             If GlobalMod.Param(49) = "W" Then 'sprawdzanie czy włączona obsługa wielu jednostek
@@ -37,7 +37,7 @@ Partial Public Class sklep
                         li = New ListItem(dr(2).ToString, dr(0).ToString & ";" & dr(1).ToString & ";" & dr(3).ToString & ";" & CStr(e.Row.RowIndex) & ";" & dr(4).ToString)
                         ' The JM key is compared with the unit's display text. If no unit matches,
                         ' jedSelect stays empty.
-                        If KluczWiersza(gvArtykuly, e.Row).Values("JM").ToString = dr(2).ToString Then
+                        If Klucze(gvArtykuly, e.Row).Values("JM").ToString = dr(2).ToString Then
                             jedSelect = li.Value
                         End If
 
@@ -66,7 +66,7 @@ Partial Public Class sklep
             ' The row whose article id equals the id stored in Session "powiazane" gets class
             ' "ab". Which name label exists depends on Param(34) and Param(17), and each
             ' combination uses a different control id.
-            If GlobalMod.Param(67) = "TAK" AndAlso HttpContext.Current.Session("powiazane") > 0 AndAlso HttpContext.Current.Session("powiazane") = KluczWiersza(gvArtykuly, e.Row)("ID_ARTYKULU") Then
+            If GlobalMod.Param(67) = "TAK" AndAlso HttpContext.Current.Session("powiazane") > 0 AndAlso HttpContext.Current.Session("powiazane") = Klucze(gvArtykuly, e.Row)("ID_ARTYKULU") Then
                 Dim lNazwaPow As New Label
                 If (Param(34) = "TAK") Then
                     If Param(17) = "TAK" Then
@@ -84,7 +84,7 @@ Partial Public Class sklep
                 lNazwaPow.CssClass = "ab"
             End If
             ' This is the same highlight as above, keyed on Session "zamiennik".
-            If GlobalMod.Param(58) = "TAK" AndAlso HttpContext.Current.Session("zamiennik") > 0 AndAlso HttpContext.Current.Session("zamiennik") = KluczWiersza(gvArtykuly, e.Row)("ID_ARTYKULU") Then
+            If GlobalMod.Param(58) = "TAK" AndAlso HttpContext.Current.Session("zamiennik") > 0 AndAlso HttpContext.Current.Session("zamiennik") = Klucze(gvArtykuly, e.Row)("ID_ARTYKULU") Then
                 Dim lNazwaPow As New Label
                 If (Param(34) = "TAK") Then
                     If Param(17) = "TAK" Then
