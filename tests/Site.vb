@@ -33,7 +33,7 @@ Public Class Site
         If pola IsNot Nothing Then
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
-            Dim tekst = String.Join("&", pola.Select(Function(p) Uri.EscapeDataString(p.Key) & "=" & Uri.EscapeDataString(p.Value)))
+            Dim tekst = String.Join("&", pola.Select(Function(p) WebUtility.UrlEncode(p.Key) & "=" & WebUtility.UrlEncode(p.Value)))
             Dim dane = Text.Encoding.UTF8.GetBytes(tekst)
             Using s = req.GetRequestStream()
                 s.Write(dane, 0, dane.Length)

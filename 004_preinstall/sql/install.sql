@@ -1503,9 +1503,9 @@ GO
 
 -- Removes from TMP_ARTYKULY what the catalogue's filters exclude: unavailable articles
 -- (czy_niedostepne_towary NIE, pokaz_tylko_dostepne TAK), the category (KJ: id_kategorii, 0 all;
--- KW: the branch kod_tree, empty all), the check boxes (promotions, sales, novelties, loyalty
--- points, discounts) and, with ile_dni_historii above 0, what the customer's contractor did not
--- buy in that many days.
+-- KW: the branch kod_tree or a node linked to it in TOWARY_KAT_TREE, empty all), the check boxes
+-- (promotions, sales, novelties, loyalty points, discounts) and, with ile_dni_historii above 0,
+-- what the customer's contractor did not buy in that many days.
 CREATE PROCEDURE RT_FiltrujArtykuly (
     IN czy_niedostepne_towary VARCHAR(3),
     IN pokaz_tylko_dostepne VARCHAR(3),
@@ -1524,7 +1524,8 @@ BEGIN
     DECLARE kontrahent INT DEFAULT NULL;
     DELETE a FROM TMP_ARTYKULY a
     WHERE ((IFNULL(czy_niedostepne_towary, 'TAK') = 'NIE' OR IFNULL(pokaz_tylko_dostepne, 'NIE') = 'TAK') AND a.DOSTEPNE_TN = 'NIE')
-       OR (IFNULL(kategorie_artykulow, 'KJ') = 'KW' AND IFNULL(kod_tree, '') <> '' AND IFNULL(a.KOD_TREE, '') NOT LIKE CONCAT(kod_tree, '%'))
+       OR (IFNULL(kategorie_artykulow, 'KJ') = 'KW' AND IFNULL(kod_tree, '') <> '' AND IFNULL(a.KOD_TREE, '') NOT LIKE CONCAT(kod_tree, '%')
+           AND NOT EXISTS (SELECT 1 FROM TOWARY_KAT_TREE k WHERE k.ID_ARTYKULU = a.ID_ARTYKULU AND k.KOD_TREE LIKE CONCAT(kod_tree, '%')))
        OR (IFNULL(kategorie_artykulow, 'KJ') <> 'KW' AND IFNULL(id_kategorii, 0) <> 0 AND IFNULL(a.ID_KATEGORII, 0) <> id_kategorii)
        OR (tylko_promocje = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI <> 'W'))
        OR (tylko_wyprzedaze = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI = 'W'))
@@ -1566,8 +1567,9 @@ GO
 
 -- One page (nr_strony from 1, ilosc_wierszy rows) of TMP_ARTYKULY sorted by sortuj_po (a column
 -- of the list or an article field) in direction sort_kierunek (ASC / DESC), then by name; the
--- number of all rows in ilosc_rekordow. The card view reads the columns by position (INDEKS_KATALOGOWY
--- 6, JEST_OPIS 9, PODZIELNA 13, DOSTEPNE 14-16, PROMOCJA_DO 21 ... RODZAJ_PROMOCJI 31).
+-- number of all rows in ilosc_rekordow. The card view reads the columns by position
+-- (INDEKS_KATALOGOWY 6, JEST_OPIS 9, PODZIELNA 13, DOSTEPNE 14-16, PROMOCJA_DO 21 ...
+-- RODZAJ_PROMOCJI 31).
 CREATE PROCEDURE RT_StronaArtykulow (
     IN nr_strony INT,
     IN ilosc_wierszy VARCHAR(30),
