@@ -197,7 +197,7 @@ Public Class faktury
             e.Row.Cells(1).ToolTip = "Zawartość faktury"
             Dim imgUwaga As Image = DirectCast(e.Row.FindControl("imgUwaga"), Image)
             'Platnosc po terminie
-            If gvFaktury.DataKeys(e.Row.RowIndex).Item("PO_TERMINIE") = 0 Then
+            If GlobalMod.Klucze(gvFaktury, e.Row).Item("PO_TERMINIE") = 0 Then
                 imgUwaga.Visible = False
             Else
                 Dim lTerminPlat As Label = DirectCast(e.Row.FindControl("lTerminPlat"), Label)

@@ -318,7 +318,7 @@ Public Class podgladzam
 
                 ' DataKeyNames must include JEST_OPIS. The button shows only when the value is
                 ' above zero.
-                If gvZamowienie.DataKeys(e.Row.RowIndex)("JEST_OPIS") > 0 Then ' czy jest opis
+                If GlobalMod.Klucze(gvZamowienie, e.Row)("JEST_OPIS") > 0 Then ' czy jest opis
                     ib.Visible = True
                     ib.ImageUrl = "~/Obrazki/opis_pozycji_jest.gif"
                     ib.ToolTip = "Pokaż opis pozycji"

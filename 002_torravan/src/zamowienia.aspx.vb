@@ -262,7 +262,7 @@ Partial Public Class zamowienia
 
             ' Cancelled orders ("anulowane") show plain labels and get no preview or copy buttons,
             ' so those row commands cannot be raised for them.
-            If Me.gvZamowienia.DataKeys(e.Row.RowIndex).Item("STAN_REALIZ") = "anulowane" Then
+            If GlobalMod.Klucze(gvZamowienia, e.Row).Item("STAN_REALIZ") = "anulowane" Then
 
                 Dim ln As LinkButton = e.Row.FindControl("lbNumer")
                 ln.Visible = False

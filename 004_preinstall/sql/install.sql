@@ -2168,6 +2168,252 @@ GO
 -- =============================================================================================
 -- Area S7: customer documents
 -- =============================================================================================
+--
+-- The signed-in customer's documents: orders (zamowienia.aspx, podgladzam.aspx), invoices
+-- (faktury.aspx, podgladfak.aspx) and warehouse release documents, WZ (dokmag.aspx,
+-- podgladwz.aspx). They are the warehouse's documents of the customer's contractor
+-- (KLIENCI.ID_KONTRAHENTA), read from the shop's copies (MAG_ tables, area S2), so baza_mag is not
+-- needed. The orders the shop sent to the warehouse are listed in ZAMOWIENIA, which tells who
+-- ordered them. DATA_N is a document's date as the number of days since 1800-12-28, which the
+-- pages' date filters compare.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- The shop's orders: written by checkout when an order (the cart ID_KOSZYKA of user
+-- ID_UZYTKOWNIKA) goes to the warehouse, with the shop's number NUMER and the warehouse order it
+-- became (ID_ZAMOWIENIA_MAG, MAG_ZAMOWIENIE).
+CREATE TABLE ZAMOWIENIA (
+    ID_ZAMOWIENIA INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_KOSZYKA INT NULL,
+    ID_UZYTKOWNIKA INT NULL,
+    NUMER VARCHAR(30) NOT NULL,
+    DATA DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+    ID_ZAMOWIENIA_MAG INT NULL,
+    KEY IX_ZAMOWIENIA_MAG (ID_ZAMOWIENIA_MAG),
+    KEY IX_ZAMOWIENIA_UZYTKOWNIK (ID_UZYTKOWNIKA)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- The orders of the list (zamowienia.aspx) that RT_ZamowieniaKlienta picked into TMP_ZAMOWIENIA.
+CREATE PROCEDURE RT_ListaZamowien ()
+BEGIN
+    SELECT m.ID_ZAMOWIENIA AS ID_ZAMOWIENIA_MAG, IFNULL(z.NUMER, '') AS NUMER, m.NUMER AS NUMER_MAG,
+           m.DATA, m.WARTOSC_NETTO, m.WARTOSC_BRUTTO, m.STAN_REALIZ,
+           TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, ''))) AS UZYTKOWNIK,
+           DATEDIFF(m.DATA, '1800-12-28') AS DATA_N
+    FROM TMP_ZAMOWIENIA t
+    JOIN MAG_ZAMOWIENIE m ON m.ID_ZAMOWIENIA = t.ID_ZAMOWIENIA_MAG
+    LEFT JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = m.ID_ZAMOWIENIA
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA
+    ORDER BY m.DATA DESC;
+END
+GO
+
+-- The orders the user sent from the shop.
+CREATE PROCEDURE SH_SelectZamowieniaUser (
+    IN baza_mag VARCHAR(50),
+    IN id_uzytkownika DECIMAL(14,0)
+)
+BEGIN
+    DROP TEMPORARY TABLE IF EXISTS TMP_ZAMOWIENIA;
+    CREATE TEMPORARY TABLE TMP_ZAMOWIENIA AS
+    SELECT DISTINCT z.ID_ZAMOWIENIA_MAG FROM ZAMOWIENIA z WHERE z.ID_UZYTKOWNIKA = id_uzytkownika;
+    CALL RT_ListaZamowien();
+END
+GO
+
+-- The orders of every user of the client; with czy_zamowienia_mag TAK (parameter 48) also the
+-- orders of the client's contractor made in the warehouse.
+CREATE PROCEDURE SH_SelectZamowieniaKlient (
+    IN baza_mag VARCHAR(50),
+    IN id_klienta DECIMAL(14,0),
+    IN czy_zamowienia_mag VARCHAR(50)
+)
+BEGIN
+    DROP TEMPORARY TABLE IF EXISTS TMP_ZAMOWIENIA;
+    CREATE TEMPORARY TABLE TMP_ZAMOWIENIA AS
+    SELECT z.ID_ZAMOWIENIA_MAG FROM ZAMOWIENIA z JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA
+    WHERE u.ID_KLIENTA = id_klienta
+    UNION
+    SELECT m.ID_ZAMOWIENIA FROM MAG_ZAMOWIENIE m JOIN KLIENCI k ON k.ID_KONTRAHENTA = m.ID_KONTRAHENTA
+    WHERE k.ID_KLIENTA = id_klienta AND czy_zamowienia_mag = 'TAK';
+    CALL RT_ListaZamowien();
+END
+GO
+
+-- The header of an order (podgladzam.aspx).
+CREATE PROCEDURE SH_SelectParamZamowienia (
+    IN baza_mag VARCHAR(50),
+    IN id_zamowienia DECIMAL(16,0)
+)
+BEGIN
+    SELECT m.DATA AS data, IFNULL(z.NUMER, '') AS numer, m.NUMER AS numer_mag, IFNULL(m.UWAGI, '') AS uwagi,
+           m.WARTOSC_NETTO AS wartosc_netto, m.WARTOSC_BRUTTO AS wartosc_brutto, m.STAN_REALIZ AS stan_realiz
+    FROM MAG_ZAMOWIENIE m
+    LEFT JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = m.ID_ZAMOWIENIA
+    WHERE m.ID_ZAMOWIENIA = id_zamowienia
+    LIMIT 1;
+END
+GO
+
+-- The lines of an order, with the list's extra fields (POLE_1, POLE_2 as SH_SelectPolaListyArtkulow
+-- names them) and the number of the invoice made from the order.
+CREATE PROCEDURE SH_SelectPozycjeZamUser (
+    IN baza_mag VARCHAR(50),
+    IN id_zamowienia_mag DECIMAL(16,0)
+)
+BEGIN
+    DECLARE pole1 VARCHAR(50);
+    DECLARE pole2 VARCHAR(50);
+    SET pole1 = (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1);
+    SET pole2 = (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1 OFFSET 1);
+    SELECT p.ID_POZYCJI_ZAMOWIENIA, CASE WHEN TRIM(IFNULL(p.OPIS, '')) = '' THEN 0 ELSE 1 END AS JEST_OPIS,
+           a.NAZWA, RT_PoleTowaru(p.ID_ARTYKULU, pole1) AS POLE_1, RT_PoleTowaru(p.ID_ARTYKULU, pole2) AS POLE_2,
+           p.ZAMOWIONO, p.ZREALIZOWANO, p.JEDNOSTKA, p.CENA_NETTO, p.KOD_VAT, p.CENA_BRUTTO, p.RABAT,
+           (SELECT MAX(d.NUMER) FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_ZAMOWIENIA = p.ID_ZAMOWIENIA) AS NUMER
+    FROM MAG_POZYCJA_ZAMOWIENIA p
+    LEFT JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = p.ID_ARTYKULU
+    WHERE p.ID_ZAMOWIENIA = id_zamowienia_mag
+    ORDER BY p.ID_POZYCJI_ZAMOWIENIA;
+END
+GO
+
+-- The customer's note to an order line.
+CREATE PROCEDURE SH_SelectPozycjaZamowieniaOpis (
+    IN id_pozycji_zamowienia DECIMAL(14,0),
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT IFNULL(p.OPIS, '') AS OPIS FROM MAG_POZYCJA_ZAMOWIENIA p WHERE p.ID_POZYCJI_ZAMOWIENIA = id_pozycji_zamowienia;
+END
+GO
+
+-- The invoices of the user's contractor with what is paid and left to pay; PO_TERMINIE 1 when
+-- something is left after the payment date.
+CREATE PROCEDURE SH_SelectFakturyKlient (
+    IN baza_mag VARCHAR(50),
+    IN id_uzytkownika DECIMAL(14,0)
+)
+BEGIN
+    SELECT x.ID_DOKUMENTU_HANDLOWEGO, x.NUMER, x.DATA, x.WARTOSC_BRUTTO, x.FORMA_PLATNOSCI, x.TERMIN_PLATNOSCI,
+           x.ZAPLACONO, x.WARTOSC_BRUTTO - x.ZAPLACONO AS POZOSTALO, x.PUNKTY,
+           CASE WHEN x.WARTOSC_BRUTTO - x.ZAPLACONO > 0 AND x.TERMIN_PLATNOSCI < CURRENT_DATE THEN 1 ELSE 0 END AS PO_TERMINIE,
+           DATEDIFF(x.DATA, '1800-12-28') AS DATA_N
+    FROM (SELECT d.ID_DOKUMENTU_HANDLOWEGO, d.NUMER, d.DATA, d.WARTOSC_BRUTTO, d.FORMA_PLATNOSCI, d.TERMIN_PLATNOSCI, d.PUNKTY,
+                 IFNULL((SELECT SUM(z.KWOTA) FROM MAG_ZAPLATA z WHERE z.ID_DOKUMENTU_HANDLOWEGO = d.ID_DOKUMENTU_HANDLOWEGO), 0) AS ZAPLACONO
+          FROM MAG_DOKUMENT_HANDLOWY d
+          JOIN KLIENCI k ON k.ID_KONTRAHENTA = d.ID_KONTRAHENTA
+          JOIN UZYTKOWNICY u ON u.ID_KLIENTA = k.ID_KLIENTA
+          WHERE u.ID_UZYTKOWNIKA = id_uzytkownika) x
+    ORDER BY x.DATA DESC;
+END
+GO
+
+-- The payments of an invoice: amount, date and the invoice's form of payment.
+CREATE PROCEDURE SH_SelectZaplaty (
+    IN baza_mag VARCHAR(50),
+    IN id_dokumentu_handlowego DECIMAL(9,0)
+)
+BEGIN
+    SELECT z.KWOTA, z.DATA, d.FORMA_PLATNOSCI AS Column1
+    FROM MAG_ZAPLATA z JOIN MAG_DOKUMENT_HANDLOWY d ON d.ID_DOKUMENTU_HANDLOWEGO = z.ID_DOKUMENTU_HANDLOWEGO
+    WHERE z.ID_DOKUMENTU_HANDLOWEGO = id_dokumentu_handlowego
+    ORDER BY z.DATA;
+END
+GO
+
+-- The header of an invoice (podgladfak.aspx).
+CREATE PROCEDURE SH_SelectParamFaktury (
+    IN baza_mag VARCHAR(50),
+    IN id_dokumentu_handlowego DECIMAL(16,0)
+)
+BEGIN
+    SELECT d.DATA AS data, d.NUMER AS numer, d.WARTOSC_NETTO AS wartosc_netto, d.WARTOSC_BRUTTO AS wartosc_brutto
+    FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_DOKUMENTU_HANDLOWEGO = id_dokumentu_handlowego;
+END
+GO
+
+-- Lines of a warehouse document for the previews: the list's extra fields, RABAT1 the line's
+-- discount, RABAT2 the contractor's, and the customer's number of the order behind it.
+CREATE PROCEDURE RT_PozycjeDokumentu (
+    IN id_dokumentu_handlowego INT,
+    IN id_dok_magazynowego INT
+)
+BEGIN
+    DECLARE pole1 VARCHAR(50);
+    DECLARE pole2 VARCHAR(50);
+    SET pole1 = (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1);
+    SET pole2 = (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1 OFFSET 1);
+    SELECT a.NAZWA, RT_PoleTowaru(x.ID_ARTYKULU, pole1) AS POLE_1, RT_PoleTowaru(x.ID_ARTYKULU, pole2) AS POLE_2,
+           x.ILOSC, x.JEDNOSTKA, x.CENA_NETTO, x.KOD_VAT, x.CENA_BRUTTO, x.RABAT AS RABAT1, IFNULL(k.RABAT, 0) AS RABAT2,
+           IFNULL(x.NR_ZAMOWIENIA_KLIENTA, '') AS NR_ZAMOWIENIA_KLIENTA
+    FROM (SELECT p.ID_POZYCJI, p.ID_ARTYKULU, p.ILOSC, p.JEDNOSTKA, p.CENA_NETTO, p.KOD_VAT, p.CENA_BRUTTO, p.RABAT,
+                 d.ID_KONTRAHENTA, d.NR_ZAMOWIENIA_KLIENTA
+          FROM MAG_POZYCJA_DOKUMENTU_HANDLOWEGO p JOIN MAG_DOKUMENT_HANDLOWY d ON d.ID_DOKUMENTU_HANDLOWEGO = p.ID_DOKUMENTU_HANDLOWEGO
+          WHERE p.ID_DOKUMENTU_HANDLOWEGO = id_dokumentu_handlowego
+          UNION ALL
+          SELECT p.ID_POZYCJI, p.ID_ARTYKULU, p.ILOSC, p.JEDNOSTKA, p.CENA_NETTO, p.KOD_VAT, p.CENA_BRUTTO, p.RABAT,
+                 w.ID_KONTRAHENTA, d.NR_ZAMOWIENIA_KLIENTA
+          FROM MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO p JOIN MAG_DOKUMENT_MAGAZYNOWY w ON w.ID_DOK_MAGAZYNOWEGO = p.ID_DOK_MAGAZYNOWEGO
+          LEFT JOIN MAG_DOKUMENT_HANDLOWY d ON d.ID_DOKUMENTU_HANDLOWEGO = w.ID_DOKUMENTU_HANDLOWEGO
+          WHERE p.ID_DOK_MAGAZYNOWEGO = id_dok_magazynowego) x
+    LEFT JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = x.ID_ARTYKULU
+    LEFT JOIN MAG_KONTRAHENT k ON k.ID_KONTRAHENTA = x.ID_KONTRAHENTA
+    ORDER BY x.ID_POZYCJI;
+END
+GO
+
+CREATE PROCEDURE SH_SelectPozycjeFakturyKlient (
+    IN baza_mag VARCHAR(50),
+    IN id_dokumentu_handlowego DECIMAL(16,0)
+)
+BEGIN
+    CALL RT_PozycjeDokumentu(id_dokumentu_handlowego, NULL);
+END
+GO
+
+-- The WZ of the user's contractor, with the number of the invoice each belongs to.
+CREATE PROCEDURE SH_SelectWzKlient (
+    IN baza_mag VARCHAR(50),
+    IN id_uzytkownika DECIMAL(14,0)
+)
+BEGIN
+    SELECT w.ID_DOK_MAGAZYNOWEGO, w.NUMER, w.DATA, w.WARTOSC_NETTO, w.WARTOSC_BRUTTO, IFNULL(d.NUMER, '') AS NR_FAKTURY,
+           DATEDIFF(w.DATA, '1800-12-28') AS DATA_N
+    FROM MAG_DOKUMENT_MAGAZYNOWY w
+    JOIN KLIENCI k ON k.ID_KONTRAHENTA = w.ID_KONTRAHENTA
+    JOIN UZYTKOWNICY u ON u.ID_KLIENTA = k.ID_KLIENTA
+    LEFT JOIN MAG_DOKUMENT_HANDLOWY d ON d.ID_DOKUMENTU_HANDLOWEGO = w.ID_DOKUMENTU_HANDLOWEGO
+    WHERE u.ID_UZYTKOWNIKA = id_uzytkownika
+    ORDER BY w.DATA DESC;
+END
+GO
+
+-- The header of a WZ (podgladwz.aspx).
+CREATE PROCEDURE SH_SelectParamWz (
+    IN baza_mag VARCHAR(50),
+    IN id_dok_magazynowego DECIMAL(16,0)
+)
+BEGIN
+    SELECT w.DATA AS data, w.NUMER AS numer, w.WARTOSC_NETTO AS wartosc_netto, w.WARTOSC_BRUTTO AS wartosc_brutto
+    FROM MAG_DOKUMENT_MAGAZYNOWY w WHERE w.ID_DOK_MAGAZYNOWEGO = id_dok_magazynowego;
+END
+GO
+
+CREATE PROCEDURE SH_SelectPozycjeWzKlient (
+    IN baza_mag VARCHAR(50),
+    IN id_dok_magazynowego DECIMAL(16,0)
+)
+BEGIN
+    CALL RT_PozycjeDokumentu(NULL, id_dok_magazynowego);
+END
+GO
 
 
 -- =============================================================================================
