@@ -1,0 +1,184 @@
+''' <summary>
+''' J10, J11 and J12: the signed-in customer's orders, invoices and WZ, from the warehouse stand-in's
+''' documents of contractor 2 (client 1, the default customer). The shop's orders (ZAMOWIENIA) and
+''' any warehouse rows added here are removed again.
+''' </summary>
+<Collection("site")>
+Public Class DocumentsTests
+
+    Private Shared Function Zalogowany() As Site
+        Dim s As New Site()
+        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
+        pola("tbLogin") = "klient@budmax.example"
+        pola("tbHaslo") = "Klient123"
+        pola("bZaloguj") = "Zaloguj"
+        Assert.Equal(302, s.Pobierz("/login.aspx", pola).Status)
+        Return s
+    End Function
+
+    ''' <summary>A postback of the page just shown (its hidden fields), with the fields given.</summary>
+    Private Shared Function Postback(s As Site, strona As String, html As String, cel As String, Optional argument As String = "", Optional pola As Dictionary(Of String, String) = Nothing) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Dim f = Site.UkrytePola(html)
+        f("__EVENTTARGET") = cel
+        f("__EVENTARGUMENT") = argument
+        If pola IsNot Nothing Then
+            For Each p In pola
+                f(p.Key) = p.Value
+            Next
+        End If
+        Return s.Pobierz(strona, f)
+    End Function
+
+    Private Shared Function Filtruj(s As Site, strona As String, pole As String, data1 As String, Optional numer As String = "") As String
+        Return Postback(s, strona, s.Pobierz(strona).Tresc, "", "", New Dictionary(Of String, String) From {
+            {"ctl00$ContentDane$tbData1", data1}, {"ctl00$ContentDane$tbData2", ""},
+            {"ctl00$ContentDane$" & pole, numer}, {"ctl00$ContentDane$bFiltruj", "Filtruj"}}).Tresc
+    End Function
+
+    ''' <summary>The shop's orders: user 2 sent warehouse orders 1 and 3, the administrator order 2 (another contractor's).</summary>
+    Private Shared Sub ZamowieniaSklepu()
+        Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, ID_ZAMOWIENIA_MAG) VALUES (2, 'SKL/1/2024', 1), (2, 'SKL/3/2024', 3), (1, 'SKL/2/2024', 2)")
+    End Sub
+
+    Private Shared Sub UsunZamowienia()
+        Site.Sql("DELETE FROM ZAMOWIENIA")
+        Site.Sql("DELETE FROM MAG_ZAMOWIENIE WHERE ID_ZAMOWIENIA >= 8140")
+    End Sub
+
+    <Fact>
+    Public Sub OrdersListFilterPreviewAndLineNote()
+        Try
+            ZamowieniaSklepu()
+            Dim s = Zalogowany()
+            Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
+            Assert.Contains("SKL/1/2024", lista)
+            Assert.Contains("SKL/3/2024", lista)
+            Assert.DoesNotContain("SKL/2/2024", lista)
+            Dim od = Filtruj(s, "/zamowienia.aspx", "tbNumerZam", "2024.04.01")
+            Assert.Contains("SKL/3/2024", od)
+            Assert.DoesNotContain("SKL/1/2024", od)
+            Assert.Contains("Brak zamówień spełniających wybrane kryteria", Filtruj(s, "/zamowienia.aspx", "tbNumerZam", "", "XYZ"))
+            ' The newest first: the second row is order 1.
+            Dim odp = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia$ctl03$lbNumer")
+            Assert.Equal("/podgladzam.aspx", New Uri(New Uri(Site.Adres), odp.Przekierowanie).AbsolutePath)
+            Dim podglad = s.Pobierz("/podgladzam.aspx").Tresc
+            Assert.Contains("SKL/1/2024", podglad)
+            Assert.Contains("Wkręty do drewna 4x40 mm", podglad)
+            Assert.Contains("FV 1/2024", podglad)
+            ' Line 2 has the customer's note.
+            Dim opis = Postback(s, "/podgladzam.aspx", podglad, "", "", New Dictionary(Of String, String) From {
+                {"ctl00$ContentDane$gvZamowienie$ctl03$bOpis.x", "1"}, {"ctl00$ContentDane$gvZamowienie$ctl03$bOpis.y", "1"}}).Tresc
+            Assert.Contains("Pakowane w kartonach.</textarea>", opis)
+        Finally
+            UsunZamowienia()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OrdersPageSortAndCancelledOrderWithoutPreview()
+        Try
+            ' 21 more orders of contractor 2, the newest of them cancelled: two pages of 20.
+            For i = 8140 To 8160
+                Site.Sql("INSERT INTO MAG_ZAMOWIENIE (ID_ZAMOWIENIA, ID_FIRMY, ID_MAGAZYNU, ID_KONTRAHENTA, NUMER, DATA, STAN_REALIZ) VALUES (@id, 1, 1, 2, @nr, '2024-05-01', @stan)",
+                         New SqlParameter("@id", i), New SqlParameter("@nr", "ZO " & i), New SqlParameter("@stan", If(i = 8140, "anulowane", "przyjęte")))
+                Site.Sql("UPDATE MAG_ZAMOWIENIE SET DATA = '2024-05-02' WHERE ID_ZAMOWIENIA = 8140")
+                Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, ID_ZAMOWIENIA_MAG) VALUES (2, @nr, @id)", New SqlParameter("@id", i), New SqlParameter("@nr", "T-" & i))
+            Next
+            ZamowieniaSklepu()
+            Dim s = Zalogowany()
+            Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
+            Assert.DoesNotContain("SKL/1/2024", lista)
+            ' The cancelled order (first row) shows its number as text, with no preview or copy button.
+            Dim anulowane = Text.RegularExpressions.Regex.Match(lista, "<tr[^>]*>(?:(?!</tr>).)*T-8140(?:(?!</tr>).)*</tr>", Text.RegularExpressions.RegexOptions.Singleline).Value
+            Assert.Contains("gvZamowienia_ctl02_lNumer", anulowane)
+            Assert.DoesNotContain("bPodglad", anulowane)
+            Assert.DoesNotContain("ibKopiuj", anulowane)
+            Dim strona2 = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia", "Page$2").Tresc
+            Assert.Contains("SKL/1/2024", strona2)
+            Assert.DoesNotContain("T-8150", strona2)
+            ' Sorted by number, descending first: T-... before SKL/...
+            Dim wg = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia", "Sort$NUMER").Tresc
+            Assert.Contains("T-8160", wg)
+            Assert.DoesNotContain("SKL/3/2024", wg)
+
+        Finally
+            UsunZamowienia()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientOrdersIncludeWarehouseOrdersOnlyWithParameter48()
+        Try
+            ZamowieniaSklepu()
+            Site.Sql("INSERT INTO MAG_ZAMOWIENIE (ID_ZAMOWIENIA, ID_FIRMY, ID_MAGAZYNU, ID_KONTRAHENTA, NUMER, DATA) VALUES (8140, 1, 1, 2, 'ZO 8140', '2024-05-01')")
+            Assert.Equal(2, Zamowienia("NIE"))
+            Assert.Equal(3, Zamowienia("TAK"))
+        Finally
+            UsunZamowienia()
+        End Try
+    End Sub
+
+    Private Shared Function Zamowienia(czyMag As String) As Integer
+        Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=" & Site.Baza & ";User Id=sa;Password=Torravan1!")
+            cn.Open()
+            Using cmd As New SqlCommand("SH_SelectZamowieniaKlient", cn) With {.CommandType = CommandType.StoredProcedure}
+                cmd.Parameters.AddWithValue("@id_klienta", 1)
+                cmd.Parameters.AddWithValue("@czy_zamowienia_mag", czyMag)
+                Dim dt As New DataTable()
+                dt.Load(cmd.ExecuteReader())
+                Return dt.Rows.Count
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub InvoicesListPaymentsAndPreview()
+        Dim s = Zalogowany()
+        Dim lista = s.Pobierz("/faktury.aspx").Tresc
+        Assert.Contains("FV 1/2024", lista)
+        Assert.Contains("FV 4/2024", lista)
+        Assert.DoesNotContain("FV 2/2024", lista)
+        ' FV 4 is unpaid after its date: marked, and without a payments button; FV 1 has one payment.
+        Assert.Contains("gvFaktury_ctl02_imgUwaga", lista)
+        Assert.DoesNotContain("gvFaktury_ctl03_imgUwaga", lista)
+        Assert.DoesNotContain("gvFaktury$ctl02$bZaplaty", lista)
+        Dim zaplaty = Postback(s, "/faktury.aspx", lista, "", "", New Dictionary(Of String, String) From {
+            {"ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.x", "1"}, {"ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.y", "1"}}).Tresc
+        Assert.Contains("15.03.2024", zaplaty)
+        Assert.Contains("Błędny format daty", Filtruj(s, "/faktury.aspx", "tbNumerFakt", "2024.13.45"))
+        Dim filtr = Filtruj(s, "/faktury.aspx", "tbNumerFakt", "", "4/")
+        Assert.Contains("FV 4/2024", filtr)
+        Assert.DoesNotContain("FV 1/2024", filtr)
+        Postback(s, "/faktury.aspx", lista, "ctl00$ContentDane$gvFaktury$ctl02$lbNumer")
+        Dim podglad = s.Pobierz("/podgladfak.aspx").Tresc
+        Assert.Contains("FV 4/2024", podglad)
+        Assert.Contains("634,64", podglad)
+        Assert.Contains("Pianka montażowa 750 ml", podglad)
+    End Sub
+
+    <Fact>
+    Public Sub WzListFilterAndPreview()
+        Dim s = Zalogowany()
+        Dim lista = s.Pobierz("/dokmag.aspx").Tresc
+        Assert.Contains("WZ 1/2024", lista)
+        Assert.Contains("WZ 4/2024", lista)
+        Assert.DoesNotContain("WZ 2/2024", lista)
+        Dim filtr = Filtruj(s, "/dokmag.aspx", "tbNumerZam", "2024.04.01")
+        Assert.Contains("WZ 4/2024", filtr)
+        Assert.DoesNotContain("WZ 1/2024", filtr)
+        Postback(s, "/dokmag.aspx", lista, "ctl00$ContentDane$gvDokmag$ctl03$lbNumer")
+        Dim podglad = s.Pobierz("/podgladwz.aspx").Tresc
+        Assert.Contains("WZ 1/2024", podglad)
+        Assert.Contains("Farba emulsyjna biała 10 l", podglad)
+        Assert.Contains("BM/12/2024", podglad)
+    End Sub
+
+    <Fact>
+    Public Sub GuestIsSentToStartPage()
+        For Each strona In {"/zamowienia.aspx", "/faktury.aspx", "/dokmag.aspx", "/podgladzam.aspx", "/podgladfak.aspx", "/podgladwz.aspx"}
+            Dim odp = New Site().Pobierz(strona)
+            Assert.Equal(302, odp.Status)
+            Assert.EndsWith("/default.aspx", odp.Przekierowanie)
+        Next
+    End Sub
+End Class
