@@ -2415,6 +2415,56 @@ BEGIN
 END
 GO
 
+-- Copies an order's lines into the session's open cart of warehouse id_magazynu (a new cart of the
+-- user when there is none), through SH_InsertPozycjaKoszyka: each line's article, when the shop
+-- offers it there, in the order's unit, at the customer's prices. id_koszyka: the cart, or NULL
+-- when the order is from another warehouse than id_magazynu (the page's message).
+CREATE PROCEDURE SH_KopiujZamowienieNaKoszyk (
+    IN id_uzytkownika DECIMAL(12,0),
+    IN id_sesji VARCHAR(50),
+    IN id_magazynu DECIMAL(9,0),
+    IN id_zamowienia_mag DECIMAL(12,0),
+    IN baza_mag VARCHAR(50),
+    IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3),
+    IN id_klienta DECIMAL(14,0),
+    IN rabat_kontr DECIMAL(12,2),
+    OUT id_koszyka DECIMAL(12,0)
+)
+BEGIN
+    DECLARE koniec INT DEFAULT 0;
+    DECLARE artykul, jednostka INT;
+    DECLARE ilosc DECIMAL(18,3);
+    DECLARE pozycje CURSOR FOR
+        SELECT p.ID_ARTYKULU, IFNULL(j.ID_JEDNOSTKI, t.ID_JEDNOSTKI), p.ZAMOWIONO
+        FROM MAG_POZYCJA_ZAMOWIENIA p
+        JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU AND t.AKTYWNY = 1 AND t.ID_MAGAZYNU = id_magazynu
+        LEFT JOIN MAG_JEDNOSTKA j ON j.SKROT = p.JEDNOSTKA
+        WHERE p.ID_ZAMOWIENIA = id_zamowienia_mag
+        ORDER BY p.ID_POZYCJI_ZAMOWIENIA;
+    DECLARE CONTINUE HANDLER FOR NOT FOUND SET koniec = 1;
+    SET id_koszyka = NULL;
+    IF EXISTS (SELECT 1 FROM MAG_ZAMOWIENIE m WHERE m.ID_ZAMOWIENIA = id_zamowienia_mag AND m.ID_MAGAZYNU = id_magazynu) THEN
+        SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k
+                          WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'otwarty' AND k.ID_MAGAZYNU = id_magazynu);
+        IF id_koszyka IS NULL THEN
+            CALL SH_InsertKoszyk(id_sesji, id_magazynu, id_koszyka);
+            UPDATE KOSZYKI k SET k.ID_UZYTKOWNIKA = NULLIF(id_uzytkownika, 0) WHERE k.ID_KOSZYKA = id_koszyka;
+        END IF;
+        OPEN pozycje;
+        petla: LOOP
+            FETCH pozycje INTO artykul, jednostka, ilosc;
+            IF koniec = 1 THEN
+                LEAVE petla;
+            END IF;
+            CALL SH_InsertPozycjaKoszyka(ilosc, id_koszyka, artykul, baza_mag, czy_promo, czy_grupy_cen, id_klienta, jednostka, rabat_kontr);
+        END LOOP;
+        CLOSE pozycje;
+        CALL SH_UpdateKoszykWartosc(id_sesji);
+    END IF;
+END
+GO
+
 
 -- =============================================================================================
 -- Area S8: password and own account
