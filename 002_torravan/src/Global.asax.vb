@@ -133,7 +133,9 @@ Public Class Global_asax
     Sub Application_End()
         ' HttpRuntime exposes no public accessor for its shutdown message and stack, so the
         ' private fields are read by reflection.
-        Dim runtime As HttpRuntime = DirectCast(GetType(System.Web.HttpRuntime).InvokeMember("_theRuntime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.GetField, Nothing, Nothing, Nothing), HttpRuntime)
+        ' A runtime without the field (Mono's) gives Nothing instead of a MissingFieldException.
+        Dim pole As Reflection.FieldInfo = GetType(System.Web.HttpRuntime).GetField("_theRuntime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim runtime As HttpRuntime = If(pole Is Nothing, Nothing, DirectCast(pole.GetValue(Nothing), HttpRuntime))
 
         If runtime IsNot Nothing Then
             Dim aplicationStopMessage As String = CStr(runtime.[GetType]().InvokeMember("_shutDownMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.GetField, Nothing, runtime, Nothing))
