@@ -1335,6 +1335,72 @@ GO
 -- =============================================================================================
 -- Area A1: connection settings and configuration
 -- =============================================================================================
+--
+-- The configuration page (Konfiguracja) shows every parameter and saves each one through
+-- SH_UpdateParametry; its lists come from the procedures below. The connection page (defaulta)
+-- keeps the server and the databases in App_Data/ustawienia.xml and saves the company (parameter
+-- 11) and the default warehouse (parameter 16) the same way.
+
+-- Saves one parameter. ilosc_parametrow is the number of parameters the calling page knows; the
+-- value is kept by id, so it changes nothing here.
+CREATE PROCEDURE SH_UpdateParametry (
+    IN id_parametru DECIMAL(9,0),
+    IN wartosc_parametru VARCHAR(50),
+    IN ilosc_parametrow DECIMAL(9,0)
+)
+BEGIN
+    UPDATE PARAMETRY p SET p.WARTOSC_PARAMETRU = wartosc_parametru WHERE p.ID_PARAMETRU = id_parametru;
+END
+GO
+
+-- Permission groups (parameter 50, the users' pages).
+CREATE PROCEDURE RT_SelectGrupyUzytkownikow ()
+BEGIN
+    SELECT g.ID_GRUPY AS id_grupy, g.NAZWA_GRUPY AS nazwa_grupy
+    FROM GRUPY_UPRAWNIEN g
+    ORDER BY g.ID_GRUPY;
+END
+GO
+
+-- Client groups: column 0 the id, column 1 the name (parameter 59, clients, definitions).
+CREATE PROCEDURE SH_SelectGrupyKlientow ()
+BEGIN
+    SELECT g.ID_GRUPY_KLIENTOW AS id_grupy_klienta, g.NAZWA_GRUPY AS nazwa_grupy_klienta
+    FROM GRUPY_KLIENTOW g
+    ORDER BY g.ID_GRUPY_KLIENTOW;
+END
+GO
+
+-- The warehouse's contractor groups and classifications (parameters 55 and 56) of the replicated
+-- company; the first row, with an empty id, is none.
+CREATE PROCEDURE SH_SelectGrupyKontrahentow ()
+BEGIN
+    SELECT '' AS ID_GRUPY, '' AS NAZWA, 0 AS KOLEJNOSC
+    UNION ALL
+    SELECT CAST(g.ID_GRUPY AS CHAR), g.NAZWA, 1 FROM MAG_GRUPA_KONTRAHENTOW g
+    ORDER BY KOLEJNOSC, NAZWA;
+END
+GO
+
+CREATE PROCEDURE SH_SelectKlasyfikacjaKontrahentow ()
+BEGIN
+    SELECT '' AS ID_KLASYFIKACJI, '' AS NAZWA, 0 AS KOLEJNOSC
+    UNION ALL
+    SELECT CAST(k.ID_KLASYFIKACJI AS CHAR), k.NAZWA, 1 FROM MAG_KLASYFIKACJA_KONTRAHENTOW k
+    ORDER BY KOLEJNOSC, NAZWA;
+END
+GO
+
+-- What the article list can be sorted by by default (parameter 43): the name and the fields shown
+-- on the list.
+CREATE PROCEDURE SH_SelectSortujPoDefault ()
+BEGIN
+    SELECT p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+    FROM POLA_WYSZUKIWANIA p
+    WHERE p.CZY_POKAZYWAC_LISTA = 1 OR p.NAZWA_POLA_MAG = 'NAZWA'
+    ORDER BY p.ID_POLA;
+END
+GO
 
 
 -- =============================================================================================
