@@ -1905,6 +1905,191 @@ GO
 -- =============================================================================================
 -- Area A4: users admin
 -- =============================================================================================
+--
+-- The users admin: the users list (uzytkownicy), a user edited (uzytkownikedycja) and a user added
+-- for a client (uzytkownikdodaj). A user's rights are its permission group's (GRUPY_UPRAWNIEN),
+-- copied when the group is given. The access data mail reads SH_SelectUserMailAdm.
+
+-- The users with their client and permission group, by surname (the list's first order).
+CREATE PROCEDURE SH_SelectUzytkownicy ()
+BEGIN
+    SELECT u.ID_UZYTKOWNIKA, u.NAZWISKO_U, u.IMIE_U, u.EMAIL_U, u.TELEFON_U, u.CZY_ZABLOKOWANY,
+           k.NAZWA_PELNA, k.NIP, g.NAZWA_GRUPY
+    FROM UZYTKOWNICY u
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_UPRAWNIEN g ON g.ID_GRUPY = u.ID_GRUPY
+    ORDER BY u.NAZWISKO_U, u.IMIE_U, u.ID_UZYTKOWNIKA;
+END
+GO
+
+-- One user; ID_KLIENTA 0 for a user without a client (the administrator).
+CREATE PROCEDURE RT_SelectUzytkownik (
+    IN id_uzytkownika DECIMAL(9,0)
+)
+BEGIN
+    SELECT u.ID_UZYTKOWNIKA, IFNULL(u.ID_KLIENTA, 0) AS ID_KLIENTA, u.ID_GRUPY, u.LOGIN, u.IMIE_U,
+           u.NAZWISKO_U, u.EMAIL_U, u.TELEFON_U, u.CZY_MAGAZYNY, u.CZY_STANY, u.CZY_ZAMOWIENIA,
+           u.CZY_WSZYSTKIE_ZAMOWIENIA, u.CZY_STAN_REALIZACJI, u.CZY_FAKTURY, u.CZY_ROZRACHUNKI,
+           u.CZY_MAILING, u.CZY_ZABLOKOWANY, u.CZY_CENY, u.CZY_WZ, u.CZY_EXPORT_TXT
+    FROM UZYTKOWNICY u
+    WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+END
+GO
+
+-- The rights of a permission group.
+CREATE PROCEDURE SH_SelectUprawnieniaDlaGrupy (
+    IN id_grupy DECIMAL(14,0)
+)
+BEGIN
+    SELECT g.CZY_MAGAZYNY, g.CZY_STANY, g.CZY_ZAMOWIENIA, g.CZY_WSZYSTKIE_ZAMOWIENIA,
+           g.CZY_STAN_REALIZACJI, g.CZY_FAKTURY, g.CZY_ROZRACHUNKI, g.CZY_MAILING, g.CZY_ZABLOKOWANY,
+           g.CZY_CENY, g.CZY_WZ, g.CZY_EXPORT_TXT
+    FROM GRUPY_UPRAWNIEN g
+    WHERE g.ID_GRUPY = id_grupy;
+END
+GO
+
+-- Saves a user's data and rights. The rights the edit page does not pass (WZ, export, mailing)
+-- are the new group's when the group changes. komunikat: NULL when saved.
+CREATE PROCEDURE SH_UpdateUzytkownicy (
+    IN id_uzytkownika DECIMAL(9,0),
+    IN nazwisko_u VARCHAR(50),
+    IN imie_u VARCHAR(30),
+    IN email_u VARCHAR(50),
+    IN telefon_u VARCHAR(30),
+    IN czy_magazyny CHAR(3),
+    IN czy_stany CHAR(3),
+    IN czy_zamowienia CHAR(3),
+    IN czy_faktury CHAR(3),
+    IN czy_rozrachunki CHAR(3),
+    IN czy_ceny CHAR(3),
+    IN czy_zablokowany CHAR(3),
+    IN czy_wszystkie_zamowienia CHAR(3),
+    IN id_grupy DECIMAL(9,0),
+    IN czy_stan_realizacji VARCHAR(3),
+    IN id_klienta DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF NOT EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika) THEN
+        SET komunikat = 'Taki użytkownik nie istnieje.';
+    ELSE
+        UPDATE UZYTKOWNICY u
+        LEFT JOIN GRUPY_UPRAWNIEN g ON g.ID_GRUPY = id_grupy AND IFNULL(u.ID_GRUPY, 0) <> id_grupy
+        SET u.NAZWISKO_U = nazwisko_u, u.IMIE_U = imie_u, u.EMAIL_U = email_u, u.TELEFON_U = telefon_u,
+            u.CZY_MAGAZYNY = czy_magazyny, u.CZY_STANY = czy_stany, u.CZY_ZAMOWIENIA = czy_zamowienia,
+            u.CZY_FAKTURY = czy_faktury, u.CZY_ROZRACHUNKI = czy_rozrachunki, u.CZY_CENY = czy_ceny,
+            u.CZY_ZABLOKOWANY = czy_zablokowany, u.CZY_WSZYSTKIE_ZAMOWIENIA = czy_wszystkie_zamowienia,
+            u.CZY_STAN_REALIZACJI = czy_stan_realizacji,
+            u.CZY_WZ = IFNULL(g.CZY_WZ, u.CZY_WZ), u.CZY_EXPORT_TXT = IFNULL(g.CZY_EXPORT_TXT, u.CZY_EXPORT_TXT),
+            u.CZY_MAILING = IFNULL(g.CZY_MAILING, u.CZY_MAILING), u.ID_GRUPY = id_grupy
+        WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+    END IF;
+END
+GO
+
+-- A user's new login; a login another user has is refused (komunikat, zmiana_ok 0).
+CREATE PROCEDURE SH_UpdateUserLogin (
+    IN id_uzytkownika DECIMAL(9,0),
+    IN new_login VARCHAR(50),
+    OUT komunikat VARCHAR(500),
+    OUT zmiana_ok TINYINT
+)
+BEGIN
+    IF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.LOGIN = new_login AND u.ID_UZYTKOWNIKA <> id_uzytkownika) THEN
+        SET komunikat = CONCAT('Login ', new_login, ' jest już zajęty przez innego użytkownika.'), zmiana_ok = 0;
+    ELSE
+        UPDATE UZYTKOWNICY u SET u.LOGIN = new_login WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+        SET komunikat = NULL, zmiana_ok = 1;
+    END IF;
+END
+GO
+
+-- A new user of a client; its login must be free (else komunikat and id_uzytkownika NULL).
+CREATE PROCEDURE SH_InsertUzytkownik (
+    IN id_klienta DECIMAL(9,0),
+    IN nazwisko_u VARCHAR(50),
+    IN imie_u VARCHAR(30),
+    IN login VARCHAR(50),
+    IN haslo VARCHAR(20),
+    IN email_u VARCHAR(50),
+    IN telefon_u VARCHAR(30),
+    IN id_grupy DECIMAL(9,0),
+    IN czy_magazyny CHAR(3),
+    IN czy_stany CHAR(3),
+    IN czy_zamowienia CHAR(3),
+    IN czy_wszystkie_zamowienia CHAR(3),
+    IN czy_stan_realizacji CHAR(3),
+    IN czy_faktury CHAR(3),
+    IN czy_rozrachunki CHAR(3),
+    IN czy_ceny CHAR(3),
+    IN czy_wz CHAR(3),
+    IN czy_export_txt CHAR(3),
+    IN czy_zablokowany CHAR(3),
+    OUT id_uzytkownika DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET id_uzytkownika = NULL, komunikat = NULL;
+    IF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.LOGIN = login) THEN
+        SET komunikat = CONCAT('Użytkownik o loginie ', login, ' już istnieje.');
+    ELSE
+        INSERT INTO UZYTKOWNICY (ID_KLIENTA, ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U, EMAIL_U, TELEFON_U,
+            CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY,
+            CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
+        SELECT id_klienta, id_grupy, login, haslo, imie_u, nazwisko_u, email_u, telefon_u,
+            czy_magazyny, czy_stany, czy_zamowienia, czy_wszystkie_zamowienia, czy_stan_realizacji, czy_faktury,
+            czy_rozrachunki, IFNULL((SELECT g.CZY_MAILING FROM GRUPY_UPRAWNIEN g WHERE g.ID_GRUPY = id_grupy), 'NIE'),
+            czy_zablokowany, czy_ceny, czy_wz, czy_export_txt;
+        SET id_uzytkownika = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+-- Deletes a user (the administrator, user 1, is kept).
+CREATE PROCEDURE SH_DeleteUzytkownicy (
+    IN id_uzytkownika DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DELETE u FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika AND id_uzytkownika <> 1;
+    SET komunikat = CASE WHEN ROW_COUNT() > 0 THEN 'Użytkownik został usunięty.' ELSE 'Nie usunięto użytkownika.' END;
+END
+GO
+
+-- The access data of a user for the mail: name, login, password and the client's name and NIP
+-- ('' without a client).
+CREATE PROCEDURE SH_SelectUserMailAdm (
+    IN id_uzytkownika DECIMAL(9,0),
+    OUT nazwisko_u VARCHAR(50),
+    OUT imie_u VARCHAR(30),
+    OUT login VARCHAR(50),
+    OUT haslo VARCHAR(20),
+    OUT nazwa_firmy VARCHAR(200),
+    OUT nip VARCHAR(30)
+)
+BEGIN
+    SELECT u.NAZWISKO_U, u.IMIE_U, u.LOGIN, u.HASLO, IFNULL(k.NAZWA_PELNA, IFNULL(k.NAZWA, '')), IFNULL(k.NIP, '')
+    INTO nazwisko_u, imie_u, login, haslo, nazwa_firmy, nip
+    FROM UZYTKOWNICY u
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+END
+GO
+
+-- The clients with their data (the clients admin's list, the client list of a new user).
+-- STATUS MAG_ZOMBIE: the client's contractor is gone from the warehouse data.
+CREATE PROCEDURE SH_SelectKlienci ()
+BEGIN
+    SELECT k.ID_KLIENTA, k.ID_KONTRAHENTA, k.NAZWA, k.NAZWA_PELNA, k.NIP, k.KOD_POCZTOWY, k.MIEJSCOWOSC,
+           k.ULICA_LOKAL, k.ADRES_EMAIL, k.TELEFON, k.ID_GRUPY_KLIENTOW AS ID_GRUPY_KLIENTA,
+           CASE WHEN k.ID_KONTRAHENTA IS NOT NULL AND m.ID_KONTRAHENTA IS NULL THEN 'MAG_ZOMBIE' ELSE 'OK' END AS STATUS
+    FROM KLIENCI k
+    LEFT JOIN MAG_KONTRAHENT m ON m.ID_KONTRAHENTA = k.ID_KONTRAHENTA
+    ORDER BY k.NAZWA, k.ID_KLIENTA;
+END
+GO
 
 
 -- =============================================================================================
