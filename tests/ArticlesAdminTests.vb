@@ -10,17 +10,7 @@ Public Class ArticlesAdminTests
 
     ''' <summary>An admin signed in through the shop's login page, with a user of group 1.</summary>
     Private Shared Function Admin() As Site
-        If Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN=@l", New SqlParameter("@l", Login)) = 0 Then
-            Site.Sql("INSERT INTO UZYTKOWNICY (ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U) VALUES (1, @l, 'Haslo1!', 'Anna', 'Admin')",
-                     New SqlParameter("@l", Login))
-        End If
-        Dim s As New Site()
-        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
-        pola("tbLogin") = Login
-        pola("tbHaslo") = "Haslo1!"
-        pola("bZaloguj") = "Zaloguj"
-        Assert.EndsWith("/Admin/defaulta.aspx", s.Pobierz("/login.aspx", pola).Przekierowanie)
-        Return s
+        Return Site.Admin(Login)
     End Function
 
     ''' <summary>A postback of the page in html: its hidden fields, the page's usual fields, then pola.</summary>

@@ -52,6 +52,21 @@ Public Class Site
         End Using
     End Function
 
+    ''' <summary>An admin signed in through the shop's login page, as a user of group 1 (password Haslo1!).</summary>
+    Public Shared Function Admin(login As String) As Site
+        If Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN=@l", New SqlParameter("@l", login)) = 0 Then
+            Sql("INSERT INTO UZYTKOWNICY (ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U) VALUES (1, @l, 'Haslo1!', 'Anna', 'Admin')",
+                New SqlParameter("@l", login))
+        End If
+        Dim s As New Site()
+        Dim pola = UkrytePola(s.Pobierz("/login.aspx").Tresc)
+        pola("tbLogin") = login
+        pola("tbHaslo") = "Haslo1!"
+        pola("bZaloguj") = "Zaloguj"
+        Assert.EndsWith("/Admin/defaulta.aspx", s.Pobierz("/login.aspx", pola).Przekierowanie)
+        Return s
+    End Function
+
     ''' <summary>The hidden fields of a page's form, for a postback.</summary>
     Public Shared Function UkrytePola(html As String) As Dictionary(Of String, String)
         Dim pola As New Dictionary(Of String, String)

@@ -38,12 +38,15 @@ Partial Class uzytkownikdodaj
 
     End Sub
 
-    'lista klientow i ich dane
-    Protected Function PobierzKlientow() As DataTable
+    'wynik procedury (id_grupy: parametr procedur grupy)
+    Protected Function Odczyt(ByVal procedura As String, Optional ByVal id_grupy As Object = Nothing) As DataTable
 
         Dim Conn As SqlConnection = GlobalMod.Conn
-        Dim dta As New SqlDataAdapter(New SqlCommand("SH_SelectKlienci", Conn))
+        Dim dta As New SqlDataAdapter(New SqlCommand(procedura, Conn))
         dta.SelectCommand.CommandType = CommandType.StoredProcedure
+        If id_grupy IsNot Nothing Then
+            dta.SelectCommand.Parameters.Add("@id_grupy", SqlDbType.Decimal, 14).Value = Val(id_grupy)
+        End If
         Dim dt As New DataTable
 
         Try
@@ -62,7 +65,7 @@ Partial Class uzytkownikdodaj
 
     Protected Sub OdczytajKlientow()
 
-        For Each row As DataRow In PobierzKlientow().Rows
+        For Each row As DataRow In Odczyt("SH_SelectKlienci").Rows
             dlKlienci.Items.Add(New ListItem(CStr(row("NAZWA")), CStr(row("ID_KLIENTA"))))
         Next
 
@@ -71,8 +74,7 @@ Partial Class uzytkownikdodaj
     'dane wybranego klienta
     Protected Sub PokazKlienta()
 
-        Dim dt As DataTable = PobierzKlientow()
-        Dim rows() As DataRow = dt.Select("ID_KLIENTA = " & Val(dlKlienci.SelectedValue))
+        Dim rows() As DataRow = Odczyt("SH_SelectKlienci").Select("ID_KLIENTA = " & Val(dlKlienci.SelectedValue))
 
         If rows.Length = 0 Then Exit Sub
 
@@ -92,43 +94,16 @@ Partial Class uzytkownikdodaj
     'lista grup uzytkownikow
     Protected Sub OdczytajGrupyUzytk()
 
-        Dim Conn As SqlConnection = GlobalMod.Conn
-        Dim cmdSelect As SqlCommand = New SqlCommand("RT_SelectGrupyUzytkownikow", Conn)
-        cmdSelect.CommandType = CommandType.StoredProcedure
-
-        Try
-            Conn.Open()
-            Dim rdr As SqlDataReader = cmdSelect.ExecuteReader
-            Do While rdr.Read
-                dlGrupa.Items.Add(New ListItem(CStr(rdr("nazwa_grupy")), CStr(rdr("id_grupy"))))
-            Loop
-            rdr.Close()
-        Finally
-            If Conn.State = ConnectionState.Open Then
-                Conn.Close()
-            End If
-        End Try
+        For Each row As DataRow In Odczyt("RT_SelectGrupyUzytkownikow").Rows
+            dlGrupa.Items.Add(New ListItem(CStr(row("nazwa_grupy")), CStr(row("id_grupy"))))
+        Next
 
     End Sub
 
     'uprawnienia wybranej grupy
     Protected Sub PokazUprawnienia()
 
-        Dim Conn As SqlConnection = GlobalMod.Conn
-        Dim dta As New SqlDataAdapter(New SqlCommand("SH_SelectUprawnieniaDlaGrupy", Conn))
-        dta.SelectCommand.CommandType = CommandType.StoredProcedure
-        dta.SelectCommand.Parameters.Add("@id_grupy", SqlDbType.Decimal, 14).Value = Val(dlGrupa.SelectedValue)
-        Dim dt As New DataTable
-
-        Try
-            Conn.Open()
-            dta.Fill(dt)
-        Finally
-            dta.Dispose()
-            If Conn.State = ConnectionState.Open Then
-                Conn.Close()
-            End If
-        End Try
+        Dim dt As DataTable = Odczyt("SH_SelectUprawnieniaDlaGrupy", dlGrupa.SelectedValue)
 
         If dt.Rows.Count = 0 Then Exit Sub
 
