@@ -34,7 +34,10 @@ if ! pgrep -f "aiosmtpd -n -l 127.0.0.1:2525" >/dev/null; then
 fi
 
 pkill -f "socket=tcp:127.0.0.1:$fcgi" || true
-[ -f /tmp/torravan-nginx$port.pid ] && kill "$(cat /tmp/torravan-nginx$port.pid)" 2>/dev/null || true
+if [ -f /tmp/torravan-nginx$port.pid ]; then
+  pid=$(cat /tmp/torravan-nginx$port.pid); kill "$pid" 2>/dev/null || true
+  while kill -0 "$pid" 2>/dev/null; do sleep 0.1; done
+fi
 MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$top/site" /socket=tcp:127.0.0.1:$fcgi \
   /printlog=true > /tmp/torravan-fastcgi$port.log 2>&1 &
 sed "s#SITE#$top/site#; s#8080#$port#; s#9000#$fcgi#" scripts/nginx.conf > /tmp/torravan-nginx$port.conf
