@@ -30,7 +30,7 @@ fi
 runsql master 005_TworzenieMasterObjects/src/Resources/installscript.sql
 
 if ! pgrep -f "aiosmtpd -n -l 127.0.0.1:2525" >/dev/null; then
-  nohup python3 -m aiosmtpd -n -l 127.0.0.1:2525 > /tmp/torravan-smtp.log 2>&1 &
+  nohup /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 > /tmp/torravan-smtp.log 2>&1 &
 fi
 
 pkill -f "socket=tcp:127.0.0.1:$fcgi" || true
