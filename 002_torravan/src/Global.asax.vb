@@ -732,7 +732,7 @@ Public Class Global_asax
             End If
         End Try
         ' A failed call leaves the output unset, which reads as not running.
-        If p_trwa.Value = 1 Then
+        If p_trwa.Value = True Then
             CzyTrwaReplikacja = True
         Else
             CzyTrwaReplikacja = False

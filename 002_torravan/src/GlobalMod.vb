@@ -206,7 +206,7 @@ Public Module GlobalMod
             If conn.State = ConnectionState.Open Then conn.Close()
         End Try
         ' The output value is read after ExecuteNonQuery has completed.
-        If params2.Value = 1 Then
+        If params2.Value = True Then
             Return True
         Else : Return False
         End If

@@ -1366,3 +1366,58 @@ GO
 -- Area A7: licence and technical admin
 -- =============================================================================================
 
+
+-- Licence page: stores the licence data typed in (one row); the activation code is checked by the
+-- application against the key computed from the other columns.
+CREATE PROCEDURE SH_UpdateLicencja (
+    IN nr_licencji CHAR(6),
+    IN kod_instalacyjny CHAR(14),
+    IN nip VARCHAR(13),
+    IN adres_email VARCHAR(50),
+    IN kod_aktywacyjny CHAR(19)
+)
+BEGIN
+    UPDATE LICENCJA l
+    SET l.NR_LICENCJI = nr_licencji, l.KOD_INSTALACYJNY = kod_instalacyjny, l.NIP = nip,
+        l.ADRES_EMAIL = adres_email, l.KOD_AKTYWACYJNY = kod_aktywacyjny;
+END
+GO
+
+-- Technical page "przywróć": every configuration parameter gets its default value back.
+CREATE PROCEDURE SH_PrzywrocUstawieniaDomyslne ()
+BEGIN
+    UPDATE PARAMETRY p SET p.WARTOSC_PARAMETRU = p.WARTOSC_PARAMETRU_DEFAULT;
+END
+GO
+
+-- Technical page "czyść bazę": removes the shop's data that came from or refers to the warehouse
+-- database (the copies, the offered articles and price lists, sessions and events) and detaches
+-- the warehouse database: no replication job, no MAGV_ views, no BAZA_MAG. Settings,
+-- definitions and the licence stay. The page then clears the setting bazamag.
+CREATE PROCEDURE SH_BazaCzysc ()
+BEGIN
+    DECLARE tabele VARCHAR(1000) DEFAULT 'MAG_MAGAZYN,MAG_CENA,MAG_JEDNOSTKA,MAG_KATEGORIA_ARTYKULU,MAG_KATEGORIA_ARTYKULU_TREE,MAG_ARTYKUL,MAG_JEDNOSTKA_ARTYKULU,MAG_CENA_ARTYKULU,MAG_PROMOCJA,MAG_ZAMIENNIK,MAG_ARTYKUL_POWIAZANY,MAG_ZDJECIE_ARTYKULU,MAG_GRUPA_KONTRAHENTOW,MAG_KLASYFIKACJA_KONTRAHENTOW,MAG_KONTRAHENT,MAG_CENNIK_INDYWIDUALNY,MAG_ZAMOWIENIE,MAG_POZYCJA_ZAMOWIENIA,MAG_DOKUMENT_HANDLOWY,MAG_POZYCJA_DOKUMENTU_HANDLOWEGO,MAG_ZAPLATA,MAG_DOKUMENT_MAGAZYNOWY,MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO,TOWARY,CENNIKI_INDYWIDUALNE,ZDARZENIA,SESJE';
+    DECLARE tabela VARCHAR(64);
+    DECLARE polecenie VARCHAR(200);
+    DROP EVENT IF EXISTS REPLIKACJA;
+    DROP EVENT IF EXISTS REPLIKACJA_PELNA;
+    WHILE tabele <> '' DO
+        SET tabela = SUBSTRING_INDEX(tabele, ',', 1);
+        SET tabele = SUBSTRING(tabele, LENGTH(tabela) + 2);
+        SET polecenie = CONCAT('DELETE FROM ', tabela);
+        PREPARE czysc FROM polecenie;
+        EXECUTE czysc;
+        DEALLOCATE PREPARE czysc;
+    END WHILE;
+    SET tabela = (SELECT MIN(v.TABLE_NAME) FROM information_schema.VIEWS v WHERE v.TABLE_SCHEMA = DATABASE() AND v.TABLE_NAME LIKE 'magv\_%');
+    WHILE tabela IS NOT NULL DO
+        SET polecenie = CONCAT('DROP VIEW ', tabela);
+        PREPARE czysc FROM polecenie;
+        EXECUTE czysc;
+        DEALLOCATE PREPARE czysc;
+        SET tabela = (SELECT MIN(v.TABLE_NAME) FROM information_schema.VIEWS v WHERE v.TABLE_SCHEMA = DATABASE() AND v.TABLE_NAME LIKE 'magv\_%');
+    END WHILE;
+    UPDATE BAZA_MAG b SET b.BAZA_MAG = NULL;
+    UPDATE REPLIKACJA_STAN r SET r.BAZA_MAG = NULL, r.POCZATEK = NULL, r.KONIEC = NULL, r.STATUS = NULL, r.BLAD = NULL;
+END
+GO
