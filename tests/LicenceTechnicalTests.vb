@@ -46,7 +46,8 @@ Public Class LicenceTechnicalTests
         Site.Sql("DROP TABLE IF EXISTS a7kopia_" & tabela & "; CREATE TABLE a7kopia_" & tabela & " AS SELECT * FROM " & tabela)
     End Sub
     Private Shared Sub Przywroc(tabela As String)
-        Site.Sql("DELETE FROM " & tabela & "; INSERT INTO " & tabela & " SELECT * FROM a7kopia_" & tabela & "; DROP TABLE a7kopia_" & tabela)
+        Site.Sql("SET FOREIGN_KEY_CHECKS=0; DELETE FROM " & tabela & "; INSERT INTO " & tabela & " SELECT * FROM a7kopia_" & tabela &
+                 "; SET FOREIGN_KEY_CHECKS=1; DROP TABLE a7kopia_" & tabela)
     End Sub
 
     Private Shared Function Licencja(kolumna As String) As String
