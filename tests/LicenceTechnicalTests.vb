@@ -245,16 +245,19 @@ Public Class LicenceTechnicalTests
         Next
         Try
             Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) VALUES (7001, 1, 1) ON DUPLICATE KEY UPDATE ID_CENY=1")
+            Site.Sql("INSERT INTO TOWARY_KAT_TREE (ID_ARTYKULU, KOD_TREE) VALUES (7001, '7001') ON DUPLICATE KEY UPDATE KOD_TREE=KOD_TREE")
             Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bCzyscBaze", "Czyść bazę")
             Assert.Equal("/default.aspx", odp.Przekierowanie)
-            For Each t In {"TOWARY", "CENNIKI_INDYWIDUALNE", "MAG_ARTYKUL", "MAG_KONTRAHENT", "SESJE", "ZDARZENIA"}
+            For Each t In {"TOWARY", "TOWARY_KAT_TREE", "CENNIKI_INDYWIDUALNE", "MAG_ARTYKUL", "MAG_KONTRAHENT", "KLIENCI", "SESJE", "ZDARZENIA"}
                 Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM " & t)))
             Next
             Assert.True(IsDBNull(Site.Sql("SELECT BAZA_MAG FROM BAZA_MAG")))
             Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM P_ScheduledJobs")))
             Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM information_schema.VIEWS WHERE TABLE_SCHEMA=DATABASE() AND TABLE_NAME LIKE 'magv%'")))
             Assert.Matches("<bazamag>\s*</bazamag>", File.ReadAllText(Site.Ustawienia))
-            ' Settings and the licence stay.
+            ' Settings, the administrator and the licence stay.
+            Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE ID_KLIENTA IS NOT NULL")))
+            Assert.Equal(1L, CLng(Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN='admin'")))
             Assert.Equal(76L, CLng(Site.Sql("SELECT COUNT(*) FROM PARAMETRY")))
             Assert.Equal(1L, CLng(Site.Sql("SELECT COUNT(*) FROM LICENCJA")))
         Finally
