@@ -12,11 +12,10 @@ Public Class LicenceTechnicalTests
     ''' <summary>A visitor signed in as the admin of the default rows (README).</summary>
     Private Shared Function Admin() As Site
         Dim s As New Site()
-        Dim strona = s.Pobierz("/login.aspx").Tresc
-        Dim pola = Site.UkrytePola(strona)
-        For Each m As Match In Regex.Matches(strona, "name=""([^""]*\$(tbLogin|tbHaslo|bZaloguj))""")
-            pola(m.Groups(1).Value) = If(m.Groups(2).Value = "tbLogin", "admin", If(m.Groups(2).Value = "tbHaslo", "Admin123", "Zaloguj"))
-        Next
+        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
+        pola("tbLogin") = "admin"
+        pola("tbHaslo") = "Admin123"
+        pola("bZaloguj") = "Zaloguj"
         s.Pobierz("/login.aspx", pola)
         Return s
     End Function
