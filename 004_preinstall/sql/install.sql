@@ -1381,6 +1381,13 @@ CREATE TABLE UZYTKOWNICY (
 )
 GO
 
+-- The technical message shown on ~/tech.aspx while parameter 32 is TAK; one row (edited in
+-- Definicje, SH_UpdateKomunikatTech).
+CREATE TABLE KOMUNIKAT_TECH (
+    KOMUNIKAT_TECH VARCHAR(500) NOT NULL
+)
+GO
+
 -- ---------------------------------------------------------------------------------------------
 -- Default rows
 -- ---------------------------------------------------------------------------------------------
@@ -1402,10 +1409,750 @@ INSERT INTO UZYTKOWNICY (ID_UZYTKOWNIKA, ID_KLIENTA, ID_GRUPY, LOGIN, HASLO, IMI
 (2, 1, 2, 'klient@budmax.example', 'Klient123', 'Jan', 'Nowak', 'klient@budmax.example', '600 100 200', 'TAK', 'TAK', 'TAK', 'NIE', 'TAK', 'TAK', 'TAK', 'NIE', 'NIE', 'TAK', 'TAK', 'TAK')
 GO
 
+INSERT INTO KOMUNIKAT_TECH (KOMUNIKAT_TECH) VALUES ('Trwa przerwa techniczna. Sklep będzie dostępny wkrótce.
+Przepraszamy za utrudnienia.')
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- Signs a user in: login and password (the password case-sensitive) of UZYTKOWNICY. Unknown
+-- credentials leave every output NULL. Otherwise the user's id, name, permission group and rights,
+-- and for a customer the client's data: its group's settings, the discount (when
+-- czy_rabat_na_zam, parameter 42, is TAK), the debt (unpaid invoices of the contractor) and the
+-- loyalty points. Sales are blocked when the client's group or the contractor blocks them;
+-- promotions are shown unless the client buys at its price level and parameter 41 is NIE.
+-- baza_mag is not needed: the contractor's data is read from the shop's copy (MAG_ tables).
+CREATE PROCEDURE SH_LogowanieUzytkownika (
+    IN baza_mag VARCHAR(50),
+    IN login VARCHAR(50),
+    IN haslo VARCHAR(20),
+    IN czy_rabat_na_zam VARCHAR(50),
+    OUT id_uzytkownika DECIMAL(9,0),
+    OUT uzytkownik VARCHAR(81),
+    OUT id_grupy DECIMAL(9,0),
+    OUT czy_magazyny VARCHAR(3),
+    OUT czy_stany VARCHAR(3),
+    OUT czy_zamowienia VARCHAR(3),
+    OUT czy_wszystkie_zamowienia VARCHAR(3),
+    OUT czy_faktury VARCHAR(3),
+    OUT czy_rozrachunki VARCHAR(3),
+    OUT czy_rabaty VARCHAR(3),
+    OUT czy_zablokowany VARCHAR(3),
+    OUT czy_stan_realizacji VARCHAR(3),
+    OUT czy_grupy_cen VARCHAR(3),
+    OUT czy_ceny VARCHAR(3),
+    OUT id_klienta DECIMAL(9,0),
+    OUT zadluzenie DECIMAL(14,2),
+    OUT limit_kupiecki DECIMAL(14,2),
+    OUT rabat_kontr DECIMAL(12,2),
+    OUT czy_wz VARCHAR(3),
+    OUT czy_pokazywac_rabat VARCHAR(3),
+    OUT czy_program_lojal VARCHAR(50),
+    OUT rodz_prg_lojal VARCHAR(200),
+    OUT kontr_lojal_pkt INT,
+    OUT czy_blokada_sprzedazy VARCHAR(3),
+    OUT czy_promo VARCHAR(3),
+    OUT czy_export_txt VARCHAR(3)
+)
+BEGIN
+    DECLARE id_kontrahenta INT;
+    SELECT u.ID_UZYTKOWNIKA, TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, ''))), u.ID_GRUPY,
+           u.CZY_MAGAZYNY, u.CZY_STANY, u.CZY_ZAMOWIENIA, u.CZY_WSZYSTKIE_ZAMOWIENIA, u.CZY_FAKTURY,
+           u.CZY_ROZRACHUNKI, u.CZY_ZABLOKOWANY, u.CZY_STAN_REALIZACJI, u.CZY_CENY, u.CZY_WZ,
+           u.CZY_EXPORT_TXT, u.ID_KLIENTA, k.ID_KONTRAHENTA,
+           IFNULL(g.CZY_RABATY, 'NIE'), IFNULL(g.CZY_GRUPY_CEN, 'NIE'), IFNULL(g.CZY_POKAZYWAC_RABAT, 'NIE'),
+           IFNULL(g.CZY_BLOKADA_SPRZEDAZY, 'NIE'),
+           CASE WHEN czy_rabat_na_zam = 'TAK' THEN IFNULL(k.RABAT, 0) ELSE 0 END
+    INTO id_uzytkownika, uzytkownik, id_grupy,
+         czy_magazyny, czy_stany, czy_zamowienia, czy_wszystkie_zamowienia, czy_faktury,
+         czy_rozrachunki, czy_zablokowany, czy_stan_realizacji, czy_ceny, czy_wz,
+         czy_export_txt, id_klienta, id_kontrahenta,
+         czy_rabaty, czy_grupy_cen, czy_pokazywac_rabat,
+         czy_blokada_sprzedazy,
+         rabat_kontr
+    FROM UZYTKOWNICY u
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_KLIENTOW g ON g.ID_GRUPY_KLIENTOW = k.ID_GRUPY_KLIENTOW
+    WHERE u.LOGIN = login AND BINARY u.HASLO = BINARY haslo
+    LIMIT 1;
+    IF id_uzytkownika IS NOT NULL THEN
+        IF EXISTS (SELECT 1 FROM MAG_KONTRAHENT m WHERE m.ID_KONTRAHENTA = id_kontrahenta AND m.CZY_ZABLOKOWANY = 1) THEN
+            SET czy_blokada_sprzedazy = 'TAK';
+        END IF;
+        SET zadluzenie = IFNULL((SELECT SUM(d.WARTOSC_BRUTTO - IFNULL((SELECT SUM(z.KWOTA) FROM MAG_ZAPLATA z
+                                                                       WHERE z.ID_DOKUMENTU_HANDLOWEGO = d.ID_DOKUMENTU_HANDLOWEGO), 0))
+                                 FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_KONTRAHENTA = id_kontrahenta), 0);
+        SET kontr_lojal_pkt = IFNULL((SELECT SUM(d.PUNKTY) FROM MAG_DOKUMENT_HANDLOWY d WHERE d.ID_KONTRAHENTA = id_kontrahenta), 0);
+        SET czy_program_lojal = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 69);
+        SET czy_promo = CASE WHEN czy_grupy_cen = 'TAK'
+                             THEN IFNULL((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 41), 'NIE')
+                             ELSE 'TAK' END;
+    END IF;
+END
+GO
+
+-- Whether the user has an open session: a message when it has, NULL when not.
+CREATE PROCEDURE SH_IfIstniejeZalogowanyUser (
+    IN id_uzytkownika DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_UZYTKOWNIKA = id_uzytkownika AND s.DATA_ZAKONCZENIA IS NULL) THEN
+        SET komunikat = 'Użytkownik jest już zalogowany; poprzednia sesja zostanie zakończona.';
+    END IF;
+END
+GO
+
+-- Ends every open session of the user (a second sign-in of the same user ends the first one).
+CREATE PROCEDURE RT_DeleteSesjaUser (
+    IN id_uzytkownika DECIMAL(18,0)
+)
+BEGIN
+    UPDATE SESJE s SET s.DATA_ZAKONCZENIA = NOW()
+    WHERE s.ID_UZYTKOWNIKA = id_uzytkownika AND s.DATA_ZAKONCZENIA IS NULL;
+END
+GO
+
+-- TRUE while the session is open, FALSE when it has ended (or is unknown).
+CREATE PROCEDURE SH_IfIstniejeSesja (
+    IN id_sesji VARCHAR(50),
+    OUT komunikat VARCHAR(5)
+)
+BEGIN
+    SET komunikat = CASE WHEN EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = id_sesji AND s.DATA_ZAKONCZENIA IS NULL)
+                         THEN 'TRUE' ELSE 'FALSE' END;
+END
+GO
+
+-- Numbers of all sessions and of the open ones; with czy_sesje_lokalne NIE (parameter 53) the
+-- sessions from local addresses (127.x, ::1 stored as 1, 10.x, 192.168.x) are not counted.
+CREATE PROCEDURE SH_LicznikSesji (
+    OUT licznik_sesji DECIMAL(18,0),
+    OUT licznik_sesji_akytwnych DECIMAL(18,0),
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT COUNT(*), IFNULL(SUM(s.DATA_ZAKONCZENIA IS NULL), 0)
+    INTO licznik_sesji, licznik_sesji_akytwnych
+    FROM SESJE s
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') = '1' OR s.NUMER_IP LIKE '127.%' OR s.NUMER_IP LIKE '10.%' OR s.NUMER_IP LIKE '192.168.%');
+END
+GO
+
+CREATE PROCEDURE SH_SelectKomunikatTech ()
+BEGIN
+    SELECT t.KOMUNIKAT_TECH FROM KOMUNIKAT_TECH t;
+END
+GO
+
 
 -- =============================================================================================
 -- Area S4: catalogue
 -- =============================================================================================
+--
+-- The catalogue (sklep.aspx and the picture pages) reads the offered articles (TOWARY, active,
+-- of one warehouse) with the prices of the signed-in customer: the client (KLIENCI) of a
+-- contractor with a price list in CENNIKI_INDYWIDUALNE gets those prices, else the client's own
+-- price level (KLIENCI.ID_CENY), else the shop price less the client's discount (KLIENCI.RABAT);
+-- guests and users without price groups (czy_grupy_cen NIE) get the shop price. Promotions show
+-- when czy_promo is not NIE (and, for price groups, parameter 41 is TAK). A list procedure fills
+-- the session's temporary table TMP_ARTYKULY (RT_ArtykulyKlienta), removes what its filters
+-- exclude, and RT_StronaArtykulow returns one page of it, sorted. The article fields
+-- (POLA_WYSZUKIWANIA.NAZWA_POLA_MAG) are read by RT_PoleTowaru. The category trees are the
+-- warehouse's (MAG_KATEGORIA_ARTYKULU, MAG_KATEGORIA_ARTYKULU_TREE, 3 characters a level).
+
+-- The text of one article field by its warehouse name (NULL for a name that is not a field).
+CREATE FUNCTION RT_PoleTowaru (
+    id_artykulu INT,
+    pole VARCHAR(50)
+) RETURNS VARCHAR(2000)
+READS SQL DATA
+BEGIN
+    RETURN (SELECT CASE UPPER(pole)
+                       WHEN 'NAZWA' THEN t.NAZWA WHEN 'NAZWA2' THEN t.NAZWA2 WHEN 'NAZWA_DLUGA' THEN t.NAZWA_DLUGA
+                       WHEN 'INDEKS_KATALOGOWY' THEN t.INDEKS_KATALOGOWY WHEN 'INDEKS_HANDLOWY' THEN t.INDEKS_HANDLOWY
+                       WHEN 'KOD_KRESKOWY' THEN t.KOD_KRESKOWY WHEN 'PRODUCENT' THEN t.PRODUCENT WHEN 'OPIS' THEN t.OPIS
+                       WHEN 'JM' THEN t.JM WHEN 'KOD_VAT' THEN t.KOD_VAT WHEN 'UWAGI' THEN a.UWAGI
+                       WHEN 'OSTRZEZENIE' THEN a.OSTRZEZENIE END
+            FROM TOWARY t LEFT JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = t.ID_ARTYKULU
+            WHERE t.ID_ARTYKULU = id_artykulu);
+END
+GO
+
+-- Fills TMP_ARTYKULY with the active offered articles of warehouse id_magazynu (all warehouses
+-- when NULL) at the customer's prices, in the columns the list, the card and the article window
+-- read by position (ID_ARTYKULU 0 ... RODZAJ_PROMOCJI 29), then RABAT, OPIS and what the filters
+-- need.
+CREATE PROCEDURE RT_ArtykulyKlienta (
+    IN id_magazynu INT,
+    IN id_klienta INT,
+    IN czy_promo VARCHAR(3),
+    IN czy_grupy_cen VARCHAR(3)
+)
+BEGIN
+    DECLARE kontrahent INT DEFAULT NULL;
+    DECLARE poziom INT DEFAULT NULL;
+    DECLARE rabat DECIMAL(5,2) DEFAULT 0;
+    DECLARE promocje TINYINT;
+    DECLARE prog DECIMAL(14,3);
+    SET promocje = CASE WHEN IFNULL(czy_promo, '') = 'NIE' THEN 0
+                        WHEN IFNULL(czy_grupy_cen, 'NIE') = 'TAK' AND (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 41) <> 'TAK' THEN 0
+                        ELSE 1 END;
+    SET prog = IFNULL((SELECT CAST(NULLIF(TRIM(p.WARTOSC_PARAMETRU), '') AS DECIMAL(14,3)) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 61), 0);
+    IF IFNULL(czy_grupy_cen, 'NIE') = 'TAK' AND IFNULL(id_klienta, 0) > 0 THEN
+        SELECT k.ID_KONTRAHENTA, k.ID_CENY, IFNULL(k.RABAT, 0) INTO kontrahent, poziom, rabat
+        FROM KLIENCI k WHERE k.ID_KLIENTA = id_klienta;
+    END IF;
+    DROP TEMPORARY TABLE IF EXISTS TMP_ARTYKULY;
+    CREATE TEMPORARY TABLE TMP_ARTYKULY AS
+    SELECT x.ID_ARTYKULU, x.INDEKS_KATALOGOWY, x.INDEKS_HANDLOWY, x.ID_MAGAZYNU, x.NAZWA, x.NAZWA_DLUGA,
+           CAST(NULL AS CHAR(2000)) AS POLE_1, CAST(NULL AS CHAR(2000)) AS POLE_2,
+           x.ID_JEDNOSTKI, x.JM, x.PRZELICZNIK, x.PODZIELNA, x.DOSTEPNE,
+           CASE WHEN x.DOSTEPNE > prog THEN CONCAT('> ', TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM prog)))
+                ELSE TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM x.DOSTEPNE)) END AS DOSTEPNE_MASK,
+           CASE WHEN x.DOSTEPNE > 0 OR x.ZAWSZE_DOSTEPNY = 1 THEN 'TAK' ELSE 'NIE' END AS DOSTEPNE_TN,
+           x.CENA_NETTO, x.CENA_BRUTTO, x.KOD_VAT, x.PROMOCJA_DO, x.JEST_OPIS,
+           x.CZY_PROMOCJA, x.CENA_PROMOCJI_N, x.CENA_PROMOCJI_B, x.JEST_ZDJECIE, x.CZY_NOWOSC,
+           x.CZY_ZAMIENNIKI, x.CZY_WIAZANE, x.PRG_LOJAL, x.PRG_ILOSC, x.RODZAJ_PROMOCJI,
+           CASE WHEN x.CENA_SKLEPU > 0 AND x.CENA_NETTO < x.CENA_SKLEPU
+                THEN ROUND(100 * (x.CENA_SKLEPU - x.CENA_NETTO) / x.CENA_SKLEPU, 2) ELSE 0 END AS RABAT,
+           x.OPIS, x.ID_KATEGORII, x.KOD_TREE, x.ZAWSZE_DOSTEPNY
+    FROM (SELECT t.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.INDEKS_HANDLOWY, t.ID_MAGAZYNU, t.NAZWA, t.NAZWA_DLUGA,
+                 t.ID_JEDNOSTKI, t.JM, t.PRZELICZNIK, t.PODZIELNA, t.DOSTEPNE, t.ZAWSZE_DOSTEPNY, t.KOD_VAT,
+                 t.CENA_NETTO AS CENA_SKLEPU,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ci.CENA_NETTO
+                      WHEN c.ID_ARTYKULU IS NOT NULL THEN ROUND(c.CENA_NETTO * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_NETTO * (100 - rabat) / 100, 2) END AS CENA_NETTO,
+                 CASE WHEN ci.ID_ARTYKULU IS NOT NULL THEN ci.CENA_BRUTTO
+                      WHEN c.ID_ARTYKULU IS NOT NULL THEN ROUND(IFNULL(c.CENA_BRUTTO, c.CENA_NETTO * (100 + IFNULL(CAST(NULLIF(t.KOD_VAT, '') AS DECIMAL(5,2)), 0)) / 100) * t.PRZELICZNIK, 2)
+                      ELSE ROUND(t.CENA_BRUTTO * (100 - rabat) / 100, 2) END AS CENA_BRUTTO,
+                 t.PROMOCJA_DO, t.JEST_OPIS,
+                 CASE WHEN promocje = 1 THEN t.CZY_PROMOCJA ELSE 0 END AS CZY_PROMOCJA,
+                 CASE WHEN promocje = 1 AND t.CZY_PROMOCJA = 1 THEN t.CENA_PROMOCJI_N END AS CENA_PROMOCJI_N,
+                 CASE WHEN promocje = 1 AND t.CZY_PROMOCJA = 1 THEN t.CENA_PROMOCJI_B END AS CENA_PROMOCJI_B,
+                 CASE WHEN t.JEST_ZDJECIE > 0 THEN 1 ELSE 0 END AS JEST_ZDJECIE,
+                 CASE WHEN t.CZY_NOWOSC = 1 AND (t.NOWOSC_DO IS NULL OR t.NOWOSC_DO >= NOW()) THEN 1 ELSE 0 END AS CZY_NOWOSC,
+                 t.CZY_ZAMIENNIKI, t.CZY_WIAZANE, t.PRG_LOJAL, t.PRG_ILOSC,
+                 IFNULL(t.RODZAJ_PROMOCJI, 'P') AS RODZAJ_PROMOCJI, t.OPIS, t.ID_KATEGORII, t.KOD_TREE
+          FROM TOWARY t
+          LEFT JOIN CENNIKI_INDYWIDUALNE ci ON ci.ID_KONTRAHENTA = kontrahent AND ci.ID_ARTYKULU = t.ID_ARTYKULU
+          LEFT JOIN MAG_CENA_ARTYKULU c ON c.ID_ARTYKULU = t.ID_ARTYKULU AND c.ID_CENY = poziom
+          WHERE t.AKTYWNY = 1 AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu)) x;
+    UPDATE TMP_ARTYKULY a
+    SET a.POLE_1 = RT_PoleTowaru(a.ID_ARTYKULU, (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1)),
+        a.POLE_2 = RT_PoleTowaru(a.ID_ARTYKULU, (SELECT p.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY p.ID_POLA LIMIT 1 OFFSET 1));
+END
+GO
+
+-- Removes from TMP_ARTYKULY what the catalogue's filters exclude: unavailable articles
+-- (czy_niedostepne_towary NIE, pokaz_tylko_dostepne TAK), the category (KJ: id_kategorii, 0 all;
+-- KW: the branch kod_tree or a node linked to it in TOWARY_KAT_TREE, empty all), the check boxes
+-- (promotions, sales, novelties, loyalty points, discounts) and, with ile_dni_historii above 0,
+-- what the customer's contractor did not buy in that many days.
+CREATE PROCEDURE RT_FiltrujArtykuly (
+    IN czy_niedostepne_towary VARCHAR(3),
+    IN pokaz_tylko_dostepne VARCHAR(3),
+    IN kategorie_artykulow VARCHAR(50),
+    IN id_kategorii INT,
+    IN kod_tree VARCHAR(30),
+    IN tylko_promocje VARCHAR(3),
+    IN tylko_wyprzedaze VARCHAR(3),
+    IN tylko_nowosci VARCHAR(3),
+    IN tylko_prg_lojal VARCHAR(3),
+    IN tylko_rabaty VARCHAR(3),
+    IN ile_dni_historii INT,
+    IN id_klienta INT
+)
+BEGIN
+    DECLARE kontrahent INT DEFAULT NULL;
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE ((IFNULL(czy_niedostepne_towary, 'TAK') = 'NIE' OR IFNULL(pokaz_tylko_dostepne, 'NIE') = 'TAK') AND a.DOSTEPNE_TN = 'NIE')
+       OR (IFNULL(kategorie_artykulow, 'KJ') = 'KW' AND IFNULL(kod_tree, '') <> '' AND IFNULL(a.KOD_TREE, '') NOT LIKE CONCAT(kod_tree, '%')
+           AND NOT EXISTS (SELECT 1 FROM TOWARY_KAT_TREE k WHERE k.ID_ARTYKULU = a.ID_ARTYKULU AND k.KOD_TREE LIKE CONCAT(kod_tree, '%')))
+       OR (IFNULL(kategorie_artykulow, 'KJ') <> 'KW' AND IFNULL(id_kategorii, 0) <> 0 AND IFNULL(a.ID_KATEGORII, 0) <> id_kategorii)
+       OR (tylko_promocje = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI <> 'W'))
+       OR (tylko_wyprzedaze = 'TAK' AND NOT (a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI = 'W'))
+       OR (tylko_nowosci = 'TAK' AND a.CZY_NOWOSC <> 1)
+       OR (tylko_prg_lojal = 'TAK' AND a.PRG_LOJAL <> 1)
+       OR (tylko_rabaty = 'TAK' AND a.RABAT <= 0);
+    IF IFNULL(ile_dni_historii, 0) > 0 THEN
+        IF IFNULL(id_klienta, 0) > 0 THEN
+            SET kontrahent = (SELECT k.ID_KONTRAHENTA FROM KLIENCI k WHERE k.ID_KLIENTA = id_klienta);
+        END IF;
+        DELETE a FROM TMP_ARTYKULY a
+        WHERE NOT EXISTS (SELECT 1 FROM MAG_DOKUMENT_HANDLOWY d
+                          JOIN MAG_POZYCJA_DOKUMENTU_HANDLOWEGO p ON p.ID_DOKUMENTU_HANDLOWEGO = d.ID_DOKUMENTU_HANDLOWEGO
+                          WHERE d.ID_KONTRAHENTA = kontrahent AND p.ID_ARTYKULU = a.ID_ARTYKULU
+                            AND d.DATA >= CURRENT_DATE - INTERVAL ile_dni_historii DAY);
+    END IF;
+END
+GO
+
+-- Keeps in TMP_ARTYKULY the articles whose field wyszukaj_wg holds tekst; wyszukaj_wg NULL: any
+-- field that can be searched (POLA_WYSZUKIWANIA.CZY_UDOSTEPNIAC). An empty text keeps all.
+CREATE PROCEDURE RT_SzukajArtykulow (
+    IN wyszukaj_wg VARCHAR(50),
+    IN tekst VARCHAR(100)
+)
+BEGIN
+    IF TRIM(IFNULL(tekst, '')) <> '' THEN
+        IF wyszukaj_wg IS NULL THEN
+            DELETE a FROM TMP_ARTYKULY a
+            WHERE NOT EXISTS (SELECT 1 FROM POLA_WYSZUKIWANIA p WHERE p.CZY_UDOSTEPNIAC = 1
+                                AND RT_PoleTowaru(a.ID_ARTYKULU, p.NAZWA_POLA_MAG) LIKE CONCAT('%', TRIM(tekst), '%'));
+        ELSE
+            DELETE a FROM TMP_ARTYKULY a
+            WHERE IFNULL(RT_PoleTowaru(a.ID_ARTYKULU, wyszukaj_wg), '') NOT LIKE CONCAT('%', TRIM(tekst), '%');
+        END IF;
+    END IF;
+END
+GO
+
+-- One page (nr_strony from 1, ilosc_wierszy rows) of TMP_ARTYKULY sorted by sortuj_po (a column
+-- of the list or an article field) in direction sort_kierunek (ASC / DESC), then by name; the
+-- number of all rows in ilosc_rekordow. The card view reads the columns by position
+-- (INDEKS_KATALOGOWY 6, JEST_OPIS 9, PODZIELNA 13, DOSTEPNE 14-16, PROMOCJA_DO 21 ...
+-- RODZAJ_PROMOCJI 31).
+CREATE PROCEDURE RT_StronaArtykulow (
+    IN nr_strony INT,
+    IN ilosc_wierszy VARCHAR(30),
+    IN sortuj_po VARCHAR(50),
+    IN sort_kierunek VARCHAR(4),
+    OUT ilosc_rekordow DECIMAL(10,0)
+)
+BEGIN
+    DECLARE wiersze INT;
+    DECLARE od INT;
+    DECLARE pole VARCHAR(50);
+    DECLARE malejaco TINYINT;
+    SET wiersze = IFNULL(CAST(NULLIF(TRIM(ilosc_wierszy), '') AS SIGNED), 20);
+    IF wiersze < 1 THEN SET wiersze = 20; END IF;
+    SET od = (GREATEST(IFNULL(nr_strony, 1), 1) - 1) * wiersze;
+    SET pole = UPPER(IFNULL(NULLIF(TRIM(sortuj_po), ''), 'NAZWA'));
+    SET malejaco = CASE WHEN UPPER(IFNULL(sort_kierunek, 'ASC')) = 'DESC' THEN 1 ELSE 0 END;
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM TMP_ARTYKULY);
+    SELECT s.ID_ARTYKULU, s.ID_MAGAZYNU, s.NAZWA, s.NAZWA_DLUGA, s.INDEKS_HANDLOWY, s.KOD_VAT, s.INDEKS_KATALOGOWY,
+           s.POLE_1, s.POLE_2, s.JEST_OPIS, s.OPIS, s.ID_JEDNOSTKI, s.JM, s.PODZIELNA, s.DOSTEPNE, s.DOSTEPNE_MASK,
+           s.DOSTEPNE_TN, s.CENA_NETTO, s.CENA_BRUTTO, s.RABAT, s.PRZELICZNIK, s.PROMOCJA_DO, s.CZY_PROMOCJA,
+           s.CENA_PROMOCJI_N, s.CENA_PROMOCJI_B, s.JEST_ZDJECIE, s.CZY_NOWOSC, s.CZY_ZAMIENNIKI, s.CZY_WIAZANE,
+           s.PRG_ILOSC, s.PRG_LOJAL, s.RODZAJ_PROMOCJI
+    FROM (
+        SELECT a.*,
+               CASE pole WHEN 'CENA_NETTO' THEN a.CENA_NETTO WHEN 'CENA_BRUTTO' THEN a.CENA_BRUTTO
+                         WHEN 'DOSTEPNE' THEN a.DOSTEPNE WHEN 'DOSTEPNE_MASK' THEN a.DOSTEPNE WHEN 'DOSTEPNE_TN' THEN a.DOSTEPNE
+                         WHEN 'ID_ARTYKULU' THEN a.ID_ARTYKULU WHEN 'RABAT' THEN a.RABAT WHEN 'PRG_ILOSC' THEN a.PRG_ILOSC
+                         WHEN 'CENA_PROMOCJI_B' THEN a.CENA_PROMOCJI_B WHEN 'CENA_PROMOCJI_N' THEN a.CENA_PROMOCJI_N END AS KLUCZ_N,
+               CASE pole WHEN 'POLE_1' THEN a.POLE_1 WHEN 'POLE_2' THEN a.POLE_2 WHEN 'JEST_OPIS' THEN a.OPIS
+                         ELSE RT_PoleTowaru(a.ID_ARTYKULU, pole) END AS KLUCZ_T
+        FROM TMP_ARTYKULY a) s
+    ORDER BY CASE WHEN malejaco = 0 THEN s.KLUCZ_N END ASC, CASE WHEN malejaco = 1 THEN s.KLUCZ_N END DESC,
+             CASE WHEN malejaco = 0 THEN s.KLUCZ_T END ASC, CASE WHEN malejaco = 1 THEN s.KLUCZ_T END DESC,
+             s.NAZWA, s.ID_ARTYKULU
+    LIMIT od, wiersze;
+END
+GO
+
+-- The article list (sklep.aspx): search in the field wyszukaj_wg within the chosen category.
+CREATE PROCEDURE SH_SelectArtykulUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(IFNULL(wyszukaj_wg, 'NAZWA'), string);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The start list: the whole offer of the warehouse with the check box filters.
+CREATE PROCEDURE SH_SelectArtykulUserAll (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, 0, '',
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- Search in every field that can be searched, within the chosen category.
+CREATE PROCEDURE SH_SelectArtykulUserAnywhere (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20),
+    IN tylko_promocje CHAR(3), IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3), IN tylko_rabaty VARCHAR(3), IN ile_dni_historii INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(NULL, string);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The article id_artykulu with its substitutes (MAG_ZAMIENNIK) offered in the warehouse.
+CREATE PROCEDURE SH_SelectZamiennikiUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN id_artykulu DECIMAL(14,0), IN tylko_prg_lojal CHAR(3)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE a.ID_ARTYKULU <> id_artykulu
+      AND NOT EXISTS (SELECT 1 FROM MAG_ZAMIENNIK z WHERE z.ID_ARTYKULU = id_artykulu AND z.ID_ZAMIENNIKA = a.ID_ARTYKULU);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, 'NIE', kategorie_artykulow, 0, '', 'NIE', 'NIE', 'NIE', 'NIE', 'NIE', 0, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The article id_artykulu with its related articles (MAG_ARTYKUL_POWIAZANY) offered in the
+-- warehouse.
+CREATE PROCEDURE SH_SelectArtPowiazaneUser (
+    IN baza_mag VARCHAR(50), IN id_magazynu DECIMAL(18,0), IN czy_niedostepne_towary CHAR(3), IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3), IN id_klienta DECIMAL(14,0), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30),
+    IN kategorie_artykulow VARCHAR(50), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN ilosc_wierszy_tabel VARCHAR(30), IN nr_strony DECIMAL(8,0), IN sortuj_po VARCHAR(20), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN sort_kierunek VARCHAR(4), OUT ilosc_rekordow DECIMAL(10,0), IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1),
+    IN id_artykulu DECIMAL(14,0), IN tylko_prg_lojal CHAR(3)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    DELETE a FROM TMP_ARTYKULY a
+    WHERE a.ID_ARTYKULU <> id_artykulu
+      AND NOT EXISTS (SELECT 1 FROM MAG_ARTYKUL_POWIAZANY p WHERE p.ID_ARTYKULU = id_artykulu AND p.ID_POWIAZANEGO = a.ID_ARTYKULU);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, 'NIE', kategorie_artykulow, 0, '', 'NIE', 'NIE', 'NIE', 'NIE', 'NIE', 0, id_klienta);
+    CALL RT_StronaArtykulow(nr_strony, ilosc_wierszy_tabel, sortuj_po, sort_kierunek, ilosc_rekordow);
+END
+GO
+
+-- The export file: the list as the filters choose it (all pages), one row an article: the
+-- exported fields (POLA_WYSZUKIWANIA.CZY_EKSPORT_TXT) joined by separator, the unit and the
+-- prices; naglowek_final is the header line. wyszukaj_wg empty: search in every field.
+CREATE PROCEDURE SH_SelectArtykulEksport (
+    IN czy_niedostepne_towary CHAR(3), IN wyszukaj_wg VARCHAR(20), IN string VARCHAR(20), IN tylko_promocje CHAR(3),
+    IN kategorie_artykulow VARCHAR(50), IN id_kategorii DECIMAL(14,0), IN kod_tree VARCHAR(30), IN pokaz_tylko_dostepne VARCHAR(3),
+    IN tylko_nowosci CHAR(3), IN obsluga_jm CHAR(1), IN tylko_prg_lojal CHAR(3), IN tylko_wyprzedaze CHAR(3),
+    IN tylko_rabaty VARCHAR(3), IN id_magazynu DECIMAL(18,0), IN czy_promo CHAR(3), IN czy_grupy_cen VARCHAR(3),
+    IN baza_mag VARCHAR(50), IN id_klienta DECIMAL(14,0), OUT ilosc_rekordow DECIMAL(12,0), IN `separator` CHAR(1),
+    OUT naglowek_final VARCHAR(2000), IN ile_dni_historii INT
+)
+BEGIN
+    DECLARE sep CHAR(1);
+    SET sep = IFNULL(NULLIF(`separator`, ''), ';');
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    CALL RT_FiltrujArtykuly(czy_niedostepne_towary, pokaz_tylko_dostepne, kategorie_artykulow, id_kategorii, kod_tree,
+                            tylko_promocje, tylko_wyprzedaze, tylko_nowosci, tylko_prg_lojal, tylko_rabaty, ile_dni_historii, id_klienta);
+    CALL RT_SzukajArtykulow(NULLIF(wyszukaj_wg, ''), string);
+    SET ilosc_rekordow = (SELECT COUNT(*) FROM TMP_ARTYKULY);
+    SET naglowek_final = CONCAT(IFNULL(REPLACE((SELECT GROUP_CONCAT(IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) ORDER BY p.ID_POLA SEPARATOR '\t')
+                                                FROM POLA_WYSZUKIWANIA p WHERE p.CZY_EKSPORT_TXT = 1), '\t', sep), 'Nazwa'),
+                                sep, 'Jm', sep, 'Cena netto', sep, 'Cena brutto');
+    SELECT IFNULL(REPLACE((SELECT GROUP_CONCAT(REPLACE(IFNULL(RT_PoleTowaru(a.ID_ARTYKULU, p.NAZWA_POLA_MAG), ''), sep, ' ') ORDER BY p.ID_POLA SEPARATOR '\t')
+                           FROM POLA_WYSZUKIWANIA p WHERE p.CZY_EKSPORT_TXT = 1), '\t', sep), a.NAZWA) AS POLA,
+           a.JM, a.CENA_NETTO, a.CENA_BRUTTO
+    FROM TMP_ARTYKULY a
+    ORDER BY a.NAZWA, a.ID_ARTYKULU;
+END
+GO
+
+-- The article window: the article of index indeks_katalogowy in the warehouse, in the list's
+-- columns (read by position).
+CREATE PROCEDURE SH_SelectArtykulUserKarta (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(14,0),
+    IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3),
+    IN indeks_katalogowy VARCHAR(20),
+    IN id_klienta DECIMAL(14,0),
+    IN id_uzytkownika DECIMAL(9,0),
+    IN id_sesji VARCHAR(50)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, czy_promo, czy_grupy_cen);
+    SELECT a.* FROM TMP_ARTYKULY a WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy ORDER BY a.ID_ARTYKULU LIMIT 1;
+END
+GO
+
+-- Prices and stock of an article in the unit id_jednostki (the article window's unit list).
+CREATE PROCEDURE SH_SelectCenaDlaJednostki (
+    IN baza_mag VARCHAR(50),
+    IN id_artykulu DECIMAL(14,0),
+    IN czy_promo CHAR(3),
+    IN id_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3),
+    IN id_jednostki DECIMAL(14,0)
+)
+BEGIN
+    DECLARE przelicznik DECIMAL(14,4);
+    DECLARE magazyn INT;
+    SET magazyn = (SELECT t.ID_MAGAZYNU FROM TOWARY t WHERE t.ID_ARTYKULU = id_artykulu);
+    CALL RT_ArtykulyKlienta(magazyn, id_klienta, czy_promo, czy_grupy_cen);
+    SET przelicznik = IFNULL((SELECT CASE WHEN j.ID_JEDNOSTKI = a.ID_JEDNOSTKI THEN 1 ELSE j.PRZELICZNIK END
+                              FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA_ARTYKULU j ON j.ID_ARTYKULU = a.ID_ARTYKULU
+                              WHERE a.ID_ARTYKULU = id_artykulu AND j.ID_JEDNOSTKI = id_jednostki), 1);
+    SELECT a.CZY_PROMOCJA AS CZY_PROMO,
+           ROUND(a.CENA_NETTO / a.PRZELICZNIK * przelicznik, 2) AS CENA_NETTO,
+           ROUND(a.CENA_BRUTTO / a.PRZELICZNIK * przelicznik, 2) AS CENA_BRUTTO,
+           ROUND(a.CENA_PROMOCJI_N / a.PRZELICZNIK * przelicznik, 2) AS CENA_PROMOCJI_N,
+           ROUND(a.CENA_PROMOCJI_B / a.PRZELICZNIK * przelicznik, 2) AS CENA_PROMOCJI_B,
+           ROUND(a.DOSTEPNE * a.PRZELICZNIK / przelicznik, 3) AS DOSTEPNE, a.DOSTEPNE_MASK, a.DOSTEPNE_TN
+    FROM TMP_ARTYKULY a WHERE a.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+-- The units an article is sold in: id, abbreviation, abbreviation (shown), stock units per unit,
+-- divisible; the stock unit first, its abbreviation also in nazwa_jedn_podst.
+CREATE PROCEDURE SH_SelectJednostkiDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN id_artykulu DECIMAL(18,0),
+    OUT nazwa_jedn_podst VARCHAR(20)
+)
+BEGIN
+    SET nazwa_jedn_podst = (SELECT j.SKROT FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = a.ID_JEDNOSTKI
+                            WHERE a.ID_ARTYKULU = id_artykulu);
+    SELECT j.ID_JEDNOSTKI, j.SKROT, j.SKROT AS NAZWA, CAST(1 AS DECIMAL(14,4)) AS PRZELICZNIK, j.PODZIELNA
+    FROM MAG_ARTYKUL a JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = a.ID_JEDNOSTKI
+    WHERE a.ID_ARTYKULU = id_artykulu
+    UNION ALL
+    SELECT j.ID_JEDNOSTKI, j.SKROT, j.SKROT, ja.PRZELICZNIK, j.PODZIELNA
+    FROM MAG_ARTYKUL a
+    JOIN MAG_JEDNOSTKA_ARTYKULU ja ON ja.ID_ARTYKULU = a.ID_ARTYKULU AND ja.ID_JEDNOSTKI <> a.ID_JEDNOSTKI
+    JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = ja.ID_JEDNOSTKI
+    WHERE a.ID_ARTYKULU = id_artykulu;
+END
+GO
+
+-- Numbers of promotions, sales, novelties and (for price groups) discounted articles offered in
+-- the warehouse: the list hides the check boxes that would find nothing.
+CREATE PROCEDURE SH_SelectCzyFiltry (
+    IN id_magazynu DECIMAL(18,0),
+    OUT ilosc_promocji INT,
+    OUT ilosc_wyprzedazy INT,
+    OUT ilosc_nowosci INT,
+    IN id_klienta DECIMAL(14,0),
+    IN czy_grupy_cen VARCHAR(3),
+    OUT ilosc_rabatow INT
+)
+BEGIN
+    CALL RT_ArtykulyKlienta(id_magazynu, id_klienta, NULL, czy_grupy_cen);
+    SELECT SUM(a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI <> 'W'), SUM(a.CZY_PROMOCJA = 1 AND a.RODZAJ_PROMOCJI = 'W'),
+           SUM(a.CZY_NOWOSC = 1), SUM(a.RABAT > 0)
+    INTO ilosc_promocji, ilosc_wyprzedazy, ilosc_nowosci, ilosc_rabatow
+    FROM TMP_ARTYKULY a;
+END
+GO
+
+-- The single-level categories with offered articles in the warehouse.
+CREATE PROCEDURE SH_SelectDistinctKategoria (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu DECIMAL(9,0)
+)
+BEGIN
+    SELECT k.ID_KATEGORII AS id_kategorii, k.NAZWA AS nazwa
+    FROM MAG_KATEGORIA_ARTYKULU k
+    WHERE EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_KATEGORII = k.ID_KATEGORII AND t.AKTYWNY = 1
+                    AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu))
+    ORDER BY k.NAZWA;
+END
+GO
+
+-- The warehouses with offered articles.
+CREATE PROCEDURE SH_SelectDistinctMagazyn (
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT m.ID_MAGAZYNU, m.NAZWA
+    FROM MAG_MAGAZYN m
+    WHERE EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_MAGAZYNU = m.ID_MAGAZYNU AND t.AKTYWNY = 1)
+    ORDER BY m.ID_MAGAZYNU;
+END
+GO
+
+-- The multi-level category tree: the main branch (KOD_TREE empty, named by parameter 62) and the
+-- warehouse's tree below it; with kod_tree, that branch and what lies below it.
+CREATE PROCEDURE SH_SelectKategoriaTreeMag (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu VARCHAR(18),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    SELECT '' AS KOD_TREE, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
+    FROM DUAL WHERE IFNULL(kod_tree, '') = ''
+    UNION ALL
+    SELECT k.KOD_TREE, k.NAZWA
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    WHERE k.KOD_TREE LIKE CONCAT(IFNULL(kod_tree, ''), '%')
+    ORDER BY 1;
+END
+GO
+
+-- The path to a branch of the tree: the main branch (POZIOM 0) and each branch above kod_tree.
+CREATE PROCEDURE SH_SelectPathTree (
+    IN baza_mag VARCHAR(50),
+    IN id_magazynu VARCHAR(18),
+    IN kod_tree VARCHAR(30)
+)
+BEGIN
+    SELECT 0 AS POZIOM, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
+    UNION ALL
+    SELECT LENGTH(k.KOD_TREE) DIV 3, k.NAZWA
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    WHERE k.KOD_TREE <> '' AND IFNULL(kod_tree, '') LIKE CONCAT(k.KOD_TREE, '%')
+    ORDER BY 1;
+END
+GO
+
+-- The start filters of the catalogue and the numbers of rows (KONFIGURATOR).
+CREATE PROCEDURE SH_SelectKonfigurator ()
+BEGIN
+    SELECT k.ID_ZAPISU, k.WARTOSC FROM KONFIGURATOR k ORDER BY k.ID_ZAPISU;
+END
+GO
+
+-- Fields shown in the list besides the name (at most two are used): id, column alias, field,
+-- name shown.
+CREATE PROCEDURE SH_SelectPolaListyArtkulow ()
+BEGIN
+    SELECT p.ID_POLA, CONCAT('POLE_', ROW_NUMBER() OVER (ORDER BY p.ID_POLA)) AS POLE, p.NAZWA_POLA_MAG, p.NAZWA_POLA_TORRAVAN
+    FROM POLA_WYSZUKIWANIA p
+    WHERE p.CZY_POKAZYWAC_LISTA = 1 AND p.NAZWA_POLA_MAG <> 'NAZWA'
+    ORDER BY p.ID_POLA;
+END
+GO
+
+-- Fields the customer may search by; the last entry (empty value) searches every one of them.
+CREATE PROCEDURE SH_SelectPolaWyszukiwaniaDostepne ()
+BEGIN
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+          FROM POLA_WYSZUKIWANIA p WHERE p.CZY_UDOSTEPNIAC = 1
+          UNION ALL
+          SELECT 2147483647, '', 'Wszystkie pola') x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- What the card view can be sorted by: the list's fields and the name, the prices (unless the
+-- user's permission group hides them) and the stock (when the group shows it; guests: parameter
+-- 14).
+CREATE PROCEDURE SH_SelectPolaWyszukiwaniaSortujPo (
+    IN id_uzytkownika DECIMAL(12,0)
+)
+BEGIN
+    DECLARE ceny VARCHAR(3) DEFAULT 'TAK';
+    DECLARE stany VARCHAR(3) DEFAULT 'NIE';
+    IF id_uzytkownika IS NOT NULL THEN
+        SELECT g.CZY_CENY, g.CZY_STANY INTO ceny, stany
+        FROM UZYTKOWNICY u JOIN GRUPY_UPRAWNIEN g ON g.ID_GRUPY = u.ID_GRUPY
+        WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+    END IF;
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+          FROM POLA_WYSZUKIWANIA p WHERE p.CZY_POKAZYWAC_LISTA = 1 OR p.NAZWA_POLA_MAG = 'NAZWA'
+          UNION ALL SELECT 1000001, 'CENA_NETTO', 'Cena netto' FROM DUAL WHERE ceny <> 'NIE'
+          UNION ALL SELECT 1000002, 'CENA_BRUTTO', 'Cena brutto' FROM DUAL WHERE ceny <> 'NIE'
+          UNION ALL SELECT 1000003, 'DOSTEPNE', 'Dostępność' FROM DUAL WHERE stany = 'TAK') x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- The article window's description: the fields shown in the window (POLA_WYSZUKIWANIA
+-- CZY_POKAZYWAC_OKNO) and the description, as field, name shown, value; with czy_program_lojal
+-- TAK also the loyalty points.
+CREATE PROCEDURE SH_SelectOpisDlaArtykulu (
+    IN id_magazynu DECIMAL(14,0),
+    IN indeks_katalogowy VARCHAR(20),
+    IN czy_program_lojal VARCHAR(50)
+)
+BEGIN
+    DECLARE artykul INT;
+    SET artykul = (SELECT MIN(t.ID_ARTYKULU) FROM TOWARY t
+                   WHERE t.INDEKS_KATALOGOWY = indeks_katalogowy AND (id_magazynu IS NULL OR t.ID_MAGAZYNU = id_magazynu));
+    SELECT x.NAZWA_POLA_MAG, x.NAZWA_POLA_TORRAVAN, x.WARTOSC
+    FROM (SELECT p.ID_POLA, p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN,
+                 IFNULL(RT_PoleTowaru(artykul, p.NAZWA_POLA_MAG), '') AS WARTOSC
+          FROM POLA_WYSZUKIWANIA p
+          WHERE artykul IS NOT NULL AND (p.CZY_POKAZYWAC_OKNO = 1 OR p.NAZWA_POLA_MAG = 'OPIS')
+          UNION ALL
+          SELECT 2147483647, 'PRG_ILOSC', 'Punkty', CAST(t.PRG_ILOSC AS CHAR)
+          FROM TOWARY t WHERE t.ID_ARTYKULU = artykul AND czy_program_lojal = 'TAK' AND t.PRG_LOJAL = 1) x
+    ORDER BY x.ID_POLA;
+END
+GO
+
+-- The pictures of the article of index indeks_katalogowy (the first such article with pictures):
+-- picture (kept in the database: gdzie_obrazki B), file name, extension; by ID_BLOBA or
+-- NAZWA_PLIKU (parameter 70) in direction sort_kierunek (parameter 71).
+CREATE PROCEDURE SH_SelectObrazkiDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    IN sortuj_po VARCHAR(10),
+    IN sort_kierunek VARCHAR(4)
+)
+BEGIN
+    SELECT z.ZDJECIE, z.NAZWA_PLIKU, z.ROZSZERZENIE
+    FROM MAG_ZDJECIE_ARTYKULU z
+    WHERE z.ID_ARTYKULU = (SELECT MIN(a.ID_ARTYKULU) FROM MAG_ARTYKUL a
+                           WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy
+                             AND EXISTS (SELECT 1 FROM MAG_ZDJECIE_ARTYKULU z2 WHERE z2.ID_ARTYKULU = a.ID_ARTYKULU))
+    ORDER BY CASE WHEN UPPER(sort_kierunek) = 'DESC' THEN NULL WHEN UPPER(sortuj_po) = 'NAZWA_PLIKU' THEN z.NAZWA_PLIKU END ASC,
+             CASE WHEN UPPER(sort_kierunek) = 'DESC' AND UPPER(sortuj_po) = 'NAZWA_PLIKU' THEN z.NAZWA_PLIKU END DESC,
+             CASE WHEN UPPER(sort_kierunek) = 'DESC' THEN z.ID_BLOBA END DESC,
+             z.ID_BLOBA ASC;
+END
+GO
+
+-- The thumbnail of one picture: the same rows as SH_SelectObrazkiDlaArtykulu (the page takes row
+-- nr, the first without it).
+CREATE PROCEDURE SH_SelectObrazekDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    IN sortuj_po VARCHAR(10),
+    IN sort_kierunek VARCHAR(4)
+)
+BEGIN
+    CALL SH_SelectObrazkiDlaArtykulu(baza_mag, indeks_katalogowy, gdzie_obrazki, sortuj_po, sort_kierunek);
+END
+GO
+
+-- The number of pictures of the article of index indeks_katalogowy.
+CREATE PROCEDURE SH_SelectLiczbaObrazkowDlaArtykulu (
+    IN baza_mag VARCHAR(50),
+    IN indeks_katalogowy VARCHAR(20),
+    IN gdzie_obrazki CHAR(1),
+    OUT ilosc_obrazkow INT
+)
+BEGIN
+    SET ilosc_obrazkow = IFNULL((SELECT MAX(x.ILOSC) FROM (SELECT COUNT(*) AS ILOSC FROM MAG_ZDJECIE_ARTYKULU z
+                                 JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = z.ID_ARTYKULU
+                                 WHERE a.INDEKS_KATALOGOWY = indeks_katalogowy GROUP BY a.ID_ARTYKULU) x), 0);
+END
+GO
 
 
 -- =============================================================================================
@@ -1431,6 +2178,72 @@ GO
 -- =============================================================================================
 -- Area A1: connection settings and configuration
 -- =============================================================================================
+--
+-- The configuration page (Konfiguracja) shows every parameter and saves each one through
+-- SH_UpdateParametry; its lists come from the procedures below. The connection page (defaulta)
+-- keeps the server and the databases in App_Data/ustawienia.xml and saves the company (parameter
+-- 11) and the default warehouse (parameter 16) the same way.
+
+-- Saves one parameter. ilosc_parametrow is the number of parameters the calling page knows; the
+-- value is kept by id, so it changes nothing here.
+CREATE PROCEDURE SH_UpdateParametry (
+    IN id_parametru DECIMAL(9,0),
+    IN wartosc_parametru VARCHAR(50),
+    IN ilosc_parametrow DECIMAL(9,0)
+)
+BEGIN
+    UPDATE PARAMETRY p SET p.WARTOSC_PARAMETRU = wartosc_parametru WHERE p.ID_PARAMETRU = id_parametru;
+END
+GO
+
+-- Permission groups (parameter 50, the users' pages).
+CREATE PROCEDURE RT_SelectGrupyUzytkownikow ()
+BEGIN
+    SELECT g.ID_GRUPY AS id_grupy, g.NAZWA_GRUPY AS nazwa_grupy
+    FROM GRUPY_UPRAWNIEN g
+    ORDER BY g.ID_GRUPY;
+END
+GO
+
+-- Client groups: column 0 the id, column 1 the name (parameter 59, clients, definitions).
+CREATE PROCEDURE SH_SelectGrupyKlientow ()
+BEGIN
+    SELECT g.ID_GRUPY_KLIENTOW AS id_grupy_klienta, g.NAZWA_GRUPY AS nazwa_grupy_klienta
+    FROM GRUPY_KLIENTOW g
+    ORDER BY g.ID_GRUPY_KLIENTOW;
+END
+GO
+
+-- The warehouse's contractor groups and classifications (parameters 55 and 56) of the replicated
+-- company; the first row, with an empty id, is none.
+CREATE PROCEDURE SH_SelectGrupyKontrahentow ()
+BEGIN
+    SELECT '' AS ID_GRUPY, '' AS NAZWA, 0 AS KOLEJNOSC
+    UNION ALL
+    SELECT CAST(g.ID_GRUPY AS CHAR), g.NAZWA, 1 FROM MAG_GRUPA_KONTRAHENTOW g
+    ORDER BY KOLEJNOSC, NAZWA;
+END
+GO
+
+CREATE PROCEDURE SH_SelectKlasyfikacjaKontrahentow ()
+BEGIN
+    SELECT '' AS ID_KLASYFIKACJI, '' AS NAZWA, 0 AS KOLEJNOSC
+    UNION ALL
+    SELECT CAST(k.ID_KLASYFIKACJI AS CHAR), k.NAZWA, 1 FROM MAG_KLASYFIKACJA_KONTRAHENTOW k
+    ORDER BY KOLEJNOSC, NAZWA;
+END
+GO
+
+-- What the article list can be sorted by by default (parameter 43): the name and the fields shown
+-- on the list.
+CREATE PROCEDURE SH_SelectSortujPoDefault ()
+BEGIN
+    SELECT p.NAZWA_POLA_MAG, IFNULL(p.NAZWA_POLA_TORRAVAN, p.NAZWA_POLA_MAG) AS NAZWA_POLA_TORRAVAN
+    FROM POLA_WYSZUKIWANIA p
+    WHERE p.CZY_POKAZYWAC_LISTA = 1 OR p.NAZWA_POLA_MAG = 'NAZWA'
+    ORDER BY p.ID_POLA;
+END
+GO
 
 
 -- =============================================================================================
