@@ -15,6 +15,9 @@ Partial Public Class Definicje
     Dim uzytkownik As String = "portemaster"
     Dim haslo As String = "<haslo>"
     Dim bazamag As String = OperacjeXml.Odczytaj("bazamag")
+    ' The page's own connection: its methods open and close this one (GlobalMod.Conn gives a new
+    ' one at every read).
+    Dim Conn As SqlConnection = GlobalMod.Conn
 
     Dim sTypDrzewa As String = GlobalMod.Param(12)
     Dim domyslnyMagazyn As String = GlobalMod.Param(16)
