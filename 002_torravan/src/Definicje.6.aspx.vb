@@ -269,3 +269,193 @@ Partial Public Class Definicje
 #End Region
 
 End Class
+
+Partial Public Class Definicje
+
+#Region "Obsluga przyciskow"
+
+    Private Sub ibEdytujDostawa_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibEdytujDostawa.Click
+        CzyscKomunikatyDostawy()
+        tbDostawa.Enabled = True
+        tbKosztDost.Enabled = True
+        tbMinWartZw.Enabled = True
+        bUpdateDostawa.Visible = True
+        bZatwierdzDostawa.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Unlocks or locks the permission group's name and lists; unlocked, the dependency rules apply.
+    ''' </summary>
+    Private Sub UstawEdycjeGrupy(ByVal wlacz As Boolean)
+        For Each dl As DropDownList In New DropDownList() {dlCzyZablokowany, dlCzyStanRealizacji, dlCzyWz, dlCzyWszystkieZam, dlCzyCeny, dlCzyZamowienia, dlCzyRozrachunki, dlCzyStany, dlCzyFaktury, dlCzyMagazyny, dlCzyEksport}
+            dl.Enabled = wlacz
+        Next
+        tbGrupy.Enabled = wlacz
+        If wlacz Then
+            UstawDlZamowienia()
+            UstawDlFaktury()
+            UstawDlRozrachunki()
+        End If
+    End Sub
+
+    Private Sub ibDodajGrupeUprawnien_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibDodajGrupeUprawnien.Click
+        CzyscKomunikatyGrupy()
+        tbGrupy.Text = "Nowa"
+        bDodajGrupe.Visible = True
+        bUpdateGrupa.Visible = False
+        UstawEdycjeGrupy(True)
+    End Sub
+
+    Private Sub ibEdytujGrupeUprawnien_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibEdytujGrupeUprawnien.Click
+        CzyscKomunikatyGrupy()
+        If dlGrupa.SelectedItem Is Nothing Then Exit Sub
+        tbGrupy.Text = dlGrupa.SelectedItem.Text
+        bUpdateGrupa.Visible = True
+        bDodajGrupe.Visible = False
+        UstawEdycjeGrupy(True)
+    End Sub
+
+    Private Sub bDodajGrupe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bDodajGrupe.Click
+        CzyscKomunikatyGrupy()
+        If DodajGrupeUprawnien() = "" Then
+            bDodajGrupe.Visible = False
+            UstawEdycjeGrupy(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected group (SH_DeleteGrupaUprawnien, or SH_DeleteGrupaKlienta for a client
+    ''' group); returns "" or the procedure's message.
+    ''' </summary>
+    Private Function UsunGrupe(ByVal procedura As String, ByVal parametr As String, ByVal id As String) As String
+        Dim cmd As New SqlCommand(procedura, Conn)
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.Parameters.Add(New SqlParameter(parametr, SqlDbType.Decimal, 14)).Value = id
+        Dim tKomunikat As New SqlParameter("@komunikat", SqlDbType.VarChar, 500)
+        tKomunikat.Direction = ParameterDirection.Output
+        cmd.Parameters.Add(tKomunikat)
+        Try
+            Conn.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            If Conn.State = ConnectionState.Open Then Conn.Close()
+        End Try
+        Return If(IsDBNull(tKomunikat.Value), "", CType(tKomunikat.Value, String))
+    End Function
+
+    Private Sub ibUsunGrupeUprawnien_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibUsunGrupeUprawnien.Click
+        CzyscKomunikatyGrupy()
+        If dlGrupa.SelectedItem Is Nothing Then Exit Sub
+        Dim wynik As String = UsunGrupe("SH_DeleteGrupaUprawnien", "@id_grupy", dlGrupa.SelectedValue)
+        If wynik <> "" Then
+            lBladGrupy.Text = wynik
+            Exit Sub
+        End If
+        dlGrupa.Items.Remove(dlGrupa.SelectedItem)
+        lBladGrupy.Text = "Usunięto grupę uprawnień"
+        bDodajGrupe.Visible = False
+        bUpdateGrupa.Visible = False
+        If dlGrupa.Items.Count > 0 Then
+            dlGrupa.SelectedIndex = 0
+            ZaladujUstawieniaGrupy()
+            tbGrupy.Text = dlGrupa.SelectedItem.Text
+        End If
+        UstawEdycjeGrupy(False)
+    End Sub
+
+    Private Sub dlCzyCeny_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dlCzyCeny.SelectedIndexChanged
+        UstawDlFaktury()
+        UstawDlRozrachunki()
+    End Sub
+
+    Private Sub dlCzyFaktury_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dlCzyFaktury.SelectedIndexChanged
+        UstawDlRozrachunki()
+    End Sub
+
+    Private Sub UstawEdycjeGrupyKlientow(ByVal wlacz As Boolean)
+        tbGrupyKlientow.Enabled = wlacz
+        dlCzyRabaty.Enabled = wlacz
+        dlPokazRabaty.Enabled = wlacz
+        dlCzyGrupyCen.Enabled = wlacz
+        dlBlokadaSprzedazy.Enabled = wlacz
+        tbTerminRealizacji.Enabled = wlacz
+        If wlacz Then UstawDlPokazRabaty()
+    End Sub
+
+    Private Sub ibDodajGrupeKlientow_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibDodajGrupeKlientow.Click
+        CzyscKomunikatyGrupyKlientow()
+        tbGrupyKlientow.Text = "Nowa"
+        bDodajGrupyKlientow.Visible = True
+        bUpdateGrupyKlientow.Visible = False
+        UstawEdycjeGrupyKlientow(True)
+    End Sub
+
+    Private Sub ibEdytujGrupeKlientow_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibEdytujGrupeKlientow.Click
+        CzyscKomunikatyGrupyKlientow()
+        If dlGrupyKlientow.SelectedItem Is Nothing Then Exit Sub
+        tbGrupyKlientow.Text = dlGrupyKlientow.SelectedItem.Text
+        bUpdateGrupyKlientow.Visible = True
+        bDodajGrupyKlientow.Visible = False
+        UstawEdycjeGrupyKlientow(True)
+    End Sub
+
+    Private Sub ibUsunGrupeKlientow_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ibUsunGrupeKlientow.Click
+        CzyscKomunikatyGrupyKlientow()
+        If dlGrupyKlientow.SelectedItem Is Nothing Then Exit Sub
+        Dim wynik As String = UsunGrupe("SH_DeleteGrupaKlienta", "@id_grupy_klienta", dlGrupyKlientow.SelectedValue)
+        If wynik <> "" Then
+            lBladGrupyKlientow.Text = wynik
+            Exit Sub
+        End If
+        dlGrupyKlientow.Items.Remove(dlGrupyKlientow.SelectedItem)
+        lBladGrupyKlientow.Text = "Usunięto grupę klientów"
+        bDodajGrupyKlientow.Visible = False
+        bUpdateGrupyKlientow.Visible = False
+        If dlGrupyKlientow.Items.Count > 0 Then
+            dlGrupyKlientow.SelectedIndex = 0
+            ZaladujUstawieniaGrupyKlientow()
+            tbGrupyKlientow.Text = dlGrupyKlientow.SelectedItem.Text
+        End If
+        UstawEdycjeGrupyKlientow(False)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the shop's start filters under the ids ZaladujUstawieniaFiltrow reads.
+    ''' </summary>
+    Private Sub bZapiszFiltry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bZapiszFiltry.Click
+        Dim tn As Func(Of Boolean, String) = Function(b) If(b, "TAK", "NIE")
+        ZapiszUstawieniaFiltrow(1, tn(cbDostepne.Checked))
+        ZapiszUstawieniaFiltrow(2, tn(cbPromo.Checked))
+        ZapiszUstawieniaFiltrow(3, tn(cbTylkoNowosci.Checked))
+        If tvKategorie.SelectedNode IsNot Nothing Then
+            ZapiszUstawieniaFiltrow(If(sTypDrzewa = "KW", 5, 4), tvKategorie.SelectedNode.Value)
+        End If
+        ZapiszUstawieniaFiltrow(6, ddlWyszukajPo.SelectedValue)
+        ZapiszUstawieniaFiltrow(7, tn(cbTylkoPunkty.Checked))
+        ZapiszUstawieniaFiltrow(8, tn(cbWyprz.Checked))
+        ZapiszUstawieniaFiltrow(13, tbWyszukajPo.Text)
+        ZapiszUstawieniaFiltrow(14, tn(cbRabaty.Checked))
+        lStartoweFiltryInfo.Text = "Zmiany zostały zapisane"
+    End Sub
+
+    ''' <summary>
+    ''' Promotions and sales exclude each other, as in the shop's filters.
+    ''' </summary>
+    Private Sub cbPromo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPromo.CheckedChanged
+        cbWyprz.Enabled = Not cbPromo.Checked
+    End Sub
+
+    Private Sub cbWyprz_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbWyprz.CheckedChanged
+        cbPromo.Enabled = Not cbWyprz.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The chosen start category opens to show its branches.
+    ''' </summary>
+    Private Sub tvKategorie_SelectedNodeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvKategorie.SelectedNodeChanged
+        tvKategorie.SelectedNode.Expand()
+    End Sub
+
+#End Region
+
+End Class

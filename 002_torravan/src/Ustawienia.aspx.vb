@@ -457,7 +457,7 @@ Partial Public Class Definicje
             ' The grid's DataKeyNames must include ID_POLA, CZY_UDOSTEPNIAC, CZY_POKAZYWAC_OKNO,
             ' CZY_POKAZYWAC_LISTA, CZY_EKSPORT_TXT, NAZWA_POLA_MAG and NAZWA_POLA_TORRAVAN, because
             ' every value here is read from DataKeys and not from the bound cells.
-            Dim idPola As Object = gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("ID_POLA")
+            Dim idPola As Object = Klucze(gvWyszukiwanie, e.Row).Item("ID_POLA")
 
             If idPola = 1 Then
                 ' For field 1 the tenth cell (index 9) is hidden, so the column order in the
@@ -470,13 +470,13 @@ Partial Public Class Definicje
             Dim cb3 As CheckBox = CType(e.Row.FindControl("cbPokazywanieLista"), CheckBox)
             Dim cb4 As CheckBox = CType(e.Row.FindControl("cbEksportTxt"), CheckBox)
 
-            Dim id_cb1 As Decimal = CType(gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("CZY_UDOSTEPNIAC"), Decimal)
-            Dim id_cb2 As Decimal = CType(gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("CZY_POKAZYWAC_OKNO"), Decimal)
-            Dim id_cb3 As Decimal = CType(gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("CZY_POKAZYWAC_LISTA"), Decimal)
-            Dim id_cb4 As Decimal = CType(gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("CZY_EKSPORT_TXT"), Decimal)
+            Dim id_cb1 As Decimal = CType(Klucze(gvWyszukiwanie, e.Row).Item("CZY_UDOSTEPNIAC"), Decimal)
+            Dim id_cb2 As Decimal = CType(Klucze(gvWyszukiwanie, e.Row).Item("CZY_POKAZYWAC_OKNO"), Decimal)
+            Dim id_cb3 As Decimal = CType(Klucze(gvWyszukiwanie, e.Row).Item("CZY_POKAZYWAC_LISTA"), Decimal)
+            Dim id_cb4 As Decimal = CType(Klucze(gvWyszukiwanie, e.Row).Item("CZY_EKSPORT_TXT"), Decimal)
 
             Dim lNazwaMag As Label = CType(e.Row.FindControl("lNazwaMag"), Label)
-            lNazwaMag.Text = gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("NAZWA_POLA_MAG").ToString()
+            lNazwaMag.Text = Klucze(gvWyszukiwanie, e.Row).Item("NAZWA_POLA_MAG").ToString()
 
             ' An alternating row in edit mode has RowState Alternate Or Edit rather than plain
             ' Edit, so both values are tested; otherwise every second row would render read-only
@@ -517,7 +517,7 @@ Partial Public Class Definicje
                 End If
 
                 Dim tbNazwaTorravan As TextBox = CType(e.Row.FindControl("tbNazwaTorravan"), TextBox)
-                Dim nazwaTorravan As String = gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("NAZWA_POLA_TORRAVAN").ToString()
+                Dim nazwaTorravan As String = Klucze(gvWyszukiwanie, e.Row).Item("NAZWA_POLA_TORRAVAN").ToString()
                 ' A DBNull key already gives empty text through ToString; the literal text NULL is
                 ' also shown as an empty box.
                 If nazwaTorravan = "NULL" Then
@@ -552,7 +552,7 @@ Partial Public Class Definicje
             Else
 
                 Dim lNazwaTorravan As Label = CType(e.Row.FindControl("lNazwaTorravan"), Label)
-                Dim nazwaTorravan As String = gvWyszukiwanie.DataKeys(e.Row.RowIndex).Item("NAZWA_POLA_TORRAVAN").ToString()
+                Dim nazwaTorravan As String = Klucze(gvWyszukiwanie, e.Row).Item("NAZWA_POLA_TORRAVAN").ToString()
                 If nazwaTorravan = "NULL" Then
                     lNazwaTorravan.Text = ""
                 Else

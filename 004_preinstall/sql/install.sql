@@ -1437,6 +1437,415 @@ GO
 -- Area A2: definitions
 -- =============================================================================================
 
+-- Definitions (Admin/definicje.aspx): delivery methods, the article record that carries the
+-- shipping cost, the admin's names and switches of the category tree; the permission groups
+-- (GRUPY_UPRAWNIEN) and client groups (GRUPY_KLIENTOW, area S3) are edited here too.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- Delivery methods offered at checkout: gross cost, and the gross order value from which
+-- delivery is free (0: never).
+CREATE TABLE SPOSOBY_DOSTAWY (
+    ID_SPOSOBU_DOSTAWY INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    NAZWA_SPOSOBU_DOSTAWY VARCHAR(50) NOT NULL UNIQUE,
+    KOSZT_DOST_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    ZW_WART_ZAM_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0
+)
+GO
+
+-- The warehouse article (a service) that carries the shipping cost on orders; one row, NULL:
+-- none linked.
+CREATE TABLE KART_KOSZT_WYS (
+    ID_USLUGI INT NULL
+)
+GO
+
+-- The admin's changes to the category tree (MAG_KATEGORIA_ARTYKULU_TREE) per warehouse: NAZWA
+-- the own name (NULL: the warehouse's), WYLACZONE 1 for a branch switched off (with all below it).
+CREATE TABLE KAT_TREE_ADM (
+    ID_MAGAZYNU INT NOT NULL,
+    KOD_TREE VARCHAR(30) NOT NULL,
+    NAZWA VARCHAR(50) NULL,
+    WYLACZONE TINYINT NOT NULL DEFAULT 0,
+    PRIMARY KEY (ID_MAGAZYNU, KOD_TREE)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Default rows
+-- ---------------------------------------------------------------------------------------------
+
+INSERT INTO SPOSOBY_DOSTAWY (NAZWA_SPOSOBU_DOSTAWY, KOSZT_DOST_BRUTTO, ZW_WART_ZAM_BRUTTO) VALUES
+('Odbiór osobisty', 0, 0),
+('Kurier', 20, 500)
+GO
+
+INSERT INTO KART_KOSZT_WYS (ID_USLUGI) VALUES (NULL)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- Delivery methods: id, name, cost, free-delivery threshold (read by position).
+CREATE PROCEDURE SH_SelectSposobyDostawy ()
+BEGIN
+    SELECT s.ID_SPOSOBU_DOSTAWY, s.NAZWA_SPOSOBU_DOSTAWY, s.KOSZT_DOST_BRUTTO, s.ZW_WART_ZAM_BRUTTO
+    FROM SPOSOBY_DOSTAWY s ORDER BY s.ID_SPOSOBU_DOSTAWY;
+END
+GO
+
+CREATE PROCEDURE SH_InsertSposobDostawy (
+    IN nazwa_sposobu_dostawy VARCHAR(50),
+    OUT komunikat VARCHAR(500),
+    OUT id_sposobu_dostawy DECIMAL(14,0),
+    IN koszt_dost_brutto DECIMAL(14,2),
+    IN zw_wart_zam_brutto DECIMAL(14,2)
+)
+BEGIN
+    SET komunikat = NULL, id_sposobu_dostawy = NULL;
+    IF EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy)) THEN
+        SET komunikat = 'Sposób dostawy o tej nazwie już istnieje';
+    ELSEIF koszt_dost_brutto < 0 OR zw_wart_zam_brutto < 0 THEN
+        SET komunikat = 'Koszt i wartość zamówienia nie mogą być ujemne';
+    ELSE
+        INSERT INTO SPOSOBY_DOSTAWY (NAZWA_SPOSOBU_DOSTAWY, KOSZT_DOST_BRUTTO, ZW_WART_ZAM_BRUTTO)
+        VALUES (TRIM(nazwa_sposobu_dostawy), koszt_dost_brutto, zw_wart_zam_brutto);
+        SET id_sposobu_dostawy = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateSposobDostawy (
+    IN nazwa_sposobu_dostawy VARCHAR(50),
+    IN id_sposobu_dostawy DECIMAL(14,0),
+    OUT komunikat VARCHAR(500),
+    IN koszt_dost_brutto DECIMAL(14,2),
+    IN zw_wart_zam_brutto DECIMAL(14,2)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_sposobu_dostawy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę sposobu dostawy';
+    ELSEIF EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy)
+                   AND s.ID_SPOSOBU_DOSTAWY <> id_sposobu_dostawy) THEN
+        SET komunikat = 'Sposób dostawy o tej nazwie już istnieje';
+    ELSEIF koszt_dost_brutto < 0 OR zw_wart_zam_brutto < 0 THEN
+        SET komunikat = 'Koszt i wartość zamówienia nie mogą być ujemne';
+    ELSE
+        UPDATE SPOSOBY_DOSTAWY s SET s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy),
+            s.KOSZT_DOST_BRUTTO = koszt_dost_brutto, s.ZW_WART_ZAM_BRUTTO = zw_wart_zam_brutto
+        WHERE s.ID_SPOSOBU_DOSTAWY = id_sposobu_dostawy;
+    END IF;
+END
+GO
+
+-- Deletes by name and gives the name back; the last method stays (the page and checkout need
+-- one), then the name comes back empty with the message.
+CREATE PROCEDURE SH_DeleteSposobDostawy (
+    INOUT nazwa_sposobu_dostawy VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF (SELECT COUNT(*) FROM SPOSOBY_DOSTAWY s) <= 1 THEN
+        SET komunikat = 'Nie można usunąć ostatniego sposobu dostawy', nazwa_sposobu_dostawy = '';
+    ELSE
+        DELETE FROM SPOSOBY_DOSTAWY WHERE SPOSOBY_DOSTAWY.NAZWA_SPOSOBU_DOSTAWY = nazwa_sposobu_dostawy;
+    END IF;
+END
+GO
+
+-- The article record that carries the shipping cost: id and name, or the message that none is
+-- linked.
+CREATE PROCEDURE SH_SelectKartKosztWysMag (
+    OUT id_uslugi DECIMAL(12,0),
+    OUT nazwa_uslugi VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SELECT k.ID_USLUGI, (SELECT a.NAZWA FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = k.ID_USLUGI LIMIT 1)
+    INTO id_uslugi, nazwa_uslugi FROM KART_KOSZT_WYS k LIMIT 1;
+    IF nazwa_uslugi IS NULL THEN
+        SET id_uslugi = NULL, komunikat = 'Kartoteka kosztu wysyłki nie jest podłączona';
+    ELSE
+        SET komunikat = 'Podłączona kartoteka kosztu wysyłki';
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateKartKosztWysMag (
+    IN id_uslugi DECIMAL(12,0),
+    OUT nazwa_uslugi VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET nazwa_uslugi = (SELECT a.NAZWA FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = id_uslugi LIMIT 1);
+    IF nazwa_uslugi IS NULL THEN
+        SET komunikat = CONCAT('Nie ma w magazynie kartoteki o numerze ', id_uslugi);
+    ELSE
+        UPDATE KART_KOSZT_WYS SET KART_KOSZT_WYS.ID_USLUGI = id_uslugi;
+        SET komunikat = 'Podłączono kartotekę kosztu wysyłki';
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_CzyscKartKosztWysMag ()
+BEGIN
+    UPDATE KART_KOSZT_WYS SET KART_KOSZT_WYS.ID_USLUGI = NULL;
+END
+GO
+
+-- Permission groups.
+CREATE PROCEDURE SH_SelectUprawnieniaDlaGrupy (
+    IN id_grupy DECIMAL(14,0)
+)
+BEGIN
+    SELECT g.CZY_MAGAZYNY, g.CZY_STANY, g.CZY_ZAMOWIENIA, g.CZY_WSZYSTKIE_ZAMOWIENIA, g.CZY_STAN_REALIZACJI,
+           g.CZY_FAKTURY, g.CZY_ROZRACHUNKI, g.CZY_MAILING, g.CZY_ZABLOKOWANY, g.CZY_CENY, g.CZY_WZ, g.CZY_EXPORT_TXT
+    FROM GRUPY_UPRAWNIEN g WHERE g.ID_GRUPY = id_grupy;
+END
+GO
+
+CREATE PROCEDURE SH_InsertGrupaUprawnien (
+    IN nazwa_grupy VARCHAR(50), OUT komunikat VARCHAR(500), OUT id_grupy DECIMAL(14,0),
+    IN czy_magazyny CHAR(3), IN czy_stany CHAR(3), IN czy_zamowienia CHAR(3), IN czy_wszystkie_zamowienia CHAR(3),
+    IN czy_stan_realizacji CHAR(3), IN czy_faktury CHAR(3), IN czy_rozrachunki CHAR(3), IN czy_mailing CHAR(3),
+    IN czy_zablokowany CHAR(3), IN czy_ceny CHAR(3), IN czy_wz CHAR(3), IN czy_eksport_txt CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL, id_grupy = NULL;
+    IF TRIM(IFNULL(nazwa_grupy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_UPRAWNIEN g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy)) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        INSERT INTO GRUPY_UPRAWNIEN (NAZWA_GRUPY, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA,
+            CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
+        VALUES (TRIM(nazwa_grupy), czy_magazyny, czy_stany, czy_zamowienia, czy_wszystkie_zamowienia,
+            czy_stan_realizacji, czy_faktury, czy_rozrachunki, czy_mailing, czy_zablokowany, czy_ceny, czy_wz, czy_eksport_txt);
+        SET id_grupy = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateGrupaUprawnien (
+    IN nazwa_grupy VARCHAR(50), OUT komunikat VARCHAR(500), IN id_grupy DECIMAL(14,0),
+    IN czy_magazyny CHAR(3), IN czy_stany CHAR(3), IN czy_zamowienia CHAR(3), IN czy_wszystkie_zamowienia CHAR(3),
+    IN czy_stan_realizacji CHAR(3), IN czy_faktury CHAR(3), IN czy_rozrachunki CHAR(3), IN czy_mailing CHAR(3),
+    IN czy_zablokowany CHAR(3), IN czy_ceny CHAR(3), IN czy_wz CHAR(3), IN czy_eksport_txt CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_grupy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_UPRAWNIEN g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy) AND g.ID_GRUPY <> id_grupy) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        UPDATE GRUPY_UPRAWNIEN g SET g.NAZWA_GRUPY = TRIM(nazwa_grupy), g.CZY_MAGAZYNY = czy_magazyny, g.CZY_STANY = czy_stany,
+            g.CZY_ZAMOWIENIA = czy_zamowienia, g.CZY_WSZYSTKIE_ZAMOWIENIA = czy_wszystkie_zamowienia,
+            g.CZY_STAN_REALIZACJI = czy_stan_realizacji, g.CZY_FAKTURY = czy_faktury, g.CZY_ROZRACHUNKI = czy_rozrachunki,
+            g.CZY_MAILING = czy_mailing, g.CZY_ZABLOKOWANY = czy_zablokowany, g.CZY_CENY = czy_ceny, g.CZY_WZ = czy_wz,
+            g.CZY_EXPORT_TXT = czy_eksport_txt
+        WHERE g.ID_GRUPY = id_grupy;
+    END IF;
+END
+GO
+
+-- A group with users, the administrators' (1) and the default group of new users (parameter 50)
+-- stay.
+CREATE PROCEDURE SH_DeleteGrupaUprawnien (
+    IN id_grupy DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF id_grupy = 1 OR id_grupy = (SELECT CAST(p.WARTOSC_PARAMETRU AS DECIMAL(14,0)) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 50) THEN
+        SET komunikat = 'Tej grupy nie można usunąć';
+    ELSEIF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_GRUPY = id_grupy) THEN
+        SET komunikat = 'Grupa ma użytkowników, nie można jej usunąć';
+    ELSE
+        DELETE FROM GRUPY_UPRAWNIEN WHERE GRUPY_UPRAWNIEN.ID_GRUPY = id_grupy;
+    END IF;
+END
+GO
+
+-- Client groups.
+CREATE PROCEDURE SH_SelectUstawieniaDlaGrupyKlienta (
+    IN id_grupy_klienta DECIMAL(14,0)
+)
+BEGIN
+    SELECT g.CZY_RABATY AS czy_rabaty, g.CZY_GRUPY_CEN AS czy_grupy_cen, g.CZY_POKAZYWAC_RABAT AS czy_pokazywac_rabat,
+           g.CZY_BLOKADA_SPRZEDAZY AS czy_blokada_sprzedazy, g.TERMIN_REAL_ZAM AS termin_real_zam
+    FROM GRUPY_KLIENTOW g WHERE g.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+END
+GO
+
+CREATE PROCEDURE SH_InsertGrupaKlienta (
+    IN nazwa_grupy_klienta VARCHAR(50), OUT komunikat VARCHAR(500), OUT id_grupy_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3), IN czy_rabaty CHAR(3), IN termin_real_zam INT, IN czy_pokazywac_rabat CHAR(3),
+    IN czy_blokada_sprzedazy CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL, id_grupy_klienta = NULL;
+    IF EXISTS (SELECT 1 FROM GRUPY_KLIENTOW g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta)) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        INSERT INTO GRUPY_KLIENTOW (NAZWA_GRUPY, CZY_GRUPY_CEN, CZY_RABATY, TERMIN_REAL_ZAM, CZY_POKAZYWAC_RABAT, CZY_BLOKADA_SPRZEDAZY)
+        VALUES (TRIM(nazwa_grupy_klienta), czy_grupy_cen, czy_rabaty, IFNULL(termin_real_zam, 0), czy_pokazywac_rabat, czy_blokada_sprzedazy);
+        SET id_grupy_klienta = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateGrupaKlienta (
+    IN nazwa_grupy_klienta VARCHAR(50), OUT komunikat VARCHAR(500), IN id_grupy_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3), IN czy_rabaty CHAR(3), IN termin_real_zam INT, IN czy_pokazywac_rabat CHAR(3),
+    IN czy_blokada_sprzedazy CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_grupy_klienta, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_KLIENTOW g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta) AND g.ID_GRUPY_KLIENTOW <> id_grupy_klienta) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        UPDATE GRUPY_KLIENTOW g SET g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta), g.CZY_GRUPY_CEN = czy_grupy_cen,
+            g.CZY_RABATY = czy_rabaty, g.TERMIN_REAL_ZAM = IFNULL(termin_real_zam, 0),
+            g.CZY_POKAZYWAC_RABAT = czy_pokazywac_rabat, g.CZY_BLOKADA_SPRZEDAZY = czy_blokada_sprzedazy
+        WHERE g.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+    END IF;
+END
+GO
+
+-- A group that has clients stays.
+CREATE PROCEDURE SH_DeleteGrupaKlienta (
+    IN id_grupy_klienta DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF EXISTS (SELECT 1 FROM KLIENCI k WHERE k.ID_GRUPY_KLIENTOW = id_grupy_klienta) THEN
+        SET komunikat = 'Grupa ma klientów, nie można jej usunąć';
+    ELSE
+        DELETE FROM GRUPY_KLIENTOW WHERE GRUPY_KLIENTOW.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+    END IF;
+END
+GO
+
+-- Article fields (search, window, list, export) and their shown names.
+CREATE PROCEDURE SH_SelectPolaWyszukiwania ()
+BEGIN
+    SELECT p.ID_POLA, p.NAZWA_POLA_MAG, p.NAZWA_POLA_TORRAVAN, p.CZY_UDOSTEPNIAC, p.CZY_POKAZYWAC_OKNO,
+           p.CZY_POKAZYWAC_LISTA, p.CZY_EKSPORT_TXT
+    FROM POLA_WYSZUKIWANIA p ORDER BY p.ID_POLA;
+END
+GO
+
+CREATE PROCEDURE SH_UpdatePoleWyszukiwania (
+    IN id_pola DECIMAL(9,0), IN nazwa_pola_torravan VARCHAR(50), IN czy_udostepniac TINYINT,
+    IN czy_pokazywac_okno TINYINT, IN czy_pokazywac_lista TINYINT, IN czy_eksport_txt TINYINT,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_pola_torravan, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę pola';
+    ELSE
+        UPDATE POLA_WYSZUKIWANIA p SET p.NAZWA_POLA_TORRAVAN = TRIM(nazwa_pola_torravan), p.CZY_UDOSTEPNIAC = czy_udostepniac,
+            p.CZY_POKAZYWAC_OKNO = czy_pokazywac_okno, p.CZY_POKAZYWAC_LISTA = czy_pokazywac_lista, p.CZY_EKSPORT_TXT = czy_eksport_txt
+        WHERE p.ID_POLA = id_pola;
+    END IF;
+END
+GO
+
+-- Texts: the company header, the technical message, the own messages.
+CREATE PROCEDURE SH_UpdateNaglowekFirmy (
+    IN naglowek VARCHAR(500)
+)
+BEGIN
+    UPDATE NAGLOWEK_FIRMY SET NAGLOWEK_FIRMY.NAGLOWEK = IFNULL(naglowek, '');
+END
+GO
+
+CREATE PROCEDURE SH_UpdateKomunikatTech (
+    IN komunikat_tech VARCHAR(500)
+)
+BEGIN
+    UPDATE KOMUNIKAT_TECH SET KOMUNIKAT_TECH.KOMUNIKAT_TECH = IFNULL(komunikat_tech, '');
+END
+GO
+
+CREATE PROCEDURE RT_UpdateKomunikaty (
+    IN tekst VARCHAR(1000),
+    IN id_komunikatu DECIMAL(4,0)
+)
+BEGIN
+    UPDATE KOMUNIKATY SET KOMUNIKATY.TEKST = IFNULL(tekst, '') WHERE KOMUNIKATY.ID_KOMUNIKATU = id_komunikatu;
+END
+GO
+
+-- The category tree as the admin sees it for a warehouse: the main branch (empty code), then each
+-- branch with its name (own or the warehouse's) and WYLACZONE (0 on, 1 off).
+CREATE PROCEDURE SH_SelectKatTreeAdm (
+    IN id_magazynu VARCHAR(18)
+)
+BEGIN
+    SELECT '' AS KOD_TREE, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA,
+           0 AS WYLACZONE
+    UNION ALL
+    SELECT k.KOD_TREE, IFNULL(a.NAZWA, k.NAZWA), IFNULL(a.WYLACZONE, 0)
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    LEFT JOIN KAT_TREE_ADM a ON a.KOD_TREE = k.KOD_TREE AND a.ID_MAGAZYNU = id_magazynu
+    ORDER BY 1;
+END
+GO
+
+-- Renames a branch; no name gives the branch the warehouse's name back.
+CREATE PROCEDURE SH_UpdateKatTreeAdm (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0),
+    IN nazwa VARCHAR(50)
+)
+BEGIN
+    INSERT INTO KAT_TREE_ADM (ID_MAGAZYNU, KOD_TREE, NAZWA) VALUES (id_magazynu, kod_tree, NULLIF(TRIM(nazwa), ''))
+    ON DUPLICATE KEY UPDATE NAZWA = NULLIF(TRIM(nazwa), '');
+END
+GO
+
+-- Switches a branch and every branch below it on or off.
+CREATE PROCEDURE SH_WlaczKatTree (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KAT_TREE_ADM a SET a.WYLACZONE = 0 WHERE a.ID_MAGAZYNU = id_magazynu AND a.KOD_TREE LIKE CONCAT(kod_tree, '%');
+END
+GO
+
+CREATE PROCEDURE SH_WylaczKatTree (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0)
+)
+BEGIN
+    INSERT INTO KAT_TREE_ADM (ID_MAGAZYNU, KOD_TREE, WYLACZONE)
+    SELECT id_magazynu, k.KOD_TREE, 1 FROM MAG_KATEGORIA_ARTYKULU_TREE k WHERE k.KOD_TREE LIKE CONCAT(kod_tree, '%')
+    ON DUPLICATE KEY UPDATE WYLACZONE = 1;
+END
+GO
+
+-- Every branch of the warehouse gets the warehouse's name back.
+CREATE PROCEDURE SH_PrzywrocNazwyKatTree (
+    IN id_magazynu VARCHAR(18)
+)
+BEGIN
+    UPDATE KAT_TREE_ADM a SET a.NAZWA = NULL WHERE a.ID_MAGAZYNU = id_magazynu;
+END
+GO
+
+
 
 -- =============================================================================================
 -- Area A3: articles admin
