@@ -1552,6 +1552,8 @@ BEGIN
     SET komunikat = NULL;
     IF (SELECT COUNT(*) FROM SPOSOBY_DOSTAWY s) <= 1 THEN
         SET komunikat = 'Nie można usunąć ostatniego sposobu dostawy', nazwa_sposobu_dostawy = '';
+    ELSEIF NOT EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = nazwa_sposobu_dostawy) THEN
+        SET komunikat = 'Nie ma takiego sposobu dostawy, lista została odświeżona';
     ELSE
         DELETE FROM SPOSOBY_DOSTAWY WHERE SPOSOBY_DOSTAWY.NAZWA_SPOSOBU_DOSTAWY = nazwa_sposobu_dostawy;
     END IF;
