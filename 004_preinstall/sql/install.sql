@@ -2173,6 +2173,59 @@ GO
 -- =============================================================================================
 -- Area S8: password and own account
 -- =============================================================================================
+--
+-- A forgotten password (przypomnijhaslo): the user's login gets a new key (UZYTKOWNICY.KLUCZ) and
+-- the mail a link with the user's id and that key; reset.aspx sets the new password for the id
+-- and key and clears the key, so a link works once. The own account page (uzytkownikzmiana) sets
+-- a new password the same way, after checking the old one (SH_LogowanieUzytkownika).
+
+-- A new reminder key for the user of this login: the user's id and e-mail address, or a message
+-- (komunikat) when no mail may be sent (account blocked, no address); an unknown login leaves
+-- every output NULL.
+CREATE PROCEDURE SH_UpdateUzytkownikKlucz (
+    IN login VARCHAR(50),
+    IN klucz VARCHAR(15),
+    OUT id_uzytkownika DECIMAL(12,0),
+    OUT email_u VARCHAR(50),
+    OUT komunikat VARCHAR(250)
+)
+BEGIN
+    DECLARE czy_zablokowany CHAR(3);
+    SET id_uzytkownika = NULL, email_u = NULL, komunikat = NULL;
+    SELECT u.ID_UZYTKOWNIKA, u.EMAIL_U, u.CZY_ZABLOKOWANY INTO id_uzytkownika, email_u, czy_zablokowany
+    FROM UZYTKOWNICY u WHERE u.LOGIN = login LIMIT 1;
+    IF id_uzytkownika IS NOT NULL THEN
+        SET email_u = IFNULL(email_u, '');
+    END IF;
+    IF czy_zablokowany = 'TAK' THEN
+        SET komunikat = 'Konto tego użytkownika jest zablokowane. Prosimy o kontakt z obsługą sklepu.';
+    ELSEIF email_u = '' THEN
+        SET komunikat = 'Użytkownik nie ma adresu e-mail. Prosimy o kontakt z obsługą sklepu.';
+    ELSEIF id_uzytkownika IS NOT NULL THEN
+        UPDATE UZYTKOWNICY u SET u.KLUCZ = klucz WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+    END IF;
+END
+GO
+
+-- The new password of the user whose key this is; the key is then cleared. A wrong or used key,
+-- or an empty password, changes nothing; komunikat says what happened.
+CREATE PROCEDURE SH_ResetUserPass (
+    IN new_pass VARCHAR(20),
+    IN klucz VARCHAR(15),
+    IN id_uzytkownika DECIMAL(12,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    IF IFNULL(new_pass, '') = '' THEN
+        SET komunikat = 'Hasło nie może być puste.';
+    ELSEIF IFNULL(klucz, '') = '' OR NOT EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika AND BINARY u.KLUCZ = BINARY klucz) THEN
+        SET komunikat = 'Link do zmiany hasła jest nieprawidłowy lub został już wykorzystany.';
+    ELSE
+        UPDATE UZYTKOWNICY u SET u.HASLO = new_pass, u.KLUCZ = NULL WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+        SET komunikat = 'Hasło zostało zmienione.';
+    END IF;
+END
+GO
 
 
 -- =============================================================================================
