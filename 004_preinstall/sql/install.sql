@@ -2179,7 +2179,7 @@ GO
 -- and key and clears the key, so a link works once. The own account page (uzytkownikzmiana) sets
 -- a new password the same way, after checking the old one (SH_LogowanieUzytkownika).
 
--- A new reminder key for the user of this login: the user's id and e-mail address, or a message
+-- A new reminder key for the user of this login: the user's id and e-mail address, and a message
 -- (komunikat) when no mail may be sent (account blocked, no address); an unknown login leaves
 -- every output NULL.
 CREATE PROCEDURE SH_UpdateUzytkownikKlucz (
@@ -2195,14 +2195,13 @@ BEGIN
     SELECT u.ID_UZYTKOWNIKA, u.EMAIL_U, u.CZY_ZABLOKOWANY INTO id_uzytkownika, email_u, czy_zablokowany
     FROM UZYTKOWNICY u WHERE u.LOGIN = login LIMIT 1;
     IF id_uzytkownika IS NOT NULL THEN
+        UPDATE UZYTKOWNICY u SET u.KLUCZ = klucz WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
         SET email_u = IFNULL(email_u, '');
     END IF;
     IF czy_zablokowany = 'TAK' THEN
         SET komunikat = 'Konto tego użytkownika jest zablokowane. Prosimy o kontakt z obsługą sklepu.';
     ELSEIF email_u = '' THEN
         SET komunikat = 'Użytkownik nie ma adresu e-mail. Prosimy o kontakt z obsługą sklepu.';
-    ELSEIF id_uzytkownika IS NOT NULL THEN
-        UPDATE UZYTKOWNICY u SET u.KLUCZ = klucz WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
     END IF;
 END
 GO
