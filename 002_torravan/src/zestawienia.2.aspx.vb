@@ -477,7 +477,7 @@ Partial Public Class zestawienia
             Button1.Attributes.Add("onmouseover", "tooltip('Przejdź do podglądu sesji');")
             Button1.Attributes.Add("onmouseout", "exit();")
             ' The session id is URL-encoded so that any character in it survives the query string.
-            Button1.PostBackUrl = "~/Admin/zdarzenia.aspx?id=" + HttpUtility.UrlEncode(Me.gvHistoriaSesji.DataKeys(e.Row.RowIndex).Values("ID_SESJI").ToString)
+            Button1.PostBackUrl = "~/Admin/zdarzenia.aspx?id=" + HttpUtility.UrlEncode(GlobalMod.Klucze(Me.gvHistoriaSesji, e.Row).Values("ID_SESJI").ToString)
         ElseIf e.Row.RowType = DataControlRowType.Header Then
             RowCreatedEvent(e)
         End If

@@ -2914,6 +2914,194 @@ GO
 -- Area A6: reports and events
 -- =============================================================================================
 
+-- Event definitions: the events the shop logs (ZDARZENIA.ID_DEFINICJI_ZDARZENIA), each with the
+-- address its notification mail goes to (Email.Send); an empty address sends none. The pages log
+-- 1-11 and mail events 7 and 8.
+CREATE TABLE DEFINICJE_ZDARZEN (
+    ID_DEFINICJI_ZDARZENIA INT NOT NULL PRIMARY KEY,
+    NAZWA_ZDARZENIA VARCHAR(100) NOT NULL,
+    ADRES_EMAIL VARCHAR(100) NOT NULL DEFAULT ''
+)
+GO
+
+INSERT INTO DEFINICJE_ZDARZEN (ID_DEFINICJI_ZDARZENIA, NAZWA_ZDARZENIA) VALUES
+(1, 'Logowanie użytkownika'),
+(2, 'Wylogowanie użytkownika'),
+(3, 'Otwarcie koszyka'),
+(4, 'Opróżnienie koszyka'),
+(5, 'Wprowadzenie danych klienta'),
+(6, 'Zatwierdzenie koszyka'),
+(7, 'Wysłanie zamówienia'),
+(8, 'Założenie konta użytkownika'),
+(9, 'Powrót do sklepu'),
+(10, 'Przywrócenie niepotwierdzonego koszyka'),
+(11, 'Niepotwierdzone pozycje w koszyku')
+GO
+
+CREATE PROCEDURE SH_SelectDefinicjeZdarzen ()
+BEGIN
+    SELECT d.ID_DEFINICJI_ZDARZENIA, d.NAZWA_ZDARZENIA, d.ADRES_EMAIL
+    FROM DEFINICJE_ZDARZEN d
+    ORDER BY d.ID_DEFINICJI_ZDARZENIA;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateDefinicjeZdarzen (
+    IN id_definicji_zdarzenia DECIMAL(14,0),
+    IN adres_email VARCHAR(100)
+)
+BEGIN
+    UPDATE DEFINICJE_ZDARZEN d SET d.ADRES_EMAIL = IFNULL(TRIM(adres_email), '')
+    WHERE d.ID_DEFINICJI_ZDARZENIA = id_definicji_zdarzenia;
+END
+GO
+
+-- The notification address of an event ('' when it sends none).
+CREATE PROCEDURE SH_SelectEmailZdarzenia (
+    IN id_definicji_zdarzenia DECIMAL(9,0),
+    OUT adres_email VARCHAR(100)
+)
+BEGIN
+    SET adres_email = IFNULL((SELECT d.ADRES_EMAIL FROM DEFINICJE_ZDARZEN d
+                              WHERE d.ID_DEFINICJI_ZDARZENIA = id_definicji_zdarzenia), '');
+END
+GO
+
+-- A session's user as the reports show it: first name and surname, Gość for a visitor.
+CREATE FUNCTION RT_NazwaUzytkownika (id_uzytkownika INT) RETURNS VARCHAR(81)
+RETURN IF(id_uzytkownika IS NULL, 'Gość',
+          IFNULL((SELECT TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, '')))
+                  FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika), ''))
+GO
+
+-- The event log (table 0, newest first; DATA_N the day counted from 1800-12-28, as the page's
+-- date filter counts) and the event names for its filter (table 1, with Wszystkie zdarzenia).
+-- Events carry no article, so ID_MAGAZYNU and INDEKS_KATALOGOWY stay empty.
+CREATE PROCEDURE SH_SelectZdarzenia ()
+BEGIN
+    SELECT z.CZAS, IFNULL(z.ID_SESJI, '') AS ID_SESJI, z.ID_KOSZYKA, CAST(NULL AS SIGNED) AS ID_MAGAZYNU,
+           IFNULL(d.NAZWA_ZDARZENIA, CAST(z.ID_DEFINICJI_ZDARZENIA AS CHAR)) AS NAZWA_ZDARZENIA,
+           CAST(NULL AS CHAR(20)) AS INDEKS_KATALOGOWY, RT_NazwaUzytkownika(z.ID_UZYTKOWNIKA) AS UZYTKOWNIK,
+           DATEDIFF(z.CZAS, '1800-12-28') AS DATA_N
+    FROM ZDARZENIA z
+    LEFT JOIN DEFINICJE_ZDARZEN d ON d.ID_DEFINICJI_ZDARZENIA = z.ID_DEFINICJI_ZDARZENIA
+    ORDER BY z.CZAS DESC, z.ID_ZDARZENIA DESC;
+    SELECT 0 AS ID_DEFINICJI_ZDARZENIA, 'Wszystkie zdarzenia' AS NAZWA_ZDARZENIA
+    UNION ALL
+    SELECT d.ID_DEFINICJI_ZDARZENIA, d.NAZWA_ZDARZENIA FROM DEFINICJE_ZDARZEN d
+    ORDER BY 1;
+END
+GO
+
+-- The reports of ~/Admin/zestawienia.aspx in the order of the list (the page opens on the active
+-- sessions, 3).
+CREATE PROCEDURE SH_SelectZestawienia ()
+BEGIN
+    SELECT 3 AS ID_ZESTAWIENIA, 'Aktywne sesje' AS NAZWA_ZESTAWIENIA
+    UNION ALL SELECT 4, 'Historia sesji'
+    UNION ALL SELECT 5, 'Aktywność użytkowników'
+    UNION ALL SELECT 2, 'Zamówienia'
+    UNION ALL SELECT 6, 'Koszyki'
+    UNION ALL SELECT 7, 'Klikalność artykułów'
+    UNION ALL SELECT 1, 'Statystyka ilościowa artykułów';
+END
+GO
+
+-- Sessions as the session reports show them; czy_sesje_lokalne NIE (parameter 53) leaves out the
+-- sessions from this machine's addresses. AKTYWNA TAK while the session has not ended.
+CREATE PROCEDURE RT_Sesje (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP, s.ID_SESJI,
+           RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA,
+           '' AS NUMER_ZAM, IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
+           DATEDIFF(s.DATA_SESJI, '1800-12-28') AS DATA_N, s.ID_UZYTKOWNIKA
+    FROM SESJE s
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1')
+    ORDER BY s.DATA_SESJI DESC;
+END
+GO
+
+CREATE PROCEDURE SH_SelectHistoriaSesji (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    CALL RT_Sesje(czy_sesje_lokalne);
+END
+GO
+
+CREATE PROCEDURE SH_SelectAktywneSesje (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP,
+           RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA
+    FROM SESJE s
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE s.DATA_ZAKONCZENIA IS NULL
+      AND (IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+           OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1'))
+    ORDER BY s.DATA_SESJI DESC;
+END
+GO
+
+-- Signed-in users' sessions: their number, the first and the last.
+CREATE PROCEDURE SH_SelectAktywnoscUzytkownikow (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(MAX(k.NAZWA), '') AS FIRMA,
+           COUNT(*) AS ILOSC_SESJI, MIN(s.DATA_SESJI) AS PIERWSZE, MAX(s.DATA_SESJI) AS OSTATNIE
+    FROM SESJE s
+    JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1')
+    GROUP BY s.ID_UZYTKOWNIKA
+    ORDER BY COUNT(*) DESC;
+END
+GO
+
+-- Deletes the ended sessions begun before the date; active sessions stay.
+CREATE PROCEDURE SH_DeleteHistoriaSesji (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DELETE FROM SESJE WHERE DATA_SESJI < data AND DATA_ZAKONCZENIA IS NOT NULL;
+    SET komunikat = CONCAT('Usunięto sesji: ', ROW_COUNT());
+END
+GO
+
+-- Articles per warehouse of the company: in the warehouse, offered in the shop, and of those in
+-- promotion, new, with a picture, with a description, with both.
+CREATE PROCEDURE SH_StatArtykuly (
+    IN baza_mag VARCHAR(50),
+    IN id_firmy VARCHAR(50),
+    IN pole_opisu VARCHAR(50)
+)
+BEGIN
+    SELECT m.NAZWA AS NAZWA_MAGAZYNU,
+           (SELECT COUNT(*) FROM MAG_ARTYKUL a WHERE a.ID_MAGAZYNU = m.ID_MAGAZYNU) AS MAG,
+           COUNT(t.ID_ARTYKULU) AS PODLACZONE,
+           IFNULL(SUM(t.CZY_PROMOCJA = 1), 0) AS PROMO,
+           IFNULL(SUM(t.CZY_NOWOSC = 1), 0) AS NOWOSC,
+           IFNULL(SUM(t.JEST_ZDJECIE > 0), 0) AS FOTO,
+           IFNULL(SUM(t.JEST_OPIS = 1), 0) AS OPIS,
+           IFNULL(SUM(t.JEST_ZDJECIE > 0 AND t.JEST_OPIS = 1), 0) AS FOTO_OPIS
+    FROM MAG_MAGAZYN m
+    LEFT JOIN TOWARY t ON t.ID_MAGAZYNU = m.ID_MAGAZYNU
+    WHERE id_firmy IS NULL OR id_firmy = '' OR m.ID_FIRMY = id_firmy
+    GROUP BY m.ID_MAGAZYNU, m.NAZWA
+    ORDER BY m.NAZWA;
+END
+GO
+
 
 -- =============================================================================================
 -- Area A7: licence and technical admin
