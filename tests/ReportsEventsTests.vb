@@ -1,0 +1,127 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' J25 and J26: the reports (Admin/zestawienia.aspx) and the events (Admin/zdarzenia.aspx) for a
+''' signed-in admin, against the site the start command runs. The tests add their own old sessions
+''' (ids starting a6-) and delete them again, and put the event addresses back.
+''' </summary>
+<Collection("site")>
+Public Class ReportsEventsTests
+    Const P As String = "ctl00$AdminContent$"
+    Const Login As String = "admin_a6"
+
+    ''' <summary>An admin named Ewa Raportowa, signed in through the shop's login page.</summary>
+    Private Shared Function Admin() As Site
+        If Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN=@l", New SqlParameter("@l", Login)) = 0 Then
+            Site.Sql("INSERT INTO UZYTKOWNICY (ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U) VALUES (1, @l, 'Haslo1!', 'Ewa', 'Raportowa')", New SqlParameter("@l", Login))
+        End If
+        Return Site.Admin(Login)
+    End Function
+
+    ''' <summary>A postback with the page's hidden fields and pola.</summary>
+    Private Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
+        Dim f = Site.UkrytePola(html)
+        For i = 0 To pola.Length - 1 Step 2
+            f(pola(i)) = pola(i + 1)
+        Next
+        Dim odp = s.Pobierz(strona, f)
+        Assert.Equal(200, odp.Status)
+        Return WebUtility.HtmlDecode(odp.Tresc)
+    End Function
+
+    Private Shared Function Raport(s As Site, numer As String) As String
+        Return Wyslij(s, "/Admin/zestawienia.aspx", s.Pobierz("/Admin/zestawienia.aspx").Tresc, "__EVENTTARGET", P & "dlStatystyki", P & "dlStatystyki", numer)
+    End Function
+
+    Private Shared Function Ilosc(html As String, tekst As String) As Integer
+        Return CInt(Regex.Match(html, tekst & ": (\d+)").Groups(1).Value)
+    End Function
+
+    Private Shared Sub StareSesje()
+        Site.Sql("INSERT INTO SESJE (ID_SESJI, ID_UZYTKOWNIKA, NUMER_IP, DATA_SESJI, DATA_ZAKONCZENIA) VALUES " &
+                 "('a6-1', NULL, '10.6.0.1', '2001-05-05 10:00', '2001-05-05 11:00'), ('a6-2', NULL, '10.6.0.2', '2001-07-05 10:00', '2001-07-05 11:00'), " &
+                 "('a6-3', NULL, '10.6.0.3', '2001-05-06 10:00', NULL)")
+    End Sub
+
+    <Fact>
+    Public Sub EventLogListsTheShopsEventsWithItsFilters()
+        Dim s = Admin()
+        Dim sesja = CStr(Site.Sql("SELECT s.ID_SESJI FROM SESJE s JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA WHERE u.LOGIN=@l AND s.DATA_ZAKONCZENIA IS NULL", New SqlParameter("@l", Login)))
+        Dim html = WebUtility.HtmlDecode(s.Pobierz("/Admin/zdarzenia.aspx?id=" & sesja).Tresc)
+        Assert.Equal(1, Ilosc(html, "Ilość zdarzeń"))
+        Assert.Matches(sesja & "</td>.*Logowanie użytkownika</td>", html)
+        html = Wyslij(s, "/Admin/zdarzenia.aspx", html, P & "cpeFiltrNumeru$ClientState", "false",
+                      P & "dlFiltrZam", "ID_SESJI", P & "tbNumerZam", sesja, P & "dlStatus", "Wylogowanie użytkownika", P & "bFiltruj", "Filtruj")
+        Assert.Equal(0, Ilosc(html, "Ilość zdarzeń"))
+        html = Wyslij(s, "/Admin/zdarzenia.aspx", html, P & "cpeFiltrNumeru$ClientState", "false", P & "tbData1", "2001.13.40", P & "bFiltruj", "Filtruj")
+        Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
+        html = Wyslij(s, "/Admin/zdarzenia.aspx", html, P & "bResetuj", "Czyść filtry")
+        Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA")), Ilosc(html, "Ilość zdarzeń"))
+    End Sub
+
+    <Fact>
+    Public Sub EventDefinitionsKeepTheirNotificationAddresses()
+        Try
+            Dim s = Admin()
+            Dim html = s.Pobierz("/Admin/zdarzenia.aspx").Tresc
+            Dim pola = Regex.Matches(html, "name=""([^""]*tbEmail)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
+            Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM DEFINICJE_ZDARZEN")), pola.Count)
+            html = Wyslij(s, "/Admin/zdarzenia.aspx", html, pola(6), " zamowienia@a6.example ", pola(7), "konta@a6.example", P & "bZapisz", "Zapisz")
+            Assert.Equal("zamowienia@a6.example", Site.Sql("SELECT ADRES_EMAIL FROM DEFINICJE_ZDARZEN WHERE ID_DEFINICJI_ZDARZENIA = 7"))
+            Dim adres As New SqlParameter("@adres_email", SqlDbType.VarChar, 100) With {.Direction = ParameterDirection.Output}
+            Site.Sql("SH_SelectEmailZdarzenia", New SqlParameter("@id_definicji_zdarzenia", 8), adres)
+            Assert.Equal("konta@a6.example", adres.Value)
+            Dim brak As New SqlParameter("@adres_email", SqlDbType.VarChar, 100) With {.Direction = ParameterDirection.Output}
+            Site.Sql("SH_SelectEmailZdarzenia", New SqlParameter("@id_definicji_zdarzenia", 1), brak)
+            Assert.Equal("", brak.Value)
+        Finally
+            Site.Sql("UPDATE DEFINICJE_ZDARZEN SET ADRES_EMAIL = ''")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SessionReportsShowSessionsAndUsers()
+        Try
+            StareSesje()
+            Dim s = Admin()
+            Dim html = WebUtility.HtmlDecode(s.Pobierz("/Admin/zestawienia.aspx").Tresc)
+            Assert.Contains("10.6.0.3", html)
+            Assert.DoesNotContain("10.6.0.1", html)
+            html = Raport(s, "4")
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "cpeFiltrNumeruH$ClientState", "false", P & "dlFiltrZamH", "NUMER_IP", P & "tbWyszukaj", "10.6.0.",
+                          P & "tbData1H", "2001.05.01", P & "tbData2H", "2001.05.31", P & "dlAktywne", "NIE", P & "bFiltrujH", "Filtruj")
+            Assert.Equal(1, Ilosc(html, "Ilość wierszy"))
+            Assert.Contains("zdarzenia.aspx?id=a6-1", html)
+            html = Raport(s, "5")
+            Dim sesje = Site.Sql("SELECT COUNT(*) FROM SESJE s JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA WHERE u.LOGIN=@l", New SqlParameter("@l", Login))
+            Assert.Matches("Ewa Raportowa</td><td[^>]*>[^<]*</td><td[^>]*>" & sesje & "<", html)
+        Finally
+            Site.Sql("DELETE FROM SESJE WHERE ID_SESJI LIKE 'a6-%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HistoryDeletionRemovesEndedSessionsBeforeTheDate()
+        Try
+            StareSesje()
+            Dim s = Admin()
+            Dim html = Raport(s, "4")
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "tbUsunHistorie", "2001.02.30", P & "bUsunHistorie", "Usuń do daty")
+            Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "tbUsunHistorie", "2001.06.01", P & "bUsunHistorie", "Usuń do daty")
+            Assert.Contains("Usunięto sesji: 1", html)
+            Assert.Equal(2L, Site.Sql("SELECT COUNT(*) FROM SESJE WHERE ID_SESJI IN ('a6-2', 'a6-3')"))
+        Finally
+            Site.Sql("DELETE FROM SESJE WHERE ID_SESJI LIKE 'a6-%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArticleStatisticsCountEachWarehouse()
+        Dim html = Raport(Admin(), "1")
+        Dim magazyn = Site.Sql("SELECT NAZWA FROM MAG_MAGAZYN ORDER BY NAZWA")
+        Dim artykuly = Site.Sql("SELECT COUNT(*) FROM MAG_ARTYKUL a JOIN MAG_MAGAZYN m ON m.ID_MAGAZYNU = a.ID_MAGAZYNU WHERE m.NAZWA=@n", New SqlParameter("@n", magazyn))
+        Dim oferta = Site.Sql("SELECT COUNT(*) FROM TOWARY t JOIN MAG_MAGAZYN m ON m.ID_MAGAZYNU = t.ID_MAGAZYNU WHERE m.NAZWA=@n", New SqlParameter("@n", magazyn))
+        Assert.Matches(magazyn & "</td><td[^>]*>" & artykuly & "</td><td[^>]*>" & oferta & "<", html)
+    End Sub
+End Class
