@@ -261,21 +261,21 @@ Partial Public Class zestawienia
             Dim bMail As ImageButton = CType(e.Row.FindControl("ibWyslijMail"), ImageButton)
             Dim bAut As ImageButton = CType(e.Row.FindControl("ibZatwierdzKoszyk"), ImageButton)
             Dim cbRow As CheckBox = CType(e.Row.FindControl("RowLevelCheckBox"), CheckBox)
-            If IsDBNull(Me.gvKoszyki.DataKeys(e.Row.RowIndex)("POTWIERDZONY_N")) Then
-                If Me.gvKoszyki.DataKeys(e.Row.RowIndex)("AKTYWNY") = "TAK" Then 'zeby nie było błędów z kasowaniem
+            If IsDBNull(GlobalMod.Klucze(Me.gvKoszyki, e.Row)("POTWIERDZONY_N")) Then
+                If GlobalMod.Klucze(Me.gvKoszyki, e.Row)("AKTYWNY") = "TAK" Then 'zeby nie było błędów z kasowaniem
                     cbRow.Visible = False
                 End If
             Else
                 bMail.CommandArgument = CStr(e.Row.RowIndex)
                 bAut.CommandArgument = CStr(e.Row.RowIndex)
             End If
-            If Me.gvKoszyki.DataKeys(e.Row.RowIndex)("STATUS") = "autoryzowany" Then
+            If GlobalMod.Klucze(Me.gvKoszyki, e.Row)("STATUS") = "autoryzowany" Then
                 bMail.Visible = False
                 bAut.Visible = False
-            ElseIf Me.gvKoszyki.DataKeys(e.Row.RowIndex)("STATUS") = "otwarty" Then
+            ElseIf GlobalMod.Klucze(Me.gvKoszyki, e.Row)("STATUS") = "otwarty" Then
                 bMail.Visible = False
                 bAut.Visible = False
-            ElseIf Me.gvKoszyki.DataKeys(e.Row.RowIndex)("STATUS") = "zatwierdzony" Then
+            ElseIf GlobalMod.Klucze(Me.gvKoszyki, e.Row)("STATUS") = "zatwierdzony" Then
                 bMail.Visible = True
                 bAut.Visible = True
             End If

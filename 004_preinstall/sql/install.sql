@@ -3073,7 +3073,7 @@ CREATE PROCEDURE SH_DeleteHistoriaSesji (
     OUT komunikat VARCHAR(500)
 )
 BEGIN
-    DELETE FROM SESJE WHERE DATA_SESJI < data AND DATA_ZAKONCZENIA IS NOT NULL;
+    DELETE s FROM SESJE s WHERE s.DATA_SESJI < data AND s.DATA_ZAKONCZENIA IS NOT NULL;
     SET komunikat = CONCAT('Usunięto sesji: ', ROW_COUNT());
 END
 GO
@@ -3102,6 +3102,80 @@ BEGIN
 END
 GO
 
+
+-- Carts (area S5's KOSZYKI) for the carts report: UTWORZONY_N the day of creation counted from
+-- 1800-12-28, POTWIERDZONY_N the day of confirmation (NULL while open), AKTYWNY TAK while the
+-- cart's session goes on; the customer's price and discount switches for the resent mail.
+CREATE PROCEDURE SH_SelectKoszykiAdm ()
+BEGIN
+    SELECT k.ID_KOSZYKA, '' AS NUMER, k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
+           IFNULL(IFNULL(t.ADRES_EMAIL, u.EMAIL_U), '') AS EMAIL_WYS,
+           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
+           k.WARTOSC_BRUTTO AS WARTOSC, k.STATUS,
+           DATEDIFF(k.DATA_UTWORZENIA, '1800-12-28') AS UTWORZONY_N,
+           DATEDIFF(k.DATA_ZATWIERDZENIA, '1800-12-28') AS POTWIERDZONY_N,
+           IFNULL(u.CZY_CENY, 'TAK') AS CZY_CENY, IFNULL(g.CZY_POKAZYWAC_RABAT, 'NIE') AS CZY_POKAZYWAC_RABAT,
+           IF(EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = k.ID_SESJI AND s.DATA_ZAKONCZENIA IS NULL), 'TAK', 'NIE') AS AKTYWNY
+    FROM KOSZYKI k
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_KLIENTOW g ON g.ID_GRUPY_KLIENTOW = c.ID_GRUPY_KLIENTOW
+    LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    ORDER BY k.DATA_UTWORZENIA DESC, k.ID_KOSZYKA DESC;
+END
+GO
+
+-- The carts report's status filter.
+CREATE PROCEDURE SH_SelectStatusKoszyka ()
+BEGIN
+    SELECT 'wszystkie' AS STATUS
+    UNION ALL SELECT 'otwarty' UNION ALL SELECT 'zatwierdzony' UNION ALL SELECT 'autoryzowany';
+END
+GO
+
+CREATE PROCEDURE SH_DeleteKoszykAdm (
+    IN id_koszyka DECIMAL(12,0)
+)
+BEGIN
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = id_koszyka;
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
+
+-- Deletes the carts made before the date whose session has ended, with their lines.
+CREATE PROCEDURE SH_DeleteKoszykiAdm (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    CREATE TEMPORARY TABLE TMP_KOSZYKI_DO_USUNIECIA AS
+        SELECT k.ID_KOSZYKA FROM KOSZYKI k
+        WHERE k.DATA_UTWORZENIA < data
+          AND NOT EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = k.ID_SESJI AND s.DATA_ZAKONCZENIA IS NULL);
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA IN (SELECT x.ID_KOSZYKA FROM TMP_KOSZYKI_DO_USUNIECIA x);
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA IN (SELECT x.ID_KOSZYKA FROM TMP_KOSZYKI_DO_USUNIECIA x);
+    SET komunikat = CONCAT('Usunięto koszyków: ', ROW_COUNT());
+    DROP TEMPORARY TABLE TMP_KOSZYKI_DO_USUNIECIA;
+END
+GO
+
+-- Article clicks: how often each article was put into a cart (its cart lines) between the days
+-- data_pocz and data_konc counted from 1800-12-28, the first and the last time.
+CREATE PROCEDURE SH_SelectKlikalnoscArtykulow (
+    IN data_pocz INT,
+    IN data_konc INT
+)
+BEGIN
+    SELECT t.ID_ARTYKULU, IFNULL(t.INDEKS_KATALOGOWY, '') AS INDEKS_KATALOGOWY, IFNULL(t.NAZWA, '') AS NAZWA,
+           CAST(t.ID_MAGAZYNU AS CHAR) AS ID_MAGAZYNU, MIN(p.DATA_DODANIA) AS MIN_CZAS, MAX(p.DATA_DODANIA) AS MAX_CZAS,
+           COUNT(*) AS KLIKNIECIA
+    FROM POZYCJE_KOSZYKA p
+    JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU
+    WHERE DATEDIFF(p.DATA_DODANIA, '1800-12-28') BETWEEN data_pocz AND data_konc
+    GROUP BY t.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.NAZWA, t.ID_MAGAZYNU
+    ORDER BY COUNT(*) DESC;
+END
+GO
 
 -- =============================================================================================
 -- Area A7: licence and technical admin
