@@ -2465,17 +2465,7 @@ BEGIN
 END
 GO
 
--- Permission groups.
-CREATE PROCEDURE SH_SelectUprawnieniaDlaGrupy (
-    IN id_grupy DECIMAL(14,0)
-)
-BEGIN
-    SELECT g.CZY_MAGAZYNY, g.CZY_STANY, g.CZY_ZAMOWIENIA, g.CZY_WSZYSTKIE_ZAMOWIENIA, g.CZY_STAN_REALIZACJI,
-           g.CZY_FAKTURY, g.CZY_ROZRACHUNKI, g.CZY_MAILING, g.CZY_ZABLOKOWANY, g.CZY_CENY, g.CZY_WZ, g.CZY_EXPORT_TXT
-    FROM GRUPY_UPRAWNIEN g WHERE g.ID_GRUPY = id_grupy;
-END
-GO
-
+-- Permission groups (their rights: SH_SelectUprawnieniaDlaGrupy, area A4).
 CREATE PROCEDURE SH_InsertGrupaUprawnien (
     IN nazwa_grupy VARCHAR(50), OUT komunikat VARCHAR(500), OUT id_grupy DECIMAL(14,0),
     IN czy_magazyny CHAR(3), IN czy_stany CHAR(3), IN czy_zamowienia CHAR(3), IN czy_wszystkie_zamowienia CHAR(3),
