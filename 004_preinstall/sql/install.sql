@@ -1411,6 +1411,111 @@ GO
 -- =============================================================================================
 -- Area S5: cart
 -- =============================================================================================
+--
+-- A cart (KOSZYKI) belongs to the shop session that made it (ID_SESJI) and, once the customer is
+-- signed in, to the user (ID_UZYTKOWNIKA, a row of UZYTKOWNICY); a guest who orders is a
+-- temporary client (ID_KLIENTA_TYMCZ, KLIENCI_TYMCZ). A cart holds the articles of one warehouse
+-- (ID_MAGAZYNU). STATUS: otwarty while the customer builds it, zatwierdzony once the order is sent
+-- (SH_UpdateKoszykPotwierdzenie), autoryzowany once the order is confirmed by the mail's link. An
+-- open cart of a user is unconfirmed: the next sign-in brings it back (SH_SelectKoszykNiepotwUser2)
+-- or adds its lines to the session's cart (SH_SelectKoszykNiepotwUser). The order's data (delivery
+-- method, notes, partial delivery, invoice, another delivery address, the contractor's discount)
+-- and the values are stored by checkout (SH_UpdateKoszykParam, SH_UpdateKoszykWartosc).
+-- A line (POZYCJE_KOSZYKA) holds the quantity in the unit chosen (ID_JEDNOSTKI, JM, PRZELICZNIK
+-- stock units per that unit, PODZIELNA) and the customer's prices per that unit, set when the
+-- line is added and again when the customer signs in (RT_WycenKoszyk): CENA_NETTO / CENA_BRUTTO
+-- the price paid, CENA_*_BEZ_RABATU the price before the customer's discount, RABAT_PROC the
+-- difference in percent, INFO_RP R (discounted), P (promotion price) or RP (promotion price less
+-- the discount). OPIS is the customer's note to the line.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+CREATE TABLE KOSZYKI (
+    ID_KOSZYKA INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_SESJI VARCHAR(50) NOT NULL,
+    ID_UZYTKOWNIKA INT NULL,
+    ID_KLIENTA_TYMCZ INT NULL,
+    ID_MAGAZYNU INT NOT NULL,
+    DATA_UTWORZENIA DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+    STATUS VARCHAR(20) NOT NULL DEFAULT 'otwarty',
+    DATA_ZATWIERDZENIA DATETIME NULL,
+    ID_SPOSOBU_DOSTAWY INT NULL,
+    UWAGI VARCHAR(400) NULL,
+    CZY_CZESCIOWO CHAR(3) NOT NULL DEFAULT 'NIE',
+    CZY_FAKTURA CHAR(3) NOT NULL DEFAULT 'NIE',
+    OSOBA_WYS VARCHAR(50) NULL,
+    KOD_POCZ_WYS VARCHAR(20) NULL,
+    MIASTO_WYS VARCHAR(50) NULL,
+    ADRES_WYS VARCHAR(50) NULL,
+    FIRMA_WYS VARCHAR(50) NULL,
+    RABAT_KONTR DECIMAL(5,2) NOT NULL DEFAULT 0,
+    WARTOSC_NETTO DECIMAL(14,2) NULL,
+    WARTOSC_BRUTTO DECIMAL(14,2) NULL,
+    KOSZTY_DOSTAWY DECIMAL(14,2) NULL,
+    KEY IX_KOSZYKI_SESJA (ID_SESJI),
+    KEY IX_KOSZYKI_UZYTKOWNIK (ID_UZYTKOWNIKA)
+)
+GO
+
+CREATE TABLE POZYCJE_KOSZYKA (
+    ID_POZYCJI INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_KOSZYKA INT NOT NULL,
+    ID_ARTYKULU INT NOT NULL,
+    ID_JEDNOSTKI INT NULL,
+    JM VARCHAR(10) NULL,
+    PRZELICZNIK DECIMAL(14,4) NOT NULL DEFAULT 1,
+    PODZIELNA TINYINT NOT NULL DEFAULT 0,
+    ILOSC DECIMAL(14,3) NOT NULL,
+    CENA_NETTO DECIMAL(14,2) NULL,
+    CENA_BRUTTO DECIMAL(14,2) NULL,
+    CENA_NETTO_BEZ_RABATU DECIMAL(14,2) NULL,
+    CENA_BRUTTO_BEZ_RABATU DECIMAL(14,2) NULL,
+    RABAT_PROC DECIMAL(7,2) NOT NULL DEFAULT 0,
+    INFO_RP VARCHAR(2) NULL,
+    OPIS VARCHAR(500) NULL,
+    DATA_DODANIA DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+    KEY IX_POZYCJE_KOSZYKA_KOSZYK (ID_KOSZYKA)
+)
+GO
+
+-- Delivery methods offered at checkout: the gross cost, free from an order's gross value of
+-- ZW_WART_ZAM_BRUTTO (0: never free). Edited in the definitions (Definicje); the cart's summary
+-- on the catalogue page uses method 1.
+CREATE TABLE SPOSOBY_DOSTAWY (
+    ID_SPOSOBU_DOSTAWY INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    NAZWA_SPOSOBU_DOSTAWY VARCHAR(50) NOT NULL,
+    KOSZT_DOST_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    ZW_WART_ZAM_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0
+)
+GO
+
+-- Guests who order (the checkout's form): the cart names its row (KOSZYKI.ID_KLIENTA_TYMCZ).
+CREATE TABLE KLIENCI_TYMCZ (
+    ID_KLIENTA_TYMCZ INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    ID_SESJI VARCHAR(50) NULL,
+    IMIE VARCHAR(30) NULL,
+    NAZWISKO VARCHAR(50) NULL,
+    KOD_POCZTOWY VARCHAR(30) NULL,
+    MIEJSCOWOSC VARCHAR(50) NULL,
+    ULICA_LOKAL VARCHAR(50) NULL,
+    NIP VARCHAR(30) NULL,
+    ADRES_EMAIL VARCHAR(50) NULL,
+    TELEFON VARCHAR(30) NULL,
+    NAZWA_PELNA VARCHAR(200) NULL
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Default rows
+-- ---------------------------------------------------------------------------------------------
+
+INSERT INTO SPOSOBY_DOSTAWY (ID_SPOSOBU_DOSTAWY, NAZWA_SPOSOBU_DOSTAWY, KOSZT_DOST_BRUTTO, ZW_WART_ZAM_BRUTTO) VALUES
+(1, 'Odbiór osobisty', 0, 0),
+(2, 'Kurier', 20.00, 1000.00)
+GO
+
 
 
 -- =============================================================================================
