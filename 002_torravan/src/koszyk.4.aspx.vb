@@ -391,7 +391,7 @@ Partial Public Class koszyk
 
     End Sub
 
-    Private Sub gvKoszyk_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs)
+    Private Sub gvKoszyk_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvKoszyk.RowCommand
         If e.CommandName = "Usun" Then
             Dim index As Int32 = Convert.ToInt32(e.CommandArgument)
             Dim id As Int32 = Convert.ToInt32(gvKoszyk.DataKeys(index).Item("ID_POZYCJI_KOSZYKA").ToString)
@@ -526,7 +526,7 @@ Partial Public Class koszyk
 
     End Sub
 
-    Protected Sub gvKoszyk_RowCreated(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs)
+    Protected Sub gvKoszyk_RowCreated(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvKoszyk.RowCreated
         If e.Row.RowType = DataControlRowType.Header Then
 
             Dim l1Txt As Label = CType(e.Row.FindControl("l1Txt"), Label)
@@ -542,7 +542,7 @@ Partial Public Class koszyk
 
             Dim tbIlosc As TextBox = CType(e.Row.FindControl("tbIlosc"), TextBox)
             ' A quantity of 0 locks the quantity box for that row.
-            Dim ilosc As Decimal = gvKoszyk.DataKeys(e.Row.RowIndex).Item("ILOSC")
+            Dim ilosc As Decimal = Klucze(gvKoszyk, e.Row).Item("ILOSC")
 
             If ilosc = 0 Then
                 tbIlosc.Enabled = False
@@ -551,7 +551,7 @@ Partial Public Class koszyk
             If HttpContext.Current.Session("CzyCeny") = "NIE" Then
             Else
                 Dim lInforp As Label = CType(e.Row.FindControl("lInforp"), Label)
-                If gvKoszyk.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim() = "R" Then
+                If Klucze(gvKoszyk, e.Row).Item("INFO_RP").ToString.Trim() = "R" Then
 
                     If HttpContext.Current.Session("CzyPokazywacRabat") = "TAK" Then
                         lInforp.Attributes.Add("onmouseover", "tooltip('W pozycji uwzględniono rabat');")
@@ -563,12 +563,12 @@ Partial Public Class koszyk
                     End If
 
 
-                ElseIf gvKoszyk.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim() = "P" Then
+                ElseIf Klucze(gvKoszyk, e.Row).Item("INFO_RP").ToString.Trim() = "P" Then
 
                     lInforp.Attributes.Add("onmouseover", "tooltip('Pozycja w cenie promocyjnej');")
                     lInforp.Attributes.Add("onmouseout", "exit();")
 
-                ElseIf gvKoszyk.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim() = "RP" Then
+                ElseIf Klucze(gvKoszyk, e.Row).Item("INFO_RP").ToString.Trim() = "RP" Then
 
                     If HttpContext.Current.Session("CzyPokazywacRabat") = "TAK" Then
                         lInforp.Attributes.Add("onmouseover", "tooltip('Pozycja w cenie promocyjnej <BR />z uwzględnieniem rabatu');")
@@ -596,7 +596,7 @@ Partial Public Class koszyk
 
                 ' A JEST_OPIS value above 0 switches the icon to the "description exists" image
                 ' when the row is created. The "Zapisz" command keeps it in step afterwards.
-                If gvKoszyk.DataKeys(e.Row.RowIndex).Item("JEST_OPIS") > 0 Then
+                If Klucze(gvKoszyk, e.Row).Item("JEST_OPIS") > 0 Then
                     Dim bOpisJest As ImageButton = CType(e.Row.FindControl("bOpis"), ImageButton)
                     bOpisJest.ImageUrl = "~/Obrazki/opis_pozycji_jest.gif"
                     bOpisJest.ToolTip = "Zmień opis pozycji"
@@ -606,7 +606,7 @@ Partial Public Class koszyk
         End If
     End Sub
 
-    Protected Sub gvKoszyk_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs)
+    Protected Sub gvKoszyk_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvKoszyk.RowDataBound
 
         If e.Row.RowType = DataControlRowType.DataRow Then
             Dim tbIlosc As TextBox = CType(e.Row.FindControl("tbIlosc"), TextBox)

@@ -69,7 +69,7 @@ Partial Public Class koszyk
         End Try
 
     End Sub
-    Protected Sub lbOproznij_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Protected Sub lbOproznij_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbOproznij.Click
         ' The event is logged before the cart is emptied and its id removed from session, so
         ' @id_koszyka still holds this cart's id and not DBNull.
         DodajZdarzenie(4)
@@ -157,7 +157,7 @@ Partial Public Class koszyk
         End If
         SprawdzWartKoszyka = wynik
     End Function
-    Protected Sub lbPrzelicz_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Protected Sub lbPrzelicz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bPrzelicz.Click
         Dim row As GridViewRow
 
         Dim ilosc As TextBox

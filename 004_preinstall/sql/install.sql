@@ -1518,6 +1518,380 @@ GO
 
 
 
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- Prices the lines of cart id_koszyka for the customer (id_klienta, 0 a guest) at the prices the
+-- catalogue shows them (RT_ArtykulyKlienta), converted to each line's unit; a promotion price
+-- lower than the customer's price is taken, less rabat_kontr when that is above 0.
+CREATE PROCEDURE RT_WycenKoszyk (
+    IN id_koszyka INT,
+    IN id_klienta INT,
+    IN czy_promo VARCHAR(3),
+    IN czy_grupy_cen VARCHAR(3),
+    IN rabat_kontr DECIMAL(5,2)
+)
+BEGIN
+    CALL RT_ArtykulyKlienta((SELECT k.ID_MAGAZYNU FROM KOSZYKI k WHERE k.ID_KOSZYKA = id_koszyka), id_klienta, czy_promo, czy_grupy_cen);
+    DROP TEMPORARY TABLE IF EXISTS TMP_CENY_KOSZYKA;
+    CREATE TEMPORARY TABLE TMP_CENY_KOSZYKA AS
+    SELECT c.ID_POZYCJI, c.KLIENT_N, c.KLIENT_B, c.PROMO_N, c.PROMO_B, c.SKLEP_N, c.SKLEP_B,
+           CASE WHEN c.PROMO_N IS NOT NULL AND c.PROMO_N < c.KLIENT_N THEN 1 ELSE 0 END AS PROMOCJA
+    FROM (SELECT p.ID_POZYCJI,
+                 ROUND(a.CENA_NETTO / a.PRZELICZNIK * p.PRZELICZNIK, 2) AS KLIENT_N,
+                 ROUND(a.CENA_BRUTTO / a.PRZELICZNIK * p.PRZELICZNIK, 2) AS KLIENT_B,
+                 CASE WHEN a.CZY_PROMOCJA = 1 THEN ROUND(a.CENA_PROMOCJI_N / a.PRZELICZNIK * p.PRZELICZNIK, 2) END AS PROMO_N,
+                 CASE WHEN a.CZY_PROMOCJA = 1 THEN ROUND(a.CENA_PROMOCJI_B / a.PRZELICZNIK * p.PRZELICZNIK, 2) END AS PROMO_B,
+                 ROUND(t.CENA_NETTO / t.PRZELICZNIK * p.PRZELICZNIK, 2) AS SKLEP_N,
+                 ROUND(t.CENA_BRUTTO / t.PRZELICZNIK * p.PRZELICZNIK, 2) AS SKLEP_B
+          FROM POZYCJE_KOSZYKA p
+          JOIN TMP_ARTYKULY a ON a.ID_ARTYKULU = p.ID_ARTYKULU
+          JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU
+          WHERE p.ID_KOSZYKA = id_koszyka) c;
+    UPDATE POZYCJE_KOSZYKA p JOIN TMP_CENY_KOSZYKA c ON c.ID_POZYCJI = p.ID_POZYCJI
+    SET p.CENA_NETTO_BEZ_RABATU = CASE WHEN c.PROMOCJA = 1 THEN c.PROMO_N ELSE c.SKLEP_N END,
+        p.CENA_BRUTTO_BEZ_RABATU = CASE WHEN c.PROMOCJA = 1 THEN c.PROMO_B ELSE c.SKLEP_B END,
+        p.CENA_NETTO = CASE WHEN c.PROMOCJA = 1 THEN ROUND(c.PROMO_N * (100 - GREATEST(IFNULL(rabat_kontr, 0), 0)) / 100, 2) ELSE c.KLIENT_N END,
+        p.CENA_BRUTTO = CASE WHEN c.PROMOCJA = 1 THEN ROUND(c.PROMO_B * (100 - GREATEST(IFNULL(rabat_kontr, 0), 0)) / 100, 2) ELSE c.KLIENT_B END,
+        p.INFO_RP = CASE WHEN c.PROMOCJA = 1 AND IFNULL(rabat_kontr, 0) > 0 THEN 'RP' WHEN c.PROMOCJA = 1 THEN 'P'
+                         WHEN c.KLIENT_N < c.SKLEP_N THEN 'R' END;
+    UPDATE POZYCJE_KOSZYKA p
+    SET p.RABAT_PROC = CASE WHEN p.CENA_NETTO_BEZ_RABATU > 0
+                            THEN ROUND(100 * (p.CENA_NETTO_BEZ_RABATU - p.CENA_NETTO) / p.CENA_NETTO_BEZ_RABATU, 2) ELSE 0 END
+    WHERE p.ID_KOSZYKA = id_koszyka;
+    DROP TEMPORARY TABLE IF EXISTS TMP_CENY_KOSZYKA;
+END
+GO
+
+-- Moves the lines of cart z_koszyka into cart do_koszyka (a line of the same article and unit
+-- gets the quantity added) and deletes cart z_koszyka.
+CREATE PROCEDURE RT_PrzeniesPozycjeKoszyka (
+    IN z_koszyka INT,
+    IN do_koszyka INT
+)
+BEGIN
+    DROP TEMPORARY TABLE IF EXISTS TMP_PRZENIESIENIE;
+    CREATE TEMPORARY TABLE TMP_PRZENIESIENIE AS
+    SELECT p.ID_ARTYKULU, p.ID_JEDNOSTKI, SUM(p.ILOSC) AS ILOSC FROM POZYCJE_KOSZYKA p
+    WHERE p.ID_KOSZYKA = z_koszyka GROUP BY p.ID_ARTYKULU, p.ID_JEDNOSTKI;
+    UPDATE POZYCJE_KOSZYKA d JOIN TMP_PRZENIESIENIE z ON z.ID_ARTYKULU = d.ID_ARTYKULU AND z.ID_JEDNOSTKI <=> d.ID_JEDNOSTKI
+    SET d.ILOSC = d.ILOSC + z.ILOSC
+    WHERE d.ID_KOSZYKA = do_koszyka;
+    DELETE z FROM POZYCJE_KOSZYKA z
+    JOIN POZYCJE_KOSZYKA d ON d.ID_KOSZYKA = do_koszyka AND d.ID_ARTYKULU = z.ID_ARTYKULU AND d.ID_JEDNOSTKI <=> z.ID_JEDNOSTKI
+    WHERE z.ID_KOSZYKA = z_koszyka;
+    UPDATE POZYCJE_KOSZYKA p SET p.ID_KOSZYKA = do_koszyka WHERE p.ID_KOSZYKA = z_koszyka;
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA = z_koszyka;
+    DROP TEMPORARY TABLE IF EXISTS TMP_PRZENIESIENIE;
+END
+GO
+
+-- A new cart of session id_sesji in warehouse id_magazynu.
+CREATE PROCEDURE SH_InsertKoszyk (
+    IN id_sesji VARCHAR(50),
+    IN id_magazynu DECIMAL(9,0),
+    OUT id_koszyka DECIMAL(9,0)
+)
+BEGIN
+    INSERT INTO KOSZYKI (ID_SESJI, ID_MAGAZYNU, DATA_UTWORZENIA) VALUES (id_sesji, id_magazynu, NOW());
+    SET id_koszyka = LAST_INSERT_ID();
+END
+GO
+
+-- The newest cart of session id_sesji (NULL: none).
+CREATE PROCEDURE SH_SelectIdKoszyka (
+    IN id_sesji VARCHAR(50),
+    OUT id_koszyka DECIMAL(9,0)
+)
+BEGIN
+    SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji);
+END
+GO
+
+-- Adds ilosc of article id_artykulu in unit id_jednostki to cart id_koszyka (to the line of the
+-- same article and unit when there is one) and prices the cart for the customer.
+CREATE PROCEDURE SH_InsertPozycjaKoszyka (
+    IN ilosc DECIMAL(18,3),
+    IN id_koszyka DECIMAL(9,0),
+    IN id_artykulu DECIMAL(9,0),
+    IN baza_mag VARCHAR(50),
+    IN czy_promo CHAR(3),
+    IN czy_grupy_cen VARCHAR(3),
+    IN id_klienta DECIMAL(14,0),
+    IN id_jednostki DECIMAL(14,0),
+    IN rabat_kontr DECIMAL(12,2)
+)
+BEGIN
+    DECLARE pozycja INT;
+    SET pozycja = (SELECT MIN(p.ID_POZYCJI) FROM POZYCJE_KOSZYKA p
+                   WHERE p.ID_KOSZYKA = id_koszyka AND p.ID_ARTYKULU = id_artykulu AND p.ID_JEDNOSTKI = id_jednostki);
+    IF pozycja IS NOT NULL THEN
+        UPDATE POZYCJE_KOSZYKA p SET p.ILOSC = p.ILOSC + ilosc WHERE p.ID_POZYCJI = pozycja;
+    ELSE
+        INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, ID_JEDNOSTKI, JM, PRZELICZNIK, PODZIELNA, ILOSC, DATA_DODANIA)
+        SELECT id_koszyka, a.ID_ARTYKULU, j.ID_JEDNOSTKI, j.SKROT,
+               CASE WHEN j.ID_JEDNOSTKI = a.ID_JEDNOSTKI THEN 1 ELSE IFNULL(ja.PRZELICZNIK, 1) END, j.PODZIELNA, ilosc, NOW()
+        FROM MAG_ARTYKUL a
+        JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = id_jednostki
+        LEFT JOIN MAG_JEDNOSTKA_ARTYKULU ja ON ja.ID_ARTYKULU = a.ID_ARTYKULU AND ja.ID_JEDNOSTKI = j.ID_JEDNOSTKI
+        WHERE a.ID_ARTYKULU = id_artykulu;
+    END IF;
+    CALL RT_WycenKoszyk(id_koszyka, id_klienta, czy_promo, czy_grupy_cen, rabat_kontr);
+END
+GO
+
+-- Prices the lines of cart id_koszyka again for the customer who has just signed in.
+CREATE PROCEDURE SH_UpdatePozycjeKoszykaCeny (
+    IN id_koszyka DECIMAL(12,0),
+    IN baza_mag VARCHAR(50),
+    IN id_klienta DECIMAL(12,0),
+    IN czy_promo CHAR(3),
+    IN czy_grupy_cen CHAR(3),
+    IN rabat_kontr DECIMAL(14,2)
+)
+BEGIN
+    CALL RT_WycenKoszyk(id_koszyka, id_klienta, czy_promo, czy_grupy_cen, rabat_kontr);
+END
+GO
+
+-- The lines of cart id_koszyka (koszyk.aspx, the carts admin): the list fields POLE_1, POLE_2
+-- as the catalogue shows them, prices per unit and the line values.
+CREATE PROCEDURE SH_SelectPozycjeKoszykaView (
+    IN baza_mag VARCHAR(50),
+    IN id_koszyka DECIMAL(18,0)
+)
+BEGIN
+    DECLARE pole1 VARCHAR(50);
+    DECLARE pole2 VARCHAR(50);
+    SET pole1 = (SELECT f.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA f WHERE f.CZY_POKAZYWAC_LISTA = 1 AND f.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY f.ID_POLA LIMIT 1);
+    SET pole2 = (SELECT f.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA f WHERE f.CZY_POKAZYWAC_LISTA = 1 AND f.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY f.ID_POLA LIMIT 1 OFFSET 1);
+    SELECT p.ID_POZYCJI AS ID_POZYCJI_KOSZYKA, p.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.NAZWA, t.NAZWA_DLUGA,
+           RT_PoleTowaru(p.ID_ARTYKULU, pole1) AS POLE_1, RT_PoleTowaru(p.ID_ARTYKULU, pole2) AS POLE_2,
+           IFNULL(p.INFO_RP, '') AS INFO_RP, p.CENA_NETTO, p.PODZIELNA, p.CENA_BRUTTO, p.RABAT_PROC, p.ILOSC, p.JM,
+           CASE WHEN TRIM(IFNULL(p.OPIS, '')) <> '' THEN 1 ELSE 0 END AS JEST_OPIS,
+           ROUND(p.CENA_NETTO * p.ILOSC, 2) AS WARTOSC_NETTO, ROUND(p.CENA_BRUTTO * p.ILOSC, 2) AS WARTOSC_BRUTTO
+    FROM POZYCJE_KOSZYKA p
+    LEFT JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU
+    WHERE p.ID_KOSZYKA = id_koszyka
+    ORDER BY p.ID_POZYCJI;
+END
+GO
+
+-- The totals of cart id_koszyka: number of lines, values after and before the discount, the
+-- discount, the cost of delivery method id_sposobu_dostawy (none when the gross value reaches
+-- the method's threshold) and the sum to pay.
+CREATE PROCEDURE SH_SumujKoszykView (
+    IN id_koszyka VARCHAR(50),
+    IN id_sposobu_dostawy DECIMAL(14,0),
+    OUT ilosc_pozycji INT,
+    OUT wartosc_netto DECIMAL(14,2),
+    OUT wartosc_brutto DECIMAL(14,2),
+    OUT wartosc_brutto_bez_rabatu DECIMAL(14,2),
+    OUT wartosc_netto_bez_rabatu DECIMAL(14,2),
+    OUT rabat_netto DECIMAL(14,2),
+    OUT rabat_brutto DECIMAL(14,2),
+    OUT koszty_dostawy DECIMAL(14,2),
+    OUT do_zaplaty DECIMAL(14,2)
+)
+BEGIN
+    SELECT COUNT(*), IFNULL(SUM(ROUND(p.CENA_NETTO * p.ILOSC, 2)), 0), IFNULL(SUM(ROUND(p.CENA_BRUTTO * p.ILOSC, 2)), 0),
+           IFNULL(SUM(ROUND(IFNULL(p.CENA_BRUTTO_BEZ_RABATU, p.CENA_BRUTTO) * p.ILOSC, 2)), 0),
+           IFNULL(SUM(ROUND(IFNULL(p.CENA_NETTO_BEZ_RABATU, p.CENA_NETTO) * p.ILOSC, 2)), 0)
+    INTO ilosc_pozycji, wartosc_netto, wartosc_brutto, wartosc_brutto_bez_rabatu, wartosc_netto_bez_rabatu
+    FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = id_koszyka;
+    SET rabat_netto = wartosc_netto_bez_rabatu - wartosc_netto;
+    SET rabat_brutto = wartosc_brutto_bez_rabatu - wartosc_brutto;
+    SET koszty_dostawy = IFNULL((SELECT CASE WHEN s.ZW_WART_ZAM_BRUTTO > 0 AND wartosc_brutto >= s.ZW_WART_ZAM_BRUTTO THEN 0
+                                             ELSE s.KOSZT_DOST_BRUTTO END
+                                 FROM SPOSOBY_DOSTAWY s WHERE s.ID_SPOSOBU_DOSTAWY = id_sposobu_dostawy), 0);
+    IF ilosc_pozycji = 0 THEN SET koszty_dostawy = 0; END IF;
+    SET do_zaplaty = wartosc_brutto + koszty_dostawy;
+END
+GO
+
+-- Stores the values of the session's cart (checkout, before the order is sent).
+CREATE PROCEDURE SH_UpdateKoszykWartosc (
+    IN id_sesji VARCHAR(50)
+)
+BEGIN
+    DECLARE koszyk INT;
+    DECLARE n INT;
+    DECLARE netto, brutto, bb, nb, rn, rb, dostawa, razem DECIMAL(14,2);
+    SET koszyk = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji);
+    CALL SH_SumujKoszykView(koszyk, (SELECT k.ID_SPOSOBU_DOSTAWY FROM KOSZYKI k WHERE k.ID_KOSZYKA = koszyk),
+                            n, netto, brutto, bb, nb, rn, rb, dostawa, razem);
+    UPDATE KOSZYKI k SET k.WARTOSC_NETTO = netto, k.WARTOSC_BRUTTO = brutto, k.KOSZTY_DOSTAWY = dostawa
+    WHERE k.ID_KOSZYKA = koszyk;
+END
+GO
+
+-- Sets the quantity of a line.
+CREATE PROCEDURE SH_UpdatePozycjaKoszyka (
+    IN id_pozycji_koszyka DECIMAL(14,0),
+    IN ilosc DECIMAL(15,3)
+)
+BEGIN
+    UPDATE POZYCJE_KOSZYKA p SET p.ILOSC = ilosc WHERE p.ID_POZYCJI = id_pozycji_koszyka;
+END
+GO
+
+-- Removes a line; the cart goes with its last line (czy_koszyk_usuniety 1).
+CREATE PROCEDURE SH_DeletePozycjaKoszyka (
+    IN id_pozycji_koszyka DECIMAL(9,0),
+    OUT czy_koszyk_usuniety TINYINT
+)
+BEGIN
+    DECLARE koszyk INT;
+    SET koszyk = (SELECT p.ID_KOSZYKA FROM POZYCJE_KOSZYKA p WHERE p.ID_POZYCJI = id_pozycji_koszyka);
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_POZYCJI = id_pozycji_koszyka;
+    SET czy_koszyk_usuniety = 0;
+    IF koszyk IS NOT NULL AND NOT EXISTS (SELECT 1 FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = koszyk) THEN
+        DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA = koszyk;
+        SET czy_koszyk_usuniety = 1;
+    END IF;
+END
+GO
+
+-- Deletes a cart with its lines (emptying the cart, after the order).
+CREATE PROCEDURE SH_DeleteKoszyk (
+    IN id_koszyka DECIMAL(9,0)
+)
+BEGIN
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = id_koszyka;
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
+
+-- The note to a line, and saving it.
+CREATE PROCEDURE SH_SelectPozycjaKoszykaOpis (
+    IN id_pozycji_koszyka DECIMAL(14,0)
+)
+BEGIN
+    SELECT p.OPIS FROM POZYCJE_KOSZYKA p WHERE p.ID_POZYCJI = id_pozycji_koszyka;
+END
+GO
+
+CREATE PROCEDURE SH_UpdatePozycjaKoszykaOpis (
+    IN id_pozycji_koszyka DECIMAL(14,0),
+    IN opis VARCHAR(500)
+)
+BEGIN
+    UPDATE POZYCJE_KOSZYKA p SET p.OPIS = opis WHERE p.ID_POZYCJI = id_pozycji_koszyka;
+END
+GO
+
+-- The open carts of session id_sesji become user id_uzytkownika's (sign-in, adding to the cart).
+CREATE PROCEDURE SH_UpdateKoszykIdUzytkownika (
+    IN id_sesji VARCHAR(50),
+    IN id_uzytkownika DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KOSZYKI k SET k.ID_UZYTKOWNIKA = NULLIF(id_uzytkownika, 0)
+    WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'otwarty';
+END
+GO
+
+-- Cart id_koszyka moves to session id_sesji (an unconfirmed cart brought back).
+CREATE PROCEDURE SH_UpdateKoszykIdSesji (
+    IN id_koszyka DECIMAL(9,0),
+    IN id_sesji VARCHAR(50)
+)
+BEGIN
+    UPDATE KOSZYKI k SET k.ID_SESJI = id_sesji WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
+
+-- Sign-in with a cart in the session: the user's other unconfirmed carts of the warehouse
+-- (id_magazynu, else the cart's) are added to cart id_koszyka and deleted; komunikat says so
+-- (NULL: there were none).
+CREATE PROCEDURE SH_SelectKoszykNiepotwUser (
+    IN id_uzytkownika DECIMAL(9,0),
+    IN id_koszyka DECIMAL(9,0),
+    IN id_magazynu DECIMAL(9,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DECLARE stary INT;
+    DECLARE magazyn INT;
+    SET komunikat = NULL;
+    SET magazyn = IFNULL(id_magazynu, (SELECT k.ID_MAGAZYNU FROM KOSZYKI k WHERE k.ID_KOSZYKA = id_koszyka));
+    petla: LOOP
+        SET stary = (SELECT MIN(k.ID_KOSZYKA) FROM KOSZYKI k
+                     WHERE k.ID_UZYTKOWNIKA = id_uzytkownika AND k.STATUS = 'otwarty' AND k.ID_KOSZYKA <> id_koszyka
+                       AND k.ID_MAGAZYNU = magazyn);
+        IF stary IS NULL THEN LEAVE petla; END IF;
+        CALL RT_PrzeniesPozycjeKoszyka(stary, id_koszyka);
+        SET komunikat = 'W systemie istniał niezatwierdzony koszyk. Jego pozycje zostały dodane do bieżącego koszyka.';
+    END LOOP;
+END
+GO
+
+-- Sign-in without a cart in the session: the user's newest unconfirmed cart with lines in the
+-- warehouse (id_magazynu, any when NULL), in id_koszyka (NULL: none), and the message.
+CREATE PROCEDURE SH_SelectKoszykNiepotwUser2 (
+    IN id_sesji VARCHAR(50),
+    IN id_uzytkownika DECIMAL(9,0),
+    OUT komunikat VARCHAR(500),
+    OUT id_koszyka DECIMAL(9,0),
+    IN id_magazynu DECIMAL(9,0)
+)
+BEGIN
+    SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k
+                      WHERE k.ID_UZYTKOWNIKA = id_uzytkownika AND k.STATUS = 'otwarty'
+                        AND (id_magazynu IS NULL OR k.ID_MAGAZYNU = id_magazynu)
+                        AND EXISTS (SELECT 1 FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = k.ID_KOSZYKA));
+    SET komunikat = CASE WHEN id_koszyka IS NOT NULL
+                         THEN 'W systemie istniał niezatwierdzony koszyk. System powrócił do jego edycji.' END;
+END
+GO
+
+-- The user's unconfirmed carts in the other warehouses (the master page's cart box): one line
+-- a warehouse with the number of lines and the gross value (NULL: none).
+CREATE PROCEDURE SH_SelectKoszykiNiepotwUser (
+    IN id_uzytkownika DECIMAL(9,0),
+    IN id_magazynu DECIMAL(9,0),
+    IN baza_mag VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = (SELECT CONCAT('Niezatwierdzone koszyki w innych magazynach:<br/>',
+                                   GROUP_CONCAT(CONCAT(IFNULL(m.NAZWA, k.ID_MAGAZYNU), ': ', x.ILE, ' poz., ',
+                                                       REPLACE(FORMAT(x.WARTOSC, 2), ',', ''), ' zł')
+                                                ORDER BY k.ID_KOSZYKA SEPARATOR '<br/>'))
+                     FROM KOSZYKI k
+                     JOIN (SELECT p.ID_KOSZYKA, COUNT(*) AS ILE, SUM(ROUND(p.CENA_BRUTTO * p.ILOSC, 2)) AS WARTOSC
+                           FROM POZYCJE_KOSZYKA p GROUP BY p.ID_KOSZYKA) x ON x.ID_KOSZYKA = k.ID_KOSZYKA
+                     LEFT JOIN MAG_MAGAZYN m ON m.ID_MAGAZYNU = k.ID_MAGAZYNU
+                     WHERE k.ID_UZYTKOWNIKA = id_uzytkownika AND IFNULL(id_uzytkownika, 0) > 0 AND k.STATUS = 'otwarty'
+                       AND (id_magazynu IS NULL OR k.ID_MAGAZYNU <> id_magazynu));
+END
+GO
+
+-- The delivery methods: id, name, gross cost, gross order value from which delivery is free.
+CREATE PROCEDURE SH_SelectSposobyDostawy ()
+BEGIN
+    SELECT s.ID_SPOSOBU_DOSTAWY, s.NAZWA_SPOSOBU_DOSTAWY, s.KOSZT_DOST_BRUTTO, s.ZW_WART_ZAM_BRUTTO
+    FROM SPOSOBY_DOSTAWY s ORDER BY s.ID_SPOSOBU_DOSTAWY;
+END
+GO
+
+-- The data a guest gave for the cart of session id_sesji (no row: none yet).
+CREATE PROCEDURE SH_SelectDaneKlientaTymcz (
+    IN id_sesji VARCHAR(50)
+)
+BEGIN
+    SELECT IFNULL(c.IMIE, '') AS IMIE, IFNULL(c.NAZWISKO, '') AS NAZWISKO, IFNULL(c.KOD_POCZTOWY, '') AS KOD_POCZTOWY,
+           IFNULL(c.MIEJSCOWOSC, '') AS MIEJSCOWOSC, IFNULL(c.ULICA_LOKAL, '') AS ULICA_LOKAL,
+           IFNULL(c.ADRES_EMAIL, '') AS ADRES_EMAIL, IFNULL(c.TELEFON, '') AS TELEFON, IFNULL(c.NIP, '') AS NIP,
+           IFNULL(c.NAZWA_PELNA, '') AS NAZWA_PELNA
+    FROM KOSZYKI k JOIN KLIENCI_TYMCZ c ON c.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    WHERE k.ID_SESJI = id_sesji
+    ORDER BY k.ID_KOSZYKA DESC LIMIT 1;
+END
+GO
+
+
 -- =============================================================================================
 -- Area S6: checkout and order mail
 -- =============================================================================================
