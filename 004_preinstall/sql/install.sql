@@ -2004,7 +2004,7 @@ CREATE PROCEDURE SH_SelectKoszykiNiepotwUser (
 BEGIN
     SET komunikat = (SELECT CONCAT('Niezatwierdzone koszyki w innych magazynach:<br/>',
                                    GROUP_CONCAT(CONCAT(IFNULL(m.NAZWA, k.ID_MAGAZYNU), ': ', x.ILE, ' poz., ',
-                                                       REPLACE(FORMAT(x.WARTOSC, 2), ',', ''), ' zł')
+                                                       REPLACE(CAST(x.WARTOSC AS CHAR), '.', ','), ' zł')
                                                 ORDER BY k.ID_KOSZYKA SEPARATOR '<br/>'))
                      FROM KOSZYKI k
                      JOIN (SELECT p.ID_KOSZYKA, COUNT(*) AS ILE, SUM(ROUND(p.CENA_BRUTTO * p.ILOSC, 2)) AS WARTOSC
