@@ -39,6 +39,25 @@ Public Class SignInTests
     End Function
 
     <Fact>
+    Public Sub CustomerSignsInOnLoginPageAndOut()
+        Dim s As New Site()
+        Dim zdarzenia = CLng(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA WHERE ID_UZYTKOWNIKA=2 AND ID_DEFINICJI_ZDARZENIA IN (1, 2)"))
+        Dim odp = Zaloguj(s, "/login.aspx", Klient, HasloKlienta)
+        Assert.Equal("/sklep.aspx?k=0", Sciezka(odp.Przekierowanie))
+        Assert.Equal(1L, OtwarteSesje(2))
+        ' The master page shows the signed-in customer's menu and sign-out link.
+        Dim strona = s.Pobierz("/b2b.aspx").Tresc
+        Assert.Contains("Moje konto", strona)
+        Assert.Contains("Wyloguj", strona)
+        ' A customer gets no admin page.
+        Assert.Equal("/sklep.aspx", Sciezka(s.Pobierz("/Admin/defaulta.aspx").Przekierowanie))
+        Assert.Equal("/default.aspx", Sciezka(Postback(s, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj").Przekierowanie))
+        Assert.Equal(0L, OtwarteSesje(2))
+        ' Sign-in (1) and sign-out (2) are recorded as events.
+        Assert.Equal(zdarzenia + 2, CLng(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA WHERE ID_UZYTKOWNIKA=2 AND ID_DEFINICJI_ZDARZENIA IN (1, 2)")))
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordOrBlockedAccountGivesPageMessage()
         ' The password is compared case-sensitively.
         Dim odp = Zaloguj(New Site(), "/login.aspx", Klient, HasloKlienta.ToLower())
@@ -53,6 +72,36 @@ Public Class SignInTests
             Assert.Equal(0L, OtwarteSesje(2))
         Finally
             Site.Sql("UPDATE UZYTKOWNICY SET CZY_ZABLOKOWANY='NIE' WHERE ID_UZYTKOWNIKA=2")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SecondSignInOfSameUserEndsFirstSession()
+        Dim pierwsza As New Site(), druga As New Site()
+        Zaloguj(pierwsza, "/login.aspx", Klient, HasloKlienta)
+        Assert.Equal(200, pierwsza.Pobierz("/b2b.aspx").Status)
+        Zaloguj(druga, "/login.aspx", Klient, HasloKlienta)
+        Assert.Equal(1L, OtwarteSesje(2))
+        Assert.Equal("/Info/info.aspx?id=41", Sciezka(pierwsza.Pobierz("/b2b.aspx").Przekierowanie))
+        Assert.Contains("Wyloguj", druga.Pobierz("/b2b.aspx").Tresc)
+        Postback(druga, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj")
+    End Sub
+
+    <Fact>
+    Public Sub ShopForSignedInUsersOnlySendsGuestToB2BPage()
+        Try
+            Parametr(8, "TAK")
+            Site.Restartuj()
+            Dim s As New Site()
+            Assert.Equal("/b2b.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
+            Assert.Equal("/default.aspx", Sciezka(s.Pobierz("/sklep.aspx").Przekierowanie))
+            Assert.Contains("tylko dla zarejestrowanych klientów", s.Pobierz("/b2b.aspx").Tresc)
+            Assert.Contains("Nieprawidłowe dane logowania", Zaloguj(s, "/b2b.aspx", Klient, "zle").Tresc)
+            Assert.Equal("/sklep.aspx?k=0", Sciezka(Zaloguj(s, "/b2b.aspx", Klient, HasloKlienta).Przekierowanie))
+            Postback(s, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj")
+        Finally
+            Parametr(8, "NIE")
+            Site.Restartuj()
         End Try
     End Sub
 
