@@ -131,7 +131,7 @@ Partial Public Class koszyk
         End If
     End Sub
 
-    Protected Sub bWyslij_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Protected Sub bWyslij_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bWyslij.Click
         rev1.Validate()
         If rev1.IsValid = False Then Exit Sub
 

@@ -2330,13 +2330,13 @@ BEGIN
 END
 GO
 
--- The newest cart of session id_sesji (NULL: none).
+-- The newest open cart of session id_sesji (NULL: none).
 CREATE PROCEDURE SH_SelectIdKoszyka (
     IN id_sesji VARCHAR(50),
     OUT id_koszyka DECIMAL(9,0)
 )
 BEGIN
-    SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji);
+    SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'otwarty');
 END
 GO
 
@@ -2618,7 +2618,391 @@ GO
 -- =============================================================================================
 -- Area S6: checkout and order mail
 -- =============================================================================================
+--
+-- Checkout (koszyk.aspx) sends the session's cart. A guest first leaves the data (KLIENCI_TYMCZ,
+-- SH_InsertKlientTymcz), once no user, client or order awaiting authorisation has that e-mail or
+-- NIP; the order's data are stored (SH_UpdateKoszykParam) and the cart is confirmed
+-- (SH_UpdateKoszykPotwierdzenie: zatwierdzony). With parameter 39 TAK the customer authorises it by
+-- the mail's link (potwierdzenie.aspx; anuluj.aspx deletes it), else checkout goes on at once: the
+-- order is recorded (SH_InsertZamowienie: a row of ZAMOWIENIA, the cart autoryzowany), a guest
+-- becomes a client with a user (SH_ObslugaKlientaIZamowienia; flaga_user 1: the account data are
+-- mailed) and the order goes to the warehouse (SH_ExportZamMag through MAGV_ZAMOWIENIE and
+-- MAGV_POZYCJA_ZAMOWIENIA, copied to MAG_ZAMOWIENIE / MAG_POZYCJA_ZAMOWIENIA so that the customer's
+-- list shows it before the next replication). The procedures find the cart by its session
+-- (id_sesji, which the mail's links carry): the session's newest cart.
 
+-- The newest order of a session's cart (NULL: none).
+CREATE FUNCTION RT_ZamowienieSesji (id_sesji VARCHAR(50)) RETURNS INT
+RETURN (SELECT MAX(z.ID_ZAMOWIENIA) FROM ZAMOWIENIA z JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA
+        WHERE k.ID_SESJI = id_sesji)
+GO
+
+-- A guest's e-mail that a user already has (as e-mail or login): komunikat says to sign in.
+CREATE PROCEDURE SH_IfIstniejeEmailUsera (
+    INOUT email_u VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET email_u = TRIM(email_u);
+    SET komunikat = CASE WHEN EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.EMAIL_U = email_u OR u.LOGIN = email_u)
+                         THEN 'Konto z podanym adresem e-mail już istnieje. Zaloguj się, aby złożyć zamówienie.' END;
+END
+GO
+
+-- A guest's e-mail or NIP of a client of the shop: komunikat says to sign in.
+CREATE PROCEDURE SH_IfIstniejeKlient (
+    IN adres_email VARCHAR(50),
+    IN nip VARCHAR(30),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = CASE WHEN EXISTS (SELECT 1 FROM KLIENCI c
+                                      WHERE c.ADRES_EMAIL = TRIM(adres_email)
+                                         OR (REPLACE(TRIM(IFNULL(nip, '')), '-', '') <> ''
+                                             AND REPLACE(c.NIP, '-', '') = REPLACE(TRIM(nip), '-', '')))
+                         THEN 'Klient z podanym adresem e-mail lub numerem NIP jest już zarejestrowany. Zaloguj się, aby złożyć zamówienie.' END;
+END
+GO
+
+-- A guest's e-mail or NIP of an order that awaits authorisation: komunikat says so.
+CREATE PROCEDURE SH_IfIstniejeKlientTymcz (
+    IN adres_email VARCHAR(50),
+    IN nip VARCHAR(30),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = CASE WHEN EXISTS (SELECT 1 FROM KLIENCI_TYMCZ t
+                                      JOIN KOSZYKI k ON k.ID_KLIENTA_TYMCZ = t.ID_KLIENTA_TYMCZ AND k.STATUS = 'zatwierdzony'
+                                      WHERE t.ADRES_EMAIL = TRIM(adres_email)
+                                         OR (REPLACE(TRIM(IFNULL(nip, '')), '-', '') <> ''
+                                             AND REPLACE(t.NIP, '-', '') = REPLACE(TRIM(nip), '-', '')))
+                         THEN 'Zamówienie złożone z podanym adresem e-mail lub numerem NIP czeka na autoryzację. Potwierdź je linkiem z wiadomości e-mail.' END;
+END
+GO
+
+-- The data a guest gave at checkout.
+CREATE PROCEDURE SH_InsertKlientTymcz (
+    IN id_sesji VARCHAR(50),
+    IN nazwisko VARCHAR(50),
+    IN imie VARCHAR(30),
+    IN kod_pocztowy VARCHAR(30),
+    IN miejscowosc VARCHAR(50),
+    IN ulica_lokal VARCHAR(50),
+    IN nip VARCHAR(30),
+    IN adres_email VARCHAR(50),
+    IN telefon VARCHAR(30),
+    IN nazwa_pelna VARCHAR(200),
+    OUT id_klienta_tymcz DECIMAL(14,0)
+)
+BEGIN
+    INSERT INTO KLIENCI_TYMCZ (ID_SESJI, IMIE, NAZWISKO, KOD_POCZTOWY, MIEJSCOWOSC, ULICA_LOKAL, NIP, ADRES_EMAIL, TELEFON, NAZWA_PELNA)
+    VALUES (id_sesji, TRIM(imie), TRIM(nazwisko), TRIM(kod_pocztowy), TRIM(miejscowosc), TRIM(ulica_lokal), TRIM(nip),
+            TRIM(adres_email), TRIM(telefon), TRIM(nazwa_pelna));
+    SET id_klienta_tymcz = LAST_INSERT_ID();
+END
+GO
+
+-- The session's open cart is the guest's.
+CREATE PROCEDURE SH_UpdateKoszykIdKlientaTymcz (
+    IN id_sesji VARCHAR(50),
+    IN id_klienta_tymcz DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KOSZYKI k SET k.ID_KLIENTA_TYMCZ = id_klienta_tymcz WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'otwarty';
+END
+GO
+
+-- The order's data of the session's open cart.
+CREATE PROCEDURE SH_UpdateKoszykParam (
+    IN id_sesji VARCHAR(50),
+    IN id_sposobu_dostawy DECIMAL(14,0),
+    IN uwagi VARCHAR(400),
+    IN czy_czesciowo CHAR(3),
+    IN czy_faktura CHAR(3),
+    IN osoba_wys VARCHAR(50),
+    IN kod_pocz_wys VARCHAR(20),
+    IN miasto_wys VARCHAR(50),
+    IN adres_wys VARCHAR(50),
+    IN firma_wys VARCHAR(50),
+    IN rabat_kontr DECIMAL(14,2)
+)
+BEGIN
+    UPDATE KOSZYKI k
+    SET k.ID_SPOSOBU_DOSTAWY = id_sposobu_dostawy, k.UWAGI = uwagi, k.CZY_CZESCIOWO = IFNULL(czy_czesciowo, 'NIE'),
+        k.CZY_FAKTURA = IFNULL(czy_faktura, 'NIE'), k.OSOBA_WYS = osoba_wys, k.KOD_POCZ_WYS = kod_pocz_wys,
+        k.MIASTO_WYS = miasto_wys, k.ADRES_WYS = adres_wys, k.FIRMA_WYS = firma_wys, k.RABAT_KONTR = IFNULL(rabat_kontr, 0)
+    WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'otwarty';
+END
+GO
+
+-- The order is sent: the session's newest cart, unless authorised already, is confirmed
+-- (okay 1; 0: no such cart).
+CREATE PROCEDURE SH_UpdateKoszykPotwierdzenie (
+    IN id_sesji VARCHAR(50),
+    OUT okay INT
+)
+BEGIN
+    DECLARE koszyk INT;
+    SET koszyk = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji);
+    UPDATE KOSZYKI k SET k.STATUS = 'zatwierdzony', k.DATA_ZATWIERDZENIA = NOW()
+    WHERE k.ID_KOSZYKA = koszyk AND k.STATUS <> 'autoryzowany';
+    SET okay = IF(ROW_COUNT() > 0, 1, 0);
+END
+GO
+
+-- The session's confirmed cart that awaits authorisation (NULL: none, or authorised already).
+CREATE PROCEDURE SH_IfIstniejeKoszyk (
+    IN id_sesji VARCHAR(50),
+    OUT id_koszyka DECIMAL(12,0)
+)
+BEGIN
+    SET id_koszyka = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'zatwierdzony');
+END
+GO
+
+-- The address the order's mails go to: the user's, else the guest's.
+CREATE PROCEDURE SH_SelectMailFromKoszyk (
+    IN id_sesji VARCHAR(50),
+    OUT email_wys VARCHAR(50)
+)
+BEGIN
+    SET email_wys = (SELECT IFNULL(NULLIF(u.EMAIL_U, ''), t.ADRES_EMAIL)
+                     FROM KOSZYKI k
+                     LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+                     LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+                     WHERE k.ID_SESJI = id_sesji ORDER BY k.ID_KOSZYKA DESC LIMIT 1);
+END
+GO
+
+-- The account data of the user of the session's cart (the mail of a new account).
+CREATE PROCEDURE SH_SelectUserMail (
+    IN id_sesji VARCHAR(50),
+    OUT nazwisko_u VARCHAR(50),
+    OUT imie_u VARCHAR(30),
+    OUT login VARCHAR(50),
+    OUT haslo VARCHAR(20),
+    OUT nazwa_firmy VARCHAR(200),
+    OUT nip VARCHAR(30)
+)
+BEGIN
+    SELECT u.NAZWISKO_U, u.IMIE_U, u.LOGIN, u.HASLO, c.NAZWA_PELNA, c.NIP
+    INTO nazwisko_u, imie_u, login, haslo, nazwa_firmy, nip
+    FROM KOSZYKI k
+    JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    WHERE k.ID_KOSZYKA = (SELECT MAX(x.ID_KOSZYKA) FROM KOSZYKI x WHERE x.ID_SESJI = id_sesji);
+END
+GO
+
+-- The order's mail: the lines of the session's newest cart (NAZWA, POLE_1, POLE_2 as the list
+-- shows them, ILOSC, JM, CENA_BRUTTO, WARTOSC_BRUTTO, RABAT_PROC), its totals (as
+-- SH_SumujKoszykView counts them), the order's data and who orders: the user's rights to see
+-- prices and the discount (a guest sees prices, no discount), czy_rabat_dla_art TAK for a client
+-- buying at its price level.
+CREATE PROCEDURE SH_SelectPozycjeKoszykaMail (
+    IN baza_mag VARCHAR(50),
+    IN id_sesji VARCHAR(50),
+    OUT razem_netto_bez_rabatu DECIMAL(14,2),
+    OUT razem_brutto_bez_rabatu DECIMAL(14,2),
+    OUT rabat_brutto DECIMAL(14,2),
+    OUT do_zaplaty DECIMAL(14,2),
+    OUT razem_vat_bez_rabatu DECIMAL(14,2),
+    OUT data_utworzenia DATETIME,
+    OUT koszty_dostawy DECIMAL(14,2),
+    OUT nazwa_sposobu_dostawy VARCHAR(50),
+    OUT czy_faktura CHAR(3),
+    OUT czy_czesciowo CHAR(3),
+    OUT email_wys VARCHAR(50),
+    OUT uwagi VARCHAR(400),
+    OUT osoba_wys VARCHAR(50),
+    OUT firma_wys VARCHAR(50),
+    OUT kod_pocz_wys VARCHAR(20),
+    OUT miasto_wys VARCHAR(50),
+    OUT adres_wys VARCHAR(50),
+    OUT uzytkownik VARCHAR(100),
+    OUT czy_ceny CHAR(3),
+    OUT czy_pokazywac_rabat CHAR(3),
+    OUT czy_rabat_dla_art CHAR(3),
+    OUT rabat_kontr DECIMAL(12,2)
+)
+BEGIN
+    DECLARE koszyk INT;
+    DECLARE sposob INT;
+    DECLARE n INT;
+    DECLARE netto, brutto, rn DECIMAL(14,2);
+    DECLARE pole1 VARCHAR(50);
+    DECLARE pole2 VARCHAR(50);
+    SET koszyk = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji);
+    SELECT k.ID_SPOSOBU_DOSTAWY, IFNULL(k.DATA_ZATWIERDZENIA, NOW()), s.NAZWA_SPOSOBU_DOSTAWY, k.CZY_FAKTURA, k.CZY_CZESCIOWO,
+           IFNULL(NULLIF(u.EMAIL_U, ''), t.ADRES_EMAIL), k.UWAGI, k.OSOBA_WYS, k.FIRMA_WYS, k.KOD_POCZ_WYS, k.MIASTO_WYS,
+           k.ADRES_WYS, IF(u.ID_UZYTKOWNIKA IS NULL, TRIM(CONCAT(IFNULL(t.IMIE, ''), ' ', IFNULL(t.NAZWISKO, ''))),
+                          TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, '')))),
+           IFNULL(u.CZY_CENY, 'TAK'), IFNULL(g.CZY_POKAZYWAC_RABAT, 'NIE'), IFNULL(g.CZY_GRUPY_CEN, 'NIE'), k.RABAT_KONTR
+    INTO sposob, data_utworzenia, nazwa_sposobu_dostawy, czy_faktura, czy_czesciowo, email_wys, uwagi, osoba_wys, firma_wys,
+         kod_pocz_wys, miasto_wys, adres_wys, uzytkownik, czy_ceny, czy_pokazywac_rabat, czy_rabat_dla_art, rabat_kontr
+    FROM KOSZYKI k
+    LEFT JOIN SPOSOBY_DOSTAWY s ON s.ID_SPOSOBU_DOSTAWY = k.ID_SPOSOBU_DOSTAWY
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_KLIENTOW g ON g.ID_GRUPY_KLIENTOW = c.ID_GRUPY_KLIENTOW
+    LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    WHERE k.ID_KOSZYKA = koszyk;
+    CALL SH_SumujKoszykView(koszyk, sposob, n, netto, brutto, razem_brutto_bez_rabatu, razem_netto_bez_rabatu, rn,
+                            rabat_brutto, koszty_dostawy, do_zaplaty);
+    SET razem_vat_bez_rabatu = razem_brutto_bez_rabatu - razem_netto_bez_rabatu;
+    SET pole1 = (SELECT f.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA f WHERE f.CZY_POKAZYWAC_LISTA = 1 AND f.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY f.ID_POLA LIMIT 1);
+    SET pole2 = (SELECT f.NAZWA_POLA_MAG FROM POLA_WYSZUKIWANIA f WHERE f.CZY_POKAZYWAC_LISTA = 1 AND f.NAZWA_POLA_MAG <> 'NAZWA' ORDER BY f.ID_POLA LIMIT 1 OFFSET 1);
+    SELECT IFNULL(t.NAZWA, a.NAZWA) AS NAZWA, RT_PoleTowaru(p.ID_ARTYKULU, pole1) AS POLE_1,
+           RT_PoleTowaru(p.ID_ARTYKULU, pole2) AS POLE_2, p.ILOSC, p.JM, p.CENA_BRUTTO,
+           ROUND(p.CENA_BRUTTO * p.ILOSC, 2) AS WARTOSC_BRUTTO, p.RABAT_PROC
+    FROM POZYCJE_KOSZYKA p
+    LEFT JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU
+    LEFT JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = p.ID_ARTYKULU
+    WHERE p.ID_KOSZYKA = koszyk
+    ORDER BY p.ID_POZYCJI;
+END
+GO
+
+-- The order of the session's confirmed cart is recorded: a row of ZAMOWIENIA with the shop's
+-- number (<id>/<year>/<sufix_nr_zam>) and the cart is authorised.
+CREATE PROCEDURE SH_InsertZamowienie (
+    IN id_sesji VARCHAR(50),
+    IN sufix_nr_zam VARCHAR(50),
+    IN czy_rez_auto CHAR(3)
+)
+BEGIN
+    DECLARE koszyk INT;
+    DECLARE zam INT;
+    SET koszyk = (SELECT MAX(k.ID_KOSZYKA) FROM KOSZYKI k WHERE k.ID_SESJI = id_sesji AND k.STATUS = 'zatwierdzony');
+    IF koszyk IS NOT NULL THEN
+        UPDATE KOSZYKI k SET k.STATUS = 'autoryzowany' WHERE k.ID_KOSZYKA = koszyk;
+        INSERT INTO ZAMOWIENIA (ID_KOSZYKA, ID_UZYTKOWNIKA, NUMER, DATA, CZY_REZ_AUTO)
+        SELECT k.ID_KOSZYKA, k.ID_UZYTKOWNIKA, '', NOW(), IF(czy_rez_auto = 'TAK', 'TAK', 'NIE') FROM KOSZYKI k WHERE k.ID_KOSZYKA = koszyk;
+        SET zam = LAST_INSERT_ID();
+        UPDATE ZAMOWIENIA z
+        SET z.NUMER = CONCAT(zam, '/', YEAR(z.DATA), IF(TRIM(IFNULL(sufix_nr_zam, '')) = '', '', CONCAT('/', TRIM(sufix_nr_zam))))
+        WHERE z.ID_ZAMOWIENIA = zam;
+    END IF;
+END
+GO
+
+-- Who ordered: a guest's order makes the guest a client with a user (login the e-mail, a new
+-- password, the rights of permission group id_uprawnien_default; with czy_kazdy_kontr TAK also a
+-- contractor in the warehouse, id_firmy_mag), flaga_user 1; a user who has the guest's e-mail as
+-- login takes the order. The order and its cart are the user's.
+CREATE PROCEDURE SH_ObslugaKlientaIZamowienia (
+    IN id_sesji VARCHAR(50),
+    IN id_kontr_detal VARCHAR(50),
+    IN baza_mag VARCHAR(50),
+    IN id_firmy_mag VARCHAR(2),
+    OUT flaga_user TINYINT,
+    IN czy_kazdy_kontr VARCHAR(3),
+    IN id_uprawnien_default VARCHAR(50)
+)
+BEGIN
+    DECLARE zam, koszyk, tymcz, uzytkownik, kontrahent, klient INT;
+    DECLARE email VARCHAR(50);
+    SET flaga_user = 0;
+    SET zam = RT_ZamowienieSesji(id_sesji);
+    SET koszyk = (SELECT z.ID_KOSZYKA FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = zam);
+    SET uzytkownik = (SELECT k.ID_UZYTKOWNIKA FROM KOSZYKI k WHERE k.ID_KOSZYKA = koszyk);
+    SET tymcz = (SELECT k.ID_KLIENTA_TYMCZ FROM KOSZYKI k WHERE k.ID_KOSZYKA = koszyk);
+    IF uzytkownik IS NULL AND tymcz IS NOT NULL THEN
+        SET email = (SELECT t.ADRES_EMAIL FROM KLIENCI_TYMCZ t WHERE t.ID_KLIENTA_TYMCZ = tymcz);
+        SET uzytkownik = (SELECT u.ID_UZYTKOWNIKA FROM UZYTKOWNICY u WHERE u.LOGIN = email);
+        IF uzytkownik IS NULL THEN
+            IF czy_kazdy_kontr = 'TAK' THEN
+                INSERT INTO MAGV_KONTRAHENT (ID_FIRMY, NAZWA, NAZWA_PELNA, NIP, KOD_POCZTOWY, MIEJSCOWOSC, ULICA_LOKAL, ADRES_EMAIL, TELEFON)
+                SELECT id_firmy_mag, LEFT(IFNULL(NULLIF(t.NAZWA_PELNA, ''), CONCAT(t.IMIE, ' ', t.NAZWISKO)), 100),
+                       IFNULL(NULLIF(t.NAZWA_PELNA, ''), CONCAT(t.IMIE, ' ', t.NAZWISKO)), NULLIF(t.NIP, ''), LEFT(t.KOD_POCZTOWY, 10),
+                       t.MIEJSCOWOSC, t.ULICA_LOKAL, t.ADRES_EMAIL, t.TELEFON
+                FROM KLIENCI_TYMCZ t WHERE t.ID_KLIENTA_TYMCZ = tymcz;
+                SET kontrahent = LAST_INSERT_ID();
+                REPLACE INTO MAG_KONTRAHENT SELECT * FROM MAGV_KONTRAHENT v WHERE v.ID_KONTRAHENTA = kontrahent;
+            END IF;
+            INSERT INTO KLIENCI (ID_KONTRAHENTA, NAZWA, NAZWA_PELNA, NIP, KOD_POCZTOWY, MIEJSCOWOSC, ULICA_LOKAL, ADRES_EMAIL, TELEFON)
+            SELECT kontrahent, LEFT(IFNULL(NULLIF(t.NAZWA_PELNA, ''), CONCAT(t.IMIE, ' ', t.NAZWISKO)), 100),
+                   IFNULL(NULLIF(t.NAZWA_PELNA, ''), CONCAT(t.IMIE, ' ', t.NAZWISKO)), NULLIF(t.NIP, ''), LEFT(t.KOD_POCZTOWY, 10),
+                   t.MIEJSCOWOSC, t.ULICA_LOKAL, t.ADRES_EMAIL, t.TELEFON
+            FROM KLIENCI_TYMCZ t WHERE t.ID_KLIENTA_TYMCZ = tymcz;
+            SET klient = LAST_INSERT_ID();
+            INSERT INTO UZYTKOWNICY (ID_KLIENTA, ID_GRUPY, LOGIN, HASLO, IMIE_U, NAZWISKO_U, EMAIL_U, TELEFON_U,
+                CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA, CZY_STAN_REALIZACJI, CZY_FAKTURY,
+                CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
+            SELECT klient, g.ID_GRUPY, email, LEFT(MD5(CONCAT(RAND(), UUID())), 8), t.IMIE, t.NAZWISKO, email, t.TELEFON,
+                g.CZY_MAGAZYNY, g.CZY_STANY, g.CZY_ZAMOWIENIA, g.CZY_WSZYSTKIE_ZAMOWIENIA, g.CZY_STAN_REALIZACJI, g.CZY_FAKTURY,
+                g.CZY_ROZRACHUNKI, g.CZY_MAILING, g.CZY_ZABLOKOWANY, g.CZY_CENY, g.CZY_WZ, g.CZY_EXPORT_TXT
+            FROM KLIENCI_TYMCZ t JOIN GRUPY_UPRAWNIEN g ON g.ID_GRUPY = id_uprawnien_default
+            WHERE t.ID_KLIENTA_TYMCZ = tymcz;
+            SET uzytkownik = LAST_INSERT_ID();
+            SET flaga_user = 1;
+        END IF;
+        UPDATE KOSZYKI k SET k.ID_UZYTKOWNIKA = uzytkownik WHERE k.ID_KOSZYKA = koszyk;
+    END IF;
+    UPDATE ZAMOWIENIA z SET z.ID_UZYTKOWNIKA = uzytkownik WHERE z.ID_ZAMOWIENIA = zam;
+END
+GO
+
+-- The order goes to the warehouse (once): an order of company id_firmy_mag for the client's
+-- contractor (id_kontr_detal for a client without one), in the buffer when czy_zamowienia_bufor is
+-- TAK, with the cart's lines, the delivery cost as a line of the service in KART_KOSZT_WYS, and
+-- the notes, delivery method and address in UWAGI; numer is the shop's number, which the
+-- warehouse order carries as the customer's (NR_ZAMOWIENIA_KLIENTA).
+CREATE PROCEDURE SH_ExportZamMag (
+    IN id_sesji VARCHAR(50),
+    IN baza_mag VARCHAR(50),
+    IN id_firmy_mag VARCHAR(2),
+    IN czy_kazdy_kontr VARCHAR(3),
+    IN id_kontr_detal VARCHAR(50),
+    IN czy_zamowienia_bufor VARCHAR(50),
+    OUT numer VARCHAR(20)
+)
+BEGIN
+    DECLARE zam, koszyk, mag, kontrahent INT;
+    SET zam = RT_ZamowienieSesji(id_sesji);
+    SET koszyk = (SELECT z.ID_KOSZYKA FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = zam);
+    SET mag = (SELECT z.ID_ZAMOWIENIA_MAG FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = zam);
+    IF zam IS NOT NULL AND mag IS NULL THEN
+        SET kontrahent = IFNULL((SELECT c.ID_KONTRAHENTA FROM ZAMOWIENIA z JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA
+                                 JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA WHERE z.ID_ZAMOWIENIA = zam), id_kontr_detal);
+        INSERT INTO MAGV_ZAMOWIENIE (ID_FIRMY, ID_MAGAZYNU, ID_KONTRAHENTA, NUMER, DATA, NR_ZAMOWIENIA_KLIENTA, UWAGI, BUFOR, REZERWACJA)
+        SELECT id_firmy_mag, k.ID_MAGAZYNU, kontrahent, '', NOW(), z.NUMER,
+               NULLIF(CONCAT_WS(' ', NULLIF(TRIM(k.UWAGI), ''), CONCAT('Dostawa: ', s.NAZWA_SPOSOBU_DOSTAWY, '.'),
+                                CONCAT('Adres wysyłki: ', NULLIF(CONCAT_WS(', ', NULLIF(TRIM(k.OSOBA_WYS), ''), NULLIF(TRIM(k.FIRMA_WYS), ''),
+                                       NULLIF(TRIM(CONCAT(IFNULL(k.KOD_POCZ_WYS, ''), ' ', IFNULL(k.MIASTO_WYS, ''))), ''),
+                                       NULLIF(TRIM(k.ADRES_WYS), '')), ''), '.')), ''),
+               IF(czy_zamowienia_bufor = 'TAK', 1, 0), IF(z.CZY_REZ_AUTO = 'TAK', 1, 0)
+        FROM ZAMOWIENIA z JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA
+        LEFT JOIN SPOSOBY_DOSTAWY s ON s.ID_SPOSOBU_DOSTAWY = k.ID_SPOSOBU_DOSTAWY
+        WHERE z.ID_ZAMOWIENIA = zam;
+        SET mag = LAST_INSERT_ID();
+        INSERT INTO MAGV_POZYCJA_ZAMOWIENIA (ID_ZAMOWIENIA, ID_ARTYKULU, ZAMOWIONO, JEDNOSTKA, PRZELICZNIK, CENA_NETTO, CENA_BRUTTO, KOD_VAT, RABAT, OPIS)
+        SELECT mag, p.ID_ARTYKULU, p.ILOSC, IFNULL(p.JM, ''), p.PRZELICZNIK, IFNULL(p.CENA_NETTO, 0), IFNULL(p.CENA_BRUTTO, 0),
+               a.KOD_VAT, p.RABAT_PROC, p.OPIS
+        FROM POZYCJE_KOSZYKA p JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = p.ID_ARTYKULU
+        WHERE p.ID_KOSZYKA = koszyk ORDER BY p.ID_POZYCJI;
+        INSERT INTO MAGV_POZYCJA_ZAMOWIENIA (ID_ZAMOWIENIA, ID_ARTYKULU, ZAMOWIONO, JEDNOSTKA, PRZELICZNIK, CENA_NETTO, CENA_BRUTTO, KOD_VAT, RABAT, OPIS)
+        SELECT mag, a.ID_ARTYKULU, 1, IFNULL(j.SKROT, 'szt.'), 1,
+               ROUND(k.KOSZTY_DOSTAWY * 100 / (100 + IF(a.KOD_VAT REGEXP '^[0-9]+$', CAST(a.KOD_VAT AS DECIMAL(5,2)), 0)), 2),
+               k.KOSZTY_DOSTAWY, a.KOD_VAT, 0, s.NAZWA_SPOSOBU_DOSTAWY
+        FROM KOSZYKI k
+        JOIN KART_KOSZT_WYS w ON w.ID_USLUGI IS NOT NULL
+        JOIN MAG_ARTYKUL a ON a.ID_ARTYKULU = w.ID_USLUGI
+        LEFT JOIN MAG_JEDNOSTKA j ON j.ID_JEDNOSTKI = a.ID_JEDNOSTKI
+        LEFT JOIN SPOSOBY_DOSTAWY s ON s.ID_SPOSOBU_DOSTAWY = k.ID_SPOSOBU_DOSTAWY
+        WHERE k.ID_KOSZYKA = koszyk AND k.KOSZTY_DOSTAWY > 0;
+        UPDATE MAGV_ZAMOWIENIE v
+        SET v.NUMER = CONCAT('ZO ', mag, '/', YEAR(v.DATA)),
+            v.WARTOSC_NETTO = (SELECT IFNULL(SUM(ROUND(x.CENA_NETTO * x.ZAMOWIONO, 2)), 0) FROM MAGV_POZYCJA_ZAMOWIENIA x WHERE x.ID_ZAMOWIENIA = mag),
+            v.WARTOSC_BRUTTO = (SELECT IFNULL(SUM(ROUND(x.CENA_BRUTTO * x.ZAMOWIONO, 2)), 0) FROM MAGV_POZYCJA_ZAMOWIENIA x WHERE x.ID_ZAMOWIENIA = mag)
+        WHERE v.ID_ZAMOWIENIA = mag;
+        UPDATE ZAMOWIENIA z SET z.ID_ZAMOWIENIA_MAG = mag WHERE z.ID_ZAMOWIENIA = zam;
+        REPLACE INTO MAG_ZAMOWIENIE SELECT * FROM MAGV_ZAMOWIENIE v WHERE v.ID_ZAMOWIENIA = mag;
+        REPLACE INTO MAG_POZYCJA_ZAMOWIENIA SELECT * FROM MAGV_POZYCJA_ZAMOWIENIA v WHERE v.ID_ZAMOWIENIA = mag;
+    END IF;
+    SET numer = (SELECT z.NUMER FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = zam);
+END
+GO
 
 -- =============================================================================================
 -- Area S7: customer documents
@@ -2638,7 +3022,8 @@ GO
 
 -- The shop's orders: written by checkout when an order (the cart ID_KOSZYKA of user
 -- ID_UZYTKOWNIKA) goes to the warehouse, with the shop's number NUMER and the warehouse order it
--- became (ID_ZAMOWIENIA_MAG, MAG_ZAMOWIENIE).
+-- became (ID_ZAMOWIENIA_MAG, MAG_ZAMOWIENIE); CZY_REZ_AUTO the automatic reservation the export asks
+-- for (parameter 15 when the order was recorded).
 CREATE TABLE ZAMOWIENIA (
     ID_ZAMOWIENIA INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
     ID_KOSZYKA INT NULL,
@@ -2646,6 +3031,7 @@ CREATE TABLE ZAMOWIENIA (
     NUMER VARCHAR(30) NOT NULL,
     DATA DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
     ID_ZAMOWIENIA_MAG INT NULL,
+    CZY_REZ_AUTO CHAR(3) NOT NULL DEFAULT 'NIE',
     KEY IX_ZAMOWIENIA_MAG (ID_ZAMOWIENIA_MAG),
     KEY IX_ZAMOWIENIA_UZYTKOWNIK (ID_UZYTKOWNIKA)
 )

@@ -15,7 +15,8 @@
 '   at login (11.0.2100.60). A text command with parameters (sp_executesql) runs the same way, its
 '   @names bound as MySqlConnector parameters.
 ' - Stored procedures: CommandType.StoredProcedure becomes CALL proc(...). Parameters are matched by
-'   name: the T-SQL @id_zapisu is the MariaDB parameter id_zapisu (no @). A parameter the caller does
+'   name: the T-SQL @id_zapisu is the MariaDB parameter id_zapisu (no @; trailing spaces are ignored, as
+'   SQL Server compares names). A parameter the caller does
 '   not pass gets NULL (write defaults in the procedure, e.g. SET p = IFNULL(p, 0)); a parameter the
 '   procedure lacks is error 8145. OUT/INOUT parameters come back as output parameters. A procedure
 '   that returns a value declares OUT RETURN_VALUE INT as its last parameter: it becomes the return
@@ -538,7 +539,7 @@ Class Session
     Function CallProc(w As TdsWriter, name As String, ps As List(Of Param)) As Boolean
         Dim parts = name.Replace("[", "").Replace("]", "").Split("."c).Where(Function(s) s <> "" AndAlso Not s.Equals("dbo", StringComparison.OrdinalIgnoreCase)).ToArray()
         Dim proc = parts.Last(), schema = If(parts.Length > 1, parts(0), db.Database)
-        Dim same = Function(a As ProcArg, x As Param) a.Name.Equals(x.Name.TrimStart("@"c), StringComparison.OrdinalIgnoreCase)
+        Dim same = Function(a As ProcArg, x As Param) a.Name.Equals(x.Name.TrimStart("@"c).TrimEnd(), StringComparison.OrdinalIgnoreCase)
         For attempt = 1 To 2
             Dim args = ProcArgs(schema, proc)
             Dim unknown = ps.FirstOrDefault(Function(x) Not args.Any(Function(a) same(a, x)))
