@@ -8,7 +8,7 @@
 Public Class CheckoutTests
     Private Const P As String = "ctl00$ContentDane$"
     Private Const G As String = "ctl00$ContentDane$gvArtykuly$"
-    Private Shared ReadOnly Tabele As String() = {"TOWARY", "KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA", "UZYTKOWNICY", "KLIENCI", "DEFINICJE_ZDARZEN"}
+    Private Shared ReadOnly Tabele As String() = {"TOWARY", "KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA", "UZYTKOWNICY", "KLIENCI", "DEFINICJE_ZDARZEN", "KART_KOSZT_WYS"}
 
     ''' <summary>Runs test with the whole offer; afterwards the shop's tables and the warehouse's orders are as before.</summary>
     Private Shared Sub ZOferta(test As Action)
@@ -112,7 +112,7 @@ Public Class CheckoutTests
                     Dim email = "gosc-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@s6.example"
                     Dim strona = Koszyk(gosc)
                     Dim dane = {P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
-                                P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "bDalej", "Dalej"}
+                                P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej"}
                     ' A missing first name keeps the guest data form and stores nothing.
                     Dim odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", strona, dane.Skip(2).ToArray()).Tresc
                     Assert.Matches("id=""ctl00_ContentDane_rfv1""[^>]*>Brak!", odp)
@@ -120,6 +120,9 @@ Public Class CheckoutTests
                     ' The e-mail of a user: the page says to sign in.
                     odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane.Take(10).Concat({P & "tbEmail", "klient@budmax.example", P & "tbEmail2", "klient@budmax.example", P & "bDalej", "Dalej"}).ToArray()).Tresc
                     Assert.Contains("Konto z podanym adresem e-mail już istnieje.", odp)
+                    ' The NIP of a client (BUDMAX), written with dashes: the page says to sign in too.
+                    odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane.Concat({P & "tbNIP", "527-123-45-67"}).ToArray()).Tresc
+                    Assert.Contains("Klient z podanym adresem e-mail lub numerem NIP jest już zarejestrowany.", odp)
                     Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM KLIENCI_TYMCZ t WHERE NOT EXISTS (SELECT 1 FROM S6_KLIENCI_TYMCZ s WHERE s.ID_KLIENTA_TYMCZ = t.ID_KLIENTA_TYMCZ)")))
                     odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane).Tresc
                     Assert.Contains(P & "bWyslij", odp)
@@ -179,5 +182,38 @@ Public Class CheckoutTests
             Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU = 'NIE' WHERE ID_PARAMETRU = 39")
             Site.Restartuj()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportMakesGuestAContractorWhenAskedAndCarriesDeliveryCostOnce()
+        ZOferta(Sub()
+                    Const Sesja As String = "s6-kontrahent"
+                    Try
+                        Site.Sql("INSERT INTO KLIENCI_TYMCZ (ID_SESJI, IMIE, NAZWISKO, ADRES_EMAIL, NAZWA_PELNA) VALUES (@s, 'Ola', 'Nowa', 'ola@s6.example', 'Firma Oli S6')", New SqlParameter("@s", Sesja))
+                        Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_MAGAZYNU, ID_KLIENTA_TYMCZ, STATUS, ID_SPOSOBU_DOSTAWY, KOSZTY_DOSTAWY) SELECT @s, 1, MAX(ID_KLIENTA_TYMCZ), 'zatwierdzony', 2, 20 FROM KLIENCI_TYMCZ", New SqlParameter("@s", Sesja))
+                        Site.Sql("INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, JM, ILOSC, CENA_NETTO, CENA_BRUTTO) SELECT MAX(ID_KOSZYKA), 1, 'szt.', 3, 10, 12.3 FROM KOSZYKI")
+                        Site.Sql("UPDATE KART_KOSZT_WYS SET ID_USLUGI = 2")
+                        Site.Sql("SH_InsertZamowienie", New SqlParameter("@id_sesji", Sesja), New SqlParameter("@sufix_nr_zam", "WWW"), New SqlParameter("@czy_rez_auto", "TAK"))
+                        Dim flaga As New SqlParameter("@flaga_user", SqlDbType.TinyInt) With {.Direction = ParameterDirection.Output}
+                        Site.Sql("SH_ObslugaKlientaIZamowienia", New SqlParameter("@id_sesji", Sesja), New SqlParameter("@id_kontr_detal", "1"), New SqlParameter("@baza_mag", "MAGAZYN"),
+                                 New SqlParameter("@id_firmy_mag", "1"), flaga, New SqlParameter("@czy_kazdy_kontr", "TAK"), New SqlParameter("@id_uprawnien_default", "2"))
+                        Assert.Equal(1, CInt(flaga.Value))
+                        Dim numery As New List(Of String)
+                        For i = 1 To 2
+                            Dim numer As New SqlParameter("@numer", SqlDbType.VarChar, 20) With {.Direction = ParameterDirection.Output}
+                            Site.Sql("SH_ExportZamMag", New SqlParameter("@id_sesji", Sesja), New SqlParameter("@baza_mag", "MAGAZYN"), New SqlParameter("@id_firmy_mag", "1"), New SqlParameter("@czy_kazdy_kontr", "TAK"),
+                                     New SqlParameter("@id_kontr_detal", "1"), New SqlParameter("@czy_zamowienia_bufor", "NIE"), numer)
+                            numery.Add(CStr(numer.Value))
+                        Next
+                        Assert.Equal(numery(0), numery(1))
+                        ' The new contractor's order, not in the buffer, reserved; the service 2 carries the 20.00 gross courier cost.
+                        Assert.Equal("Firma Oli S6|0|1|46.26|56.90|Dostawa: Kurier.|1:3.000:12.30,2:1.000:20.00",
+                                     CStr(Site.Sql("SELECT CONCAT(c.NAZWA, '|', m.BUFOR, '|', m.REZERWACJA, '|', m.WARTOSC_NETTO, '|', m.WARTOSC_BRUTTO, '|', m.UWAGI, '|', GROUP_CONCAT(CONCAT(p.ID_ARTYKULU, ':', p.ZAMOWIONO, ':', p.CENA_BRUTTO) ORDER BY p.ID_POZYCJI_ZAMOWIENIA)) FROM MAGAZYN.ZAMOWIENIE m JOIN MAGAZYN.KONTRAHENT c ON c.ID_KONTRAHENTA = m.ID_KONTRAHENTA JOIN MAGAZYN.POZYCJA_ZAMOWIENIA p ON p.ID_ZAMOWIENIA = m.ID_ZAMOWIENIA WHERE m.NR_ZAMOWIENIA_KLIENTA = @n GROUP BY m.ID_ZAMOWIENIA", New SqlParameter("@n", numery(0)))))
+                        Assert.Equal("ola@s6.example", Site.Sql("SELECT u.LOGIN FROM UZYTKOWNICY u JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA JOIN MAG_KONTRAHENT m ON m.ID_KONTRAHENTA = c.ID_KONTRAHENTA WHERE m.NAZWA = 'Firma Oli S6'"))
+                    Finally
+                        Site.Sql("DELETE FROM MAGAZYN.KONTRAHENT WHERE NAZWA = 'Firma Oli S6'")
+                        Site.Sql("DELETE FROM MAG_KONTRAHENT WHERE NAZWA = 'Firma Oli S6'")
+                    End Try
+                End Sub)
     End Sub
 End Class
