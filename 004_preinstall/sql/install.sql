@@ -2657,6 +2657,81 @@ GO
 -- =============================================================================================
 -- Area A5: clients, contractors and carts admin
 -- =============================================================================================
+--
+-- The clients admin (klienci.aspx) lists the clients (SH_SelectKlienci), changes their groups and
+-- updates them from the warehouse's contractors; the contractors page (kontrahenci.aspx) lists the
+-- warehouse's contractors of the company in parameter 11 and makes clients of the chosen ones. Both
+-- read the warehouse database itself through the views MAGV_KONTRAHENT (area S2).
+
+-- The warehouse's contractors; ID_KLIENTA, NAZWA_SKLEP and NIP_SKLEP are the shop's client made
+-- from the contractor (NULL while there is none).
+CREATE PROCEDURE SH_SelectKontrahenci ()
+BEGIN
+    SELECT m.ID_KONTRAHENTA, k.ID_KLIENTA, k.NAZWA AS NAZWA_SKLEP, m.NAZWA AS NAZWA_MAG, k.NIP AS NIP_SKLEP,
+           m.NIP AS NIP_MAG, m.NAZWA_PELNA, m.KOD_POCZTOWY, m.MIEJSCOWOSC, m.ULICA_LOKAL, m.ADRES_EMAIL
+    FROM MAGV_KONTRAHENT m
+    LEFT JOIN KLIENCI k ON k.ID_KONTRAHENTA = m.ID_KONTRAHENTA
+    WHERE m.ID_FIRMY = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 11)
+    ORDER BY m.NAZWA, m.ID_KONTRAHENTA;
+END
+GO
+
+-- Makes a client of the warehouse's contractor, with its data, price level and discount, in the
+-- client group of parameter 59 (empty: the first group). A contractor that is a client already is
+-- left as it is.
+CREATE PROCEDURE SH_InsertKlient (
+    IN id_kontrahenta DECIMAL(14,0)
+)
+BEGIN
+    INSERT INTO KLIENCI (ID_KONTRAHENTA, ID_GRUPY_KLIENTOW, ID_CENY, RABAT, NAZWA, NAZWA_PELNA, NIP, KOD_POCZTOWY,
+                         MIEJSCOWOSC, ULICA_LOKAL, ADRES_EMAIL, TELEFON)
+    SELECT m.ID_KONTRAHENTA,
+           IFNULL((SELECT g.ID_GRUPY_KLIENTOW FROM GRUPY_KLIENTOW g JOIN PARAMETRY p ON p.ID_PARAMETRU = 59
+                   WHERE CAST(g.ID_GRUPY_KLIENTOW AS CHAR) = p.WARTOSC_PARAMETRU),
+                  (SELECT MIN(g.ID_GRUPY_KLIENTOW) FROM GRUPY_KLIENTOW g)),
+           m.ID_CENY, m.RABAT, m.NAZWA, m.NAZWA_PELNA, m.NIP, m.KOD_POCZTOWY, m.MIEJSCOWOSC, m.ULICA_LOKAL,
+           m.ADRES_EMAIL, m.TELEFON
+    FROM MAGV_KONTRAHENT m
+    WHERE m.ID_KONTRAHENTA = id_kontrahenta
+      AND NOT EXISTS (SELECT 1 FROM KLIENCI k WHERE k.ID_KONTRAHENTA = m.ID_KONTRAHENTA);
+END
+GO
+
+-- Gives the client another client group.
+CREATE PROCEDURE SH_UpdateKlient (
+    IN id_klienta DECIMAL(14,0),
+    IN id_grupy_klienta DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KLIENCI k SET k.ID_GRUPY_KLIENTOW = id_grupy_klienta WHERE k.ID_KLIENTA = id_klienta;
+END
+GO
+
+-- Copies the contractors' current data, price levels and discounts to their clients.
+CREATE PROCEDURE SH_UpdateKlienciWgMaga ()
+BEGIN
+    UPDATE KLIENCI k
+    JOIN MAGV_KONTRAHENT m ON m.ID_KONTRAHENTA = k.ID_KONTRAHENTA
+    SET k.NAZWA = m.NAZWA, k.NAZWA_PELNA = m.NAZWA_PELNA, k.NIP = m.NIP, k.KOD_POCZTOWY = m.KOD_POCZTOWY,
+        k.MIEJSCOWOSC = m.MIEJSCOWOSC, k.ULICA_LOKAL = m.ULICA_LOKAL, k.ADRES_EMAIL = m.ADRES_EMAIL,
+        k.TELEFON = m.TELEFON, k.ID_CENY = m.ID_CENY, k.RABAT = m.RABAT;
+END
+GO
+
+-- Deletes a client that no user belongs to; the message says what was done.
+CREATE PROCEDURE SH_DeleteKlient (
+    IN id_klienta DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    IF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_KLIENTA = id_klienta) THEN
+        SET komunikat = 'Nie można usunąć klienta, do którego należą użytkownicy. Najpierw usuń jego użytkowników.';
+    ELSE
+        DELETE FROM KLIENCI WHERE KLIENCI.ID_KLIENTA = id_klienta;
+        SET komunikat = 'Klient został usunięty';
+    END IF;
+END
+GO
 
 
 -- =============================================================================================
