@@ -290,9 +290,9 @@ Partial Public Class klienci
     ''' </summary>
     Protected Sub gvKontrahenci_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvKlienci.RowDataBound
         If e.Row.RowType = DataControlRowType.DataRow Then
-            Dim idKlienta As String = gvKlienci.DataKeys(e.Row.RowIndex).Values("ID_KLIENTA").ToString()
-            Dim idKontrahenta As String = gvKlienci.DataKeys(e.Row.RowIndex).Values("ID_KONTRAHENTA").ToString()
-            Dim status As String = gvKlienci.DataKeys(e.Row.RowIndex).Values("STATUS").ToString()
+            Dim idKlienta As String = GlobalMod.Klucze(gvKlienci, e.Row).Values("ID_KLIENTA").ToString()
+            Dim idKontrahenta As String = GlobalMod.Klucze(gvKlienci, e.Row).Values("ID_KONTRAHENTA").ToString()
+            Dim status As String = GlobalMod.Klucze(gvKlienci, e.Row).Values("STATUS").ToString()
             Dim lista As DropDownList = CType(e.Row.FindControl("dlGrupaKlienta"), DropDownList)
 
             If dtGrupyKlientow.Rows.Count <> 0 Then
@@ -302,7 +302,7 @@ Partial Public Class klienci
                 lista.DataBind()
                 ' The customer's group id must exist in the groups table, or setting SelectedValue
                 ' throws.
-                lista.SelectedValue = gvKlienci.DataKeys(e.Row.RowIndex).Values("ID_GRUPY_KLIENTA").ToString()
+                lista.SelectedValue = GlobalMod.Klucze(gvKlienci, e.Row).Values("ID_GRUPY_KLIENTA").ToString()
             End If
 
             ' A database null in ID_KONTRAHENTA turns into "" through ToString, which disables the
@@ -379,11 +379,11 @@ Partial Public Class klienci
             ibUsun.CommandArgument = CStr(e.Row.RowIndex)
 
             Dim imgRodzajKlienta As Image = CType(e.Row.FindControl("imgMag"), Image)
-            If gvKlienci.DataKeys(e.Row.RowIndex).Values("STATUS") = "MAG_NIE" Then
+            If GlobalMod.Klucze(gvKlienci, e.Row).Values("STATUS") = "MAG_NIE" Then
                 imgRodzajKlienta.ImageUrl = "~/Obrazki/mag_nie.gif"
                 imgRodzajKlienta.Attributes.Add("onmouseover", " tooltip('Klient tylko w Torravan');")
                 imgRodzajKlienta.Attributes.Add("onmouseout", " exit();")
-            ElseIf gvKlienci.DataKeys(e.Row.RowIndex).Values("STATUS") = "MAG_ZOMBIE" Then
+            ElseIf GlobalMod.Klucze(gvKlienci, e.Row).Values("STATUS") = "MAG_ZOMBIE" Then
                 imgRodzajKlienta.ImageUrl = "~/Obrazki/mag_zombie.gif"
                 imgRodzajKlienta.Attributes.Add("onmouseover", " tooltip('Usunięty w WF-Magu');")
                 imgRodzajKlienta.Attributes.Add("onmouseout", " exit();")

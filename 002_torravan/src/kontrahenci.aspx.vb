@@ -57,21 +57,26 @@ Partial Public Class kontrahenci
     End Sub
 
     ''' <summary>
-    ''' Only the checked rows of the current grid page are imported.
+    ''' Only the checked rows of the current grid page are imported; a contractor that is a client
+    ''' already (ID_KLIENTA) is left out.
     ''' </summary>
     Private Sub bImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bImport.Click
+        Dim zaznaczonych As Integer = 0
         Dim ile As Integer = 0
         For Each wiersz As GridViewRow In gvKontrahenci.Rows
             If CType(wiersz.FindControl("RowLevelCheckBox"), CheckBox).Checked Then
-                If Not ImportujKontrahenta(CDec(gvKontrahenci.DataKeys(wiersz.RowIndex).Values("ID_KONTRAHENTA"))) Then
-                    lInfo.Text = "Nie udało się zaimportować kontrahentów"
-                    Exit Sub
+                zaznaczonych += 1
+                If IsDBNull(gvKontrahenci.DataKeys(wiersz.RowIndex).Values("ID_KLIENTA")) Then
+                    If Not ImportujKontrahenta(CDec(gvKontrahenci.DataKeys(wiersz.RowIndex).Values("ID_KONTRAHENTA"))) Then
+                        lInfo.Text = "Nie udało się zaimportować kontrahentów"
+                        Exit Sub
+                    End If
+                    ile += 1
                 End If
-                ile += 1
             End If
         Next
 
-        If ile = 0 Then
+        If zaznaczonych = 0 Then
             lInfo.Text = "Nie zaznaczono żadnego kontrahenta"
         Else
             OdswiezZawartosc(False)
