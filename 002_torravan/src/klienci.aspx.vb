@@ -397,7 +397,7 @@ Partial Public Class klienci
     Protected Sub bZapisz_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bZapisz.Click
         ' Replication stays stopped from JobStop until JobStart, and every exit path below
         ' restarts it.
-        If Not CzyTrwaReplikacja Then
+        If CzyTrwaReplikacja = False Then
             JobStop()
 
             Dim cbGrupy As DropDownList
