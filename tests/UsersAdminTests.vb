@@ -16,7 +16,7 @@ Public Class UsersAdminTests
     End Function
 
     ''' <summary>A postback as a browser sends it: hidden fields, text boxes, the chosen options, then pola.</summary>
-    Private Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
+    Friend Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
         Dim f = Site.UkrytePola(html)
         For Each m As Match In Regex.Matches(html, "<input [^>]*type=""text""[^>]*>")
             If m.Value.Contains("disabled") Then Continue For
@@ -35,7 +35,7 @@ Public Class UsersAdminTests
         Return odp.Tresc
     End Function
 
-    Private Shared Function Info(html As String) As String
+    Friend Shared Function Info(html As String) As String
         Return WebUtility.HtmlDecode(Regex.Match(html, "id=""ctl00_AdminContent_lInfo""[^>]*>([^<]*)").Groups(1).Value)
     End Function
 

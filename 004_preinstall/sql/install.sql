@@ -2894,14 +2894,14 @@ GO
 -- The clients with their data (the clients admin's list, the client list of a new user).
 -- STATUS MAG_ZOMBIE: the client's contractor is gone from the warehouse data; MAG_NIE: a client
 -- without a contractor. ILE_DNI_OD_OST_ZAM: days since the contractor's last order in the warehouse
--- (counted from 1900 when it has none).
+-- (none: 100000, more than the five digits the page's day count takes).
 CREATE PROCEDURE SH_SelectKlienci ()
 BEGIN
     SELECT k.ID_KLIENTA, k.ID_KONTRAHENTA, k.NAZWA, k.NAZWA_PELNA, k.NIP, k.KOD_POCZTOWY, k.MIEJSCOWOSC,
            k.ULICA_LOKAL, k.ADRES_EMAIL, k.TELEFON, k.ID_GRUPY_KLIENTOW AS ID_GRUPY_KLIENTA,
            CASE WHEN k.ID_KONTRAHENTA IS NULL THEN 'MAG_NIE'
                 WHEN m.ID_KONTRAHENTA IS NULL THEN 'MAG_ZOMBIE' ELSE 'OK' END AS STATUS,
-           DATEDIFF(NOW(), IFNULL((SELECT MAX(z.DATA) FROM MAG_ZAMOWIENIE z WHERE z.ID_KONTRAHENTA = k.ID_KONTRAHENTA), '1900-01-01')) AS ILE_DNI_OD_OST_ZAM
+           IFNULL(DATEDIFF(NOW(), (SELECT MAX(z.DATA) FROM MAG_ZAMOWIENIE z WHERE z.ID_KONTRAHENTA = k.ID_KONTRAHENTA)), 100000) AS ILE_DNI_OD_OST_ZAM
     FROM KLIENCI k
     LEFT JOIN MAG_KONTRAHENT m ON m.ID_KONTRAHENTA = k.ID_KONTRAHENTA
     ORDER BY k.NAZWA, k.ID_KLIENTA;

@@ -1,0 +1,173 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' J22-J23: the clients admin (Admin/klienci.aspx) and the contractors' import
+''' (Admin/kontrahenci.aspx) for a signed-in admin, against the site the start command runs. Each
+''' test deletes the clients and contractors it adds and puts back what it changes.
+''' </summary>
+<Collection("site")>
+Public Class ClientsAdminTests
+    Const P As String = "ctl00$AdminContent$"
+    Const Klienci As String = "/Admin/klienci.aspx"
+    Const Kontrahenci As String = "/Admin/kontrahenci.aspx"
+
+    Private Shared Function Admin() As Site
+        Return Site.Admin("admin_a5")
+    End Function
+
+    Private Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
+        Return UsersAdminTests.Wyslij(s, strona, html, pola)
+    End Function
+
+    Private Shared Function Ile(html As String) As Integer
+        Return CInt(Regex.Match(html, "lCount"">(\d+)<").Groups(1).Value)
+    End Function
+
+    ''' <summary>The name of a control in the grid row that shows tekst.</summary>
+    Private Shared Function WWierszu(html As String, tekst As String, kontrolka As String) As String
+        Dim wiersz = Regex.Matches(html, "<tr[^>]*>(.*?)</tr>", RegexOptions.Singleline).Cast(Of Match).First(Function(m) m.Value.Contains(">" & tekst & "<")).Value
+        Return Regex.Match(wiersz, "name=""([^""]*\$" & kontrolka & ")""").Groups(1).Value
+    End Function
+
+    ''' <summary>Clients A5 Klient 01-22 without a contractor, in client group 2.</summary>
+    Private Shared Sub Klienci22()
+        Site.Sql("INSERT INTO KLIENCI (ID_GRUPY_KLIENTOW, NAZWA, MIEJSCOWOSC) SELECT 2, CONCAT('A5 Klient ', LPAD(seq, 2, '0')), 'A5 Miasto' FROM seq_1_to_22")
+    End Sub
+
+    Private Shared Sub Usun()
+        Site.Sql("DELETE FROM KLIENCI WHERE NAZWA LIKE 'A5 %'")
+        Site.Sql("UPDATE KLIENCI SET NAZWA = 'BUDMAX', ID_CENY = 2, RABAT = 0, ID_GRUPY_KLIENTOW = 1 WHERE ID_KLIENTA = 1")
+        Site.Sql("DELETE FROM UZYTKOWNICY WHERE LOGIN = 'admin_a5'")
+    End Sub
+
+    <Fact>
+    Public Sub ClientsAreListedPagedAndSearched()
+        Try
+            Klienci22()
+            Dim s = Admin()
+            Dim wszyscy = CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI"))
+            Dim html = s.Pobierz(Klienci).Tresc
+            Assert.Equal(wszyscy, Ile(html))
+            Assert.Equal(20, Regex.Matches(html, "\$ibUsun""").Count)
+            Dim strona2 = Wyslij(s, Klienci, html, "__EVENTTARGET", P & "gvKlienci", "__EVENTARGUMENT", "Page$2")
+            Assert.Equal(wszyscy - 20, Regex.Matches(strona2, "\$ibUsun""").Count)
+            Assert.Contains("A5 Klient 22", strona2)
+            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "A5 Klient 1", P & "bWyszukaj", "Wyszukaj")
+            Assert.Equal(10, Ile(html))
+            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Wyszukaj")
+            Assert.Equal("Brak użytkowników spełniających wybrane kryteria", UsersAdminTests.Info(html))
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    ''' <summary>BUDMAX has warehouse orders, the clients without a contractor none.</summary>
+    <Fact>
+    Public Sub ClientsAreFilteredByTheirLastOrderAndGroup()
+        Try
+            Klienci22()
+            Dim s = Admin()
+            Dim html = s.Pobierz(Klienci).Tresc
+            Dim odp = Wyslij(s, Klienci, html, P & "tbIlDni", "99999", P & "dlZlozyli", "tak", P & "bWyszukaj", "Wyszukaj")
+            Assert.Contains(">BUDMAX<", odp)
+            Assert.DoesNotContain("A5 Klient", odp)
+            odp = Wyslij(s, Klienci, html, P & "tbIlDni", "1", P & "dlZlozyli", "nie", P & "bWyszukaj", "Wyszukaj")
+            Assert.Contains(">A5 Klient 01<", odp)
+            Assert.True(Ile(odp) >= 22)
+            odp = Wyslij(s, Klienci, html, "__EVENTTARGET", P & "dlGrupyKlientow", P & "dlGrupyKlientow", "2")
+            Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE ID_GRUPY_KLIENTOW = 2")), Ile(odp))
+            Assert.DoesNotContain(">BUDMAX<", odp)
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientsGroupIsChanged()
+        Try
+            Dim s = Admin()
+            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
+            html = Wyslij(s, Klienci, html, WWierszu(html, "BUDMAX", "dlGrupaKlienta"), "2", P & "bZapisz", "Zapisz")
+            Assert.Equal("Zapisano zmiany", UsersAdminTests.Info(html))
+            Assert.Equal(2, CInt(Site.Sql("SELECT ID_GRUPY_KLIENTOW FROM KLIENCI WHERE ID_KLIENTA = 1")))
+            Assert.Equal("ENABLED", CStr(Site.Sql("SELECT STATUS FROM P_ScheduledJobs WHERE JOB_NAME = 'REPLIKACJA'")))
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientsAreUpdatedFromTheWarehouse()
+        Try
+            Site.Sql("UPDATE KLIENCI SET NAZWA = 'A5 stara nazwa', ID_CENY = NULL, RABAT = 9 WHERE ID_KLIENTA = 1")
+            Dim s = Admin()
+            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "bAktualizujDane", "Aktualizuj dane")
+            Assert.Equal("Dane zostały zaktualizowane", UsersAdminTests.Info(html))
+            Assert.Equal("BUDMAX|2|0.00", CStr(Site.Sql("SELECT CONCAT(NAZWA, '|', ID_CENY, '|', RABAT) FROM KLIENCI WHERE ID_KLIENTA = 1")))
+            Assert.Contains(">BUDMAX<", html)
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientIsDeletedButNotOneWithUsers()
+        Try
+            Site.Sql("INSERT INTO KLIENCI (ID_GRUPY_KLIENTOW, NAZWA) VALUES (1, 'A5 Do usunięcia')")
+            Dim s = Admin()
+            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Do", P & "bWyszukaj", "Wyszukaj")
+            Dim usun = WWierszu(html, "A5 Do usunięcia", "ibUsun")
+            Dim odp = Wyslij(s, Klienci, html, usun & ".x", "3", usun & ".y", "3")
+            Assert.Equal("Klient został usunięty", UsersAdminTests.Info(odp))
+            Assert.Equal(0, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE NAZWA = 'A5 Do usunięcia'")))
+
+            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
+            usun = WWierszu(html, "BUDMAX", "ibUsun")
+            odp = Wyslij(s, Klienci, html, usun & ".x", "3", usun & ".y", "3")
+            Assert.StartsWith("Nie można usunąć klienta, do którego należą użytkownicy", UsersAdminTests.Info(odp))
+            Assert.Equal(1, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE ID_KLIENTA = 1")))
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The warehouse's contractors 8200-8214 (A5 Kontrahent 01-15, in the warehouse stand-in) make
+    ''' a second page; the checked ones become clients in the first client group.
+    ''' </summary>
+    <Fact>
+    Public Sub ContractorsAreSearchedPagedSortedAndImported()
+        Dim mag = CStr(Site.Sql("SELECT BAZA_MAG FROM BAZA_MAG"))
+        Try
+            Site.Sql("INSERT INTO " & mag & ".KONTRAHENT (ID_KONTRAHENTA, ID_FIRMY, NAZWA, NIP, MIEJSCOWOSC, RABAT) SELECT 8199 + seq, 1, CONCAT('A5 Kontrahent ', LPAD(seq, 2, '0')), CONCAT('999', seq), 'A5 Miasto', 4 FROM seq_1_to_15")
+            Dim wszyscy = CInt(Site.Sql("SELECT COUNT(*) FROM " & mag & ".KONTRAHENT WHERE ID_FIRMY = 1"))
+            Dim s = Admin()
+            Dim html = s.Pobierz(Kontrahenci).Tresc
+            Assert.Equal(wszyscy, Ile(html))
+            Assert.Equal(20, Regex.Matches(html, "\$RowLevelCheckBox""").Count)
+            Dim odp = Wyslij(s, Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Page$2")
+            Assert.Equal(wszyscy - 20, Regex.Matches(odp, "\$RowLevelCheckBox""").Count)
+
+            html = Wyslij(s, Kontrahenci, html, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
+            Assert.Equal(15, Ile(html))
+            html = Wyslij(s, Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Sort$NAZWA_MAG")
+            Assert.True(html.IndexOf("A5 Kontrahent 15") < html.IndexOf("A5 Kontrahent 01"))
+
+            odp = Wyslij(s, Kontrahenci, html, P & "bImport", "Importuj zaznaczonych")
+            Assert.Equal("Nie zaznaczono żadnego kontrahenta", UsersAdminTests.Info(odp))
+            odp = Wyslij(s, Kontrahenci, html, WWierszu(html, "A5 Kontrahent 15", "RowLevelCheckBox"), "on",
+                         WWierszu(html, "A5 Kontrahent 14", "RowLevelCheckBox"), "on", P & "bImport", "Importuj zaznaczonych")
+            Assert.Equal("Zaimportowano kontrahentów: 2", UsersAdminTests.Info(odp))
+            Assert.Equal("8213|1|4.00,8214|1|4.00", CStr(Site.Sql("SELECT GROUP_CONCAT(CONCAT(ID_KONTRAHENTA, '|', ID_GRUPY_KLIENTOW, '|', RABAT) ORDER BY ID_KONTRAHENTA) FROM KLIENCI WHERE NAZWA LIKE 'A5 Kontrahent%'")))
+            Dim lista = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
+            Assert.Equal(2, Ile(lista))
+
+            odp = Wyslij(s, Kontrahenci, odp, WWierszu(odp, "A5 Kontrahent 15", "RowLevelCheckBox"), "on", P & "bImport", "Importuj zaznaczonych")
+            Assert.Equal("Zaimportowano kontrahentów: 0", UsersAdminTests.Info(odp))
+            Assert.Equal(2, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE NAZWA LIKE 'A5 Kontrahent%'")))
+        Finally
+            Site.Sql("DELETE FROM " & mag & ".KONTRAHENT WHERE ID_KONTRAHENTA BETWEEN 8200 AND 8214")
+            Usun()
+        End Try
+    End Sub
+End Class
