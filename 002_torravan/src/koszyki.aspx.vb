@@ -377,13 +377,13 @@ Public Class koszyki
             Dim lInforp As Label = CType(e.Row.FindControl("lInforp"), Label)
             ' Trim allows for padded values. R marks a discount, P a promotional price, RP both,
             ' and any other value gets no tooltip.
-            If gvKoszyki.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim = "R" Then
+            If GlobalMod.Klucze(gvKoszyki, e.Row).Item("INFO_RP").ToString.Trim = "R" Then
                 lInforp.Attributes.Add("onmouseover", "tooltip('W pozycji uwzględniono rabat');")
                 lInforp.Attributes.Add("onmouseout", "exit();")
-            ElseIf gvKoszyki.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim = "P" Then
+            ElseIf GlobalMod.Klucze(gvKoszyki, e.Row).Item("INFO_RP").ToString.Trim = "P" Then
                 lInforp.Attributes.Add("onmouseover", "tooltip('Pozycja w cenie promocyjnej');")
                 lInforp.Attributes.Add("onmouseout", "exit();")
-            ElseIf gvKoszyki.DataKeys(e.Row.RowIndex).Item("INFO_RP").ToString.Trim = "RP" Then
+            ElseIf GlobalMod.Klucze(gvKoszyki, e.Row).Item("INFO_RP").ToString.Trim = "RP" Then
                 lInforp.Attributes.Add("onmouseover", "tooltip('Pozycja w cenie promocyjnej <BR />z uwzględnieniem rabatu');")
                 lInforp.Attributes.Add("onmouseout", "exit();")
             End If
@@ -399,7 +399,7 @@ Public Class koszyki
 
                 ' Rows without a stored description lose the button, so a description can only be
                 ' opened where one exists.
-                If (gvKoszyki.DataKeys(e.Row.RowIndex).Item("JEST_OPIS") > 0) Then
+                If (GlobalMod.Klucze(gvKoszyki, e.Row).Item("JEST_OPIS") > 0) Then
                     'Sprawdzamy, czy dla wiersza jest opis w bazie
                     Dim bOpisjest As ImageButton = CType(e.Row.FindControl("bOpis"), ImageButton)
                     bOpisjest.ImageUrl = "~/Obrazki/opis_pozycji_jest.gif"

@@ -2988,6 +2988,25 @@ BEGIN
 END
 GO
 
+-- The head of cart id_koszyka for the carts admin (koszyki.aspx): when it was made, whose it is
+-- (the user's client, else the user, else the guest who ordered; NULL: nobody signed in) and its
+-- status.
+CREATE PROCEDURE SH_SelectParamKoszykaAdm (
+    IN id_koszyka DECIMAL(14,0)
+)
+BEGIN
+    SELECT k.ID_KOSZYKA, k.DATA_UTWORZENIA AS UTWORZONY,
+           COALESCE(kl.NAZWA, NULLIF(TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, ''))), ''), u.LOGIN,
+                    NULLIF(TRIM(CONCAT(IFNULL(t.IMIE, ''), ' ', IFNULL(t.NAZWISKO, ''))), '')) AS KLIENT,
+           k.STATUS
+    FROM KOSZYKI k
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI kl ON kl.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
+
 
 -- =============================================================================================
 -- Area A6: reports and events
