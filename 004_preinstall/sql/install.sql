@@ -2173,6 +2173,58 @@ GO
 -- =============================================================================================
 -- Area S8: password and own account
 -- =============================================================================================
+--
+-- A forgotten password (przypomnijhaslo): the user's login gets a new key (UZYTKOWNICY.KLUCZ) and
+-- the mail a link with the user's id and that key; reset.aspx sets the new password for the id
+-- and key and clears the key, so a link works once. The own account page (uzytkownikzmiana) sets
+-- a new password the same way, after checking the old one (SH_LogowanieUzytkownika).
+
+-- A new reminder key for the user of this login: the user's id and e-mail address, and a message
+-- (komunikat) when no mail may be sent (account blocked, no address); an unknown login leaves
+-- every output NULL.
+CREATE PROCEDURE SH_UpdateUzytkownikKlucz (
+    IN login VARCHAR(50),
+    IN klucz VARCHAR(15),
+    OUT id_uzytkownika DECIMAL(12,0),
+    OUT email_u VARCHAR(50),
+    OUT komunikat VARCHAR(250)
+)
+BEGIN
+    DECLARE czy_zablokowany CHAR(3);
+    SET id_uzytkownika = NULL, email_u = NULL, komunikat = NULL;
+    SELECT u.ID_UZYTKOWNIKA, u.EMAIL_U, u.CZY_ZABLOKOWANY INTO id_uzytkownika, email_u, czy_zablokowany
+    FROM UZYTKOWNICY u WHERE u.LOGIN = login LIMIT 1;
+    IF id_uzytkownika IS NOT NULL THEN
+        UPDATE UZYTKOWNICY u SET u.KLUCZ = klucz WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+        SET email_u = IFNULL(email_u, '');
+    END IF;
+    IF czy_zablokowany = 'TAK' THEN
+        SET komunikat = 'Konto tego użytkownika jest zablokowane. Prosimy o kontakt z obsługą sklepu.';
+    ELSEIF email_u = '' THEN
+        SET komunikat = 'Użytkownik nie ma adresu e-mail. Prosimy o kontakt z obsługą sklepu.';
+    END IF;
+END
+GO
+
+-- The new password of the user whose key this is; the key is then cleared. A wrong or used key,
+-- or an empty password, changes nothing; komunikat says what happened.
+CREATE PROCEDURE SH_ResetUserPass (
+    IN new_pass VARCHAR(20),
+    IN klucz VARCHAR(15),
+    IN id_uzytkownika DECIMAL(12,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    IF IFNULL(new_pass, '') = '' THEN
+        SET komunikat = 'Hasło nie może być puste.';
+    ELSEIF IFNULL(klucz, '') = '' OR NOT EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika AND BINARY u.KLUCZ = BINARY klucz) THEN
+        SET komunikat = 'Link do zmiany hasła jest nieprawidłowy lub został już wykorzystany.';
+    ELSE
+        UPDATE UZYTKOWNICY u SET u.HASLO = new_pass, u.KLUCZ = NULL WHERE u.ID_UZYTKOWNIKA = id_uzytkownika;
+        SET komunikat = 'Hasło zostało zmienione.';
+    END IF;
+END
+GO
 
 
 -- =============================================================================================
@@ -2249,6 +2301,407 @@ GO
 -- =============================================================================================
 -- Area A2: definitions
 -- =============================================================================================
+
+-- Definitions (Admin/definicje.aspx): delivery methods, the article record that carries the
+-- shipping cost, the admin's names and switches of the category tree; the permission groups
+-- (GRUPY_UPRAWNIEN) and client groups (GRUPY_KLIENTOW, area S3) are edited here too.
+
+-- ---------------------------------------------------------------------------------------------
+-- Tables
+-- ---------------------------------------------------------------------------------------------
+
+-- Delivery methods offered at checkout: gross cost, and the gross order value from which
+-- delivery is free (0: never).
+CREATE TABLE SPOSOBY_DOSTAWY (
+    ID_SPOSOBU_DOSTAWY INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    NAZWA_SPOSOBU_DOSTAWY VARCHAR(50) NOT NULL UNIQUE,
+    KOSZT_DOST_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0,
+    ZW_WART_ZAM_BRUTTO DECIMAL(14,2) NOT NULL DEFAULT 0
+)
+GO
+
+-- The warehouse article (a service) that carries the shipping cost on orders; one row, NULL:
+-- none linked.
+CREATE TABLE KART_KOSZT_WYS (
+    ID_USLUGI INT NULL
+)
+GO
+
+-- The admin's changes to the category tree (MAG_KATEGORIA_ARTYKULU_TREE) per warehouse: NAZWA
+-- the own name (NULL: the warehouse's), WYLACZONE 1 for a branch switched off (with all below it).
+CREATE TABLE KAT_TREE_ADM (
+    ID_MAGAZYNU INT NOT NULL,
+    KOD_TREE VARCHAR(30) NOT NULL,
+    NAZWA VARCHAR(50) NULL,
+    WYLACZONE TINYINT NOT NULL DEFAULT 0,
+    PRIMARY KEY (ID_MAGAZYNU, KOD_TREE)
+)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Default rows
+-- ---------------------------------------------------------------------------------------------
+
+INSERT INTO SPOSOBY_DOSTAWY (NAZWA_SPOSOBU_DOSTAWY, KOSZT_DOST_BRUTTO, ZW_WART_ZAM_BRUTTO) VALUES
+('Odbiór osobisty', 0, 0),
+('Kurier', 20, 500)
+GO
+
+INSERT INTO KART_KOSZT_WYS (ID_USLUGI) VALUES (NULL)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Procedures
+-- ---------------------------------------------------------------------------------------------
+
+-- Delivery methods: id, name, cost, free-delivery threshold (read by position).
+CREATE PROCEDURE SH_SelectSposobyDostawy ()
+BEGIN
+    SELECT s.ID_SPOSOBU_DOSTAWY, s.NAZWA_SPOSOBU_DOSTAWY, s.KOSZT_DOST_BRUTTO, s.ZW_WART_ZAM_BRUTTO
+    FROM SPOSOBY_DOSTAWY s ORDER BY s.ID_SPOSOBU_DOSTAWY;
+END
+GO
+
+CREATE PROCEDURE SH_InsertSposobDostawy (
+    IN nazwa_sposobu_dostawy VARCHAR(50),
+    OUT komunikat VARCHAR(500),
+    OUT id_sposobu_dostawy DECIMAL(14,0),
+    IN koszt_dost_brutto DECIMAL(14,2),
+    IN zw_wart_zam_brutto DECIMAL(14,2)
+)
+BEGIN
+    SET komunikat = NULL, id_sposobu_dostawy = NULL;
+    IF EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy)) THEN
+        SET komunikat = 'Sposób dostawy o tej nazwie już istnieje';
+    ELSEIF koszt_dost_brutto < 0 OR zw_wart_zam_brutto < 0 THEN
+        SET komunikat = 'Koszt i wartość zamówienia nie mogą być ujemne';
+    ELSE
+        INSERT INTO SPOSOBY_DOSTAWY (NAZWA_SPOSOBU_DOSTAWY, KOSZT_DOST_BRUTTO, ZW_WART_ZAM_BRUTTO)
+        VALUES (TRIM(nazwa_sposobu_dostawy), koszt_dost_brutto, zw_wart_zam_brutto);
+        SET id_sposobu_dostawy = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateSposobDostawy (
+    IN nazwa_sposobu_dostawy VARCHAR(50),
+    IN id_sposobu_dostawy DECIMAL(14,0),
+    OUT komunikat VARCHAR(500),
+    IN koszt_dost_brutto DECIMAL(14,2),
+    IN zw_wart_zam_brutto DECIMAL(14,2)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_sposobu_dostawy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę sposobu dostawy';
+    ELSEIF EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy)
+                   AND s.ID_SPOSOBU_DOSTAWY <> id_sposobu_dostawy) THEN
+        SET komunikat = 'Sposób dostawy o tej nazwie już istnieje';
+    ELSEIF koszt_dost_brutto < 0 OR zw_wart_zam_brutto < 0 THEN
+        SET komunikat = 'Koszt i wartość zamówienia nie mogą być ujemne';
+    ELSE
+        UPDATE SPOSOBY_DOSTAWY s SET s.NAZWA_SPOSOBU_DOSTAWY = TRIM(nazwa_sposobu_dostawy),
+            s.KOSZT_DOST_BRUTTO = koszt_dost_brutto, s.ZW_WART_ZAM_BRUTTO = zw_wart_zam_brutto
+        WHERE s.ID_SPOSOBU_DOSTAWY = id_sposobu_dostawy;
+    END IF;
+END
+GO
+
+-- Deletes by name and gives the name back; the last method stays (the page and checkout need
+-- one), then the name comes back empty with the message.
+CREATE PROCEDURE SH_DeleteSposobDostawy (
+    INOUT nazwa_sposobu_dostawy VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF (SELECT COUNT(*) FROM SPOSOBY_DOSTAWY s) <= 1 THEN
+        SET komunikat = 'Nie można usunąć ostatniego sposobu dostawy', nazwa_sposobu_dostawy = '';
+    ELSEIF NOT EXISTS (SELECT 1 FROM SPOSOBY_DOSTAWY s WHERE s.NAZWA_SPOSOBU_DOSTAWY = nazwa_sposobu_dostawy) THEN
+        SET komunikat = 'Nie ma takiego sposobu dostawy, lista została odświeżona';
+    ELSE
+        DELETE FROM SPOSOBY_DOSTAWY WHERE SPOSOBY_DOSTAWY.NAZWA_SPOSOBU_DOSTAWY = nazwa_sposobu_dostawy;
+    END IF;
+END
+GO
+
+-- The article record that carries the shipping cost: id and name, or the message that none is
+-- linked.
+CREATE PROCEDURE SH_SelectKartKosztWysMag (
+    OUT id_uslugi DECIMAL(12,0),
+    OUT nazwa_uslugi VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SELECT k.ID_USLUGI, (SELECT a.NAZWA FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = k.ID_USLUGI LIMIT 1)
+    INTO id_uslugi, nazwa_uslugi FROM KART_KOSZT_WYS k LIMIT 1;
+    IF nazwa_uslugi IS NULL THEN
+        SET id_uslugi = NULL, komunikat = 'Kartoteka kosztu wysyłki nie jest podłączona';
+    ELSE
+        SET komunikat = 'Podłączona kartoteka kosztu wysyłki';
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateKartKosztWysMag (
+    IN id_uslugi DECIMAL(12,0),
+    OUT nazwa_uslugi VARCHAR(50),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET nazwa_uslugi = (SELECT a.NAZWA FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = id_uslugi LIMIT 1);
+    IF nazwa_uslugi IS NULL THEN
+        SET komunikat = CONCAT('Nie ma w magazynie kartoteki o numerze ', id_uslugi);
+    ELSE
+        UPDATE KART_KOSZT_WYS SET KART_KOSZT_WYS.ID_USLUGI = id_uslugi;
+        SET komunikat = 'Podłączono kartotekę kosztu wysyłki';
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_CzyscKartKosztWysMag ()
+BEGIN
+    UPDATE KART_KOSZT_WYS SET KART_KOSZT_WYS.ID_USLUGI = NULL;
+END
+GO
+
+-- Permission groups (their rights: SH_SelectUprawnieniaDlaGrupy, area A4).
+CREATE PROCEDURE SH_InsertGrupaUprawnien (
+    IN nazwa_grupy VARCHAR(50), OUT komunikat VARCHAR(500), OUT id_grupy DECIMAL(14,0),
+    IN czy_magazyny CHAR(3), IN czy_stany CHAR(3), IN czy_zamowienia CHAR(3), IN czy_wszystkie_zamowienia CHAR(3),
+    IN czy_stan_realizacji CHAR(3), IN czy_faktury CHAR(3), IN czy_rozrachunki CHAR(3), IN czy_mailing CHAR(3),
+    IN czy_zablokowany CHAR(3), IN czy_ceny CHAR(3), IN czy_wz CHAR(3), IN czy_eksport_txt CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL, id_grupy = NULL;
+    IF TRIM(IFNULL(nazwa_grupy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_UPRAWNIEN g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy)) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        INSERT INTO GRUPY_UPRAWNIEN (NAZWA_GRUPY, CZY_MAGAZYNY, CZY_STANY, CZY_ZAMOWIENIA, CZY_WSZYSTKIE_ZAMOWIENIA,
+            CZY_STAN_REALIZACJI, CZY_FAKTURY, CZY_ROZRACHUNKI, CZY_MAILING, CZY_ZABLOKOWANY, CZY_CENY, CZY_WZ, CZY_EXPORT_TXT)
+        VALUES (TRIM(nazwa_grupy), czy_magazyny, czy_stany, czy_zamowienia, czy_wszystkie_zamowienia,
+            czy_stan_realizacji, czy_faktury, czy_rozrachunki, czy_mailing, czy_zablokowany, czy_ceny, czy_wz, czy_eksport_txt);
+        SET id_grupy = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateGrupaUprawnien (
+    IN nazwa_grupy VARCHAR(50), OUT komunikat VARCHAR(500), IN id_grupy DECIMAL(14,0),
+    IN czy_magazyny CHAR(3), IN czy_stany CHAR(3), IN czy_zamowienia CHAR(3), IN czy_wszystkie_zamowienia CHAR(3),
+    IN czy_stan_realizacji CHAR(3), IN czy_faktury CHAR(3), IN czy_rozrachunki CHAR(3), IN czy_mailing CHAR(3),
+    IN czy_zablokowany CHAR(3), IN czy_ceny CHAR(3), IN czy_wz CHAR(3), IN czy_eksport_txt CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_grupy, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_UPRAWNIEN g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy) AND g.ID_GRUPY <> id_grupy) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        UPDATE GRUPY_UPRAWNIEN g SET g.NAZWA_GRUPY = TRIM(nazwa_grupy), g.CZY_MAGAZYNY = czy_magazyny, g.CZY_STANY = czy_stany,
+            g.CZY_ZAMOWIENIA = czy_zamowienia, g.CZY_WSZYSTKIE_ZAMOWIENIA = czy_wszystkie_zamowienia,
+            g.CZY_STAN_REALIZACJI = czy_stan_realizacji, g.CZY_FAKTURY = czy_faktury, g.CZY_ROZRACHUNKI = czy_rozrachunki,
+            g.CZY_MAILING = czy_mailing, g.CZY_ZABLOKOWANY = czy_zablokowany, g.CZY_CENY = czy_ceny, g.CZY_WZ = czy_wz,
+            g.CZY_EXPORT_TXT = czy_eksport_txt
+        WHERE g.ID_GRUPY = id_grupy;
+    END IF;
+END
+GO
+
+-- A group with users, the administrators' (1) and the default group of new users (parameter 50)
+-- stay.
+CREATE PROCEDURE SH_DeleteGrupaUprawnien (
+    IN id_grupy DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF id_grupy = 1 OR id_grupy = (SELECT CAST(p.WARTOSC_PARAMETRU AS DECIMAL(14,0)) FROM PARAMETRY p WHERE p.ID_PARAMETRU = 50) THEN
+        SET komunikat = 'Tej grupy nie można usunąć';
+    ELSEIF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_GRUPY = id_grupy) THEN
+        SET komunikat = 'Grupa ma użytkowników, nie można jej usunąć';
+    ELSE
+        DELETE FROM GRUPY_UPRAWNIEN WHERE GRUPY_UPRAWNIEN.ID_GRUPY = id_grupy;
+    END IF;
+END
+GO
+
+-- Client groups.
+CREATE PROCEDURE SH_SelectUstawieniaDlaGrupyKlienta (
+    IN id_grupy_klienta DECIMAL(14,0)
+)
+BEGIN
+    SELECT g.CZY_RABATY AS czy_rabaty, g.CZY_GRUPY_CEN AS czy_grupy_cen, g.CZY_POKAZYWAC_RABAT AS czy_pokazywac_rabat,
+           g.CZY_BLOKADA_SPRZEDAZY AS czy_blokada_sprzedazy, g.TERMIN_REAL_ZAM AS termin_real_zam
+    FROM GRUPY_KLIENTOW g WHERE g.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+END
+GO
+
+CREATE PROCEDURE SH_InsertGrupaKlienta (
+    IN nazwa_grupy_klienta VARCHAR(50), OUT komunikat VARCHAR(500), OUT id_grupy_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3), IN czy_rabaty CHAR(3), IN termin_real_zam INT, IN czy_pokazywac_rabat CHAR(3),
+    IN czy_blokada_sprzedazy CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL, id_grupy_klienta = NULL;
+    IF EXISTS (SELECT 1 FROM GRUPY_KLIENTOW g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta)) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        INSERT INTO GRUPY_KLIENTOW (NAZWA_GRUPY, CZY_GRUPY_CEN, CZY_RABATY, TERMIN_REAL_ZAM, CZY_POKAZYWAC_RABAT, CZY_BLOKADA_SPRZEDAZY)
+        VALUES (TRIM(nazwa_grupy_klienta), czy_grupy_cen, czy_rabaty, IFNULL(termin_real_zam, 0), czy_pokazywac_rabat, czy_blokada_sprzedazy);
+        SET id_grupy_klienta = LAST_INSERT_ID();
+    END IF;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateGrupaKlienta (
+    IN nazwa_grupy_klienta VARCHAR(50), OUT komunikat VARCHAR(500), IN id_grupy_klienta DECIMAL(14,0),
+    IN czy_grupy_cen CHAR(3), IN czy_rabaty CHAR(3), IN termin_real_zam INT, IN czy_pokazywac_rabat CHAR(3),
+    IN czy_blokada_sprzedazy CHAR(3)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_grupy_klienta, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę grupy';
+    ELSEIF EXISTS (SELECT 1 FROM GRUPY_KLIENTOW g WHERE g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta) AND g.ID_GRUPY_KLIENTOW <> id_grupy_klienta) THEN
+        SET komunikat = 'Grupa o tej nazwie już istnieje';
+    ELSE
+        UPDATE GRUPY_KLIENTOW g SET g.NAZWA_GRUPY = TRIM(nazwa_grupy_klienta), g.CZY_GRUPY_CEN = czy_grupy_cen,
+            g.CZY_RABATY = czy_rabaty, g.TERMIN_REAL_ZAM = IFNULL(termin_real_zam, 0),
+            g.CZY_POKAZYWAC_RABAT = czy_pokazywac_rabat, g.CZY_BLOKADA_SPRZEDAZY = czy_blokada_sprzedazy
+        WHERE g.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+    END IF;
+END
+GO
+
+-- A group that has clients stays.
+CREATE PROCEDURE SH_DeleteGrupaKlienta (
+    IN id_grupy_klienta DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF EXISTS (SELECT 1 FROM KLIENCI k WHERE k.ID_GRUPY_KLIENTOW = id_grupy_klienta) THEN
+        SET komunikat = 'Grupa ma klientów, nie można jej usunąć';
+    ELSE
+        DELETE FROM GRUPY_KLIENTOW WHERE GRUPY_KLIENTOW.ID_GRUPY_KLIENTOW = id_grupy_klienta;
+    END IF;
+END
+GO
+
+-- Article fields (search, window, list, export) and their shown names.
+CREATE PROCEDURE SH_SelectPolaWyszukiwania ()
+BEGIN
+    SELECT p.ID_POLA, p.NAZWA_POLA_MAG, p.NAZWA_POLA_TORRAVAN, p.CZY_UDOSTEPNIAC, p.CZY_POKAZYWAC_OKNO,
+           p.CZY_POKAZYWAC_LISTA, p.CZY_EKSPORT_TXT
+    FROM POLA_WYSZUKIWANIA p ORDER BY p.ID_POLA;
+END
+GO
+
+CREATE PROCEDURE SH_UpdatePoleWyszukiwania (
+    IN id_pola DECIMAL(9,0), IN nazwa_pola_torravan VARCHAR(50), IN czy_udostepniac TINYINT,
+    IN czy_pokazywac_okno TINYINT, IN czy_pokazywac_lista TINYINT, IN czy_eksport_txt TINYINT,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    SET komunikat = NULL;
+    IF TRIM(IFNULL(nazwa_pola_torravan, '')) = '' THEN
+        SET komunikat = 'Wpisz nazwę pola';
+    ELSE
+        UPDATE POLA_WYSZUKIWANIA p SET p.NAZWA_POLA_TORRAVAN = TRIM(nazwa_pola_torravan), p.CZY_UDOSTEPNIAC = czy_udostepniac,
+            p.CZY_POKAZYWAC_OKNO = czy_pokazywac_okno, p.CZY_POKAZYWAC_LISTA = czy_pokazywac_lista, p.CZY_EKSPORT_TXT = czy_eksport_txt
+        WHERE p.ID_POLA = id_pola;
+    END IF;
+END
+GO
+
+-- Texts: the company header, the technical message, the own messages.
+CREATE PROCEDURE SH_UpdateNaglowekFirmy (
+    IN naglowek VARCHAR(500)
+)
+BEGIN
+    UPDATE NAGLOWEK_FIRMY SET NAGLOWEK_FIRMY.NAGLOWEK = IFNULL(naglowek, '');
+END
+GO
+
+CREATE PROCEDURE SH_UpdateKomunikatTech (
+    IN komunikat_tech VARCHAR(500)
+)
+BEGIN
+    UPDATE KOMUNIKAT_TECH SET KOMUNIKAT_TECH.KOMUNIKAT_TECH = IFNULL(komunikat_tech, '');
+END
+GO
+
+CREATE PROCEDURE RT_UpdateKomunikaty (
+    IN tekst VARCHAR(1000),
+    IN id_komunikatu DECIMAL(4,0)
+)
+BEGIN
+    UPDATE KOMUNIKATY SET KOMUNIKATY.TEKST = IFNULL(tekst, '') WHERE KOMUNIKATY.ID_KOMUNIKATU = id_komunikatu;
+END
+GO
+
+-- The category tree as the admin sees it for a warehouse: the main branch (empty code), then each
+-- branch with its name (own or the warehouse's) and WYLACZONE (0 on, 1 off).
+CREATE PROCEDURE SH_SelectKatTreeAdm (
+    IN id_magazynu VARCHAR(18)
+)
+BEGIN
+    SELECT '' AS KOD_TREE, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA,
+           0 AS WYLACZONE
+    UNION ALL
+    SELECT k.KOD_TREE, IFNULL(a.NAZWA, k.NAZWA), IFNULL(a.WYLACZONE, 0)
+    FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    LEFT JOIN KAT_TREE_ADM a ON a.KOD_TREE = k.KOD_TREE AND a.ID_MAGAZYNU = id_magazynu
+    ORDER BY 1;
+END
+GO
+
+-- Renames a branch; no name gives the branch the warehouse's name back.
+CREATE PROCEDURE SH_UpdateKatTreeAdm (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0),
+    IN nazwa VARCHAR(50)
+)
+BEGIN
+    INSERT INTO KAT_TREE_ADM (ID_MAGAZYNU, KOD_TREE, NAZWA) VALUES (id_magazynu, kod_tree, NULLIF(TRIM(nazwa), ''))
+    ON DUPLICATE KEY UPDATE NAZWA = NULLIF(TRIM(nazwa), '');
+END
+GO
+
+-- Switches a branch and every branch below it on or off.
+CREATE PROCEDURE SH_WlaczKatTree (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KAT_TREE_ADM a SET a.WYLACZONE = 0 WHERE a.ID_MAGAZYNU = id_magazynu AND a.KOD_TREE LIKE CONCAT(kod_tree, '%');
+END
+GO
+
+CREATE PROCEDURE SH_WylaczKatTree (
+    IN kod_tree VARCHAR(30),
+    IN id_magazynu DECIMAL(14,0)
+)
+BEGIN
+    INSERT INTO KAT_TREE_ADM (ID_MAGAZYNU, KOD_TREE, WYLACZONE)
+    SELECT id_magazynu, k.KOD_TREE, 1 FROM MAG_KATEGORIA_ARTYKULU_TREE k WHERE k.KOD_TREE LIKE CONCAT(kod_tree, '%')
+    ON DUPLICATE KEY UPDATE WYLACZONE = 1;
+END
+GO
+
+-- Every branch of the warehouse gets the warehouse's name back.
+CREATE PROCEDURE SH_PrzywrocNazwyKatTree (
+    IN id_magazynu VARCHAR(18)
+)
+BEGIN
+    UPDATE KAT_TREE_ADM a SET a.NAZWA = NULL WHERE a.ID_MAGAZYNU = id_magazynu;
+END
+GO
+
 
 
 -- =============================================================================================
@@ -2989,19 +3442,17 @@ END
 GO
 
 -- The head of cart id_koszyka for the carts admin (koszyki.aspx): when it was made, whose it is
--- (the user's client, else the user, else the guest who ordered; NULL: nobody signed in) and its
--- status.
+-- (as the carts report names it, SH_SelectKoszykiAdm; NULL: nobody signed in) and its status.
 CREATE PROCEDURE SH_SelectParamKoszykaAdm (
     IN id_koszyka DECIMAL(14,0)
 )
 BEGIN
     SELECT k.ID_KOSZYKA, k.DATA_UTWORZENIA AS UTWORZONY,
-           COALESCE(kl.NAZWA, NULLIF(TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, ''))), ''), u.LOGIN,
-                    NULLIF(TRIM(CONCAT(IFNULL(t.IMIE, ''), ' ', IFNULL(t.NAZWISKO, ''))), '')) AS KLIENT,
+           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), IF(k.ID_UZYTKOWNIKA IS NULL, NULL, RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA))) AS KLIENT,
            k.STATUS
     FROM KOSZYKI k
     LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
-    LEFT JOIN KLIENCI kl ON kl.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
     LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
     WHERE k.ID_KOSZYKA = id_koszyka;
 END
@@ -3012,8 +3463,327 @@ GO
 -- Area A6: reports and events
 -- =============================================================================================
 
+-- Event definitions: the events the shop logs (ZDARZENIA.ID_DEFINICJI_ZDARZENIA), each with the
+-- address its notification mail goes to (Email.Send); an empty address sends none. The pages log
+-- 1-11 and mail events 7 and 8.
+CREATE TABLE DEFINICJE_ZDARZEN (
+    ID_DEFINICJI_ZDARZENIA INT NOT NULL PRIMARY KEY,
+    NAZWA_ZDARZENIA VARCHAR(100) NOT NULL,
+    ADRES_EMAIL VARCHAR(100) NOT NULL DEFAULT ''
+)
+GO
+
+INSERT INTO DEFINICJE_ZDARZEN (ID_DEFINICJI_ZDARZENIA, NAZWA_ZDARZENIA) VALUES
+(1, 'Logowanie użytkownika'),
+(2, 'Wylogowanie użytkownika'),
+(3, 'Otwarcie koszyka'),
+(4, 'Opróżnienie koszyka'),
+(5, 'Wprowadzenie danych klienta'),
+(6, 'Zatwierdzenie koszyka'),
+(7, 'Wysłanie zamówienia'),
+(8, 'Założenie konta użytkownika'),
+(9, 'Powrót do sklepu'),
+(10, 'Przywrócenie niepotwierdzonego koszyka'),
+(11, 'Niepotwierdzone pozycje w koszyku')
+GO
+
+CREATE PROCEDURE SH_SelectDefinicjeZdarzen ()
+BEGIN
+    SELECT d.ID_DEFINICJI_ZDARZENIA, d.NAZWA_ZDARZENIA, d.ADRES_EMAIL
+    FROM DEFINICJE_ZDARZEN d
+    ORDER BY d.ID_DEFINICJI_ZDARZENIA;
+END
+GO
+
+CREATE PROCEDURE SH_UpdateDefinicjeZdarzen (
+    IN id_definicji_zdarzenia DECIMAL(14,0),
+    IN adres_email VARCHAR(100)
+)
+BEGIN
+    UPDATE DEFINICJE_ZDARZEN d SET d.ADRES_EMAIL = IFNULL(TRIM(adres_email), '')
+    WHERE d.ID_DEFINICJI_ZDARZENIA = id_definicji_zdarzenia;
+END
+GO
+
+-- The notification address of an event ('' when it sends none).
+CREATE PROCEDURE SH_SelectEmailZdarzenia (
+    IN id_definicji_zdarzenia DECIMAL(9,0),
+    OUT adres_email VARCHAR(100)
+)
+BEGIN
+    SET adres_email = IFNULL((SELECT d.ADRES_EMAIL FROM DEFINICJE_ZDARZEN d
+                              WHERE d.ID_DEFINICJI_ZDARZENIA = id_definicji_zdarzenia), '');
+END
+GO
+
+-- A session's user as the reports show it: first name and surname, Gość for a visitor.
+CREATE FUNCTION RT_NazwaUzytkownika (id_uzytkownika INT) RETURNS VARCHAR(81)
+RETURN IF(id_uzytkownika IS NULL, 'Gość',
+          IFNULL((SELECT TRIM(CONCAT(IFNULL(u.IMIE_U, ''), ' ', IFNULL(u.NAZWISKO_U, '')))
+                  FROM UZYTKOWNICY u WHERE u.ID_UZYTKOWNIKA = id_uzytkownika), ''))
+GO
+
+-- The event log (table 0, newest first; DATA_N the day counted from 1800-12-28, as the page's
+-- date filter counts) and the event names for its filter (table 1, with Wszystkie zdarzenia).
+-- Events carry no article, so ID_MAGAZYNU and INDEKS_KATALOGOWY stay empty.
+CREATE PROCEDURE SH_SelectZdarzenia ()
+BEGIN
+    SELECT z.CZAS, IFNULL(z.ID_SESJI, '') AS ID_SESJI, z.ID_KOSZYKA, CAST(NULL AS SIGNED) AS ID_MAGAZYNU,
+           IFNULL(d.NAZWA_ZDARZENIA, CAST(z.ID_DEFINICJI_ZDARZENIA AS CHAR)) AS NAZWA_ZDARZENIA,
+           CAST(NULL AS CHAR(20)) AS INDEKS_KATALOGOWY, RT_NazwaUzytkownika(z.ID_UZYTKOWNIKA) AS UZYTKOWNIK,
+           DATEDIFF(z.CZAS, '1800-12-28') AS DATA_N
+    FROM ZDARZENIA z
+    LEFT JOIN DEFINICJE_ZDARZEN d ON d.ID_DEFINICJI_ZDARZENIA = z.ID_DEFINICJI_ZDARZENIA
+    ORDER BY z.CZAS DESC, z.ID_ZDARZENIA DESC;
+    SELECT 0 AS ID_DEFINICJI_ZDARZENIA, 'Wszystkie zdarzenia' AS NAZWA_ZDARZENIA
+    UNION ALL
+    SELECT d.ID_DEFINICJI_ZDARZENIA, d.NAZWA_ZDARZENIA FROM DEFINICJE_ZDARZEN d
+    ORDER BY 1;
+END
+GO
+
+-- The reports of ~/Admin/zestawienia.aspx in the order of the list (the page opens on the active
+-- sessions, 3).
+CREATE PROCEDURE SH_SelectZestawienia ()
+BEGIN
+    SELECT 3 AS ID_ZESTAWIENIA, 'Aktywne sesje' AS NAZWA_ZESTAWIENIA
+    UNION ALL SELECT 4, 'Historia sesji'
+    UNION ALL SELECT 5, 'Aktywność użytkowników'
+    UNION ALL SELECT 2, 'Zamówienia'
+    UNION ALL SELECT 6, 'Koszyki'
+    UNION ALL SELECT 7, 'Klikalność artykułów'
+    UNION ALL SELECT 1, 'Statystyka ilościowa artykułów';
+END
+GO
+
+-- Sessions as the session reports show them; czy_sesje_lokalne NIE (parameter 53) leaves out the
+-- sessions from this machine's addresses. AKTYWNA TAK while the session has not ended.
+CREATE PROCEDURE RT_Sesje (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP, s.ID_SESJI,
+           RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA,
+           '' AS NUMER_ZAM, IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
+           DATEDIFF(s.DATA_SESJI, '1800-12-28') AS DATA_N, s.ID_UZYTKOWNIKA
+    FROM SESJE s
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1')
+    ORDER BY s.DATA_SESJI DESC;
+END
+GO
+
+CREATE PROCEDURE SH_SelectHistoriaSesji (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    CALL RT_Sesje(czy_sesje_lokalne);
+END
+GO
+
+CREATE PROCEDURE SH_SelectAktywneSesje (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP,
+           RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA
+    FROM SESJE s
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE s.DATA_ZAKONCZENIA IS NULL
+      AND (IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+           OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1'))
+    ORDER BY s.DATA_SESJI DESC;
+END
+GO
+
+-- Signed-in users' sessions: their number, the first and the last.
+CREATE PROCEDURE SH_SelectAktywnoscUzytkownikow (
+    IN czy_sesje_lokalne VARCHAR(50)
+)
+BEGIN
+    SELECT RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(MAX(k.NAZWA), '') AS FIRMA,
+           COUNT(*) AS ILOSC_SESJI, MIN(s.DATA_SESJI) AS PIERWSZE, MAX(s.DATA_SESJI) AS OSTATNIE
+    FROM SESJE s
+    JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI k ON k.ID_KLIENTA = u.ID_KLIENTA
+    WHERE IFNULL(czy_sesje_lokalne, 'TAK') <> 'NIE'
+       OR NOT (IFNULL(s.NUMER_IP, '') LIKE '127.%' OR s.NUMER_IP = '::1')
+    GROUP BY s.ID_UZYTKOWNIKA
+    ORDER BY COUNT(*) DESC;
+END
+GO
+
+-- Deletes the ended sessions begun before the date; active sessions stay.
+CREATE PROCEDURE SH_DeleteHistoriaSesji (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DELETE s FROM SESJE s WHERE s.DATA_SESJI < data AND s.DATA_ZAKONCZENIA IS NOT NULL;
+    SET komunikat = CONCAT('Usunięto sesji: ', ROW_COUNT());
+END
+GO
+
+-- Articles per warehouse of the company: in the warehouse, offered in the shop, and of those in
+-- promotion, new, with a picture, with a description, with both.
+CREATE PROCEDURE SH_StatArtykuly (
+    IN baza_mag VARCHAR(50),
+    IN id_firmy VARCHAR(50),
+    IN pole_opisu VARCHAR(50)
+)
+BEGIN
+    SELECT m.NAZWA AS NAZWA_MAGAZYNU,
+           (SELECT COUNT(*) FROM MAG_ARTYKUL a WHERE a.ID_MAGAZYNU = m.ID_MAGAZYNU) AS MAG,
+           COUNT(t.ID_ARTYKULU) AS PODLACZONE,
+           IFNULL(SUM(t.CZY_PROMOCJA = 1), 0) AS PROMO,
+           IFNULL(SUM(t.CZY_NOWOSC = 1), 0) AS NOWOSC,
+           IFNULL(SUM(t.JEST_ZDJECIE > 0), 0) AS FOTO,
+           IFNULL(SUM(t.JEST_OPIS = 1), 0) AS OPIS,
+           IFNULL(SUM(t.JEST_ZDJECIE > 0 AND t.JEST_OPIS = 1), 0) AS FOTO_OPIS
+    FROM MAG_MAGAZYN m
+    LEFT JOIN TOWARY t ON t.ID_MAGAZYNU = m.ID_MAGAZYNU
+    WHERE id_firmy IS NULL OR id_firmy = '' OR m.ID_FIRMY = id_firmy
+    GROUP BY m.ID_MAGAZYNU, m.NAZWA
+    ORDER BY m.NAZWA;
+END
+GO
+
+
+-- Carts (area S5's KOSZYKI) for the carts report: UTWORZONY_N the day of creation counted from
+-- 1800-12-28, POTWIERDZONY_N the day of confirmation (NULL while open), AKTYWNY TAK while the
+-- cart's session goes on; the customer's price and discount switches for the resent mail.
+CREATE PROCEDURE SH_SelectKoszykiAdm ()
+BEGIN
+    SELECT k.ID_KOSZYKA, '' AS NUMER, k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
+           IFNULL(IFNULL(t.ADRES_EMAIL, u.EMAIL_U), '') AS EMAIL_WYS,
+           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
+           k.WARTOSC_BRUTTO AS WARTOSC, k.STATUS,
+           DATEDIFF(k.DATA_UTWORZENIA, '1800-12-28') AS UTWORZONY_N,
+           DATEDIFF(k.DATA_ZATWIERDZENIA, '1800-12-28') AS POTWIERDZONY_N,
+           IFNULL(u.CZY_CENY, 'TAK') AS CZY_CENY, IFNULL(g.CZY_POKAZYWAC_RABAT, 'NIE') AS CZY_POKAZYWAC_RABAT,
+           IF(EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = k.ID_SESJI AND s.DATA_ZAKONCZENIA IS NULL), 'TAK', 'NIE') AS AKTYWNY
+    FROM KOSZYKI k
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN GRUPY_KLIENTOW g ON g.ID_GRUPY_KLIENTOW = c.ID_GRUPY_KLIENTOW
+    LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    ORDER BY k.DATA_UTWORZENIA DESC, k.ID_KOSZYKA DESC;
+END
+GO
+
+-- The carts report's status filter.
+CREATE PROCEDURE SH_SelectStatusKoszyka ()
+BEGIN
+    SELECT 'wszystkie' AS STATUS
+    UNION ALL SELECT 'otwarty' UNION ALL SELECT 'zatwierdzony' UNION ALL SELECT 'autoryzowany';
+END
+GO
+
+CREATE PROCEDURE SH_DeleteKoszykAdm (
+    IN id_koszyka DECIMAL(12,0)
+)
+BEGIN
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA = id_koszyka;
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
+
+-- Deletes the carts made before the date whose session has ended, with their lines.
+CREATE PROCEDURE SH_DeleteKoszykiAdm (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    CREATE TEMPORARY TABLE TMP_KOSZYKI_DO_USUNIECIA AS
+        SELECT k.ID_KOSZYKA FROM KOSZYKI k
+        WHERE k.DATA_UTWORZENIA < data
+          AND NOT EXISTS (SELECT 1 FROM SESJE s WHERE s.ID_SESJI = k.ID_SESJI AND s.DATA_ZAKONCZENIA IS NULL);
+    DELETE p FROM POZYCJE_KOSZYKA p WHERE p.ID_KOSZYKA IN (SELECT x.ID_KOSZYKA FROM TMP_KOSZYKI_DO_USUNIECIA x);
+    DELETE k FROM KOSZYKI k WHERE k.ID_KOSZYKA IN (SELECT x.ID_KOSZYKA FROM TMP_KOSZYKI_DO_USUNIECIA x);
+    SET komunikat = CONCAT('Usunięto koszyków: ', ROW_COUNT());
+    DROP TEMPORARY TABLE TMP_KOSZYKI_DO_USUNIECIA;
+END
+GO
+
+-- Article clicks: how often each article was put into a cart (its cart lines) between the days
+-- data_pocz and data_konc counted from 1800-12-28, the first and the last time.
+CREATE PROCEDURE SH_SelectKlikalnoscArtykulow (
+    IN data_pocz INT,
+    IN data_konc INT
+)
+BEGIN
+    SELECT t.ID_ARTYKULU, IFNULL(t.INDEKS_KATALOGOWY, '') AS INDEKS_KATALOGOWY, IFNULL(t.NAZWA, '') AS NAZWA,
+           CAST(t.ID_MAGAZYNU AS CHAR) AS ID_MAGAZYNU, MIN(p.DATA_DODANIA) AS MIN_CZAS, MAX(p.DATA_DODANIA) AS MAX_CZAS,
+           COUNT(*) AS KLIKNIECIA
+    FROM POZYCJE_KOSZYKA p
+    JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU
+    WHERE DATEDIFF(p.DATA_DODANIA, '1800-12-28') BETWEEN data_pocz AND data_konc
+    GROUP BY t.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.NAZWA, t.ID_MAGAZYNU
+    ORDER BY COUNT(*) DESC;
+END
+GO
 
 -- =============================================================================================
 -- Area A7: licence and technical admin
 -- =============================================================================================
 
+
+-- Licence page: stores the licence data typed in (one row); the activation code is checked by the
+-- application against the key computed from the other columns.
+CREATE PROCEDURE SH_UpdateLicencja (
+    IN nr_licencji CHAR(6),
+    IN kod_instalacyjny CHAR(14),
+    IN nip VARCHAR(13),
+    IN adres_email VARCHAR(50),
+    IN kod_aktywacyjny CHAR(19)
+)
+BEGIN
+    UPDATE LICENCJA l
+    SET l.NR_LICENCJI = nr_licencji, l.KOD_INSTALACYJNY = kod_instalacyjny, l.NIP = nip,
+        l.ADRES_EMAIL = adres_email, l.KOD_AKTYWACYJNY = kod_aktywacyjny;
+END
+GO
+
+-- Technical page "przywróć": every configuration parameter gets its default value back.
+CREATE PROCEDURE SH_PrzywrocUstawieniaDomyslne ()
+BEGIN
+    UPDATE PARAMETRY p SET p.WARTOSC_PARAMETRU = p.WARTOSC_PARAMETRU_DEFAULT;
+END
+GO
+
+-- Technical page "czyść bazę": removes the shop's data that came from or refers to the warehouse
+-- database (the copies, the offered articles, their tree links and price lists, the clients and
+-- their users, sessions and events) and detaches the warehouse database: no replication job, no
+-- MAGV_ views, no BAZA_MAG. Settings, definitions, the administrators and the licence stay. The
+-- page then clears the setting bazamag.
+CREATE PROCEDURE SH_BazaCzysc ()
+BEGIN
+    DECLARE tabele VARCHAR(1000) DEFAULT 'MAG_MAGAZYN,MAG_CENA,MAG_JEDNOSTKA,MAG_KATEGORIA_ARTYKULU,MAG_KATEGORIA_ARTYKULU_TREE,MAG_ARTYKUL,MAG_JEDNOSTKA_ARTYKULU,MAG_CENA_ARTYKULU,MAG_PROMOCJA,MAG_ZAMIENNIK,MAG_ARTYKUL_POWIAZANY,MAG_ZDJECIE_ARTYKULU,MAG_GRUPA_KONTRAHENTOW,MAG_KLASYFIKACJA_KONTRAHENTOW,MAG_KONTRAHENT,MAG_CENNIK_INDYWIDUALNY,MAG_ZAMOWIENIE,MAG_POZYCJA_ZAMOWIENIA,MAG_DOKUMENT_HANDLOWY,MAG_POZYCJA_DOKUMENTU_HANDLOWEGO,MAG_ZAPLATA,MAG_DOKUMENT_MAGAZYNOWY,MAG_POZYCJA_DOKUMENTU_MAGAZYNOWEGO,TOWARY,TOWARY_KAT_TREE,CENNIKI_INDYWIDUALNE,KLIENCI,ZDARZENIA,SESJE';
+    DECLARE tabela VARCHAR(64);
+    DECLARE polecenie VARCHAR(200);
+    DROP EVENT IF EXISTS REPLIKACJA;
+    DROP EVENT IF EXISTS REPLIKACJA_PELNA;
+    DELETE u FROM UZYTKOWNICY u WHERE u.ID_KLIENTA IS NOT NULL;
+    WHILE tabele <> '' DO
+        SET tabela = SUBSTRING_INDEX(tabele, ',', 1);
+        SET tabele = SUBSTRING(tabele, LENGTH(tabela) + 2);
+        SET polecenie = CONCAT('DELETE FROM ', tabela);
+        PREPARE czysc FROM polecenie;
+        EXECUTE czysc;
+        DEALLOCATE PREPARE czysc;
+    END WHILE;
+    SET tabela = (SELECT MIN(v.TABLE_NAME) FROM information_schema.VIEWS v WHERE v.TABLE_SCHEMA = DATABASE() AND v.TABLE_NAME LIKE 'magv\_%');
+    WHILE tabela IS NOT NULL DO
+        SET polecenie = CONCAT('DROP VIEW ', tabela);
+        PREPARE czysc FROM polecenie;
+        EXECUTE czysc;
+        DEALLOCATE PREPARE czysc;
+        SET tabela = (SELECT MIN(v.TABLE_NAME) FROM information_schema.VIEWS v WHERE v.TABLE_SCHEMA = DATABASE() AND v.TABLE_NAME LIKE 'magv\_%');
+    END WHILE;
+    UPDATE BAZA_MAG b SET b.BAZA_MAG = NULL;
+    UPDATE REPLIKACJA_STAN r SET r.BAZA_MAG = NULL, r.POCZATEK = NULL, r.KONIEC = NULL, r.STATUS = NULL, r.BLAD = NULL;
+END
+GO
