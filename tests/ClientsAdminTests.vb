@@ -82,12 +82,22 @@ Public Class ClientsAdminTests
         End Try
     End Sub
 
+    ''' <summary>Not while a replication runs (it holds the lock RT_CzyTrwaReplikacja reads).</summary>
     <Fact>
-    Public Sub ClientsGroupIsChanged()
+    Public Sub ClientsGroupIsChangedButNotDuringReplication()
         Try
             Dim s = Admin()
             Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
-            html = Wyslij(s, Klienci, html, WWierszu(html, "BUDMAX", "dlGrupaKlienta"), "2", P & "bZapisz", "Zapisz")
+            Dim grupa = WWierszu(html, "BUDMAX", "dlGrupaKlienta")
+            Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=" & Site.Baza & ";User Id=sa;Password=Torravan1!;Pooling=false")
+                cn.Open()
+                Dim blokada As New SqlCommand("SELECT GET_LOCK(CONCAT(DATABASE(), '.replikacja'), 5)", cn)
+                blokada.ExecuteScalar()
+                Dim odp = Wyslij(s, Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
+                Assert.StartsWith("W tej chwili odbywa się replikacja", UsersAdminTests.Info(odp))
+                Assert.Equal(1, CInt(Site.Sql("SELECT ID_GRUPY_KLIENTOW FROM KLIENCI WHERE ID_KLIENTA = 1")))
+            End Using
+            html = Wyslij(s, Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
             Assert.Equal("Zapisano zmiany", UsersAdminTests.Info(html))
             Assert.Equal(2, CInt(Site.Sql("SELECT ID_GRUPY_KLIENTOW FROM KLIENCI WHERE ID_KLIENTA = 1")))
             Assert.Equal("ENABLED", CStr(Site.Sql("SELECT STATUS FROM P_ScheduledJobs WHERE JOB_NAME = 'REPLIKACJA'")))
