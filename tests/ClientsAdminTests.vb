@@ -1,9 +1,10 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J22-J23: the clients admin (Admin/klienci.aspx) and the contractors' import
-''' (Admin/kontrahenci.aspx) for a signed-in admin, against the site the start command runs. Each
-''' test deletes the clients and contractors it adds and puts back what it changes.
+''' J22-J24: the clients admin (Admin/klienci.aspx), the contractors' import
+''' (Admin/kontrahenci.aspx) and a cart's lines (Admin/koszyki.aspx) for a signed-in admin, against
+''' the site the start command runs. Each test deletes the clients, contractors and carts it adds and
+''' puts back what it changes.
 ''' </summary>
 <Collection("site")>
 Public Class ClientsAdminTests
@@ -177,6 +178,45 @@ Public Class ClientsAdminTests
             Assert.Equal(2, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE NAZWA LIKE 'A5 Kontrahent%'")))
         Finally
             Site.Sql("DELETE FROM " & mag & ".KONTRAHENT WHERE ID_KONTRAHENTA BETWEEN 8200 AND 8214")
+            Usun()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A sent cart of the customer (user 2, client BUDMAX) with two lines, one with a note, opened from
+    ''' the carts report; the articles are offered for the test when they are not.
+    ''' </summary>
+    <Fact>
+    Public Sub CartIsOpenedFromTheCartsListWithItsLines()
+        Dim dodane = CStr(Site.Sql("SELECT IFNULL(GROUP_CONCAT(a.ID_ARTYKULU), '0') FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU IN (1, 2) AND a.ID_ARTYKULU NOT IN (SELECT t.ID_ARTYKULU FROM TOWARY t)"))
+        Try
+            Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT ID_ARTYKULU, ID_MAGAZYNU, ID_CENY_DOM FROM MAG_ARTYKUL WHERE ID_ARTYKULU IN (" & dodane & ")")
+            Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
+            Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_UZYTKOWNIKA, ID_MAGAZYNU, STATUS) VALUES ('a5-koszyk', 2, 1, 'zatwierdzony')")
+            Dim id = CStr(Site.Sql("SELECT ID_KOSZYKA FROM KOSZYKI WHERE ID_SESJI = 'a5-koszyk'"))
+            Site.Sql("INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, JM, ILOSC, CENA_NETTO, CENA_BRUTTO, OPIS) VALUES (" & id & ", 1, 'szt', 3, 10, 12.3, 'A5 pilne'), (" & id & ", 2, 'kpl', 1, 50, 61.5, NULL)")
+            Dim s = Admin()
+            Dim lista = s.Pobierz("/Admin/zestawienia.aspx?s=6").Tresc
+            Dim podglad = WWierszu(lista, "a5-koszyk", "ibPodglad")
+            Dim f = Site.UkrytePola(lista)
+            f(podglad & ".x") = "3"
+            f(podglad & ".y") = "3"
+            Assert.EndsWith("/Admin/koszyki.aspx", s.Pobierz("/Admin/zestawienia.aspx?s=6", f).Przekierowanie)
+
+            Dim html = s.Pobierz("/Admin/koszyki.aspx").Tresc
+            Assert.Equal(id & "|BUDMAX|zatwierdzony", String.Join("|", {"lID", "lKlient", "lStatus"}.Select(Function(l) Regex.Match(html, "_" & l & """>([^<]*)<").Groups(1).Value)))
+            Assert.Contains("Młotek ślusarski 500 g", html)
+            Assert.Contains("61,50", html)
+            Assert.Equal(1, Regex.Matches(html, "\$bOpis""").Count)
+            Dim opis = Wyslij(s, "/Admin/koszyki.aspx", html, P & "gvKoszyki$ctl02$bOpis.x", "3", P & "gvKoszyki$ctl02$bOpis.y", "3")
+            Assert.Matches("<textarea[^>]*>\s*A5 pilne</textarea>", opis)
+            f = Site.UkrytePola(html)
+            f(P & "bListaKoszykow") = "Wróć do listy"
+            Assert.EndsWith("/Admin/zestawienia.aspx?s=6", s.Pobierz("/Admin/koszyki.aspx", f).Przekierowanie)
+        Finally
+            Site.Sql("DELETE FROM POZYCJE_KOSZYKA WHERE ID_KOSZYKA IN (SELECT k.ID_KOSZYKA FROM KOSZYKI k WHERE k.ID_SESJI = 'a5-koszyk')")
+            Site.Sql("DELETE FROM KOSZYKI WHERE ID_SESJI = 'a5-koszyk'")
+            Site.Sql("DELETE FROM TOWARY WHERE ID_ARTYKULU IN (" & dodane & ")")
             Usun()
         End Try
     End Sub
