@@ -4483,12 +4483,16 @@ END
 GO
 
 -- The clients with their data (the clients admin's list, the client list of a new user).
--- STATUS MAG_ZOMBIE: the client's contractor is gone from the warehouse data.
+-- STATUS MAG_ZOMBIE: the client's contractor is gone from the warehouse data; MAG_NIE: a client
+-- without a contractor. ILE_DNI_OD_OST_ZAM: days since the contractor's last order in the warehouse
+-- (none: 100000, more than the five digits the page's day count takes).
 CREATE PROCEDURE SH_SelectKlienci ()
 BEGIN
     SELECT k.ID_KLIENTA, k.ID_KONTRAHENTA, k.NAZWA, k.NAZWA_PELNA, k.NIP, k.KOD_POCZTOWY, k.MIEJSCOWOSC,
            k.ULICA_LOKAL, k.ADRES_EMAIL, k.TELEFON, k.ID_GRUPY_KLIENTOW AS ID_GRUPY_KLIENTA,
-           CASE WHEN k.ID_KONTRAHENTA IS NOT NULL AND m.ID_KONTRAHENTA IS NULL THEN 'MAG_ZOMBIE' ELSE 'OK' END AS STATUS
+           CASE WHEN k.ID_KONTRAHENTA IS NULL THEN 'MAG_NIE'
+                WHEN m.ID_KONTRAHENTA IS NULL THEN 'MAG_ZOMBIE' ELSE 'OK' END AS STATUS,
+           IFNULL(DATEDIFF(NOW(), (SELECT MAX(z.DATA) FROM MAG_ZAMOWIENIE z WHERE z.ID_KONTRAHENTA = k.ID_KONTRAHENTA)), 100000) AS ILE_DNI_OD_OST_ZAM
     FROM KLIENCI k
     LEFT JOIN MAG_KONTRAHENT m ON m.ID_KONTRAHENTA = k.ID_KONTRAHENTA
     ORDER BY k.NAZWA, k.ID_KLIENTA;
@@ -4499,6 +4503,98 @@ GO
 -- =============================================================================================
 -- Area A5: clients, contractors and carts admin
 -- =============================================================================================
+--
+-- The clients admin (klienci.aspx) lists the clients (SH_SelectKlienci), changes their groups and
+-- updates them from the warehouse's contractors; the contractors page (kontrahenci.aspx) lists the
+-- warehouse's contractors of the company in parameter 11 and makes clients of the chosen ones. Both
+-- read the warehouse database itself through the views MAGV_KONTRAHENT (area S2).
+
+-- The warehouse's contractors; ID_KLIENTA, NAZWA_SKLEP and NIP_SKLEP are the shop's client made
+-- from the contractor (NULL while there is none).
+CREATE PROCEDURE SH_SelectKontrahenci ()
+BEGIN
+    SELECT m.ID_KONTRAHENTA, k.ID_KLIENTA, k.NAZWA AS NAZWA_SKLEP, m.NAZWA AS NAZWA_MAG, k.NIP AS NIP_SKLEP,
+           m.NIP AS NIP_MAG, m.NAZWA_PELNA, m.KOD_POCZTOWY, m.MIEJSCOWOSC, m.ULICA_LOKAL, m.ADRES_EMAIL
+    FROM MAGV_KONTRAHENT m
+    LEFT JOIN KLIENCI k ON k.ID_KONTRAHENTA = m.ID_KONTRAHENTA
+    WHERE m.ID_FIRMY = (SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 11)
+    ORDER BY m.NAZWA, m.ID_KONTRAHENTA;
+END
+GO
+
+-- Makes a client of the warehouse's contractor, with its data, price level and discount, in the
+-- client group of parameter 59 (empty: the first group). A contractor that is a client already is
+-- left as it is.
+CREATE PROCEDURE SH_InsertKlient (
+    IN id_kontrahenta DECIMAL(14,0)
+)
+BEGIN
+    INSERT INTO KLIENCI (ID_KONTRAHENTA, ID_GRUPY_KLIENTOW, ID_CENY, RABAT, NAZWA, NAZWA_PELNA, NIP, KOD_POCZTOWY,
+                         MIEJSCOWOSC, ULICA_LOKAL, ADRES_EMAIL, TELEFON)
+    SELECT m.ID_KONTRAHENTA,
+           IFNULL((SELECT g.ID_GRUPY_KLIENTOW FROM GRUPY_KLIENTOW g JOIN PARAMETRY p ON p.ID_PARAMETRU = 59
+                   WHERE CAST(g.ID_GRUPY_KLIENTOW AS CHAR) = p.WARTOSC_PARAMETRU),
+                  (SELECT MIN(g.ID_GRUPY_KLIENTOW) FROM GRUPY_KLIENTOW g)),
+           m.ID_CENY, m.RABAT, m.NAZWA, m.NAZWA_PELNA, m.NIP, m.KOD_POCZTOWY, m.MIEJSCOWOSC, m.ULICA_LOKAL,
+           m.ADRES_EMAIL, m.TELEFON
+    FROM MAGV_KONTRAHENT m
+    WHERE m.ID_KONTRAHENTA = id_kontrahenta
+      AND NOT EXISTS (SELECT 1 FROM KLIENCI k WHERE k.ID_KONTRAHENTA = m.ID_KONTRAHENTA);
+END
+GO
+
+-- Gives the client another client group.
+CREATE PROCEDURE SH_UpdateKlient (
+    IN id_klienta DECIMAL(14,0),
+    IN id_grupy_klienta DECIMAL(14,0)
+)
+BEGIN
+    UPDATE KLIENCI k SET k.ID_GRUPY_KLIENTOW = id_grupy_klienta WHERE k.ID_KLIENTA = id_klienta;
+END
+GO
+
+-- Copies the contractors' current data, price levels and discounts to their clients.
+CREATE PROCEDURE SH_UpdateKlienciWgMaga ()
+BEGIN
+    UPDATE KLIENCI k
+    JOIN MAGV_KONTRAHENT m ON m.ID_KONTRAHENTA = k.ID_KONTRAHENTA
+    SET k.NAZWA = m.NAZWA, k.NAZWA_PELNA = m.NAZWA_PELNA, k.NIP = m.NIP, k.KOD_POCZTOWY = m.KOD_POCZTOWY,
+        k.MIEJSCOWOSC = m.MIEJSCOWOSC, k.ULICA_LOKAL = m.ULICA_LOKAL, k.ADRES_EMAIL = m.ADRES_EMAIL,
+        k.TELEFON = m.TELEFON, k.ID_CENY = m.ID_CENY, k.RABAT = m.RABAT;
+END
+GO
+
+-- Deletes a client that no user belongs to; the message says what was done.
+CREATE PROCEDURE SH_DeleteKlient (
+    IN id_klienta DECIMAL(14,0),
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    IF EXISTS (SELECT 1 FROM UZYTKOWNICY u WHERE u.ID_KLIENTA = id_klienta) THEN
+        SET komunikat = 'Nie można usunąć klienta, do którego należą użytkownicy. Najpierw usuń jego użytkowników.';
+    ELSE
+        DELETE FROM KLIENCI WHERE KLIENCI.ID_KLIENTA = id_klienta;
+        SET komunikat = 'Klient został usunięty';
+    END IF;
+END
+GO
+
+-- The head of cart id_koszyka for the carts admin (koszyki.aspx): when it was made, whose it is
+-- (as the carts report names it, SH_SelectKoszykiAdm; NULL: nobody signed in) and its status.
+CREATE PROCEDURE SH_SelectParamKoszykaAdm (
+    IN id_koszyka DECIMAL(14,0)
+)
+BEGIN
+    SELECT k.ID_KOSZYKA, k.DATA_UTWORZENIA AS UTWORZONY,
+           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), IF(k.ID_UZYTKOWNIKA IS NULL, NULL, RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA))) AS KLIENT,
+           k.STATUS
+    FROM KOSZYKI k
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = k.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN KLIENCI_TYMCZ t ON t.ID_KLIENTA_TYMCZ = k.ID_KLIENTA_TYMCZ
+    WHERE k.ID_KOSZYKA = id_koszyka;
+END
+GO
 
 
 -- =============================================================================================
