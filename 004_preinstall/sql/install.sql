@@ -4768,6 +4768,50 @@ BEGIN
 END
 GO
 
+-- The orders report: the orders the shop recorded (ZAMOWIENIA), newest first, with the warehouse
+-- order's gross value and state of realisation (the cart's value while it has none), DATA_N the
+-- day counted from 1800-12-28 as the page's date filter counts; table 1 the states for its filter,
+-- wszystkie first.
+CREATE PROCEDURE SH_SelectZamowieniaAdm (
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT z.ID_ZAMOWIENIA AS id_zamowienia, z.DATA AS data, z.NUMER AS numer,
+           RT_NazwaUzytkownika(z.ID_UZYTKOWNIKA) AS uzytkownik, IFNULL(IFNULL(c.NAZWA, mk.NAZWA), '') AS klient,
+           IFNULL(m.WARTOSC_BRUTTO, k.WARTOSC_BRUTTO) AS wartosc_brutto, IFNULL(m.STAN_REALIZ, '') AS stan_realiz,
+           DATEDIFF(z.DATA, '1800-12-28') AS DATA_N
+    FROM ZAMOWIENIA z
+    LEFT JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN MAG_ZAMOWIENIE m ON m.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA_MAG
+    LEFT JOIN MAG_KONTRAHENT mk ON mk.ID_KONTRAHENTA = m.ID_KONTRAHENTA
+    ORDER BY z.DATA DESC, z.ID_ZAMOWIENIA DESC;
+    SELECT x.stan_realiz FROM (SELECT 'wszystkie' AS stan_realiz, 0 AS kolejnosc
+                               UNION SELECT DISTINCT m.STAN_REALIZ, 1 FROM MAG_ZAMOWIENIE m) x
+    ORDER BY x.kolejnosc, x.stan_realiz;
+END
+GO
+
+-- Deletes the shop's records of the orders made before the date (the warehouse keeps its orders).
+CREATE PROCEDURE SH_DeleteZamowienia (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DELETE z FROM ZAMOWIENIA z WHERE z.DATA < data;
+    SET komunikat = CONCAT('Usunięto zamówień: ', ROW_COUNT());
+END
+GO
+
+CREATE PROCEDURE SH_DeleteZamowienie (
+    IN id_zamowienia DECIMAL(12,0)
+)
+BEGIN
+    DELETE z FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = id_zamowienia;
+END
+GO
+
 -- =============================================================================================
 -- Area A7: licence and technical admin
 -- =============================================================================================
