@@ -4598,15 +4598,18 @@ BEGIN
 END
 GO
 
--- Sessions as the session reports show them; czy_sesje_lokalne NIE (parameter 53) leaves out the
--- sessions from this machine's addresses. AKTYWNA TAK while the session has not ended.
+-- Sessions as the session reports show them, with the numbers of the orders sent from them;
+-- czy_sesje_lokalne NIE (parameter 53) leaves out the sessions from this machine's addresses.
+-- AKTYWNA TAK while the session has not ended.
 CREATE PROCEDURE RT_Sesje (
     IN czy_sesje_lokalne VARCHAR(50)
 )
 BEGIN
     SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP, s.ID_SESJI,
            RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA,
-           '' AS NUMER_ZAM, IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
+           IFNULL((SELECT GROUP_CONCAT(z.NUMER ORDER BY z.ID_ZAMOWIENIA SEPARATOR ', ') FROM ZAMOWIENIA z
+                   JOIN KOSZYKI k2 ON k2.ID_KOSZYKA = z.ID_KOSZYKA WHERE k2.ID_SESJI = s.ID_SESJI), '') AS NUMER_ZAM,
+           IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
            DATEDIFF(s.DATA_SESJI, '1800-12-28') AS DATA_N, s.ID_UZYTKOWNIKA
     FROM SESJE s
     LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
@@ -4694,14 +4697,16 @@ END
 GO
 
 
--- Carts (area S5's KOSZYKI) for the carts report: UTWORZONY_N the day of creation counted from
--- 1800-12-28, POTWIERDZONY_N the day of confirmation (NULL while open), AKTYWNY TAK while the
--- cart's session goes on; the customer's price and discount switches for the resent mail.
+-- Carts (area S5's KOSZYKI) for the carts report, with the number of the order made of each:
+-- UTWORZONY_N the day of creation counted from 1800-12-28, POTWIERDZONY_N the day of confirmation
+-- (NULL while open), AKTYWNY TAK while the cart's session goes on; the customer's price and
+-- discount switches for the resent mail.
 CREATE PROCEDURE SH_SelectKoszykiAdm ()
 BEGIN
-    SELECT k.ID_KOSZYKA, '' AS NUMER, k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
+    SELECT k.ID_KOSZYKA, IFNULL((SELECT MAX(z.NUMER) FROM ZAMOWIENIA z WHERE z.ID_KOSZYKA = k.ID_KOSZYKA), '') AS NUMER,
+           k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
            IFNULL(IFNULL(t.ADRES_EMAIL, u.EMAIL_U), '') AS EMAIL_WYS,
-           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
+           IFNULL(IFNULL(c.NAZWA, NULLIF(t.NAZWA_PELNA, '')), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
            k.WARTOSC_BRUTTO AS WARTOSC, k.STATUS,
            DATEDIFF(k.DATA_UTWORZENIA, '1800-12-28') AS UTWORZONY_N,
            DATEDIFF(k.DATA_ZATWIERDZENIA, '1800-12-28') AS POTWIERDZONY_N,
