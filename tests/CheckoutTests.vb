@@ -57,7 +57,7 @@ Public Class CheckoutTests
     End Function
 
     ''' <summary>The decoded bodies of the mails to adres that hold tekst.</summary>
-    Private Shared Function Maile(adres As String, tekst As String) As List(Of String)
+    Friend Shared Function Maile(adres As String, tekst As String) As List(Of String)
         For i = 1 To 40
             Dim log As String
             Using f As New FileStream("/tmp/torravan-smtp.log", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)

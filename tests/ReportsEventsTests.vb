@@ -43,6 +43,88 @@ Public Class ReportsEventsTests
                  "('a6-3', NULL, '10.6.0.3', '2001-05-06 10:00', NULL)")
     End Sub
 
+    ''' <summary>"Usuń do daty" of a report: first a date that doesn't exist (the page's message), then data.</summary>
+    Private Shared Function UsunDoDaty(s As Site, numer As String, pole As String, przycisk As String, data As String) As String
+        Dim html = Wyslij(s, "/Admin/zestawienia.aspx", Raport(s, numer), P & pole, "2001.02.30", P & przycisk, "Usuń do daty")
+        Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
+        Return Wyslij(s, "/Admin/zestawienia.aspx", html, P & pole, data, P & przycisk, "Usuń do daty")
+    End Function
+
+    ''' <summary>The shop's records of three old orders of Jan Nowak (BUDMAX) for the warehouse's sample orders 1-3.</summary>
+    Private Shared Sub StareZamowienia()
+        Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, DATA, ID_ZAMOWIENIA_MAG) VALUES " &
+                 "(2, 'A6-1/2001', '2001-05-05 10:00', 1), (2, 'A6-2/2001', '2001-07-05 10:00', 2), (2, 'A6-3/2001', '2001-05-06 10:00', 3)")
+    End Sub
+
+    <Fact>
+    Public Sub OrdersReportShowsTheShopsOrdersWithItsFilters()
+        Try
+            StareZamowienia()
+            Dim s = Admin()
+            Dim html = Raport(s, "2")
+            Assert.Matches("A6-2/2001</td><td[^>]*>Jan Nowak</td><td[^>]*>BUDMAX</td><td[^>]*>[^<]+</td><td[^>]*>w realizacji<", html)
+            Assert.Contains("<option selected=""selected"" value=""wszystkie"">", html)
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "cpeFiltrNumeru$ClientState", "false", P & "dlFiltrZam", "numer", P & "tbNumerZam", "A6-",
+                          P & "tbData1", "2001.05.01", P & "tbData2", "2001.05.31", P & "dlStatus", "przyjęte", P & "bFiltruj", "Filtruj")
+            Assert.Equal(1, Ilosc(html, "Ilość wierszy"))
+            Assert.Contains("A6-3/2001", html)
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "cpeFiltrNumeru$ClientState", "false", P & "tbData2", "2001.05.32", P & "bFiltruj", "Filtruj")
+            Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "bResetuj", "Czyść filtry")
+            Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM ZAMOWIENIA")), Ilosc(html, "Ilość wierszy"))
+        Finally
+            Site.Sql("DELETE FROM ZAMOWIENIA WHERE NUMER LIKE 'A6-%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OrderDeletionsRemoveTheSelectedAndThoseBeforeTheDate()
+        Try
+            StareZamowienia()
+            Dim s = Admin()
+            Dim html = UsunDoDaty(s, "2", "tbUsunZamowienia", "bUsunZamowienia", "2001.05.06")
+            Assert.Contains("Usunięto zamówień: 1", html)
+            Dim wiersz = Regex.Match(html, "name=""([^""]+cbZamowienia)""[^<]*</td><td>[^<]*</td><td[^>]*>A6-3/2001<").Groups(1).Value
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, wiersz, "on", P & "bUsunZaznaczone", "Usuń zaznaczone")
+            Assert.Equal("A6-2/2001", Site.Sql("SELECT GROUP_CONCAT(NUMER) FROM ZAMOWIENIA WHERE NUMER LIKE 'A6-%'"))
+            Assert.DoesNotContain("A6-3/2001", html)
+        Finally
+            Site.Sql("DELETE FROM ZAMOWIENIA WHERE NUMER LIKE 'A6-%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CartsReportResendsAndAuthorisesAConfirmedOrderIntoTheWarehouse()
+        Dim sesja = "a6-" & Guid.NewGuid().ToString("N")
+        Dim adres = "zdarzenie7-" & sesja & "@a6.example"
+        Try
+            Site.Sql("UPDATE DEFINICJE_ZDARZEN SET ADRES_EMAIL = @a WHERE ID_DEFINICJI_ZDARZENIA = 7", New SqlParameter("@a", adres))
+            Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_UZYTKOWNIKA, ID_MAGAZYNU, STATUS, DATA_ZATWIERDZENIA, ID_SPOSOBU_DOSTAWY, UWAGI, WARTOSC_BRUTTO) VALUES (@s, 2, 1, 'zatwierdzony', NOW(), 1, @s, 36.9)", New SqlParameter("@s", sesja))
+            Site.Sql("INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, JM, ILOSC, CENA_NETTO, CENA_BRUTTO) SELECT ID_KOSZYKA, 1, 'szt.', 3, 10, 12.3 FROM KOSZYKI WHERE ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Dim s = Admin()
+            Dim html = Raport(s, "6")
+            Dim wiersz = Regex.Match(html, "name=""([^""]+)\$RowLevelCheckBox""(?:(?!</tr>)[\s\S])*" & sesja).Groups(1).Value
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, wiersz & "$ibWyslijMail.x", "1", wiersz & "$ibWyslijMail.y", "1")
+            Assert.Contains("Żądanie autoryzacji zostało wysłane ponownie", html)
+            Assert.Single(CheckoutTests.Maile("klient@budmax.example", "/potwierdzenie.aspx?id=" & sesja))
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, wiersz & "$ibZatwierdzKoszyk.x", "1", wiersz & "$ibZatwierdzKoszyk.y", "1")
+            Assert.Contains("Koszyk został autoryzowany", html)
+            Dim numer = CStr(Site.Sql("SELECT z.NUMER FROM ZAMOWIENIA z JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA WHERE k.ID_SESJI = @s AND k.STATUS = 'autoryzowany'", New SqlParameter("@s", sesja)))
+            Assert.Contains(">" & numer & "</td>", html)
+            Assert.Equal("2|36.90", Site.Sql("SELECT CONCAT(m.ID_KONTRAHENTA, '|', m.WARTOSC_BRUTTO) FROM MAGAZYN.ZAMOWIENIE m WHERE m.NR_ZAMOWIENIA_KLIENTA = @n AND m.UWAGI LIKE @s", New SqlParameter("@n", numer), New SqlParameter("@s", sesja & "%")))
+            Assert.Contains("<td>Młotek ślusarski 500 g</td><td>3,000</td>", Assert.Single(CheckoutTests.Maile(adres, "autoryzował poniższe zamówienie.")))
+        Finally
+            For Each t In {"MAGAZYN.POZYCJA_ZAMOWIENIA", "MAGAZYN.ZAMOWIENIE", "MAG_POZYCJA_ZAMOWIENIA", "MAG_ZAMOWIENIE"}
+                Site.Sql("DELETE x FROM " & t & " x JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = x.ID_ZAMOWIENIA JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA WHERE k.ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Next
+            Site.Sql("DELETE z FROM ZAMOWIENIA z JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA WHERE k.ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Site.Sql("DELETE p FROM POZYCJE_KOSZYKA p JOIN KOSZYKI k ON k.ID_KOSZYKA = p.ID_KOSZYKA WHERE k.ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Site.Sql("DELETE FROM KOSZYKI WHERE ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Site.Sql("DELETE FROM ZDARZENIA WHERE ID_SESJI = @s", New SqlParameter("@s", sesja))
+            Site.Sql("UPDATE DEFINICJE_ZDARZEN SET ADRES_EMAIL = '' WHERE ID_DEFINICJI_ZDARZENIA = 7")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EventLogListsTheShopsEventsWithItsFilters()
         Dim s = Admin()
@@ -105,10 +187,7 @@ Public Class ReportsEventsTests
         Try
             StareSesje()
             Dim s = Admin()
-            Dim html = Raport(s, "4")
-            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "tbUsunHistorie", "2001.02.30", P & "bUsunHistorie", "Usuń do daty")
-            Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
-            html = Wyslij(s, "/Admin/zestawienia.aspx", html, P & "tbUsunHistorie", "2001.06.01", P & "bUsunHistorie", "Usuń do daty")
+            Dim html = UsunDoDaty(s, "4", "tbUsunHistorie", "bUsunHistorie", "2001.06.01")
             Assert.Contains("Usunięto sesji: 1", html)
             Assert.Equal(2L, Site.Sql("SELECT COUNT(*) FROM SESJE WHERE ID_SESJI IN ('a6-2', 'a6-3')"))
         Finally
