@@ -4694,15 +4694,18 @@ BEGIN
 END
 GO
 
--- Sessions as the session reports show them; czy_sesje_lokalne NIE (parameter 53) leaves out the
--- sessions from this machine's addresses. AKTYWNA TAK while the session has not ended.
+-- Sessions as the session reports show them, with the numbers of the orders sent from them;
+-- czy_sesje_lokalne NIE (parameter 53) leaves out the sessions from this machine's addresses.
+-- AKTYWNA TAK while the session has not ended.
 CREATE PROCEDURE RT_Sesje (
     IN czy_sesje_lokalne VARCHAR(50)
 )
 BEGIN
     SELECT s.DATA_SESJI, IFNULL(s.NUMER_IP, '') AS NUMER_IP, s.ID_SESJI,
            RT_NazwaUzytkownika(s.ID_UZYTKOWNIKA) AS UZYTKOWNIK, IFNULL(k.NAZWA, '') AS FIRMA,
-           '' AS NUMER_ZAM, IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
+           IFNULL((SELECT GROUP_CONCAT(z.NUMER ORDER BY z.ID_ZAMOWIENIA SEPARATOR ', ') FROM ZAMOWIENIA z
+                   JOIN KOSZYKI k2 ON k2.ID_KOSZYKA = z.ID_KOSZYKA WHERE k2.ID_SESJI = s.ID_SESJI), '') AS NUMER_ZAM,
+           IF(s.DATA_ZAKONCZENIA IS NULL, 'TAK', 'NIE') AS AKTYWNA,
            DATEDIFF(s.DATA_SESJI, '1800-12-28') AS DATA_N, s.ID_UZYTKOWNIKA
     FROM SESJE s
     LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = s.ID_UZYTKOWNIKA
@@ -4790,14 +4793,16 @@ END
 GO
 
 
--- Carts (area S5's KOSZYKI) for the carts report: UTWORZONY_N the day of creation counted from
--- 1800-12-28, POTWIERDZONY_N the day of confirmation (NULL while open), AKTYWNY TAK while the
--- cart's session goes on; the customer's price and discount switches for the resent mail.
+-- Carts (area S5's KOSZYKI) for the carts report, with the number of the order made of each:
+-- UTWORZONY_N the day of creation counted from 1800-12-28, POTWIERDZONY_N the day of confirmation
+-- (NULL while open), AKTYWNY TAK while the cart's session goes on; the customer's price and
+-- discount switches for the resent mail.
 CREATE PROCEDURE SH_SelectKoszykiAdm ()
 BEGIN
-    SELECT k.ID_KOSZYKA, '' AS NUMER, k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
+    SELECT k.ID_KOSZYKA, IFNULL((SELECT MAX(z.NUMER) FROM ZAMOWIENIA z WHERE z.ID_KOSZYKA = k.ID_KOSZYKA), '') AS NUMER,
+           k.ID_SESJI, k.DATA_UTWORZENIA AS UTWORZONY,
            IFNULL(IFNULL(t.ADRES_EMAIL, u.EMAIL_U), '') AS EMAIL_WYS,
-           IFNULL(IFNULL(c.NAZWA, t.NAZWA_PELNA), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
+           IFNULL(IFNULL(c.NAZWA, NULLIF(t.NAZWA_PELNA, '')), RT_NazwaUzytkownika(k.ID_UZYTKOWNIKA)) AS KLIENT,
            k.WARTOSC_BRUTTO AS WARTOSC, k.STATUS,
            DATEDIFF(k.DATA_UTWORZENIA, '1800-12-28') AS UTWORZONY_N,
            DATEDIFF(k.DATA_ZATWIERDZENIA, '1800-12-28') AS POTWIERDZONY_N,
@@ -4861,6 +4866,50 @@ BEGIN
     WHERE DATEDIFF(p.DATA_DODANIA, '1800-12-28') BETWEEN data_pocz AND data_konc
     GROUP BY t.ID_ARTYKULU, t.INDEKS_KATALOGOWY, t.NAZWA, t.ID_MAGAZYNU
     ORDER BY COUNT(*) DESC;
+END
+GO
+
+-- The orders report: the orders the shop recorded (ZAMOWIENIA), newest first, with the warehouse
+-- order's gross value and state of realisation (the cart's value while it has none), DATA_N the
+-- day counted from 1800-12-28 as the page's date filter counts; table 1 the states for its filter,
+-- wszystkie first.
+CREATE PROCEDURE SH_SelectZamowieniaAdm (
+    IN baza_mag VARCHAR(50)
+)
+BEGIN
+    SELECT z.ID_ZAMOWIENIA AS id_zamowienia, z.DATA AS data, z.NUMER AS numer,
+           RT_NazwaUzytkownika(z.ID_UZYTKOWNIKA) AS uzytkownik, IFNULL(IFNULL(c.NAZWA, mk.NAZWA), '') AS klient,
+           IFNULL(m.WARTOSC_BRUTTO, k.WARTOSC_BRUTTO) AS wartosc_brutto, IFNULL(m.STAN_REALIZ, '') AS stan_realiz,
+           DATEDIFF(z.DATA, '1800-12-28') AS DATA_N
+    FROM ZAMOWIENIA z
+    LEFT JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA
+    LEFT JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA
+    LEFT JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA
+    LEFT JOIN MAG_ZAMOWIENIE m ON m.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA_MAG
+    LEFT JOIN MAG_KONTRAHENT mk ON mk.ID_KONTRAHENTA = m.ID_KONTRAHENTA
+    ORDER BY z.DATA DESC, z.ID_ZAMOWIENIA DESC;
+    SELECT x.stan_realiz FROM (SELECT 'wszystkie' AS stan_realiz, 0 AS kolejnosc
+                               UNION SELECT DISTINCT m.STAN_REALIZ, 1 FROM MAG_ZAMOWIENIE m) x
+    ORDER BY x.kolejnosc, x.stan_realiz;
+END
+GO
+
+-- Deletes the shop's records of the orders made before the date (the warehouse keeps its orders).
+CREATE PROCEDURE SH_DeleteZamowienia (
+    IN data DATETIME,
+    OUT komunikat VARCHAR(500)
+)
+BEGIN
+    DELETE z FROM ZAMOWIENIA z WHERE z.DATA < data;
+    SET komunikat = CONCAT('Usunięto zamówień: ', ROW_COUNT());
+END
+GO
+
+CREATE PROCEDURE SH_DeleteZamowienie (
+    IN id_zamowienia DECIMAL(12,0)
+)
+BEGIN
+    DELETE z FROM ZAMOWIENIA z WHERE z.ID_ZAMOWIENIA = id_zamowienia;
 END
 GO
 
