@@ -5,6 +5,7 @@ Imports Xunit
 ''' J19: the admin's definitions page (Admin/definicje.aspx) over HTTP, signed in as the admin.
 ''' Each test puts back what it changed.
 ''' </summary>
+<Collection("site")>
 Public Class DefinitionsTests
     Private Const Prefiks As String = "ctl00$AdminContent$"
 
@@ -45,7 +46,9 @@ Public Class DefinitionsTests
         If klik.EndsWith(".x") Then
             pola(Prefiks & klik) = "5" : pola(Prefiks & klik.Replace(".x", ".y")) = "5"
         ElseIf klik.StartsWith("=") Then
-            pola("__EVENTTARGET") = Prefiks & klik.Substring(1)
+            Dim cel = klik.Substring(1).Split({"|"c}, 2)
+            pola("__EVENTTARGET") = Prefiks & cel(0)
+            If cel.Length > 1 Then pola("__EVENTARGUMENT") = cel(1)
         Else
             pola(Prefiks & klik) = ""
         End If
@@ -147,6 +150,7 @@ Public Class DefinitionsTests
             Assert.Equal("Opis testowy", Site.Sql("SELECT ZAWARTOSC FROM METATAGI WHERE ID_TAGA = 1"))
             Assert.Equal("Zmiany zostały zapisane", Etykieta(Wyslij(s, p, "bZapiszFiltry", "tbWyszukajPo", "mlotek"), "lStartoweFiltryInfo"))
             Assert.Equal("mlotek", Site.Sql("SELECT WARTOSC FROM KONFIGURATOR WHERE ID_ZAPISU = 13"))
+            Assert.Contains("value=""mlotek""", New Site().Pobierz("/sklep.aspx").Tresc)
             Assert.Equal("Nie ma w magazynie kartoteki o numerze 999999", Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "999999"), "lUslugaKom"))
             Assert.Equal("Podłączono kartotekę kosztu wysyłki", Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "1"), "lUslugaKom"))
             Assert.Equal(1, CInt(Site.Sql("SELECT ID_USLUGI FROM KART_KOSZT_WYS")))
@@ -157,6 +161,38 @@ Public Class DefinitionsTests
             Site.Sql("SH_UpdateMetatag", New SqlClient.SqlParameter("@id_taga", 2), New SqlClient.SqlParameter("@zawartosc", slowa))
             Site.Sql("SH_UpdateKonfigurator", New SqlClient.SqlParameter("@id_zapisu", 13), New SqlClient.SqlParameter("@wartosc", filtr))
             Site.Sql("SH_CzyscKartKosztWysMag")
+        End Try
+    End Sub
+
+    ''' <summary>The shop's multi-level tree (sklep.aspx, switched to it) as a new visitor sees it.</summary>
+    Private Shared Function DrzewoSklepu() As String()
+        Dim gosc As New Site()
+        Dim pola = Site.UkrytePola(gosc.Pobierz("/sklep.aspx").Tresc)
+        pola("__EVENTTARGET") = "" : pola("__EVENTARGUMENT") = ""
+        pola("ctl00$ContentDane$ibZmiana.x") = "5" : pola("ctl00$ContentDane$ibZmiana.y") = "5"
+        Return Regex.Matches(gosc.Pobierz("/sklep.aspx", pola).Tresc, "tvKategorie_[\d_]+_txt""[^>]*>([^<]*)<").
+            Cast(Of Match).Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub CategoryTreeNamesAndSwitchedOffBranchesShowInTheShop()
+        Dim przelaczanie = Site.Sql("SELECT WARTOSC_PARAMETRU FROM PARAMETRY WHERE ID_PARAMETRU = 66")
+        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU = 'TAK' WHERE ID_PARAMETRU = 66")
+        Site.Restartuj()
+        Try
+            Dim p As String = Nothing
+            Dim s = Admin(p)
+            p = Wyslij(s, p, "=tvKategorieObslugaDrzewa|sel|0_0")
+            p = Wyslij(s, p, "bZapiszKat", "tbNazwaGalezi", "Narzędzia i sprzęt", "cbCzyPodl", "on")
+            p = Wyslij(s, Wyslij(s, p, "=tvKategorieObslugaDrzewa|sel|0_1"), "bZapiszKat")
+            Assert.Equal("Zmiany zostały zapisane", Etykieta(p, "lKattreeError"))
+            Assert.Equal({"Wszystkie", "Narzędzia i sprzęt", "Narzędzia ręczne", "Elektronarzędzia", "Elektryka"}, DrzewoSklepu())
+            Assert.Equal("Oryginalne nazwy kategorii zostały przywrócone", Etykieta(Wyslij(s, p, "bResetNazw"), "lKattreeError"))
+            Assert.Equal("Narzędzia", DrzewoSklepu()(1))
+        Finally
+            Site.Sql("DELETE FROM KAT_TREE_ADM")
+            Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU = @w WHERE ID_PARAMETRU = 66", New SqlClient.SqlParameter("@w", przelaczanie))
+            Site.Restartuj()
         End Try
     End Sub
 End Class

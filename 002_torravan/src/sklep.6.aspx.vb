@@ -790,7 +790,9 @@ Partial Public Class sklep
     End Function
 
     Protected Sub tvKategorie_SelectedNodeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvKategorie.SelectedNodeChanged
-
+        ' Mono's TreeView raises this also when the first load selects a node itself; the filters
+        ' saved here then would keep the start filters (SH_SelectKonfigurator) from being applied.
+        If Not IsPostBack Then Exit Sub
 
         ' LISTA shows the grid, and any other Param(60) value uses the card view. Both restart at
         ' page 1.

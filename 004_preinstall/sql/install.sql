@@ -1992,7 +1992,8 @@ END
 GO
 
 -- The multi-level category tree: the main branch (KOD_TREE empty, named by parameter 62) and the
--- warehouse's tree below it; with kod_tree, that branch and what lies below it.
+-- warehouse's tree below it, under the admin's names (KAT_TREE_ADM) and without the branches
+-- switched off there; with kod_tree, that branch and what lies below it.
 CREATE PROCEDURE SH_SelectKategoriaTreeMag (
     IN baza_mag VARCHAR(50),
     IN id_magazynu VARCHAR(18),
@@ -2002,9 +2003,11 @@ BEGIN
     SELECT '' AS KOD_TREE, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
     FROM DUAL WHERE IFNULL(kod_tree, '') = ''
     UNION ALL
-    SELECT k.KOD_TREE, k.NAZWA
+    SELECT k.KOD_TREE, IFNULL(a.NAZWA, k.NAZWA)
     FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    LEFT JOIN KAT_TREE_ADM a ON a.KOD_TREE = k.KOD_TREE AND a.ID_MAGAZYNU = id_magazynu
     WHERE k.KOD_TREE LIKE CONCAT(IFNULL(kod_tree, ''), '%')
+    AND NOT EXISTS (SELECT 1 FROM KAT_TREE_ADM w WHERE w.ID_MAGAZYNU = id_magazynu AND w.WYLACZONE = 1 AND k.KOD_TREE LIKE CONCAT(w.KOD_TREE, '%'))
     ORDER BY 1;
 END
 GO
@@ -2018,8 +2021,9 @@ CREATE PROCEDURE SH_SelectPathTree (
 BEGIN
     SELECT 0 AS POZIOM, IFNULL(NULLIF((SELECT p.WARTOSC_PARAMETRU FROM PARAMETRY p WHERE p.ID_PARAMETRU = 62), ''), 'Wszystkie') AS NAZWA
     UNION ALL
-    SELECT LENGTH(k.KOD_TREE) DIV 3, k.NAZWA
+    SELECT LENGTH(k.KOD_TREE) DIV 3, IFNULL(a.NAZWA, k.NAZWA)
     FROM MAG_KATEGORIA_ARTYKULU_TREE k
+    LEFT JOIN KAT_TREE_ADM a ON a.KOD_TREE = k.KOD_TREE AND a.ID_MAGAZYNU = id_magazynu
     WHERE k.KOD_TREE <> '' AND IFNULL(kod_tree, '') LIKE CONCAT(k.KOD_TREE, '%')
     ORDER BY 1;
 END
