@@ -245,9 +245,11 @@ Public Class LicenceTechnicalTests
         Try
             Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) VALUES (7001, 1, 1) ON DUPLICATE KEY UPDATE ID_CENY=1")
             Site.Sql("INSERT INTO TOWARY_KAT_TREE (ID_ARTYKULU, KOD_TREE) VALUES (7001, '7001') ON DUPLICATE KEY UPDATE KOD_TREE=KOD_TREE")
+            Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_MAGAZYNU) VALUES ('a7', 1); INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, ILOSC) VALUES (LAST_INSERT_ID(), 7001, 1); " &
+                     "INSERT INTO KLIENCI_TYMCZ (ID_SESJI) VALUES ('a7'); INSERT INTO ZAMOWIENIA (NUMER) VALUES ('a7')")
             Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bCzyscBaze", "Czyść bazę")
             Assert.Equal("/default.aspx", odp.Przekierowanie)
-            For Each t In {"TOWARY", "TOWARY_KAT_TREE", "CENNIKI_INDYWIDUALNE", "MAG_ARTYKUL", "MAG_KONTRAHENT", "KLIENCI", "SESJE", "ZDARZENIA"}
+            For Each t In {"TOWARY", "TOWARY_KAT_TREE", "CENNIKI_INDYWIDUALNE", "MAG_ARTYKUL", "MAG_KONTRAHENT", "KLIENCI", "SESJE", "ZDARZENIA", "KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA"}
                 Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM " & t)))
             Next
             Assert.True(IsDBNull(Site.Sql("SELECT BAZA_MAG FROM BAZA_MAG")))
