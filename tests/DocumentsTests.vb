@@ -132,6 +132,40 @@ Public Class DocumentsTests
     End Function
 
     <Fact>
+    Public Sub CopyOrderIntoCartButNotFromAnotherWarehouse()
+        Site.Sql("DROP TABLE IF EXISTS S7_TOWARY")
+        Site.Sql("CREATE TABLE S7_TOWARY AS SELECT * FROM TOWARY")
+        Dim ostatni = CLng(Site.Sql("SELECT IFNULL(MAX(ID_KOSZYKA), 0) FROM KOSZYKI"))
+        Try
+            ' Every warehouse article offered; order 8140 (the newest) is from warehouse 2.
+            Site.Sql("DELETE FROM TOWARY")
+            Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a")
+            Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
+            ZamowieniaSklepu()
+            Site.Sql("INSERT INTO MAG_ZAMOWIENIE (ID_ZAMOWIENIA, ID_FIRMY, ID_MAGAZYNU, ID_KONTRAHENTA, NUMER, DATA) VALUES (8140, 1, 2, 2, 'ZO 8140', '2024-05-01')")
+            Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, ID_ZAMOWIENIA_MAG) VALUES (2, 'T-8140', 8140)")
+            Dim s = Zalogowany()
+            Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
+            Dim odmowa = Postback(s, "/zamowienia.aspx", lista, "", "", New Dictionary(Of String, String) From {
+                {"ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.x", "1"}, {"ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.y", "1"}})
+            Assert.Equal(200, odmowa.Status)
+            Assert.Contains("nie można skopiowac", odmowa.Tresc)
+            ' Order 1 (third row) from its preview: its three lines into a new cart of the user.
+            Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia$ctl04$lbNumer")
+            Dim kopia = Postback(s, "/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "ctl00$ContentDane$lbKopiuj")
+            Assert.EndsWith("/Koszyk/koszyk.aspx", kopia.Przekierowanie)
+            Assert.Equal(3L, CLng(Site.Sql("SELECT COUNT(*) FROM POZYCJE_KOSZYKA p JOIN KOSZYKI k ON k.ID_KOSZYKA = p.ID_KOSZYKA WHERE k.ID_KOSZYKA > @k AND k.ID_UZYTKOWNIKA = 2 AND k.ID_MAGAZYNU = 1", New SqlParameter("@k", ostatni))))
+        Finally
+            Site.Sql("DELETE FROM POZYCJE_KOSZYKA WHERE ID_KOSZYKA > @k", New SqlParameter("@k", ostatni))
+            Site.Sql("DELETE FROM KOSZYKI WHERE ID_KOSZYKA > @k", New SqlParameter("@k", ostatni))
+            Site.Sql("DELETE FROM TOWARY")
+            Site.Sql("INSERT INTO TOWARY SELECT * FROM S7_TOWARY")
+            Site.Sql("DROP TABLE S7_TOWARY")
+            UsunZamowienia()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InvoicesListPaymentsAndPreview()
         Dim s = Zalogowany()
         Dim lista = s.Pobierz("/faktury.aspx").Tresc
