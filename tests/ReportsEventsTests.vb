@@ -124,4 +124,64 @@ Public Class ReportsEventsTests
         Dim oferta = Site.Sql("SELECT COUNT(*) FROM TOWARY t JOIN MAG_MAGAZYN m ON m.ID_MAGAZYNU = t.ID_MAGAZYNU WHERE m.NAZWA=@n", New SqlParameter("@n", magazyn))
         Assert.Matches(magazyn & "</td><td[^>]*>" & artykuly & "</td><td[^>]*>" & oferta & "<", html)
     End Sub
+
+    ''' <summary>Carts of the old sessions a6-1 (ended) and a6-3 (still going), each with a line of offered article 1.</summary>
+    Private Shared Sub Koszyki()
+        StareSesje()
+        Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a WHERE a.ID_ARTYKULU = 1 AND NOT EXISTS (SELECT 1 FROM TOWARY t WHERE t.ID_ARTYKULU = 1)")
+        Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
+        Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_MAGAZYNU, DATA_UTWORZENIA) VALUES ('a6-1', 1, '2001-05-05 10:10'), ('a6-3', 1, '2001-05-06 10:10')")
+        Site.Sql("INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, ILOSC, DATA_DODANIA) SELECT k.ID_KOSZYKA, 1, 1, k.DATA_UTWORZENIA FROM KOSZYKI k WHERE k.ID_SESJI LIKE 'a6-%'")
+    End Sub
+
+    ''' <summary>The table row of html that holds tekst.</summary>
+    Private Shared Function Wiersz(html As String, tekst As String) As String
+        Return Regex.Matches(html, "<tr.*?</tr>", RegexOptions.Singleline).Cast(Of Match).First(Function(m) m.Value.Contains(tekst)).Value
+    End Function
+
+    Private Shared Sub UsunKoszyki(oferta As Object)
+        Site.Sql("DELETE p FROM POZYCJE_KOSZYKA p JOIN KOSZYKI k ON k.ID_KOSZYKA = p.ID_KOSZYKA WHERE k.ID_SESJI LIKE 'a6-%'")
+        Site.Sql("DELETE FROM KOSZYKI WHERE ID_SESJI LIKE 'a6-%'")
+        Site.Sql("DELETE FROM SESJE WHERE ID_SESJI LIKE 'a6-%'")
+        If oferta = 0 Then Site.Sql("DELETE FROM TOWARY WHERE ID_ARTYKULU = 1")
+    End Sub
+
+    <Fact>
+    Public Sub CartsReportListsCartsAndDeletesOnlyTheEndedSessionsTickedCart()
+        Dim oferta = Site.Sql("SELECT COUNT(*) FROM TOWARY WHERE ID_ARTYKULU = 1")
+        Try
+            Koszyki()
+            Dim s = Admin()
+            Dim html = Raport(s, "6")
+            Assert.Contains(">a6-1<", html)
+            Assert.Contains(">a6-3<", html)
+            ' Only the cart of the ended session can be ticked.
+            Assert.DoesNotContain("RowLevelCheckBox", Wiersz(html, ">a6-3<"))
+            Dim pole = Regex.Match(Wiersz(html, ">a6-1<"), "name=""([^""]*RowLevelCheckBox)""").Groups(1).Value
+            html = Wyslij(s, "/Admin/zestawienia.aspx", html, pole, "on", P & "bUsunZaznaczoneKoszyki", "x")
+            Assert.DoesNotContain(">a6-1<", html)
+            Assert.Contains(">a6-3<", html)
+            Assert.Equal(1L, Site.Sql("SELECT COUNT(*) FROM POZYCJE_KOSZYKA p JOIN KOSZYKI k ON k.ID_KOSZYKA = p.ID_KOSZYKA WHERE k.ID_SESJI LIKE 'a6-%'"))
+        Finally
+            UsunKoszyki(oferta)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArticleClicksCountCartLinesBetweenTheDates()
+        Dim oferta = Site.Sql("SELECT COUNT(*) FROM TOWARY WHERE ID_ARTYKULU = 1")
+        Try
+            Koszyki()
+            Dim s = Admin()
+            Dim html = Wyslij(s, "/Admin/zestawienia.aspx", Raport(s, "7"), P & "cpeFiltrNumeruKlik$ClientState", "false",
+                              P & "tbData1Klik", "2001.05.01", P & "tbData2Klik", "2001.05.31", P & "bFiltrujKlik", "Filtruj")
+            Assert.Equal(1, Ilosc(html, "Ilość wierszy"))
+            Dim komorki = Regex.Matches(Wiersz(html, ">" & Site.Sql("SELECT NAZWA FROM TOWARY WHERE ID_ARTYKULU = 1") & "<"), "<td[^>]*>([^<]*)</td>").Cast(Of Match).Select(Function(m) m.Groups(1).Value.Trim()).ToList()
+            Assert.StartsWith("05.05.2001", komorki(3))
+            Assert.StartsWith("06.05.2001", komorki(4))
+            Assert.Equal("2", komorki(5))
+        Finally
+            UsunKoszyki(oferta)
+        End Try
+    End Sub
 End Class
