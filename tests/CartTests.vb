@@ -11,49 +11,19 @@ Public Class CartTests
 
     ''' <summary>Runs test with the whole offer; afterwards the offer, the carts and their lines are as before.</summary>
     Private Shared Sub ZOferta(test As Action)
-        For Each t In {"TOWARY", "KOSZYKI", "POZYCJE_KOSZYKA"}
-            Site.Sql("DROP TABLE IF EXISTS S5_" & t)
-            Site.Sql("CREATE TABLE S5_" & t & " AS SELECT * FROM " & t)
-        Next
-        Try
-            Site.Sql("DELETE FROM TOWARY")
-            Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a")
-            Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
-            Site.Sql("DELETE FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")
-            test()
-        Finally
-            For Each t In {"TOWARY", "KOSZYKI", "POZYCJE_KOSZYKA"}
-                Site.Sql("DELETE FROM " & t)
-                Site.Sql("INSERT INTO " & t & " SELECT * FROM S5_" & t)
-                Site.Sql("DROP TABLE S5_" & t)
-            Next
-        End Try
+        Site.ZOferta("S5_", Sub()
+                         Site.Sql("DELETE FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")
+                         test()
+                     End Sub, "KOSZYKI", "POZYCJE_KOSZYKA")
     End Sub
-
-    ''' <summary>A postback of page strona (its last answer tresc) with the given fields; returns the answer.</summary>
-    Private Shared Function Wyslij(s As Site, strona As String, tresc As String, ParamArray pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
-        Dim dane = Site.UkrytePola(tresc)
-        dane("__EVENTTARGET") = ""
-        dane("__EVENTARGUMENT") = ""
-        For i = 0 To pola.Length - 1 Step 2
-            dane(pola(i)) = pola(i + 1)
-        Next
-        Return s.Pobierz(strona, dane)
-    End Function
-
-    ''' <summary>The text of the element whose id ends with id (Nothing when the page has none).</summary>
-    Private Shared Function Tekst(tresc As String, id As String) As String
-        Dim m = Text.RegularExpressions.Regex.Match(tresc, "id=""[^""]*_" & id & """[^>]*>([^<]*)<")
-        Return If(m.Success, WebUtility.HtmlDecode(m.Groups(1).Value), Nothing)
-    End Function
 
     ''' <summary>Adds qty of the list's row (ctl02 the first) with the row's button; returns the page.</summary>
     Private Shared Function Dodaj(s As Site, tresc As String, wiersz As String, ilosc As String) As String
-        Return Wyslij(s, "/sklep.aspx", tresc, G & wiersz & "$tbIlosc", ilosc, G & wiersz & "$bDodaj.x", "4", G & wiersz & "$bDodaj.y", "4").Tresc
+        Return s.Postback("/sklep.aspx", tresc, G & wiersz & "$tbIlosc", ilosc, G & wiersz & "$bDodaj.x", "4", G & wiersz & "$bDodaj.y", "4").Tresc
     End Function
 
     Private Shared Function Zaloguj(s As Site, tresc As String) As String
-        Return Wyslij(s, "/sklep.aspx", tresc, P & "tbLogin", "klient@budmax.example", P & "tbHaslo", "Klient123", P & "bZaloguj", "Zaloguj").Przekierowanie
+        Return s.Postback("/sklep.aspx", tresc, P & "tbLogin", "klient@budmax.example", P & "tbHaslo", "Klient123", P & "bZaloguj", "Zaloguj").Przekierowanie
     End Function
 
     ''' <summary>Lines of the cart page: name, net price, gross price, quantity, unit.</summary>
@@ -77,24 +47,24 @@ Public Class CartTests
         ZOferta(Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
-                    Assert.Equal("Twój koszyk jest pusty", Tekst(strona, "lInfoKoszyk"))
+                    Assert.Equal("Twój koszyk jest pusty", Site.Etykieta(strona, "lInfoKoszyk"))
                     ' An empty box adds one: Farba emulsyjna biała 10 l, 146.37 gross.
                     strona = Dodaj(gosc, strona, "ctl02", "")
-                    Assert.Equal("1", Tekst(strona, "lTowary"))
-                    Assert.Equal("146,37", Tekst(strona, "lCena"))
+                    Assert.Equal("1", Site.Etykieta(strona, "lTowary"))
+                    Assert.Equal("146,37", Site.Etykieta(strona, "lCena"))
                     Assert.Contains("id=""ctl00_ContentLogin_lbKoszyk""", strona)
                     ' Klej do płytek in kg keeps 1.2; Klucze płaskie in sets (whole) takes 2 of 2.5.
-                    strona = Wyslij(gosc, "/sklep.aspx", strona, G & "ctl06$tbIlosc", "1,2", G & "ctl07$tbIlosc", "2,5", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
-                    Assert.Equal("3", Tekst(strona, "lTowary"))
-                    Assert.Equal("334,19", Tekst(strona, "lCena"))
+                    strona = gosc.Postback("/sklep.aspx", strona, G & "ctl06$tbIlosc", "1,2", G & "ctl07$tbIlosc", "2,5", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
+                    Assert.Equal("3", Site.Etykieta(strona, "lTowary"))
+                    Assert.Equal("334,19", Site.Etykieta(strona, "lCena"))
                     Dim koszyk = gosc.Pobierz("/Koszyk/koszyk.aspx").Tresc
                     Assert.Equal({"Farba emulsyjna biała 10 l | 119,00 | 146,37 | szt. | 1",
                                   "Klej do płytek | 1,16 | 1,43 | kg | 1,200",
                                   "Klucze płaskie 6-22 mm, 12 szt. | 75,65 | 93,05 | kpl. | 2"}, Pozycje(koszyk))
-                    Assert.Equal("334,19 zł", Tekst(koszyk, "lRazem"))
-                    Dim odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, "__EVENTTARGET", P & "lbOproznij")
+                    Assert.Equal("334,19 zł", Site.Etykieta(koszyk, "lRazem"))
+                    Dim odp = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, "__EVENTTARGET", P & "lbOproznij")
                     Assert.Equal("/sklep.aspx", odp.Przekierowanie)
-                    Assert.Equal("Twój koszyk jest pusty", Tekst(gosc.Pobierz("/sklep.aspx").Tresc, "lInfoKoszyk"))
+                    Assert.Equal("Twój koszyk jest pusty", Site.Etykieta(gosc.Pobierz("/sklep.aspx").Tresc, "lInfoKoszyk"))
                     Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM KOSZYKI k WHERE NOT EXISTS (SELECT 1 FROM S5_KOSZYKI s WHERE s.ID_KOSZYKA = k.ID_KOSZYKA)")))
                 End Sub)
     End Sub
@@ -104,23 +74,23 @@ Public Class CartTests
         ZOferta(Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
-                    strona = Wyslij(gosc, "/sklep.aspx", strona, G & "ctl02$tbIlosc", "2", G & "ctl03$tbIlosc", "1", G & "ctl04$tbIlosc", "3", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
+                    strona = gosc.Postback("/sklep.aspx", strona, G & "ctl02$tbIlosc", "2", G & "ctl03$tbIlosc", "1", G & "ctl04$tbIlosc", "3", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
                     Dim koszyk = gosc.Pobierz("/Koszyk/koszyk.aspx").Tresc
-                    Assert.Equal("414,02 zł", Tekst(koszyk, "lRazem"))
+                    Assert.Equal("414,02 zł", Site.Etykieta(koszyk, "lRazem"))
                     ' 5 x 146.37 + 52.28; a quantity of 0 removes the line.
-                    koszyk = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, K & "ctl02$tbIlosc", "5", K & "ctl03$tbIlosc", "1", K & "ctl04$tbIlosc", "0", P & "bPrzelicz", "Przelicz").Tresc
-                    Assert.Equal("784,13 zł", Tekst(koszyk, "lRazem"))
+                    koszyk = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, K & "ctl02$tbIlosc", "5", K & "ctl03$tbIlosc", "1", K & "ctl04$tbIlosc", "0", P & "bPrzelicz", "Przelicz").Tresc
+                    Assert.Equal("784,13 zł", Site.Etykieta(koszyk, "lRazem"))
                     koszyk = gosc.Pobierz("/Koszyk/koszyk.aspx").Tresc
                     Assert.Equal(2, Pozycje(koszyk).Count)
-                    koszyk = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, K & "ctl02$bOpis.x", "2", K & "ctl02$bOpis.y", "2").Tresc
-                    koszyk = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, K & "ctl02$tbOpis", "Kolor biały", K & "ctl02$ibZapisz.x", "2", K & "ctl02$ibZapisz.y", "2").Tresc
+                    koszyk = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, K & "ctl02$bOpis.x", "2", K & "ctl02$bOpis.y", "2").Tresc
+                    koszyk = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, K & "ctl02$tbOpis", "Kolor biały", K & "ctl02$ibZapisz.x", "2", K & "ctl02$ibZapisz.y", "2").Tresc
                     Assert.Contains("opis_pozycji_jest.gif", koszyk)
                     Assert.Equal("Kolor biały", Site.Sql("SELECT p.OPIS FROM POZYCJE_KOSZYKA p JOIN TOWARY t ON t.ID_ARTYKULU = p.ID_ARTYKULU WHERE t.NAZWA = 'Farba emulsyjna biała 10 l' ORDER BY p.ID_POZYCJI DESC LIMIT 1"))
-                    Dim odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, K & "ctl03$bUsun.x", "2", K & "ctl03$bUsun.y", "2")
+                    Dim odp = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, K & "ctl03$bUsun.x", "2", K & "ctl03$bUsun.y", "2")
                     Assert.Equal("/Koszyk/koszyk.aspx", odp.Przekierowanie)
                     koszyk = gosc.Pobierz("/Koszyk/koszyk.aspx").Tresc
-                    Assert.Equal("731,85 zł", Tekst(koszyk, "lRazem"))
-                    odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", koszyk, K & "ctl02$bUsun.x", "2", K & "ctl02$bUsun.y", "2")
+                    Assert.Equal("731,85 zł", Site.Etykieta(koszyk, "lRazem"))
+                    odp = gosc.Postback("/Koszyk/koszyk.aspx", koszyk, K & "ctl02$bUsun.x", "2", K & "ctl02$bUsun.y", "2")
                     Assert.Equal("/sklep.aspx", odp.Przekierowanie)
                 End Sub)
     End Sub
@@ -131,11 +101,11 @@ Public Class CartTests
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
                     Dim odp = Dodaj(gosc, strona, "ctl02", "abc")
-                    Assert.Equal("Wpisano niepoprawną ilość", Tekst(odp, "lError"))
-                    odp = Wyslij(gosc, "/sklep.aspx", strona, G & "ctl03$tbIlosc", "0", G & "ctl04$tbIlosc", "x1", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
-                    Assert.Equal("Wpisano niepoprawną ilość", Tekst(odp, "lError"))
+                    Assert.Equal("Wpisano niepoprawną ilość", Site.Etykieta(odp, "lError"))
+                    odp = gosc.Postback("/sklep.aspx", strona, G & "ctl03$tbIlosc", "0", G & "ctl04$tbIlosc", "x1", "__EVENTTARGET", P & "lbDodajWypelnione").Tresc
+                    Assert.Equal("Wpisano niepoprawną ilość", Site.Etykieta(odp, "lError"))
                     odp = Dodaj(gosc, strona, "ctl02", "0")
-                    Assert.Equal("Twój koszyk jest pusty", Tekst(odp, "lInfoKoszyk"))
+                    Assert.Equal("Twój koszyk jest pusty", Site.Etykieta(odp, "lInfoKoszyk"))
                     Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM POZYCJE_KOSZYKA p WHERE NOT EXISTS (SELECT 1 FROM S5_POZYCJE_KOSZYKA s WHERE s.ID_POZYCJI = p.ID_POZYCJI)")))
                 End Sub)
     End Sub
@@ -146,28 +116,28 @@ Public Class CartTests
                     ' A guest's cart becomes the customer's at sign-in, at the price level of BUDMAX (2).
                     Dim s1 As New Site()
                     Dim strona = Dodaj(s1, s1.Pobierz("/sklep.aspx").Tresc, "ctl02", "2")
-                    Assert.Equal("292,74", Tekst(strona, "lCena"))
+                    Assert.Equal("292,74", Site.Etykieta(strona, "lCena"))
                     Assert.Equal("/sklep.aspx?k=0", Zaloguj(s1, strona))
                     strona = s1.Pobierz("/sklep.aspx?k=0").Tresc
-                    Assert.Equal("248,82", Tekst(strona, "lCena"))
+                    Assert.Equal("248,82", Site.Etykieta(strona, "lCena"))
                     Dim koszyk = s1.Pobierz("/Koszyk/koszyk.aspx").Tresc
-                    Assert.Equal("292,74", Tekst(koszyk, "lCenaBrutto"))
-                    Assert.Equal("43,92 zł", Tekst(koszyk, "lRabat"))
-                    Assert.Equal("248,82 zł", Tekst(koszyk, "lRazem"))
+                    Assert.Equal("292,74", Site.Etykieta(koszyk, "lCenaBrutto"))
+                    Assert.Equal("43,92 zł", Site.Etykieta(koszyk, "lRabat"))
+                    Assert.Equal("248,82 zł", Site.Etykieta(koszyk, "lRazem"))
                     ' Another browser: the unconfirmed cart is opened again.
                     Dim s2 As New Site()
                     Assert.Equal("/Koszyk/koszyk.aspx?k=9", Zaloguj(s2, s2.Pobierz("/sklep.aspx").Tresc))
                     koszyk = s2.Pobierz("/Koszyk/koszyk.aspx?k=9").Tresc
                     Assert.Contains("System powrócił do jego edycji.", koszyk)
-                    Assert.Equal("248,82 zł", Tekst(koszyk, "lRazem"))
+                    Assert.Equal("248,82 zł", Site.Etykieta(koszyk, "lRazem"))
                     ' A third browser with a guest's cart: the unconfirmed lines are added to it.
                     Dim s3 As New Site()
                     strona = Dodaj(s3, s3.Pobierz("/sklep.aspx").Tresc, "ctl03", "1")
                     Assert.Equal("/sklep.aspx?k=8", Zaloguj(s3, strona))
                     strona = s3.Pobierz("/sklep.aspx?k=8").Tresc
                     Assert.Contains("Jego pozycje zostały dodane do bieżącego koszyka.", strona)
-                    Assert.Equal("2", Tekst(strona, "lTowary"))
-                    Assert.Equal("293,26", Tekst(strona, "lCena"))
+                    Assert.Equal("2", Site.Etykieta(strona, "lTowary"))
+                    Assert.Equal("293,26", Site.Etykieta(strona, "lCena"))
                     Assert.Equal(1L, CLng(Site.Sql("SELECT COUNT(*) FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")))
                 End Sub)
     End Sub
@@ -184,7 +154,7 @@ Public Class CartTests
                     Assert.Equal("/sklep.aspx?k=0", Zaloguj(s2, s2.Pobierz("/sklep.aspx").Tresc))
                     strona = s2.Pobierz("/sklep.aspx?k=0").Tresc
                     Assert.Contains("Sklep firmowy: 1 poz., 124,41 zł", strona)
-                    Dim odp = Wyslij(s2, "/sklep.aspx", strona, P & "dlMagazyny", "2", "__EVENTTARGET", P & "dlMagazyny")
+                    Dim odp = s2.Postback("/sklep.aspx", strona, P & "dlMagazyny", "2", "__EVENTTARGET", P & "dlMagazyny")
                     Assert.Equal("/Koszyk/koszyk.aspx?k=9", odp.Przekierowanie)
                 End Sub)
     End Sub

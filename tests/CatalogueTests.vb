@@ -7,30 +7,9 @@
 Public Class CatalogueTests
     Private Const P As String = "ctl00$ContentDane$"
 
-    Private Shared Sub ZOferta(test As Action)
-        Site.Sql("DROP TABLE IF EXISTS S4_TOWARY")
-        Site.Sql("CREATE TABLE S4_TOWARY AS SELECT * FROM TOWARY")
-        Try
-            Site.Sql("DELETE FROM TOWARY")
-            Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a")
-            Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
-            test()
-        Finally
-            Site.Sql("DELETE FROM TOWARY")
-            Site.Sql("INSERT INTO TOWARY SELECT * FROM S4_TOWARY")
-            Site.Sql("DROP TABLE S4_TOWARY")
-        End Try
-    End Sub
-
     ''' <summary>A postback of the page tresc with the given fields (an event target, buttons, boxes).</summary>
     Private Shared Function Wyslij(gosc As Site, tresc As String, ParamArray pola() As String) As String
-        Dim dane = Site.UkrytePola(tresc)
-        dane("__EVENTTARGET") = ""
-        dane("__EVENTARGUMENT") = ""
-        For i = 0 To pola.Length - 1 Step 2
-            dane(pola(i)) = pola(i + 1)
-        Next
-        Dim odp = gosc.Pobierz("/sklep.aspx", dane)
+        Dim odp = gosc.Postback("/sklep.aspx", tresc, pola)
         Assert.Equal(200, odp.Status)
         Return odp.Tresc
     End Function
@@ -43,7 +22,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ListShowsOfferOfDefaultWarehouseAndCategoryNarrowsIt()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
                     Dim lista = Nazwy(strona)
@@ -58,7 +37,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub SearchByFieldAllFieldsAndNoMatch()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
                     strona = Wyslij(gosc, strona, P & "tbWyszukaj", "farba", P & "dlSzukajPo", "NAZWA", P & "bWyszukaj", "Szukaj")
@@ -73,7 +52,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub SortingByPriceTurnsOnSecondClickAndPromotionFilterKeepsPromotions()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
                     strona = Wyslij(gosc, strona, "__EVENTTARGET", P & "gvArtykuly", "__EVENTARGUMENT", "Sort$CENA_BRUTTO")
@@ -87,7 +66,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ArticleWindowShowsDescriptionPricesAndSubstitutesAndRelatedArticles()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx?id=WKR-AKU-18V&mag=1").Tresc
                     Assert.Contains("Wkrętarka z dwubiegową przekładnią", strona)
@@ -103,7 +82,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ExportSendsListWithChosenSeparator()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim gosc As New Site()
                     Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
                     Dim plik = Wyslij(gosc, strona, P & "tbWyszukaj", "otek ś", P & "dlSzukajPo", "NAZWA",
@@ -132,7 +111,7 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub ListPagesRowsAndPricesACustomerAtItsPriceLevel()
-        ZOferta(Sub()
+        Site.ZOferta("S4_", Sub()
                     Dim strona = Function(idKlienta As Integer, grupyCen As String, nr As Integer) As (Wiersze As DataTable, Ile As Decimal)
                                      Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=" & Site.Baza & ";User Id=sa;Password=Torravan1!")
                                          Dim cmd As New SqlCommand("SH_SelectArtykulUserAll", cn) With {.CommandType = CommandType.StoredProcedure}

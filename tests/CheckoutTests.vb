@@ -8,70 +8,31 @@
 Public Class CheckoutTests
     Private Const P As String = "ctl00$ContentDane$"
     Private Const G As String = "ctl00$ContentDane$gvArtykuly$"
-    Private Shared ReadOnly Tabele As String() = {"TOWARY", "KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA", "UZYTKOWNICY", "KLIENCI", "DEFINICJE_ZDARZEN", "KART_KOSZT_WYS"}
+    Private Shared ReadOnly Tabele As String() = {"KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA", "UZYTKOWNICY", "KLIENCI", "DEFINICJE_ZDARZEN", "KART_KOSZT_WYS"}
 
     ''' <summary>Runs test with the whole offer; afterwards the shop's tables and the warehouse's orders are as before.</summary>
     Private Shared Sub ZOferta(test As Action)
-        For Each t In Tabele
-            Site.Sql("DROP TABLE IF EXISTS S6_" & t)
-            Site.Sql("CREATE TABLE S6_" & t & " AS SELECT * FROM " & t)
-        Next
-        Try
-            Site.Sql("DELETE FROM TOWARY")
-            Site.Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a")
-            Site.Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
-            Site.Sql("DELETE FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")
-            test()
-        Finally
-            For Each t In {"MAGAZYN.POZYCJA_ZAMOWIENIA", "MAGAZYN.ZAMOWIENIE", "MAG_POZYCJA_ZAMOWIENIA", "MAG_ZAMOWIENIE"}
-                Site.Sql("DELETE x FROM " & t & " x JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = x.ID_ZAMOWIENIA WHERE NOT EXISTS (SELECT 1 FROM S6_ZAMOWIENIA s WHERE s.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA)")
-            Next
-            For Each t In Tabele
-                Site.Sql("DELETE FROM " & t)
-                Site.Sql("INSERT INTO " & t & " SELECT * FROM S6_" & t)
-                Site.Sql("DROP TABLE S6_" & t)
-            Next
-        End Try
+        Site.ZOferta("S6_", Sub()
+                         Site.Sql("DELETE FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")
+                         Try
+                             test()
+                         Finally
+                             For Each t In {"MAGAZYN.POZYCJA_ZAMOWIENIA", "MAGAZYN.ZAMOWIENIE", "MAG_POZYCJA_ZAMOWIENIA", "MAG_ZAMOWIENIE"}
+                                 Site.Sql("DELETE x FROM " & t & " x JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = x.ID_ZAMOWIENIA WHERE NOT EXISTS (SELECT 1 FROM S6_ZAMOWIENIA s WHERE s.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA)")
+                             Next
+                         End Try
+                     End Sub, Tabele)
     End Sub
-
-    ''' <summary>A postback of page strona (its last answer tresc) with the given fields; returns the answer.</summary>
-    Private Shared Function Wyslij(s As Site, strona As String, tresc As String, ParamArray pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
-        Dim dane = Site.UkrytePola(tresc)
-        dane("__EVENTTARGET") = ""
-        dane("__EVENTARGUMENT") = ""
-        For i = 0 To pola.Length - 1 Step 2
-            dane(pola(i)) = pola(i + 1)
-        Next
-        Return s.Pobierz(strona, dane)
-    End Function
 
     ''' <summary>A cart of Farba emulsyjna (2) and Klej do płytek (1); returns the cart page.</summary>
     Private Shared Function Koszyk(s As Site, Optional zaloguj As Boolean = False) As String
         Dim strona = s.Pobierz("/sklep.aspx").Tresc
         If zaloguj Then
-            Wyslij(s, "/sklep.aspx", strona, P & "tbLogin", "klient@budmax.example", P & "tbHaslo", "Klient123", P & "bZaloguj", "Zaloguj")
+            s.Zaloguj("klient@budmax.example", "Klient123", "/sklep.aspx")
             strona = s.Pobierz("/sklep.aspx").Tresc
         End If
-        Wyslij(s, "/sklep.aspx", strona, G & "ctl02$tbIlosc", "2", G & "ctl06$tbIlosc", "1", "__EVENTTARGET", P & "lbDodajWypelnione")
+        s.Postback("/sklep.aspx", strona, G & "ctl02$tbIlosc", "2", G & "ctl06$tbIlosc", "1", "__EVENTTARGET", P & "lbDodajWypelnione")
         Return s.Pobierz("/Koszyk/koszyk.aspx").Tresc
-    End Function
-
-    ''' <summary>The decoded bodies of the mails to adres that hold tekst.</summary>
-    Friend Shared Function Maile(adres As String, tekst As String) As List(Of String)
-        For i = 1 To 40
-            Dim log As String
-            Using f As New FileStream("/tmp/torravan-smtp.log", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                log = New StreamReader(f).ReadToEnd()
-            End Using
-            Dim wynik = log.Split({"---------- MESSAGE FOLLOWS ----------"}, StringSplitOptions.None).
-                Where(Function(m) m.Contains("To: " & adres & vbLf) AndAlso m.Contains("base64")).
-                Select(Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(
-                    Text.RegularExpressions.Regex.Replace(Text.RegularExpressions.Regex.Split(m, "\r?\n\r?\n")(1).Split({"------------ END"}, StringSplitOptions.None)(0), "\s", "")))).
-                Where(Function(m) m.Contains(tekst)).ToList()
-            If wynik.Count > 0 Then Return wynik
-            Threading.Thread.Sleep(250)
-        Next
-        Return New List(Of String)
     End Function
 
     <Fact>
@@ -81,8 +42,8 @@ Public Class CheckoutTests
                     Dim znak = "S6-" & Guid.NewGuid().ToString("N").Substring(0, 8)
                     Dim strona = Koszyk(s, True)
                     Assert.Contains("Kurier", strona)
-                    strona = Wyslij(s, "/Koszyk/koszyk.aspx", strona, "__EVENTTARGET", P & "cbInnyAdres").Tresc
-                    Dim odp = Wyslij(s, "/Koszyk/koszyk.aspx", strona, P & "dlSposWysylki", "2", P & "tbOsoba", "Ewa Odbiorca", P & "tbFirmaWysylka", "Budowa Sp. z o.o.",
+                    strona = s.Postback("/Koszyk/koszyk.aspx", strona, "__EVENTTARGET", P & "cbInnyAdres").Tresc
+                    Dim odp = s.Postback("/Koszyk/koszyk.aspx", strona, P & "dlSposWysylki", "2", P & "tbOsoba", "Ewa Odbiorca", P & "tbFirmaWysylka", "Budowa Sp. z o.o.",
                                      P & "tbKodWysylka", "00-950", P & "tbMiejscowoscWysylka", "Radom", P & "tbUlicaWysylka", "ul. Placowa 3",
                                      P & "tbUwagi", znak, P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
                     Assert.EndsWith("/Info/info.aspx?id=6", odp.Przekierowanie)
@@ -92,7 +53,7 @@ Public Class CheckoutTests
                     ' BUDMAX (contractor 2, price level 2): 2 x 124.41 + 1.43 gross, in the buffer.
                     Assert.Equal("2|2|250.25|1", CStr(Site.Sql("SELECT CONCAT(m.ID_KONTRAHENTA, '|', COUNT(*), '|', m.WARTOSC_BRUTTO, '|', m.BUFOR) FROM MAGAZYN.ZAMOWIENIE m JOIN MAGAZYN.POZYCJA_ZAMOWIENIA p ON p.ID_ZAMOWIENIA = m.ID_ZAMOWIENIA WHERE m.NR_ZAMOWIENIA_KLIENTA = @n GROUP BY m.ID_ZAMOWIENIA", New SqlParameter("@n", numer))))
                     Assert.Contains(numer, s.Pobierz("/zamowienia.aspx").Tresc)
-                    Dim mail = Assert.Single(Maile("klient@budmax.example", znak))
+                    Dim mail = Assert.Single(Site.Maile("klient@budmax.example", znak))
                     Assert.Contains("Numer zamówienia: " & numer, mail)
                     Assert.Contains("<td>Farba emulsyjna biała 10 l</td>", mail)
                     Assert.Contains("<td>Klej do płytek</td>", mail)
@@ -114,38 +75,38 @@ Public Class CheckoutTests
                     Dim dane = {P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
                                 P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej"}
                     ' A missing first name keeps the guest data form and stores nothing.
-                    Dim odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", strona, dane.Skip(2).ToArray()).Tresc
+                    Dim odp = gosc.Postback("/Koszyk/koszyk.aspx", strona, dane.Skip(2).ToArray()).Tresc
                     Assert.Matches("id=""ctl00_ContentDane_rfv1""[^>]*>Brak!", odp)
                     Assert.DoesNotContain(P & "bWyslij", odp)
                     ' The e-mail of a user: the page says to sign in.
-                    odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane.Take(10).Concat({P & "tbEmail", "klient@budmax.example", P & "tbEmail2", "klient@budmax.example", P & "bDalej", "Dalej"}).ToArray()).Tresc
+                    odp = gosc.Postback("/Koszyk/koszyk.aspx", odp, dane.Take(10).Concat({P & "tbEmail", "klient@budmax.example", P & "tbEmail2", "klient@budmax.example", P & "bDalej", "Dalej"}).ToArray()).Tresc
                     Assert.Contains("Konto z podanym adresem e-mail już istnieje.", odp)
                     ' The NIP of a client (BUDMAX), written with dashes: the page says to sign in too.
-                    odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane.Concat({P & "tbNIP", "527-123-45-67"}).ToArray()).Tresc
+                    odp = gosc.Postback("/Koszyk/koszyk.aspx", odp, dane.Concat({P & "tbNIP", "527-123-45-67"}).ToArray()).Tresc
                     Assert.Contains("Klient z podanym adresem e-mail lub numerem NIP jest już zarejestrowany.", odp)
                     Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM KLIENCI_TYMCZ t WHERE NOT EXISTS (SELECT 1 FROM S6_KLIENCI_TYMCZ s WHERE s.ID_KLIENTA_TYMCZ = t.ID_KLIENTA_TYMCZ)")))
-                    odp = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, dane).Tresc
+                    odp = gosc.Postback("/Koszyk/koszyk.aspx", odp, dane).Tresc
                     Assert.Contains(P & "bWyslij", odp)
-                    Dim wynik = Wyslij(gosc, "/Koszyk/koszyk.aspx", odp, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
+                    Dim wynik = gosc.Postback("/Koszyk/koszyk.aspx", odp, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
                     Assert.EndsWith("/Info/info.aspx?id=5", wynik.Przekierowanie)
                     ' The guest is now a user (login the e-mail) of a client without a contractor; the
                     ' order went to the retail contractor (parameter 4).
                     Assert.Equal("1|Adam Gościński", CStr(Site.Sql("SELECT CONCAT(m.ID_KONTRAHENTA, '|', c.NAZWA) FROM UZYTKOWNICY u JOIN KLIENCI c ON c.ID_KLIENTA = u.ID_KLIENTA JOIN ZAMOWIENIA z ON z.ID_UZYTKOWNIKA = u.ID_UZYTKOWNIKA JOIN MAGAZYN.ZAMOWIENIE m ON m.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA_MAG WHERE u.LOGIN = @e AND c.ID_KONTRAHENTA IS NULL", New SqlParameter("@e", email))))
-                    Dim konto = Assert.Single(Maile(email, "Login: " & email))
+                    Dim konto = Assert.Single(Site.Maile(email, "Login: " & email))
                     Dim haslo = Text.RegularExpressions.Regex.Match(konto, "Hasło: (\S+)").Groups(1).Value
                     Dim nowy As New Site()
                     strona = nowy.Pobierz("/sklep.aspx").Tresc
-                    Assert.Equal("/sklep.aspx?k=0", Wyslij(nowy, "/sklep.aspx", strona, P & "tbLogin", email, P & "tbHaslo", haslo, P & "bZaloguj", "Zaloguj").Przekierowanie)
-                    Assert.Contains("<td>Farba emulsyjna biała 10 l</td><td>2,000</td><td>szt.</td><td>146,37</td><td>292,74</td>", Assert.Single(Maile(email, "złożył poniższe zamówienie")))
+                    Assert.Equal("/sklep.aspx?k=0", nowy.Postback("/sklep.aspx", strona, P & "tbLogin", email, P & "tbHaslo", haslo, P & "bZaloguj", "Zaloguj").Przekierowanie)
+                    Assert.Contains("<td>Farba emulsyjna biała 10 l</td><td>2,000</td><td>szt.</td><td>146,37</td><td>292,74</td>", Assert.Single(Site.Maile(email, "złożył poniższe zamówienie")))
                     Dim numer = CStr(Site.Sql("SELECT z.NUMER FROM ZAMOWIENIA z JOIN UZYTKOWNICY u ON u.ID_UZYTKOWNIKA = z.ID_UZYTKOWNIKA WHERE u.LOGIN = @e", New SqlParameter("@e", email)))
-                    Assert.Contains("autoryzował poniższe zamówienie.<br/><br/>Numer zamówienia: " & numer, Assert.Single(Maile(Zdarzenia, "Numer zamówienia: " & numer & "<")))
-                    Assert.Contains("Login: " & email, Assert.Single(Maile(Zdarzenia, "Login: " & email)))
+                    Assert.Contains("autoryzował poniższe zamówienie.<br/><br/>Numer zamówienia: " & numer, Assert.Single(Site.Maile(Zdarzenia, "Numer zamówienia: " & numer & "<")))
+                    Assert.Contains("Login: " & email, Assert.Single(Site.Maile(Zdarzenia, "Login: " & email)))
                 End Sub)
     End Sub
 
     <Fact>
     Public Sub AuthorisationMailLinksConfirmOrCancelOnce()
-        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU = 'TAK' WHERE ID_PARAMETRU = 39")
+        Site.UstawParametr(39, "TAK")
         Site.Restartuj()
         Try
             ZOferta(Sub()
@@ -153,11 +114,11 @@ Public Class CheckoutTests
                         For Each znak In {"S6-potwierdz-" & Guid.NewGuid().ToString("N").Substring(0, 6), "S6-anuluj-" & Guid.NewGuid().ToString("N").Substring(0, 6)}
                             Dim s As New Site()
                             Dim strona = Koszyk(s, True)
-                            Dim odp = Wyslij(s, "/Koszyk/koszyk.aspx", strona, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "tbUwagi", znak, P & "bWyslij", "Zamawiam")
+                            Dim odp = s.Postback("/Koszyk/koszyk.aspx", strona, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "tbUwagi", znak, P & "bWyslij", "Zamawiam")
                             Assert.Contains("Nie zaakceptowałeś zasad regulaminu sklepu!", odp.Tresc)
-                            odp = Wyslij(s, "/Koszyk/koszyk.aspx", odp.Tresc, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "tbUwagi", znak, P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
+                            odp = s.Postback("/Koszyk/koszyk.aspx", odp.Tresc, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "tbUwagi", znak, P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
                             Assert.EndsWith("/Info/info.aspx?id=4", odp.Przekierowanie)
-                            Dim mail = Assert.Single(Maile("klient@budmax.example", znak))
+                            Dim mail = Assert.Single(Site.Maile("klient@budmax.example", znak))
                             Assert.Contains("To zamówienie oczekuje na Twoją autoryzację.", mail)
                             linki.Add(Text.RegularExpressions.Regex.Match(mail, "href=""[^""]*(/potwierdzenie\.aspx\?id=[^""]+)""").Groups(1).Value)
                             linki.Add(Text.RegularExpressions.Regex.Match(mail, "href=""[^""]*(/anuluj\.aspx\?id=[^""]+)""").Groups(1).Value)
@@ -179,7 +140,7 @@ Public Class CheckoutTests
                         Assert.Equal(przed + 1, CLng(Site.Sql(wyslane)))
                     End Sub)
         Finally
-            Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU = 'NIE' WHERE ID_PARAMETRU = 39")
+            Site.UstawParametr(39, "NIE")
             Site.Restartuj()
         End Try
     End Sub

@@ -16,10 +16,6 @@ Public Class ClientsAdminTests
         Return Site.Admin("admin_a5")
     End Function
 
-    Private Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
-        Return UsersAdminTests.Wyslij(s, strona, html, pola)
-    End Function
-
     Private Shared Function Ile(html As String) As Integer
         Return CInt(Regex.Match(html, "lCount"">(\d+)<").Groups(1).Value)
     End Function
@@ -50,13 +46,13 @@ Public Class ClientsAdminTests
             Dim html = s.Pobierz(Klienci).Tresc
             Assert.Equal(wszyscy, Ile(html))
             Assert.Equal(20, Regex.Matches(html, "\$ibUsun""").Count)
-            Dim strona2 = Wyslij(s, Klienci, html, "__EVENTTARGET", P & "gvKlienci", "__EVENTARGUMENT", "Page$2")
+            Dim strona2 = s.Wyslij(Klienci, html, "__EVENTTARGET", P & "gvKlienci", "__EVENTARGUMENT", "Page$2")
             Assert.Equal(wszyscy - 20, Regex.Matches(strona2, "\$ibUsun""").Count)
             Assert.Contains("A5 Klient 22", strona2)
-            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "A5 Klient 1", P & "bWyszukaj", "Wyszukaj")
+            html = s.Wyslij(Klienci, html, P & "tbWyszukaj", "A5 Klient 1", P & "bWyszukaj", "Wyszukaj")
             Assert.Equal(10, Ile(html))
-            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Wyszukaj")
-            Assert.Equal("Brak użytkowników spełniających wybrane kryteria", UsersAdminTests.Info(html))
+            html = s.Wyslij(Klienci, html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Wyszukaj")
+            Assert.Equal("Brak użytkowników spełniających wybrane kryteria", Site.Etykieta(html, "AdminContent_lInfo"))
         Finally
             Usun()
         End Try
@@ -69,13 +65,13 @@ Public Class ClientsAdminTests
             Klienci22()
             Dim s = Admin()
             Dim html = s.Pobierz(Klienci).Tresc
-            Dim odp = Wyslij(s, Klienci, html, P & "tbIlDni", "99999", P & "dlZlozyli", "tak", P & "bWyszukaj", "Wyszukaj")
+            Dim odp = s.Wyslij(Klienci, html, P & "tbIlDni", "99999", P & "dlZlozyli", "tak", P & "bWyszukaj", "Wyszukaj")
             Assert.Contains(">BUDMAX<", odp)
             Assert.DoesNotContain("A5 Klient", odp)
-            odp = Wyslij(s, Klienci, html, P & "tbIlDni", "1", P & "dlZlozyli", "nie", P & "bWyszukaj", "Wyszukaj")
+            odp = s.Wyslij(Klienci, html, P & "tbIlDni", "1", P & "dlZlozyli", "nie", P & "bWyszukaj", "Wyszukaj")
             Assert.Contains(">A5 Klient 01<", odp)
             Assert.True(Ile(odp) >= 22)
-            odp = Wyslij(s, Klienci, html, "__EVENTTARGET", P & "dlGrupyKlientow", P & "dlGrupyKlientow", "2")
+            odp = s.Wyslij(Klienci, html, "__EVENTTARGET", P & "dlGrupyKlientow", P & "dlGrupyKlientow", "2")
             Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE ID_GRUPY_KLIENTOW = 2")), Ile(odp))
             Assert.DoesNotContain(">BUDMAX<", odp)
         Finally
@@ -88,18 +84,18 @@ Public Class ClientsAdminTests
     Public Sub ClientsGroupIsChangedButNotDuringReplication()
         Try
             Dim s = Admin()
-            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
+            Dim html = s.Wyslij(Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
             Dim grupa = WWierszu(html, "BUDMAX", "dlGrupaKlienta")
             Using cn As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=" & Site.Baza & ";User Id=sa;Password=Torravan1!;Pooling=false")
                 cn.Open()
                 Dim blokada As New SqlCommand("SELECT GET_LOCK(CONCAT(DATABASE(), '.replikacja'), 5)", cn)
                 blokada.ExecuteScalar()
-                Dim odp = Wyslij(s, Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
-                Assert.StartsWith("W tej chwili odbywa się replikacja", UsersAdminTests.Info(odp))
+                Dim odp = s.Wyslij(Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
+                Assert.StartsWith("W tej chwili odbywa się replikacja", Site.Etykieta(odp, "AdminContent_lInfo"))
                 Assert.Equal(1, CInt(Site.Sql("SELECT ID_GRUPY_KLIENTOW FROM KLIENCI WHERE ID_KLIENTA = 1")))
             End Using
-            html = Wyslij(s, Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
-            Assert.Equal("Zapisano zmiany", UsersAdminTests.Info(html))
+            html = s.Wyslij(Klienci, html, grupa, "2", P & "bZapisz", "Zapisz")
+            Assert.Equal("Zapisano zmiany", Site.Etykieta(html, "AdminContent_lInfo"))
             Assert.Equal(2, CInt(Site.Sql("SELECT ID_GRUPY_KLIENTOW FROM KLIENCI WHERE ID_KLIENTA = 1")))
             Assert.Equal("ENABLED", CStr(Site.Sql("SELECT STATUS FROM P_ScheduledJobs WHERE JOB_NAME = 'REPLIKACJA'")))
         Finally
@@ -112,8 +108,8 @@ Public Class ClientsAdminTests
         Try
             Site.Sql("UPDATE KLIENCI SET NAZWA = 'A5 stara nazwa', ID_CENY = NULL, RABAT = 9 WHERE ID_KLIENTA = 1")
             Dim s = Admin()
-            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "bAktualizujDane", "Aktualizuj dane")
-            Assert.Equal("Dane zostały zaktualizowane", UsersAdminTests.Info(html))
+            Dim html = s.Wyslij(Klienci, s.Pobierz(Klienci).Tresc, P & "bAktualizujDane", "Aktualizuj dane")
+            Assert.Equal("Dane zostały zaktualizowane", Site.Etykieta(html, "AdminContent_lInfo"))
             Assert.Equal("BUDMAX|2|0.00", CStr(Site.Sql("SELECT CONCAT(NAZWA, '|', ID_CENY, '|', RABAT) FROM KLIENCI WHERE ID_KLIENTA = 1")))
             Assert.Contains(">BUDMAX<", html)
         Finally
@@ -126,16 +122,16 @@ Public Class ClientsAdminTests
         Try
             Site.Sql("INSERT INTO KLIENCI (ID_GRUPY_KLIENTOW, NAZWA) VALUES (1, 'A5 Do usunięcia')")
             Dim s = Admin()
-            Dim html = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Do", P & "bWyszukaj", "Wyszukaj")
+            Dim html = s.Wyslij(Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Do", P & "bWyszukaj", "Wyszukaj")
             Dim usun = WWierszu(html, "A5 Do usunięcia", "ibUsun")
-            Dim odp = Wyslij(s, Klienci, html, usun & ".x", "3", usun & ".y", "3")
-            Assert.Equal("Klient został usunięty", UsersAdminTests.Info(odp))
+            Dim odp = s.Wyslij(Klienci, html, usun & ".x", "3", usun & ".y", "3")
+            Assert.Equal("Klient został usunięty", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal(0, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE NAZWA = 'A5 Do usunięcia'")))
 
-            html = Wyslij(s, Klienci, html, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
+            html = s.Wyslij(Klienci, html, P & "tbWyszukaj", "BUDMAX", P & "bWyszukaj", "Wyszukaj")
             usun = WWierszu(html, "BUDMAX", "ibUsun")
-            odp = Wyslij(s, Klienci, html, usun & ".x", "3", usun & ".y", "3")
-            Assert.StartsWith("Nie można usunąć klienta, do którego należą użytkownicy", UsersAdminTests.Info(odp))
+            odp = s.Wyslij(Klienci, html, usun & ".x", "3", usun & ".y", "3")
+            Assert.StartsWith("Nie można usunąć klienta, do którego należą użytkownicy", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal(1, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE ID_KLIENTA = 1")))
         Finally
             Usun()
@@ -156,25 +152,25 @@ Public Class ClientsAdminTests
             Dim html = s.Pobierz(Kontrahenci).Tresc
             Assert.Equal(wszyscy, Ile(html))
             Assert.Equal(20, Regex.Matches(html, "\$RowLevelCheckBox""").Count)
-            Dim odp = Wyslij(s, Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Page$2")
+            Dim odp = s.Wyslij(Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Page$2")
             Assert.Equal(wszyscy - 20, Regex.Matches(odp, "\$RowLevelCheckBox""").Count)
 
-            html = Wyslij(s, Kontrahenci, html, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
+            html = s.Wyslij(Kontrahenci, html, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
             Assert.Equal(15, Ile(html))
-            html = Wyslij(s, Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Sort$NAZWA_MAG")
+            html = s.Wyslij(Kontrahenci, html, "__EVENTTARGET", P & "gvKontrahenci", "__EVENTARGUMENT", "Sort$NAZWA_MAG")
             Assert.True(html.IndexOf("A5 Kontrahent 15") < html.IndexOf("A5 Kontrahent 01"))
 
-            odp = Wyslij(s, Kontrahenci, html, P & "bImport", "Importuj zaznaczonych")
-            Assert.Equal("Nie zaznaczono żadnego kontrahenta", UsersAdminTests.Info(odp))
-            odp = Wyslij(s, Kontrahenci, html, WWierszu(html, "A5 Kontrahent 15", "RowLevelCheckBox"), "on",
+            odp = s.Wyslij(Kontrahenci, html, P & "bImport", "Importuj zaznaczonych")
+            Assert.Equal("Nie zaznaczono żadnego kontrahenta", Site.Etykieta(odp, "AdminContent_lInfo"))
+            odp = s.Wyslij(Kontrahenci, html, WWierszu(html, "A5 Kontrahent 15", "RowLevelCheckBox"), "on",
                          WWierszu(html, "A5 Kontrahent 14", "RowLevelCheckBox"), "on", P & "bImport", "Importuj zaznaczonych")
-            Assert.Equal("Zaimportowano kontrahentów: 2", UsersAdminTests.Info(odp))
+            Assert.Equal("Zaimportowano kontrahentów: 2", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal("8213|1|4.00,8214|1|4.00", CStr(Site.Sql("SELECT GROUP_CONCAT(CONCAT(ID_KONTRAHENTA, '|', ID_GRUPY_KLIENTOW, '|', RABAT) ORDER BY ID_KONTRAHENTA) FROM KLIENCI WHERE NAZWA LIKE 'A5 Kontrahent%'")))
-            Dim lista = Wyslij(s, Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
+            Dim lista = s.Wyslij(Klienci, s.Pobierz(Klienci).Tresc, P & "tbWyszukaj", "A5 Kontrahent", P & "bWyszukaj", "Wyszukaj")
             Assert.Equal(2, Ile(lista))
 
-            odp = Wyslij(s, Kontrahenci, odp, WWierszu(odp, "A5 Kontrahent 15", "RowLevelCheckBox"), "on", P & "bImport", "Importuj zaznaczonych")
-            Assert.Equal("Zaimportowano kontrahentów: 0", UsersAdminTests.Info(odp))
+            odp = s.Wyslij(Kontrahenci, odp, WWierszu(odp, "A5 Kontrahent 15", "RowLevelCheckBox"), "on", P & "bImport", "Importuj zaznaczonych")
+            Assert.Equal("Zaimportowano kontrahentów: 0", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal(2, CInt(Site.Sql("SELECT COUNT(*) FROM KLIENCI WHERE NAZWA LIKE 'A5 Kontrahent%'")))
         Finally
             Site.Sql("DELETE FROM " & mag & ".KONTRAHENT WHERE ID_KONTRAHENTA BETWEEN 8200 AND 8214")
@@ -208,7 +204,7 @@ Public Class ClientsAdminTests
             Assert.Contains("Młotek ślusarski 500 g", html)
             Assert.Contains("61,50", html)
             Assert.Equal(1, Regex.Matches(html, "\$bOpis""").Count)
-            Dim opis = Wyslij(s, "/Admin/koszyki.aspx", html, P & "gvKoszyki$ctl02$bOpis.x", "3", P & "gvKoszyki$ctl02$bOpis.y", "3")
+            Dim opis = s.Wyslij("/Admin/koszyki.aspx", html, P & "gvKoszyki$ctl02$bOpis.x", "3", P & "gvKoszyki$ctl02$bOpis.y", "3")
             Assert.Matches("<textarea[^>]*>\s*A5 pilne</textarea>", opis)
             f = Site.UkrytePola(html)
             f(P & "bListaKoszykow") = "Wróć do listy"

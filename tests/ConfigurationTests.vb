@@ -9,39 +9,9 @@ Imports System.Text.RegularExpressions
 Public Class ConfigurationTests
     Private Const P As String = "ctl00$AdminContent$"
 
-    ''' <summary>The administrator's sign-in on the shop's login page.</summary>
-    Private Shared Function Administrator() As Site
-        Dim s As New Site()
-        s.Pobierz("/default.aspx")
-        Dim strona = s.Pobierz("/login.aspx").Tresc
-        Dim pola = Site.UkrytePola(strona)
-        pola(Regex.Match(strona, "name=""([^""]*tbLogin)""").Groups(1).Value) = "admin"
-        pola(Regex.Match(strona, "name=""([^""]*tbHaslo)""").Groups(1).Value) = "Admin123"
-        pola(Regex.Match(strona, "name=""([^""]*bZaloguj)""").Groups(1).Value) = "Zaloguj"
-        Assert.EndsWith("/Admin/defaulta.aspx", s.Pobierz("/login.aspx", pola).Przekierowanie)
-        Return s
-    End Function
-
     ''' <summary>What a browser posts: enabled inputs, checked boxes, each list's chosen item.</summary>
     Private Shared Function Formularz(html As String, przycisk As String) As Dictionary(Of String, String)
-        Dim pola As New Dictionary(Of String, String)
-        For Each m As Match In Regex.Matches(html, "<(input|select)[^>]*name=""([^""]+)""[^>]*>")
-            Dim tag = m.Value
-            If tag.Contains("disabled") Then Continue For
-            If m.Groups(1).Value = "select" Then
-                Dim opcje = html.Substring(m.Index + m.Length, html.IndexOf("</select>", m.Index) - m.Index - m.Length)
-                Dim wybrana = Regex.Match(opcje, "<option selected=""selected"" value=""([^""]*)""")
-                If Not wybrana.Success Then wybrana = Regex.Match(opcje, "<option value=""([^""]*)""")
-                If wybrana.Success Then pola(m.Groups(2).Value) = WebUtility.HtmlDecode(wybrana.Groups(1).Value)
-            Else
-                Dim typ = Regex.Match(tag, "type=""(\w+)""").Groups(1).Value
-                If typ = "checkbox" Then
-                    If tag.Contains("checked") Then pola(m.Groups(2).Value) = "on"
-                ElseIf typ <> "submit" AndAlso typ <> "file" Then
-                    pola(m.Groups(2).Value) = WebUtility.HtmlDecode(Regex.Match(tag, "value=""([^""]*)""").Groups(1).Value)
-                End If
-            End If
-        Next
+        Dim pola = Site.Formularz(html)
         pola(P & przycisk) = "x"
         Return pola
     End Function
@@ -50,16 +20,12 @@ Public Class ConfigurationTests
         Return CStr(Site.Sql("SELECT WARTOSC_PARAMETRU FROM PARAMETRY WHERE ID_PARAMETRU=@id", New SqlParameter("@id", id)))
     End Function
 
-    Private Shared Sub UstawParametr(id As Integer, wartosc As String)
-        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=@id", New SqlParameter("@w", wartosc), New SqlParameter("@id", id))
-    End Sub
-
     <Fact>
     Public Sub ConnectionPageSavesSettingsThatTheRestartedApplicationUses()
         Dim oryginal = File.ReadAllText(Site.Ustawienia)
         Dim magazyn = Parametr(16)
         Try
-            Dim admin = Administrator()
+            Dim admin = Site.Administrator()
             Dim strona = admin.Pobierz("/Admin/defaulta.aspx").Tresc
             Assert.Contains("value=""127.0.0.1"" name=""" & P & "tbSerwer""", strona)
             Assert.Contains("value=""" & Site.Baza & """ name=""" & P & "tbBazaSklep""", strona)
@@ -78,12 +44,12 @@ Public Class ConfigurationTests
             File.SetLastWriteTimeUtc(Path.Combine(Site.Katalog, "site", "web.config"), DateTime.UtcNow)
             Threading.Thread.Sleep(1000)
             Assert.EndsWith("/sklep.aspx", New Site().Pobierz("/default.aspx").Przekierowanie)
-            strona = Administrator().Pobierz("/Admin/defaulta.aspx").Tresc
+            strona = Site.Administrator().Pobierz("/Admin/defaulta.aspx").Tresc
             Assert.Contains("value=""127.0.0.1,1433"" name=""" & P & "tbSerwer""", strona)
             Assert.Contains("<option selected=""selected"" value=""2"">", strona)
         Finally
             File.WriteAllText(Site.Ustawienia, oryginal)
-            UstawParametr(16, magazyn)
+            Site.UstawParametr(16, magazyn)
             Site.Restartuj()
         End Try
     End Sub
@@ -91,7 +57,7 @@ Public Class ConfigurationTests
     <Fact>
     Public Sub EmptyServerGivesValidatorMessageAndSavesNothing()
         Dim oryginal = File.ReadAllText(Site.Ustawienia)
-        Dim admin = Administrator()
+        Dim admin = Site.Administrator()
         Dim pola = Formularz(admin.Pobierz("/Admin/defaulta.aspx").Tresc, "bZapisz")
         pola(P & "tbSerwer") = ""
         Dim odp = admin.Pobierz("/Admin/defaulta.aspx", pola).Tresc
@@ -105,7 +71,7 @@ Public Class ConfigurationTests
         Dim zmienione = {25, 27, 32, 54}
         Dim przed = zmienione.ToDictionary(Function(id) id, Function(id) Parametr(id))
         Try
-            Dim admin = Administrator()
+            Dim admin = Site.Administrator()
             Dim strona = admin.Pobierz("/Admin/konfiguracja.aspx").Tresc
             Assert.Contains("value=""Sklep Torravan""", strona)
             Assert.Matches("value=""" & przed(54) & """[^>]*name=""ctl00\$AdminContent\$tb54""", strona)
@@ -126,7 +92,7 @@ Public Class ConfigurationTests
             Assert.EndsWith("/tech.aspx", New Site().Pobierz("/default.aspx").Przekierowanie)
         Finally
             For Each zapis In przed
-                UstawParametr(zapis.Key, zapis.Value)
+                Site.UstawParametr(zapis.Key, zapis.Value)
             Next
             Site.Sql("SH_JobStart")
             Site.Restartuj()
@@ -135,7 +101,7 @@ Public Class ConfigurationTests
 
     <Fact>
     Public Sub OutOfRangeNumberGivesPageMessageAndSavesNothing()
-        Dim admin = Administrator()
+        Dim admin = Site.Administrator()
         Dim pola = Formularz(admin.Pobierz("/Admin/konfiguracja.aspx").Tresc, "bZapisz")
         pola(P & "tbSzerOkna") = "50"
         pola(P & "tbNazwaSklepu") = "Inna nazwa"

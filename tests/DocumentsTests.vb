@@ -6,33 +6,8 @@
 <Collection("site")>
 Public Class DocumentsTests
 
-    Private Shared Function Zalogowany() As Site
-        Dim s As New Site()
-        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
-        pola("tbLogin") = "klient@budmax.example"
-        pola("tbHaslo") = "Klient123"
-        pola("bZaloguj") = "Zaloguj"
-        Assert.Equal(302, s.Pobierz("/login.aspx", pola).Status)
-        Return s
-    End Function
-
-    ''' <summary>A postback of the page just shown (its hidden fields), with the fields given.</summary>
-    Private Shared Function Postback(s As Site, strona As String, html As String, cel As String, Optional argument As String = "", Optional pola As Dictionary(Of String, String) = Nothing) As (Status As Integer, Przekierowanie As String, Tresc As String)
-        Dim f = Site.UkrytePola(html)
-        f("__EVENTTARGET") = cel
-        f("__EVENTARGUMENT") = argument
-        If pola IsNot Nothing Then
-            For Each p In pola
-                f(p.Key) = p.Value
-            Next
-        End If
-        Return s.Pobierz(strona, f)
-    End Function
-
     Private Shared Function Filtruj(s As Site, strona As String, pole As String, data1 As String, Optional numer As String = "") As String
-        Return Postback(s, strona, s.Pobierz(strona).Tresc, "", "", New Dictionary(Of String, String) From {
-            {"ctl00$ContentDane$tbData1", data1}, {"ctl00$ContentDane$tbData2", ""},
-            {"ctl00$ContentDane$" & pole, numer}, {"ctl00$ContentDane$bFiltruj", "Filtruj"}}).Tresc
+        Return s.Postback(strona, s.Pobierz(strona).Tresc, "ctl00$ContentDane$tbData1", data1, "ctl00$ContentDane$tbData2", "", "ctl00$ContentDane$" & pole, numer, "ctl00$ContentDane$bFiltruj", "Filtruj").Tresc
     End Function
 
     ''' <summary>The shop's orders: user 2 sent warehouse orders 1 and 3, the administrator order 2 (another contractor's).</summary>
@@ -49,7 +24,7 @@ Public Class DocumentsTests
     Public Sub OrdersListFilterPreviewAndLineNote()
         Try
             ZamowieniaSklepu()
-            Dim s = Zalogowany()
+            Dim s = Site.Klient()
             Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
             Assert.Contains("SKL/1/2024", lista)
             Assert.Contains("SKL/3/2024", lista)
@@ -59,15 +34,14 @@ Public Class DocumentsTests
             Assert.DoesNotContain("SKL/1/2024", od)
             Assert.Contains("Brak zamówień spełniających wybrane kryteria", Filtruj(s, "/zamowienia.aspx", "tbNumerZam", "", "XYZ"))
             ' The newest first: the second row is order 1.
-            Dim odp = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia$ctl03$lbNumer")
+            Dim odp = s.Postback("/zamowienia.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvZamowienia$ctl03$lbNumer")
             Assert.Equal("/podgladzam.aspx", New Uri(New Uri(Site.Adres), odp.Przekierowanie).AbsolutePath)
             Dim podglad = s.Pobierz("/podgladzam.aspx").Tresc
             Assert.Contains("SKL/1/2024", podglad)
             Assert.Contains("Wkręty do drewna 4x40 mm", podglad)
             Assert.Contains("FV 1/2024", podglad)
             ' Line 2 has the customer's note.
-            Dim opis = Postback(s, "/podgladzam.aspx", podglad, "", "", New Dictionary(Of String, String) From {
-                {"ctl00$ContentDane$gvZamowienie$ctl03$bOpis.x", "1"}, {"ctl00$ContentDane$gvZamowienie$ctl03$bOpis.y", "1"}}).Tresc
+            Dim opis = s.Postback("/podgladzam.aspx", podglad, "ctl00$ContentDane$gvZamowienie$ctl03$bOpis.x", "1", "ctl00$ContentDane$gvZamowienie$ctl03$bOpis.y", "1").Tresc
             Assert.Contains("Pakowane w kartonach.</textarea>", opis)
         Finally
             UsunZamowienia()
@@ -85,7 +59,7 @@ Public Class DocumentsTests
                 Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, ID_ZAMOWIENIA_MAG) VALUES (2, @nr, @id)", New SqlParameter("@id", i), New SqlParameter("@nr", "T-" & i))
             Next
             ZamowieniaSklepu()
-            Dim s = Zalogowany()
+            Dim s = Site.Klient()
             Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
             Assert.DoesNotContain("SKL/1/2024", lista)
             ' The cancelled order (first row) shows its number as text, with no preview or copy button.
@@ -93,11 +67,11 @@ Public Class DocumentsTests
             Assert.Contains("gvZamowienia_ctl02_lNumer", anulowane)
             Assert.DoesNotContain("bPodglad", anulowane)
             Assert.DoesNotContain("ibKopiuj", anulowane)
-            Dim strona2 = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia", "Page$2").Tresc
+            Dim strona2 = s.Postback("/zamowienia.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvZamowienia", "__EVENTARGUMENT", "Page$2").Tresc
             Assert.Contains("SKL/1/2024", strona2)
             Assert.DoesNotContain("T-8150", strona2)
             ' Sorted by number, descending first: T-... before SKL/...
-            Dim wg = Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia", "Sort$NUMER").Tresc
+            Dim wg = s.Postback("/zamowienia.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvZamowienia", "__EVENTARGUMENT", "Sort$NUMER").Tresc
             Assert.Contains("T-8160", wg)
             Assert.DoesNotContain("SKL/3/2024", wg)
 
@@ -144,15 +118,14 @@ Public Class DocumentsTests
             ZamowieniaSklepu()
             Site.Sql("INSERT INTO MAG_ZAMOWIENIE (ID_ZAMOWIENIA, ID_FIRMY, ID_MAGAZYNU, ID_KONTRAHENTA, NUMER, DATA) VALUES (8140, 1, 2, 2, 'ZO 8140', '2024-05-01')")
             Site.Sql("INSERT INTO ZAMOWIENIA (ID_UZYTKOWNIKA, NUMER, ID_ZAMOWIENIA_MAG) VALUES (2, 'T-8140', 8140)")
-            Dim s = Zalogowany()
+            Dim s = Site.Klient()
             Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
-            Dim odmowa = Postback(s, "/zamowienia.aspx", lista, "", "", New Dictionary(Of String, String) From {
-                {"ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.x", "1"}, {"ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.y", "1"}})
+            Dim odmowa = s.Postback("/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.x", "1", "ctl00$ContentDane$gvZamowienia$ctl02$ibKopiuj.y", "1")
             Assert.Equal(200, odmowa.Status)
             Assert.Contains("nie można skopiowac", odmowa.Tresc)
             ' Order 1 (third row) from its preview: its three lines into a new cart of the user.
-            Postback(s, "/zamowienia.aspx", lista, "ctl00$ContentDane$gvZamowienia$ctl04$lbNumer")
-            Dim kopia = Postback(s, "/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "ctl00$ContentDane$lbKopiuj")
+            s.Postback("/zamowienia.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvZamowienia$ctl04$lbNumer")
+            Dim kopia = s.Postback("/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentDane$lbKopiuj")
             Assert.EndsWith("/Koszyk/koszyk.aspx", kopia.Przekierowanie)
             Assert.Equal(3L, CLng(Site.Sql("SELECT COUNT(*) FROM POZYCJE_KOSZYKA p JOIN KOSZYKI k ON k.ID_KOSZYKA = p.ID_KOSZYKA WHERE k.ID_KOSZYKA > @k AND k.ID_UZYTKOWNIKA = 2 AND k.ID_MAGAZYNU = 1", New SqlParameter("@k", ostatni))))
         Finally
@@ -167,7 +140,7 @@ Public Class DocumentsTests
 
     <Fact>
     Public Sub InvoicesListPaymentsAndPreview()
-        Dim s = Zalogowany()
+        Dim s = Site.Klient()
         Dim lista = s.Pobierz("/faktury.aspx").Tresc
         Assert.Contains("FV 1/2024", lista)
         Assert.Contains("FV 4/2024", lista)
@@ -176,14 +149,13 @@ Public Class DocumentsTests
         Assert.Contains("gvFaktury_ctl02_imgUwaga", lista)
         Assert.DoesNotContain("gvFaktury_ctl03_imgUwaga", lista)
         Assert.DoesNotContain("gvFaktury$ctl02$bZaplaty", lista)
-        Dim zaplaty = Postback(s, "/faktury.aspx", lista, "", "", New Dictionary(Of String, String) From {
-            {"ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.x", "1"}, {"ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.y", "1"}}).Tresc
+        Dim zaplaty = s.Postback("/faktury.aspx", lista, "ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.x", "1", "ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.y", "1").Tresc
         Assert.Contains("15.03.2024", zaplaty)
         Assert.Contains("Błędny format daty", Filtruj(s, "/faktury.aspx", "tbNumerFakt", "2024.13.45"))
         Dim filtr = Filtruj(s, "/faktury.aspx", "tbNumerFakt", "", "4/")
         Assert.Contains("FV 4/2024", filtr)
         Assert.DoesNotContain("FV 1/2024", filtr)
-        Postback(s, "/faktury.aspx", lista, "ctl00$ContentDane$gvFaktury$ctl02$lbNumer")
+        s.Postback("/faktury.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvFaktury$ctl02$lbNumer")
         Dim podglad = s.Pobierz("/podgladfak.aspx").Tresc
         Assert.Contains("FV 4/2024", podglad)
         Assert.Contains("634,64", podglad)
@@ -192,7 +164,7 @@ Public Class DocumentsTests
 
     <Fact>
     Public Sub WzListFilterAndPreview()
-        Dim s = Zalogowany()
+        Dim s = Site.Klient()
         Dim lista = s.Pobierz("/dokmag.aspx").Tresc
         Assert.Contains("WZ 1/2024", lista)
         Assert.Contains("WZ 4/2024", lista)
@@ -200,7 +172,7 @@ Public Class DocumentsTests
         Dim filtr = Filtruj(s, "/dokmag.aspx", "tbNumerZam", "2024.04.01")
         Assert.Contains("WZ 4/2024", filtr)
         Assert.DoesNotContain("WZ 1/2024", filtr)
-        Postback(s, "/dokmag.aspx", lista, "ctl00$ContentDane$gvDokmag$ctl03$lbNumer")
+        s.Postback("/dokmag.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvDokmag$ctl03$lbNumer")
         Dim podglad = s.Pobierz("/podgladwz.aspx").Tresc
         Assert.Contains("WZ 1/2024", podglad)
         Assert.Contains("Farba emulsyjna biała 10 l", podglad)

@@ -9,30 +9,11 @@ Public Class LicenceTechnicalTests
     Private Const Pole As String = "ctl00$AdminContent$"
     Private Const Smtp As String = "/tmp/torravan-smtp.log"
 
-    ''' <summary>A visitor signed in as the admin of the default rows (README).</summary>
-    Private Shared Function Admin() As Site
-        Dim s As New Site()
-        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
-        pola("tbLogin") = "admin"
-        pola("tbHaslo") = "Admin123"
-        pola("bZaloguj") = "Zaloguj"
-        s.Pobierz("/login.aspx", pola)
-        Return s
-    End Function
-
     ''' <summary>Opens the page and posts it back with the given fields (names without the prefix).</summary>
     Private Shared Function Klik(s As Site, strona As String, ParamArray pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
         Dim otwarta = s.Pobierz(strona)
         Assert.Equal(200, otwarta.Status)
-        Dim formularz = Site.UkrytePola(otwarta.Tresc)
-        For i = 0 To pola.Length - 1 Step 2
-            formularz(If(pola(i).StartsWith("__"), pola(i), Pole & pola(i))) = pola(i + 1)
-        Next
-        Return s.Pobierz(strona, formularz)
-    End Function
-
-    Private Shared Function Etykieta(html As String, id As String) As String
-        Return WebUtility.HtmlDecode(Regex.Match(html, "id=""[^""]*_" & id & """[^>]*>([^<]*)<").Groups(1).Value)
+        Return s.Postback(strona, otwarta.Tresc, pola.Select(Function(p, i) If(i Mod 2 = 1 OrElse p.StartsWith("__"), p, Pole & p)).ToArray())
     End Function
 
     Private Shared Function PoleTekstowe(html As String, id As String) As String
@@ -58,8 +39,8 @@ Public Class LicenceTechnicalTests
         Kopiuj("LICENCJA")
         Try
             Site.Sql("UPDATE LICENCJA SET NR_LICENCJI='L00001', KOD_INSTALACYJNY='KI-2014-000001', NIP='5250001009', ADRES_EMAIL='biuro@firma.local', KOD_AKTYWACYJNY='AAAA-BBBB-CCCC-DDDD'")
-            Dim strona = Admin().Pobierz("/Admin/licencja.aspx").Tresc
-            Assert.Equal("Program nie jest aktywowany", Etykieta(strona, "lLicencjatxt"))
+            Dim strona = Site.Administrator().Pobierz("/Admin/licencja.aspx").Tresc
+            Assert.Equal("Program nie jest aktywowany", Site.Etykieta(strona, "lLicencjatxt"))
             Assert.Equal("L00001", PoleTekstowe(strona, "tbNrLic"))
             Assert.Equal("KI-2014-000001", PoleTekstowe(strona, "tbKodInst"))
             Assert.Equal("5250001009", PoleTekstowe(strona, "tbNIP"))
@@ -74,10 +55,10 @@ Public Class LicenceTechnicalTests
     Public Sub WrongActivationCodeIsRefusedAndDataStored()
         Kopiuj("LICENCJA")
         Try
-            Dim odp = Klik(Admin(), "/Admin/licencja.aspx", "tbNrLic", "L00002", "tbKodInst", "KI-2014-000002", "tbNIP", "5250001009",
+            Dim odp = Klik(Site.Administrator(), "/Admin/licencja.aspx", "tbNrLic", "L00002", "tbKodInst", "KI-2014-000002", "tbNIP", "5250001009",
                            "tbEmail", "biuro@firma.local", "tbKodAkt", "ABCD-EFGH-IJKL-MNOP", "bAktywuj", "Aktywuj")
-            Assert.Equal("Niepoprawne dane. Aplikacja nie została aktywowana.", Etykieta(odp.Tresc, "lInfo2"))
-            Assert.Equal("Program nie jest aktywowany", Etykieta(odp.Tresc, "lLicencjatxt"))
+            Assert.Equal("Niepoprawne dane. Aplikacja nie została aktywowana.", Site.Etykieta(odp.Tresc, "lInfo2"))
+            Assert.Equal("Program nie jest aktywowany", Site.Etykieta(odp.Tresc, "lLicencjatxt"))
             Assert.Equal("L00002", Licencja("NR_LICENCJI"))
             Assert.Equal("KI-2014-000002", Licencja("KOD_INSTALACYJNY"))
             Assert.Equal("ABCD-EFGH-IJKL-MNOP", Licencja("KOD_AKTYWACYJNY"))
@@ -91,21 +72,21 @@ Public Class LicenceTechnicalTests
         Kopiuj("LICENCJA")
         Dim adres = CStr(Site.Sql("SELECT WARTOSC_PARAMETRU FROM PARAMETRY WHERE ID_PARAMETRU=23"))
         Try
-            Dim s = Admin()
+            Dim s = Site.Administrator()
             Dim odp = Klik(s, "/Admin/licencja.aspx", "tbNrLic", "L00003", "tbKodInst", "KI-2014-000003", "tbNIP", "",
                            "tbEmail", "biuro@firma.local", "tbKodAkt", "ABCD-EFGH-IJKL-MNOP", "bAktywuj", "Aktywuj")
-            Assert.Equal("Wszystkie pola muszą być wypełnione, aby aktywować program!", Etykieta(odp.Tresc, "lInfo2"))
+            Assert.Equal("Wszystkie pola muszą być wypełnione, aby aktywować program!", Site.Etykieta(odp.Tresc, "lInfo2"))
             odp = Klik(s, "/Admin/licencja.aspx", "tbNrLic", "L00003", "tbKodInst", "KI-2014-000003", "tbNIP", "5250001009",
                        "tbEmail", "biuro@firma.local", "tbKodAkt", "", "bAktywuj", "Aktywuj")
-            Assert.Equal("Pole Kod aktywacyjny musi być wypełnione!", Etykieta(odp.Tresc, "lInfo2"))
+            Assert.Equal("Pole Kod aktywacyjny musi być wypełnione!", Site.Etykieta(odp.Tresc, "lInfo2"))
             ' The shop address (parameter 23) is read at application start.
-            Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU='http://a.b' WHERE ID_PARAMETRU=23")
+            Site.UstawParametr(23, "http://a.b")
             Site.Restartuj()
-            odp = Klik(Admin(), "/Admin/licencja.aspx", "tbNrLic", "L00003", "tbKodInst", "KI-2014-000003", "tbNIP", "5250001009",
+            odp = Klik(Site.Administrator(), "/Admin/licencja.aspx", "tbNrLic", "L00003", "tbKodInst", "KI-2014-000003", "tbNIP", "5250001009",
                        "tbEmail", "biuro@firma.local", "tbKodAkt", "ABCD-EFGH-IJKL-MNOP", "bAktywuj", "Aktywuj")
-            Assert.Equal("""Adres internetowy sklepu"" w zakładce Konfiguracja jest za krótki!", Etykieta(odp.Tresc, "lInfo2"))
+            Assert.Equal("""Adres internetowy sklepu"" w zakładce Konfiguracja jest za krótki!", Site.Etykieta(odp.Tresc, "lInfo2"))
         Finally
-            Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=23", New SqlParameter("@w", adres))
+            Site.UstawParametr(23, adres)
             Przywroc("LICENCJA")
             Site.Restartuj()
         End Try
@@ -117,7 +98,7 @@ Public Class LicenceTechnicalTests
         Dim plik = Path.Combine(Site.Katalog, "site", "App_Data", "licencja.xml")
         Dim przed = New FileInfo(Smtp).Length
         Try
-            Dim odp = Klik(Admin(), "/Admin/licencja.aspx", "tbNrLic", "L00004", "tbKodInst", "KI-2014-000004", "tbNIP", "5250001009",
+            Dim odp = Klik(Site.Administrator(), "/Admin/licencja.aspx", "tbNrLic", "L00004", "tbKodInst", "KI-2014-000004", "tbNIP", "5250001009",
                            "tbEmail", "biuro@firma.local", "tbKodAkt", "", "__EVENTTARGET", Pole & "lbWyslijZamowienie")
             Assert.Equal(302, odp.Status)
             Dim xml = File.ReadAllText(plik)
@@ -145,9 +126,9 @@ Public Class LicenceTechnicalTests
         Dim przed = CDec(Site.Sql("SELECT STAN FROM MAGAZYN.ARTYKUL WHERE ID_ARTYKULU=1"))
         Try
             Site.Sql("UPDATE MAGAZYN.ARTYKUL SET STAN=STAN+5 WHERE ID_ARTYKULU=1")
-            Dim s = Admin()
+            Dim s = Site.Administrator()
             Dim odp = Klik(s, "/Admin/techniczna.aspx", "bReplikacja", "Replikuj")
-            Assert.Equal("Dane zostały zreplikowane", Etykieta(odp.Tresc, "lInfo"))
+            Assert.Equal("Dane zostały zreplikowane", Site.Etykieta(odp.Tresc, "lInfo"))
             Assert.Equal(przed + 5, CDec(Site.Sql("SELECT STAN FROM MAG_ARTYKUL WHERE ID_ARTYKULU=1")))
             Assert.Equal(2L, CLng(Site.Sql("SELECT COUNT(*) FROM P_ScheduledJobs WHERE STATUS='ENABLED'")))
             Assert.Contains("Status replikacji: zakończona poprawnie", s.Pobierz("/Admin/techniczna.aspx").Tresc)
@@ -169,9 +150,9 @@ Public Class LicenceTechnicalTests
             blokada.ExecuteScalar()
             Try
                 Site.Sql("UPDATE MAGAZYN.ARTYKUL SET STAN=STAN+5 WHERE ID_ARTYKULU=1")
-                Dim s = Admin()
+                Dim s = Site.Administrator()
                 Dim odp = Klik(s, "/Admin/techniczna.aspx", "bReplikacja", "Replikuj")
-                Assert.Equal("W tej chwili odbywa się replikacja bazy danych, więc nie można wykonać tej operacji. Spróbuj za chwilę.", Etykieta(odp.Tresc, "lInfo"))
+                Assert.Equal("W tej chwili odbywa się replikacja bazy danych, więc nie można wykonać tej operacji. Spróbuj za chwilę.", Site.Etykieta(odp.Tresc, "lInfo"))
                 Assert.Contains("Status replikacji: w toku", odp.Tresc)
                 Assert.Equal(przed, CDec(Site.Sql("SELECT STAN FROM MAG_ARTYKUL WHERE ID_ARTYKULU=1")))
                 Assert.Equal(2L, CLng(Site.Sql("SELECT COUNT(*) FROM P_ScheduledJobs WHERE STATUS='ENABLED'")))
@@ -186,8 +167,8 @@ Public Class LicenceTechnicalTests
     <Fact>
     Public Sub RebuildCreatesJobAgainAndReplicates()
         Site.Sql("DROP EVENT IF EXISTS REPLIKACJA_PELNA")
-        Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bOdbudowaReplikacji", "Odbuduj")
-        Assert.Equal("Procedura odbudowy zakończyła działanie.", Etykieta(odp.Tresc, "lInfo"))
+        Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bOdbudowaReplikacji", "Odbuduj")
+        Assert.Equal("Procedura odbudowy zakończyła działanie.", Site.Etykieta(odp.Tresc, "lInfo"))
         Assert.Equal(2L, CLng(Site.Sql("SELECT COUNT(*) FROM P_ScheduledJobs WHERE STATUS='ENABLED'")))
         Assert.Equal("OK", Site.Sql("SELECT STATUS FROM REPLIKACJA_STAN"))
     End Sub
@@ -196,9 +177,9 @@ Public Class LicenceTechnicalTests
     Public Sub RestoreDefaultsGivesEveryParameterItsDefault()
         Kopiuj("PARAMETRY")
         Try
-            Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU='60' WHERE ID_PARAMETRU=54")
-            Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bPrzywroc", "Przywróć")
-            Assert.Equal("Wartości domyślne parametrów zostały przywrócone", Etykieta(odp.Tresc, "lInfo"))
+            Site.UstawParametr(54, "60")
+            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bPrzywroc", "Przywróć")
+            Assert.Equal("Wartości domyślne parametrów zostały przywrócone", Site.Etykieta(odp.Tresc, "lInfo"))
             Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM PARAMETRY WHERE NOT (WARTOSC_PARAMETRU <=> WARTOSC_PARAMETRU_DEFAULT)")))
             Assert.Equal("30", Site.Sql("SELECT WARTOSC_PARAMETRU FROM PARAMETRY WHERE ID_PARAMETRU=54"))
         Finally
@@ -214,8 +195,8 @@ Public Class LicenceTechnicalTests
         File.WriteAllText(Path.Combine(mini, "A7-1", "1.jpg"), "")
         File.WriteAllText(Path.Combine(mini, "a7.txt"), "")
         Try
-            Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bCzyscMini", "Wyczyść")
-            Assert.Equal("Miniaturki zostały usunięte", Etykieta(odp.Tresc, "lInfo"))
+            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bCzyscMini", "Wyczyść")
+            Assert.Equal("Miniaturki zostały usunięte", Site.Etykieta(odp.Tresc, "lInfo"))
             Assert.Empty(Directory.GetDirectories(mini))
             Assert.True(File.Exists(Path.Combine(mini, "a7.txt")))
         Finally
@@ -228,8 +209,8 @@ Public Class LicenceTechnicalTests
         Dim mini = Path.Combine(Site.Katalog, "site", "Obrazki", "mini")
         Directory.Move(mini, mini & ".a7")
         Try
-            Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bCzyscMini", "Wyczyść")
-            Assert.Equal("Wystąpił błąd przy usuwaniu miniaturek !", Etykieta(odp.Tresc, "lInfo"))
+            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bCzyscMini", "Wyczyść")
+            Assert.Equal("Wystąpił błąd przy usuwaniu miniaturek !", Site.Etykieta(odp.Tresc, "lInfo"))
         Finally
             Directory.Move(mini & ".a7", mini)
         End Try
@@ -247,7 +228,7 @@ Public Class LicenceTechnicalTests
             Site.Sql("INSERT INTO TOWARY_KAT_TREE (ID_ARTYKULU, KOD_TREE) VALUES (7001, '7001') ON DUPLICATE KEY UPDATE KOD_TREE=KOD_TREE")
             Site.Sql("INSERT INTO KOSZYKI (ID_SESJI, ID_MAGAZYNU) VALUES ('a7', 1); INSERT INTO POZYCJE_KOSZYKA (ID_KOSZYKA, ID_ARTYKULU, ILOSC) VALUES (LAST_INSERT_ID(), 7001, 1); " &
                      "INSERT INTO KLIENCI_TYMCZ (ID_SESJI) VALUES ('a7'); INSERT INTO ZAMOWIENIA (NUMER) VALUES ('a7')")
-            Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bCzyscBaze", "Czyść bazę")
+            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bCzyscBaze", "Czyść bazę")
             Assert.Equal("/default.aspx", odp.Przekierowanie)
             For Each t In {"TOWARY", "TOWARY_KAT_TREE", "CENNIKI_INDYWIDUALNE", "MAG_ARTYKUL", "MAG_KONTRAHENT", "KLIENCI", "SESJE", "ZDARZENIA", "KOSZYKI", "POZYCJE_KOSZYKA", "KLIENCI_TYMCZ", "ZAMOWIENIA"}
                 Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM " & t)))
@@ -275,7 +256,7 @@ Public Class LicenceTechnicalTests
     Public Sub ResetEndsEverySessionAndStartsTheApplicationAgain()
         Site.Sql("INSERT INTO SESJE (ID_SESJI, NUMER_IP, DATA_SESJI) VALUES ('a7-reset', '127.0.0.1', NOW())")
         Try
-            Dim odp = Klik(Admin(), "/Admin/techniczna.aspx", "bReset", "Restart")
+            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bReset", "Restart")
             Assert.Equal(302, odp.Status)
             ' The application starts again on the next request, and its start ends the open sessions.
             Dim zakonczona As Boolean = False

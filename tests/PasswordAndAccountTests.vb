@@ -20,33 +20,13 @@ Public Class PasswordAndAccountTests
 
     ''' <summary>Posts a page's form with these fields (names without the content prefix).</summary>
     Private Shared Function Wyslij(s As Site, strona As String, ParamArray pary() As String) As String
-        Dim pola = Site.UkrytePola(s.Pobierz(strona).Tresc)
-        For i = 0 To pary.Length - 1 Step 2
-            pola(Prefiks & pary(i)) = pary(i + 1)
-        Next
-        Return s.Pobierz(strona, pola).Tresc
+        Return s.Postback(strona, s.Pobierz(strona).Tresc, pary.Select(Function(p, i) If(i Mod 2 = 1, p, Prefiks & p)).ToArray()).Tresc
     End Function
 
     ''' <summary>Signs in on the shop's login page; True when it sends the customer on to the shop.</summary>
     Private Shared Function Zaloguj(s As Site, login As String, haslo As String) As Boolean
-        Dim pola = Site.UkrytePola(s.Pobierz("/login.aspx").Tresc)
-        pola("tbLogin") = login
-        pola("tbHaslo") = haslo
-        pola("bZaloguj") = "Zaloguj"
-        Dim odp = s.Pobierz("/login.aspx", pola)
+        Dim odp = s.Zaloguj(login, haslo)
         Return odp.Status = 302 AndAlso odp.Przekierowanie.Contains("sklep.aspx")
-    End Function
-
-    ''' <summary>The bodies of the reset mails to this address that the SMTP stand-in printed.</summary>
-    Private Shared Function MaileResetu(adres As String) As List(Of String)
-        Dim log As String
-        Using f As New FileStream("/tmp/torravan-smtp.log", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            log = New StreamReader(f).ReadToEnd()
-        End Using
-        Return log.Split({"---------- MESSAGE FOLLOWS ----------"}, StringSplitOptions.None).
-            Where(Function(m) m.Contains("To: " & adres & vbLf) AndAlso m.Contains("Reset=20has")).
-            Select(Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(
-                Regex.Replace(Regex.Split(m, "\r?\n\r?\n", RegexOptions.None)(1).Split({"------------ END"}, StringSplitOptions.None)(0), "\s", "")))).ToList()
     End Function
 
     <Fact>
@@ -59,7 +39,7 @@ Public Class PasswordAndAccountTests
             Assert.Equal(15, klucz.Length)
             Dim link As Match = Nothing
             For i = 1 To 20
-                link = MaileResetu(Klient).Select(Function(m) Regex.Match(m, "href=""[^""]*(/reset\.aspx\?id=2&key=" & klucz & ")""")).FirstOrDefault(Function(m) m.Success)
+                link = Site.Maile(Klient, "/reset.aspx?id=").Select(Function(m) Regex.Match(m, "href=""[^""]*(/reset\.aspx\?id=2&key=" & klucz & ")""")).FirstOrDefault(Function(m) m.Success)
                 If link IsNot Nothing Then Exit For
                 Threading.Thread.Sleep(250)
             Next
@@ -85,9 +65,9 @@ Public Class PasswordAndAccountTests
             Assert.Contains("RequiredFieldValidator1"" class=""obszKomWazne"" style=""color:Red;""> !", pusty)
             Assert.DoesNotContain("wysłana wiadomość", pusty)
             Site.Sql("UPDATE UZYTKOWNICY SET CZY_ZABLOKOWANY='TAK' WHERE ID_UZYTKOWNIKA=2")
-            Dim maile = MaileResetu(Klient).Count
+            Dim maile = Site.Maile(Klient, "/reset.aspx?id=").Count
             Assert.Contains("jest zablokowane", Wyslij(s, "/przypomnijhaslo.aspx", "tbLogin", Klient, "bReset", "Resetuj"))
-            Assert.Equal(maile, MaileResetu(Klient).Count)
+            Assert.Equal(maile, Site.Maile(Klient, "/reset.aspx?id=").Count)
 
             Assert.Contains("nieprawidłowe lub niepełne dane", s.Pobierz("/reset.aspx").Tresc)
             ' A key of another user, or an empty password, sets nothing.

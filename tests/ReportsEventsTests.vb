@@ -18,13 +18,9 @@ Public Class ReportsEventsTests
         Return Site.Admin(Login)
     End Function
 
-    ''' <summary>A postback with the page's hidden fields and pola.</summary>
+    ''' <summary>A postback with the page's hidden fields and pola; the page decoded.</summary>
     Private Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
-        Dim f = Site.UkrytePola(html)
-        For i = 0 To pola.Length - 1 Step 2
-            f(pola(i)) = pola(i + 1)
-        Next
-        Dim odp = s.Pobierz(strona, f)
+        Dim odp = s.Postback(strona, html, pola)
         Assert.Equal(200, odp.Status)
         Return WebUtility.HtmlDecode(odp.Tresc)
     End Function
@@ -106,13 +102,13 @@ Public Class ReportsEventsTests
             Dim wiersz = Regex.Match(html, "name=""([^""]+)\$RowLevelCheckBox""(?:(?!</tr>)[\s\S])*" & sesja).Groups(1).Value
             html = Wyslij(s, "/Admin/zestawienia.aspx", html, wiersz & "$ibWyslijMail.x", "1", wiersz & "$ibWyslijMail.y", "1")
             Assert.Contains("Żądanie autoryzacji zostało wysłane ponownie", html)
-            Assert.Single(CheckoutTests.Maile("klient@budmax.example", "/potwierdzenie.aspx?id=" & sesja))
+            Assert.Single(Site.Maile("klient@budmax.example", "/potwierdzenie.aspx?id=" & sesja))
             html = Wyslij(s, "/Admin/zestawienia.aspx", html, wiersz & "$ibZatwierdzKoszyk.x", "1", wiersz & "$ibZatwierdzKoszyk.y", "1")
             Assert.Contains("Koszyk został autoryzowany", html)
             Dim numer = CStr(Site.Sql("SELECT z.NUMER FROM ZAMOWIENIA z JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA WHERE k.ID_SESJI = @s AND k.STATUS = 'autoryzowany'", New SqlParameter("@s", sesja)))
             Assert.Contains(">" & numer & "</td>", html)
             Assert.Equal("2|36.90", Site.Sql("SELECT CONCAT(m.ID_KONTRAHENTA, '|', m.WARTOSC_BRUTTO) FROM MAGAZYN.ZAMOWIENIE m WHERE m.NR_ZAMOWIENIA_KLIENTA = @n AND m.UWAGI LIKE @s", New SqlParameter("@n", numer), New SqlParameter("@s", sesja & "%")))
-            Assert.Contains("<td>Młotek ślusarski 500 g</td><td>3,000</td>", Assert.Single(CheckoutTests.Maile(adres, "autoryzował poniższe zamówienie.")))
+            Assert.Contains("<td>Młotek ślusarski 500 g</td><td>3,000</td>", Assert.Single(Site.Maile(adres, "autoryzował poniższe zamówienie.")))
         Finally
             For Each t In {"MAGAZYN.POZYCJA_ZAMOWIENIA", "MAGAZYN.ZAMOWIENIE", "MAG_POZYCJA_ZAMOWIENIA", "MAG_ZAMOWIENIE"}
                 Site.Sql("DELETE x FROM " & t & " x JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = x.ID_ZAMOWIENIA JOIN KOSZYKI k ON k.ID_KOSZYKA = z.ID_KOSZYKA WHERE k.ID_SESJI = @s", New SqlParameter("@s", sesja))

@@ -8,28 +8,6 @@ Public Class SignInTests
     Private Const Klient As String = "klient@budmax.example"
     Private Const HasloKlienta As String = "Klient123"
 
-    Private Shared Sub Parametr(id As Integer, wartosc As String)
-        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=@id",
-                 New SqlParameter("@w", wartosc), New SqlParameter("@id", id))
-    End Sub
-
-    ''' <summary>Posts the sign-in form of a page; the fields of a content page carry the master's prefix.</summary>
-    Private Shared Function Zaloguj(s As Site, strona As String, login As String, haslo As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
-        Dim pola = Site.UkrytePola(s.Pobierz(strona).Tresc)
-        Dim prefiks = If(strona = "/login.aspx", "", "ctl00$ContentDane$")
-        pola(prefiks & "tbLogin") = login
-        pola(prefiks & "tbHaslo") = haslo
-        pola(prefiks & "bZaloguj") = "Zaloguj"
-        Return s.Pobierz(strona, pola)
-    End Function
-
-    Private Shared Function Postback(s As Site, strona As String, cel As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
-        Dim pola = Site.UkrytePola(s.Pobierz(strona).Tresc)
-        pola("__EVENTTARGET") = cel
-        pola("__EVENTARGUMENT") = ""
-        Return s.Pobierz(strona, pola)
-    End Function
-
     Private Shared Function Sciezka(adres As String) As String
         Return New Uri(New Uri(Site.Adres), adres).PathAndQuery
     End Function
@@ -42,7 +20,7 @@ Public Class SignInTests
     Public Sub CustomerSignsInOnLoginPageAndOut()
         Dim s As New Site()
         Dim zdarzenia = CLng(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA WHERE ID_UZYTKOWNIKA=2 AND ID_DEFINICJI_ZDARZENIA IN (1, 2)"))
-        Dim odp = Zaloguj(s, "/login.aspx", Klient, HasloKlienta)
+        Dim odp = s.Zaloguj(Klient, HasloKlienta)
         Assert.Equal("/sklep.aspx?k=0", Sciezka(odp.Przekierowanie))
         Assert.Equal(1L, OtwarteSesje(2))
         ' The master page shows the signed-in customer's menu and sign-out link.
@@ -51,7 +29,7 @@ Public Class SignInTests
         Assert.Contains("Wyloguj", strona)
         ' A customer gets no admin page.
         Assert.Equal("/sklep.aspx", Sciezka(s.Pobierz("/Admin/defaulta.aspx").Przekierowanie))
-        Assert.Equal("/default.aspx", Sciezka(Postback(s, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj").Przekierowanie))
+        Assert.Equal("/default.aspx", Sciezka(s.Postback("/b2b.aspx", s.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj").Przekierowanie))
         Assert.Equal(0L, OtwarteSesje(2))
         ' Sign-in (1) and sign-out (2) are recorded as events.
         Assert.Equal(zdarzenia + 2, CLng(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA WHERE ID_UZYTKOWNIKA=2 AND ID_DEFINICJI_ZDARZENIA IN (1, 2)")))
@@ -60,13 +38,13 @@ Public Class SignInTests
     <Fact>
     Public Sub WrongPasswordOrBlockedAccountGivesPageMessage()
         ' The password is compared case-sensitively.
-        Dim odp = Zaloguj(New Site(), "/login.aspx", Klient, HasloKlienta.ToLower())
+        Dim odp = New Site().Zaloguj(Klient, HasloKlienta.ToLower())
         Assert.Equal(200, odp.Status)
         Assert.Contains("Nieprawidłowe dane logowania", odp.Tresc)
-        Assert.Contains("Nieprawidłowe dane logowania", Zaloguj(New Site(), "/login.aspx", "", "").Tresc)
+        Assert.Contains("Nieprawidłowe dane logowania", New Site().Zaloguj("", "").Tresc)
         Try
             Site.Sql("UPDATE UZYTKOWNICY SET CZY_ZABLOKOWANY='TAK' WHERE ID_UZYTKOWNIKA=2")
-            odp = Zaloguj(New Site(), "/login.aspx", Klient, HasloKlienta)
+            odp = New Site().Zaloguj(Klient, HasloKlienta)
             Assert.Equal(200, odp.Status)
             Assert.Contains("Twoje konto jest zablokowane", odp.Tresc)
             Assert.Equal(0L, OtwarteSesje(2))
@@ -78,29 +56,29 @@ Public Class SignInTests
     <Fact>
     Public Sub SecondSignInOfSameUserEndsFirstSession()
         Dim pierwsza As New Site(), druga As New Site()
-        Zaloguj(pierwsza, "/login.aspx", Klient, HasloKlienta)
+        pierwsza.Zaloguj(Klient, HasloKlienta)
         Assert.Equal(200, pierwsza.Pobierz("/b2b.aspx").Status)
-        Zaloguj(druga, "/login.aspx", Klient, HasloKlienta)
+        druga.Zaloguj(Klient, HasloKlienta)
         Assert.Equal(1L, OtwarteSesje(2))
         Assert.Equal("/Info/info.aspx?id=41", Sciezka(pierwsza.Pobierz("/b2b.aspx").Przekierowanie))
         Assert.Contains("Wyloguj", druga.Pobierz("/b2b.aspx").Tresc)
-        Postback(druga, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj")
+        druga.Postback("/b2b.aspx", druga.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
     End Sub
 
     <Fact>
     Public Sub ShopForSignedInUsersOnlySendsGuestToB2BPage()
         Try
-            Parametr(8, "TAK")
+            Site.UstawParametr(8, "TAK")
             Site.Restartuj()
             Dim s As New Site()
             Assert.Equal("/b2b.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
             Assert.Equal("/default.aspx", Sciezka(s.Pobierz("/sklep.aspx").Przekierowanie))
             Assert.Contains("tylko dla zarejestrowanych klientów", s.Pobierz("/b2b.aspx").Tresc)
-            Assert.Contains("Nieprawidłowe dane logowania", Zaloguj(s, "/b2b.aspx", Klient, "zle").Tresc)
-            Assert.Equal("/sklep.aspx?k=0", Sciezka(Zaloguj(s, "/b2b.aspx", Klient, HasloKlienta).Przekierowanie))
-            Postback(s, "/b2b.aspx", "ctl00$ContentLogin$lbZaloguj")
+            Assert.Contains("Nieprawidłowe dane logowania", s.Zaloguj(Klient, "zle", "/b2b.aspx").Tresc)
+            Assert.Equal("/sklep.aspx?k=0", Sciezka(s.Zaloguj(Klient, HasloKlienta, "/b2b.aspx").Przekierowanie))
+            s.Postback("/b2b.aspx", s.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
         Finally
-            Parametr(8, "NIE")
+            Site.UstawParametr(8, "NIE")
             Site.Restartuj()
         End Try
     End Sub
@@ -108,20 +86,20 @@ Public Class SignInTests
     <Fact>
     Public Sub TechnicalModeShowsMessageAndLetsOnlyAdminIn()
         Try
-            Parametr(32, "TAK")
+            Site.UstawParametr(32, "TAK")
             Site.Restartuj()
             Dim s As New Site()
             Assert.Equal("/tech.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
             Assert.Contains("Trwa przerwa techniczna", s.Pobierz("/tech.aspx").Tresc)
             ' A customer stays on the technical page.
-            Dim odp = Zaloguj(s, "/tech.aspx", Klient, HasloKlienta)
+            Dim odp = s.Zaloguj(Klient, HasloKlienta, "/tech.aspx")
             Assert.Equal(200, odp.Status)
             Assert.Equal(0L, OtwarteSesje(2))
-            Assert.Equal("/Admin/defaulta.aspx", Sciezka(Zaloguj(s, "/tech.aspx", "admin", "Admin123").Przekierowanie))
+            Assert.Equal("/Admin/defaulta.aspx", Sciezka(s.Zaloguj("admin", "Admin123", "/tech.aspx").Przekierowanie))
             Assert.Equal(200, s.Pobierz("/Admin/defaulta.aspx").Status)
-            Postback(s, "/Admin/defaulta.aspx", "ctl00$ContentLogin$lbWyloguj")
+            s.Postback("/Admin/defaulta.aspx", s.Pobierz("/Admin/defaulta.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbWyloguj")
         Finally
-            Parametr(32, "NIE")
+            Site.UstawParametr(32, "NIE")
             Site.Restartuj()
         End Try
     End Sub
@@ -129,14 +107,14 @@ Public Class SignInTests
     <Fact>
     Public Sub AdminSignsInToAdminMasterAndOut()
         Dim s As New Site()
-        Assert.Equal("/Admin/defaulta.aspx", Sciezka(Zaloguj(s, "/login.aspx", "admin", "Admin123").Przekierowanie))
+        Assert.Equal("/Admin/defaulta.aspx", Sciezka(s.Zaloguj("admin", "Admin123").Przekierowanie))
         Dim strona = s.Pobierz("/Admin/defaulta.aspx").Tresc
         Assert.Contains(">2014.1.1<", strona)
         Assert.Contains("Ostatnia replikacja", strona)
         Assert.Contains("Licznik sesji [wszystkie: ", strona)
         Assert.Contains("uzytkownicy.aspx", strona)
         Assert.Equal(1L, OtwarteSesje(1))
-        Assert.Equal("/default.aspx", Sciezka(Postback(s, "/Admin/defaulta.aspx", "ctl00$ContentLogin$lbWyloguj").Przekierowanie))
+        Assert.Equal("/default.aspx", Sciezka(s.Postback("/Admin/defaulta.aspx", s.Pobierz("/Admin/defaulta.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbWyloguj").Przekierowanie))
         Assert.Equal(0L, OtwarteSesje(1))
         ' The ended session leaves the admin pages.
         Assert.NotEqual(200, s.Pobierz("/Admin/defaulta.aspx").Status)

@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 ''' <summary>
 ''' Drives the running site (scripts/start.sh) over HTTP as a browser does: one cookie container a
 ''' visitor, redirects read, not followed. Also changes the settings or the database and restarts
@@ -52,6 +54,81 @@ Public Class Site
         End Using
     End Function
 
+    ''' <summary>
+    ''' Posts page strona back from its last answer html: its hidden fields, no event target, then the
+    ''' pairs of pola (name, value; Nothing drops the field): changed fields, a button's name and caption,
+    ''' an image button's name.x and name.y, __EVENTTARGET and __EVENTARGUMENT.
+    ''' </summary>
+    Public Function Postback(strona As String, html As String, ParamArray pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Return Przeslij(strona, UkrytePola(html), pola)
+    End Function
+
+    ''' <summary>As Postback, from all that a browser posts of the form (Formularz), then pola.</summary>
+    Public Function PostbackFormularza(strona As String, html As String, ParamArray pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Return Przeslij(strona, Formularz(html), pola)
+    End Function
+
+    ''' <summary>PostbackFormularza that expects the page back (200); returns its body.</summary>
+    Public Function Wyslij(strona As String, html As String, ParamArray pola() As String) As String
+        Dim odp = PostbackFormularza(strona, html, pola)
+        Assert.Equal(200, odp.Status)
+        Return odp.Tresc
+    End Function
+
+    Private Function Przeslij(strona As String, dane As Dictionary(Of String, String), pola() As String) As (Status As Integer, Przekierowanie As String, Tresc As String)
+        dane("__EVENTTARGET") = ""
+        dane("__EVENTARGUMENT") = ""
+        For i = 0 To pola.Length - 1 Step 2
+            If pola(i + 1) Is Nothing Then dane.Remove(pola(i)) Else dane(pola(i)) = pola(i + 1)
+        Next
+        Return Pobierz(strona, dane)
+    End Function
+
+    ''' <summary>What a browser posts of a page's form: hidden fields, enabled text boxes and text areas, ticked boxes, each list's chosen item.</summary>
+    Public Shared Function Formularz(html As String) As Dictionary(Of String, String)
+        Dim pola = UkrytePola(html)
+        For Each m As Match In Regex.Matches(html, "<input [^>]*>")
+            Dim tag = m.Value, nazwa = Regex.Match(tag, "name=""([^""]+)""")
+            Dim typ = Regex.Match(tag, "type=""(\w+)""").Groups(1).Value
+            If Not nazwa.Success OrElse tag.Contains("disabled") Then Continue For
+            If typ = "checkbox" OrElse typ = "radio" Then
+                If tag.Contains("checked") Then pola(nazwa.Groups(1).Value) = If(typ = "radio", WebUtility.HtmlDecode(Regex.Match(tag, "value=""([^""]*)""").Groups(1).Value), "on")
+            ElseIf typ = "text" OrElse typ = "password" OrElse typ = "hidden" Then
+                pola(nazwa.Groups(1).Value) = WebUtility.HtmlDecode(Regex.Match(tag, "value=""([^""]*)""").Groups(1).Value)
+            End If
+        Next
+        For Each m As Match In Regex.Matches(html, "<select name=""([^""]+)""([^>]*)>(.*?)</select>", RegexOptions.Singleline)
+            If m.Groups(2).Value.Contains("disabled") Then Continue For
+            Dim w = Regex.Match(m.Groups(3).Value, "<option selected=""selected"" value=""([^""]*)""")
+            If Not w.Success Then w = Regex.Match(m.Groups(3).Value, "<option value=""([^""]*)""")
+            If w.Success Then pola(m.Groups(1).Value) = WebUtility.HtmlDecode(w.Groups(1).Value)
+        Next
+        For Each m As Match In Regex.Matches(html, "<textarea name=""([^""]+)""([^>]*)>(.*?)</textarea>", RegexOptions.Singleline)
+            If Not m.Groups(2).Value.Contains("disabled") Then pola(m.Groups(1).Value) = WebUtility.HtmlDecode(m.Groups(3).Value).TrimStart(vbCr(0), vbLf(0))
+        Next
+        Return pola
+    End Function
+
+    ''' <summary>Posts the sign-in form of page strona (a content page's fields carry the master's prefix); returns the answer.</summary>
+    Public Function Zaloguj(login As String, haslo As String, Optional strona As String = "/login.aspx") As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Dim prefiks = If(strona = "/login.aspx", "", "ctl00$ContentDane$")
+        Return Postback(strona, Pobierz(strona).Tresc, prefiks & "tbLogin", login, prefiks & "tbHaslo", haslo, prefiks & "bZaloguj", "Zaloguj")
+    End Function
+
+    ''' <summary>A visitor signed in on the login page as the admin of the default rows (README).</summary>
+    Public Shared Function Administrator() As Site
+        Dim s As New Site()
+        Assert.EndsWith("/Admin/defaulta.aspx", s.Zaloguj("admin", "Admin123").Przekierowanie)
+        Return s
+    End Function
+
+    ''' <summary>A visitor signed in on the login page as the default customer (README).</summary>
+    Public Shared Function Klient() As Site
+        Dim s As New Site()
+        Assert.Equal(302, s.Zaloguj("klient@budmax.example", "Klient123").Status)
+        Return s
+    End Function
+
     ''' <summary>An admin signed in through the shop's login page, as a user of group 1 (password Haslo1!).</summary>
     Public Shared Function Admin(login As String) As Site
         If Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN=@l", New SqlParameter("@l", login)) = 0 Then
@@ -59,22 +136,70 @@ Public Class Site
                 New SqlParameter("@l", login))
         End If
         Dim s As New Site()
-        Dim pola = UkrytePola(s.Pobierz("/login.aspx").Tresc)
-        pola("tbLogin") = login
-        pola("tbHaslo") = "Haslo1!"
-        pola("bZaloguj") = "Zaloguj"
-        Assert.EndsWith("/Admin/defaulta.aspx", s.Pobierz("/login.aspx", pola).Przekierowanie)
+        Assert.EndsWith("/Admin/defaulta.aspx", s.Zaloguj(login, "Haslo1!").Przekierowanie)
         Return s
     End Function
 
     ''' <summary>The hidden fields of a page's form, for a postback.</summary>
     Public Shared Function UkrytePola(html As String) As Dictionary(Of String, String)
         Dim pola As New Dictionary(Of String, String)
-        For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
+        For Each m As Match In Regex.Matches(html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
             pola(m.Groups(1).Value) = WebUtility.HtmlDecode(m.Groups(2).Value)
         Next
         Return pola
     End Function
+
+    ''' <summary>The text of the element whose id ends with _id ("" when the page has none).</summary>
+    Public Shared Function Etykieta(html As String, id As String) As String
+        Return WebUtility.HtmlDecode(Regex.Match(html, "id=""[^""]*_" & id & """[^>]*>([^<]*)<").Groups(1).Value)
+    End Function
+
+    ''' <summary>Sets a shop parameter (PARAMETRY).</summary>
+    Public Shared Sub UstawParametr(id As Integer, wartosc As String)
+        Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=@id", New SqlParameter("@w", wartosc), New SqlParameter("@id", id))
+    End Sub
+
+    ''' <summary>The decoded bodies of the mails to adres that hold tekst, as the SMTP stand-in printed them (waits up to 10 s for one).</summary>
+    Public Shared Function Maile(adres As String, tekst As String) As List(Of String)
+        For i = 1 To 40
+            Dim log As String
+            Using f As New FileStream("/tmp/torravan-smtp.log", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                log = New StreamReader(f).ReadToEnd()
+            End Using
+            Dim wynik = log.Split({"---------- MESSAGE FOLLOWS ----------"}, StringSplitOptions.None).
+                Where(Function(m) m.Contains("To: " & adres & vbLf) AndAlso m.Contains("base64")).
+                Select(Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(
+                    Regex.Replace(Regex.Split(m, "\r?\n\r?\n")(1).Split({"------------ END"}, StringSplitOptions.None)(0), "\s", "")))).
+                Where(Function(m) m.Contains(tekst)).ToList()
+            If wynik.Count > 0 Then Return wynik
+            Threading.Thread.Sleep(250)
+        Next
+        Return New List(Of String)
+    End Function
+
+    ''' <summary>
+    ''' Runs test with every article of the warehouse stand-in offered (TOWARY); afterwards TOWARY and
+    ''' the tables named are as before (their copies meanwhile: kopia followed by the name).
+    ''' </summary>
+    Public Shared Sub ZOferta(kopia As String, test As Action, ParamArray tabele() As String)
+        tabele = {"TOWARY"}.Concat(tabele).ToArray()
+        For Each t In tabele
+            Sql("DROP TABLE IF EXISTS " & kopia & t)
+            Sql("CREATE TABLE " & kopia & t & " AS SELECT * FROM " & t)
+        Next
+        Try
+            Sql("DELETE FROM TOWARY")
+            Sql("INSERT INTO TOWARY (ID_ARTYKULU, ID_MAGAZYNU, ID_CENY) SELECT a.ID_ARTYKULU, a.ID_MAGAZYNU, a.ID_CENY_DOM FROM MAG_ARTYKUL a")
+            Sql("CALL RT_OdswiezTowary('OPIS', 'M', NULL)")
+            test()
+        Finally
+            For Each t In tabele
+                Sql("DELETE FROM " & t)
+                Sql("INSERT INTO " & t & " SELECT * FROM " & kopia & t)
+                Sql("DROP TABLE " & kopia & t)
+            Next
+        End Try
+    End Sub
 
     ''' <summary>Restarts the web server through the start command, as an administrator would.</summary>
     Public Shared Sub Restartuj()

@@ -5,11 +5,6 @@
 <Collection("site")>
 Public Class StartTests
 
-    Private Shared Sub Parametr(id As Integer, wartosc As String)
-        Site.Sql("UPDATE PARAMETRY SET WARTOSC_PARAMETRU=@w WHERE ID_PARAMETRU=@id",
-                 New SqlParameter("@w", wartosc), New SqlParameter("@id", id))
-    End Sub
-
     <Fact>
     Public Sub StartPageSendsVisitorToShopB2BOrTechnicalPage()
         Dim log = Path.Combine(Site.Katalog, "site", "App_Data", "log.txt")
@@ -19,15 +14,15 @@ Public Class StartTests
         ' The start path wrote nothing to the application's log.
         Assert.Equal(przed, If(File.Exists(log), New FileInfo(log).Length, 0))
         Try
-            Parametr(8, "TAK")
+            Site.UstawParametr(8, "TAK")
             Site.Restartuj()
             Assert.Equal("/b2b.aspx", New Uri(New Site().Pobierz("/default.aspx").Przekierowanie).AbsolutePath)
-            Parametr(32, "TAK")
+            Site.UstawParametr(32, "TAK")
             Site.Restartuj()
             Assert.Equal("/tech.aspx", New Uri(New Site().Pobierz("/default.aspx").Przekierowanie).AbsolutePath)
         Finally
-            Parametr(8, "NIE")
-            Parametr(32, "NIE")
+            Site.UstawParametr(8, "NIE")
+            Site.UstawParametr(32, "NIE")
             Site.Restartuj()
         End Try
     End Sub

@@ -15,38 +15,6 @@ Public Class UsersAdminTests
         Return Site.Admin(Login)
     End Function
 
-    ''' <summary>A postback as a browser sends it: hidden fields, text boxes, the chosen options, then pola.</summary>
-    Friend Shared Function Wyslij(s As Site, strona As String, html As String, ParamArray pola() As String) As String
-        Dim f = Site.UkrytePola(html)
-        For Each m As Match In Regex.Matches(html, "<input [^>]*type=""text""[^>]*>")
-            If m.Value.Contains("disabled") Then Continue For
-            f(Regex.Match(m.Value, "name=""([^""]+)""").Groups(1).Value) = WebUtility.HtmlDecode(Regex.Match(m.Value, "value=""([^""]*)""").Groups(1).Value)
-        Next
-        For Each m As Match In Regex.Matches(html, "<select name=""([^""]+)""[^>]*>(.*?)</select>", RegexOptions.Singleline)
-            Dim o = Regex.Match(m.Groups(2).Value, "<option selected=""selected"" value=""([^""]*)""")
-            If Not o.Success Then o = Regex.Match(m.Groups(2).Value, "<option value=""([^""]*)""")
-            If o.Success Then f(m.Groups(1).Value) = WebUtility.HtmlDecode(o.Groups(1).Value)
-        Next
-        For i = 0 To pola.Length - 1 Step 2
-            f(pola(i)) = pola(i + 1)
-        Next
-        Dim odp = s.Pobierz(strona, f)
-        Assert.Equal(200, odp.Status)
-        Return odp.Tresc
-    End Function
-
-    Friend Shared Function Info(html As String) As String
-        Return WebUtility.HtmlDecode(Regex.Match(html, "id=""ctl00_AdminContent_lInfo""[^>]*>([^<]*)").Groups(1).Value)
-    End Function
-
-    ''' <summary>The body of the last mail to adres that the SMTP stand-in printed.</summary>
-    Private Shared Function Poczta(adres As String) As String
-        Dim mail = File.ReadAllText("/tmp/torravan-smtp.log").Split({"END MESSAGE"}, StringSplitOptions.None).
-            Last(Function(m) m.Contains("To: " & adres))
-        Dim tresc = mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Replace("-", "").Trim()
-        Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(tresc))
-    End Function
-
     Private Shared Sub Usun()
         Site.Sql("UPDATE UZYTKOWNICY SET LOGIN = 'admin', EMAIL_U = 'sklep@torravan.local' WHERE ID_UZYTKOWNIKA = 1")
         Site.Sql("DELETE FROM UZYTKOWNICY WHERE LOGIN LIKE '%@a4.example' OR LOGIN=@l", New SqlParameter("@l", Login))
@@ -68,12 +36,12 @@ Public Class UsersAdminTests
             Dim html = s.Pobierz("/Admin/uzytkownicy.aspx").Tresc
             Assert.Contains("lCount"">" & wszyscy & "<", html)
             Assert.Equal(20, Regex.Matches(html, "\$bUsun""").Count)
-            Dim strona2 = Wyslij(s, "/Admin/uzytkownicy.aspx", html, "__EVENTTARGET", P & "gvUzytkownicy", "__EVENTARGUMENT", "Page$2")
+            Dim strona2 = s.Wyslij("/Admin/uzytkownicy.aspx", html, "__EVENTTARGET", P & "gvUzytkownicy", "__EVENTARGUMENT", "Page$2")
             Assert.Equal(wszyscy - 20, Regex.Matches(strona2, "\$bUsun""").Count)
             Assert.Contains("A4Zz22", strona2)
-            html = Wyslij(s, "/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "A4Zz1", P & "bWyszukaj", "Szukaj")
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "A4Zz1", P & "bWyszukaj", "Szukaj")
             Assert.Contains("lCount"">10<", html)
-            html = Wyslij(s, "/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Szukaj")
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Szukaj")
             Assert.Contains("Brak użytkowników spełniających wybrane kryteria", WebUtility.HtmlDecode(html))
         Finally
             Usun()
@@ -85,13 +53,13 @@ Public Class UsersAdminTests
         Try
             Uzytkownik("olga@a4.example", 2)
             Dim s = Admin()
-            Dim html = Wyslij(s, "/Admin/uzytkownicy.aspx", s.Pobierz("/Admin/uzytkownicy.aspx").Tresc, P & "tbWyszukaj", "A4Nowa", P & "bWyszukaj", "Szukaj")
-            html = Wyslij(s, "/Admin/uzytkownicy.aspx", html, P & "gvUzytkownicy$ctl02$bUsun.x", "3", P & "gvUzytkownicy$ctl02$bUsun.y", "3")
-            Assert.Equal("Użytkownik został usunięty.", Info(html))
+            Dim html = s.Wyslij("/Admin/uzytkownicy.aspx", s.Pobierz("/Admin/uzytkownicy.aspx").Tresc, P & "tbWyszukaj", "A4Nowa", P & "bWyszukaj", "Szukaj")
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "gvUzytkownicy$ctl02$bUsun.x", "3", P & "gvUzytkownicy$ctl02$bUsun.y", "3")
+            Assert.Equal("Użytkownik został usunięty.", Site.Etykieta(html, "AdminContent_lInfo"))
             Assert.Equal(0, CInt(Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN = 'olga@a4.example'")))
 
-            html = Wyslij(s, "/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "sklep@torravan.local", P & "bWyszukaj", "Szukaj")
-            html = Wyslij(s, "/Admin/uzytkownicy.aspx", html, P & "gvUzytkownicy$ctl02$bUsun.x", "3", P & "gvUzytkownicy$ctl02$bUsun.y", "3")
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "sklep@torravan.local", P & "bWyszukaj", "Szukaj")
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "gvUzytkownicy$ctl02$bUsun.x", "3", P & "gvUzytkownicy$ctl02$bUsun.y", "3")
             Assert.Contains("Nie można usunąć konta administratora", html)
             Assert.Equal(1, CInt(Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = 1")))
         Finally
@@ -106,18 +74,18 @@ Public Class UsersAdminTests
             Dim klient = CStr(Site.Sql("SELECT ID_KLIENTA FROM KLIENCI WHERE NAZWA = 'A4 Klient'"))
             Dim s = Admin()
             Const Strona As String = "/Admin/uzytkownikdodaj.aspx"
-            Dim html = Wyslij(s, Strona, s.Pobierz(Strona).Tresc, "__EVENTTARGET", P & "dlKlienci", P & "dlKlienci", klient)
+            Dim html = s.Wyslij(Strona, s.Pobierz(Strona).Tresc, "__EVENTTARGET", P & "dlKlienci", P & "dlKlienci", klient)
             Assert.Contains("A4 Klient Sp. j.", html)
-            html = Wyslij(s, Strona, html, "__EVENTTARGET", P & "dlGrupa", P & "dlGrupa", "1")
+            html = s.Wyslij(Strona, html, "__EVENTTARGET", P & "dlGrupa", P & "dlGrupa", "1")
             Assert.Matches("lCzyWszystkieZam"">TAK<", html)
-            html = Wyslij(s, Strona, html, P & "tbNazwisko", "Wiśniewska", P & "tbImie", "Ewa", P & "tbEmail", "ewa@a4.example",
+            html = s.Wyslij(Strona, html, P & "tbNazwisko", "Wiśniewska", P & "tbImie", "Ewa", P & "tbEmail", "ewa@a4.example",
                           P & "tbEmail2", "ewa@a4.example", P & "tbTelefon", "600 700 800", P & "bDodaj", "Dodaj")
-            Assert.Equal("Użytkownik został dodany. Wyślij mu e-mail z danymi konta.", Info(html))
+            Assert.Equal("Użytkownik został dodany. Wyślij mu e-mail z danymi konta.", Site.Etykieta(html, "AdminContent_lInfo"))
             Assert.Equal("1|TAK|" & klient, CStr(Site.Sql("SELECT CONCAT(ID_GRUPY, '|', CZY_WSZYSTKIE_ZAMOWIENIA, '|', ID_KLIENTA) FROM UZYTKOWNICY WHERE LOGIN = 'ewa@a4.example'")))
 
-            html = Wyslij(s, Strona, html, P & "bWyslij", "Wyślij e-mail")
-            Assert.Equal("E-mail został wysłany do użytkownika", Info(html))
-            Dim mail = Poczta("ewa@a4.example")
+            html = s.Wyslij(Strona, html, P & "bWyslij", "Wyślij e-mail")
+            Assert.Equal("E-mail został wysłany do użytkownika", Site.Etykieta(html, "AdminContent_lInfo"))
+            Dim mail = Site.Maile("ewa@a4.example", "Login: ").Last()
             Assert.Contains("Login: ewa@a4.example", mail)
             Assert.Contains("Konto założono dla: A4 Klient Sp. j.", mail)
             Dim haslo = Regex.Match(mail, "Hasło: (\S+)").Groups(1).Value
@@ -140,12 +108,12 @@ Public Class UsersAdminTests
             Dim s = Admin()
             Const Strona As String = "/Admin/uzytkownikdodaj.aspx"
             Dim html = s.Pobierz(Strona).Tresc
-            Dim odp = Wyslij(s, Strona, html, P & "tbImie", "Olga", P & "tbEmail", "x@a4.example", P & "tbEmail2", "x@a4.example", P & "bDodaj", "Dodaj")
+            Dim odp = s.Wyslij(Strona, html, P & "tbImie", "Olga", P & "tbEmail", "x@a4.example", P & "tbEmail2", "x@a4.example", P & "bDodaj", "Dodaj")
             Assert.Matches("rfvNazwisko"" style=""color:Red;"">Pole Nazwisko jest wymagane!", odp)
-            odp = Wyslij(s, Strona, html, P & "tbNazwisko", "Nowa", P & "tbImie", "Olga", P & "tbEmail", "x@a4.example", P & "tbEmail2", "y@a4.example", P & "bDodaj", "Dodaj")
+            odp = s.Wyslij(Strona, html, P & "tbNazwisko", "Nowa", P & "tbImie", "Olga", P & "tbEmail", "x@a4.example", P & "tbEmail2", "y@a4.example", P & "bDodaj", "Dodaj")
             Assert.Contains("Różne adresy e-mail!", odp)
-            odp = Wyslij(s, Strona, html, P & "tbNazwisko", "Nowa", P & "tbImie", "Olga", P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bDodaj", "Dodaj")
-            Assert.Equal("Użytkownik o loginie olga@a4.example już istnieje.", Info(odp))
+            odp = s.Wyslij(Strona, html, P & "tbNazwisko", "Nowa", P & "tbImie", "Olga", P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bDodaj", "Dodaj")
+            Assert.Equal("Użytkownik o loginie olga@a4.example już istnieje.", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal(1, CInt(Site.Sql("SELECT COUNT(*) FROM UZYTKOWNICY WHERE LOGIN LIKE '%@a4.example'")))
         Finally
             Usun()
@@ -158,20 +126,20 @@ Public Class UsersAdminTests
             Dim id = Uzytkownik("olga@a4.example", 2)
             Dim s = Admin()
             Dim strona = "/Admin/uzytkownikedycja.aspx?id=" & id
-            Dim html = Wyslij(s, strona, s.Pobierz(strona).Tresc, "__EVENTTARGET", P & "dlGrupa", P & "dlGrupa", "1")
+            Dim html = s.Wyslij(strona, s.Pobierz(strona).Tresc, "__EVENTTARGET", P & "dlGrupa", P & "dlGrupa", "1")
             Assert.Matches("lCzyWszystkieZam"">TAK<", html)
-            html = Wyslij(s, strona, html, P & "tbNazwisko", "A4Zmieniona", P & "tbTelefon", "500 600 700", P & "bZapisz", "Zapisz zmiany")
-            Assert.Equal("Zmiany zostały zapisane", Info(html))
+            html = s.Wyslij(strona, html, P & "tbNazwisko", "A4Zmieniona", P & "tbTelefon", "500 600 700", P & "bZapisz", "Zapisz zmiany")
+            Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(html, "AdminContent_lInfo"))
             Assert.Equal("A4Zmieniona|500 600 700|1|TAK|olga@a4.example", CStr(Site.Sql("SELECT CONCAT(NAZWISKO_U, '|', TELEFON_U, '|', ID_GRUPY, '|', CZY_WSZYSTKIE_ZAMOWIENIA, '|', LOGIN) FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = @i", New SqlParameter("@i", id))))
 
-            html = Wyslij(s, strona, html, P & "bWyslij", "Wyślij e-mail")
-            Assert.Equal("E-mail został wysłany do użytkownika", Info(html))
-            Dim mail = Poczta("olga@a4.example")
+            html = s.Wyslij(strona, html, P & "bWyslij", "Wyślij e-mail")
+            Assert.Equal("E-mail został wysłany do użytkownika", Site.Etykieta(html, "AdminContent_lInfo"))
+            Dim mail = Site.Maile("olga@a4.example", "zmienił dane Twojego konta").Last()
             Assert.Contains("zmienił dane Twojego konta", mail)
             Assert.Contains("Nazwisko: A4Zmieniona", mail)
             Assert.Contains("Hasło: Stare1", mail)
 
-            html = Wyslij(s, strona, html, P & "tbImie", "", P & "bZapisz", "Zapisz zmiany")
+            html = s.Wyslij(strona, html, P & "tbImie", "", P & "bZapisz", "Zapisz zmiany")
             Assert.Matches("rfvImie"" style=""color:Red;"">Pole Imię nie może być puste!", html)
         Finally
             Usun()
@@ -185,9 +153,9 @@ Public Class UsersAdminTests
             Dim s = Admin()
             Const Strona As String = "/Admin/uzytkownikedycja.aspx?id=1"
             Dim html = s.Pobierz(Strona).Tresc
-            Wyslij(s, Strona, html, P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bZapisz", "Zapisz zmiany")
+            s.Wyslij(Strona, html, P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bZapisz", "Zapisz zmiany")
             Assert.Equal("admin", CStr(Site.Sql("SELECT LOGIN FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = 1")))
-            Wyslij(s, Strona, html, P & "tbEmail", "szef@a4.example", P & "tbEmail2", "szef@a4.example", P & "bZapisz", "Zapisz zmiany")
+            s.Wyslij(Strona, html, P & "tbEmail", "szef@a4.example", P & "tbEmail2", "szef@a4.example", P & "bZapisz", "Zapisz zmiany")
             Assert.Equal("szef@a4.example", CStr(Site.Sql("SELECT LOGIN FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = 1")))
         Finally
             Usun()
