@@ -261,9 +261,11 @@ Public Class LicenceTechnicalTests
             ' The application starts again on the next request, and its start ends the open sessions.
             Dim zakonczona As Boolean = False
             For i = 1 To 10
-                Assert.Equal(302, New Site().Pobierz("/default.aspx").Status)
+                ' A request that comes while the old application goes down gets no answer from the host (502).
+                Dim status = New Site().Pobierz("/default.aspx").Status
+                If status <> 502 Then Assert.Equal(302, status)
                 zakonczona = Not IsDBNull(Site.Sql("SELECT DATA_ZAKONCZENIA FROM SESJE WHERE ID_SESJI='a7-reset'"))
-                If zakonczona Then Exit For
+                If zakonczona AndAlso status = 302 Then Exit For
                 Threading.Thread.Sleep(1000)
             Next
             Assert.True(zakonczona)
