@@ -34,6 +34,9 @@ if ! pgrep -f "aiosmtpd -n -l 127.0.0.1:2525" >/dev/null; then
 fi
 
 pkill -f "socket=tcp:127.0.0.1:$fcgi" || true
+# The old host must have let go of its port before the new one binds it.
+for i in $(seq 1 100); do pgrep -f "socket=tcp:127.0.0.1:$fcgi" >/dev/null || break; sleep 0.1; done
+pkill -9 -f "socket=tcp:127.0.0.1:$fcgi" && sleep 0.5 || true
 if [ -f /tmp/torravan-nginx$port.pid ]; then
   pid=$(cat /tmp/torravan-nginx$port.pid); kill "$pid" 2>/dev/null || true
   while kill -0 "$pid" 2>/dev/null; do sleep 0.1; done

@@ -43,7 +43,7 @@ Public Class ConfigurationTests
             ' Application_Start on the next request), which connects with the saved server.
             File.SetLastWriteTimeUtc(Path.Combine(Site.Katalog, "site", "web.config"), DateTime.UtcNow)
             Threading.Thread.Sleep(1000)
-            Assert.EndsWith("/sklep.aspx", New Site().Pobierz("/default.aspx").Przekierowanie)
+            Assert.EndsWith("/sklep.aspx", Site.PoRestarcie().Przekierowanie)
             strona = Site.Administrator().Pobierz("/Admin/defaulta.aspx").Tresc
             Assert.Contains("value=""127.0.0.1,1433"" name=""" & P & "tbSerwer""", strona)
             Assert.Contains("<option selected=""selected"" value=""2"">", strona)

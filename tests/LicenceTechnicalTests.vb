@@ -114,7 +114,7 @@ Public Class LicenceTechnicalTests
             Dim zalacznik = Regex.Match(mail, "filename=licencja.xml\s+([A-Za-z0-9+/=\s]+?)\s+--").Groups(1).Value
             Assert.Contains("<nrlicencji>L00004</nrlicencji>", Text.Encoding.UTF8.GetString(Convert.FromBase64String(zalacznik)))
             ' The page restarts the application after the mail; the site answers again.
-            Assert.Equal(302, New Site().Pobierz("/default.aspx").Status)
+            Assert.Equal(302, Site.PoRestarcie().Status)
         Finally
             Przywroc("LICENCJA")
             File.Delete(plik)
@@ -261,11 +261,9 @@ Public Class LicenceTechnicalTests
             ' The application starts again on the next request, and its start ends the open sessions.
             Dim zakonczona As Boolean = False
             For i = 1 To 10
-                ' A request that comes while the old application goes down gets no answer from the host (502).
-                Dim status = New Site().Pobierz("/default.aspx").Status
-                If status <> 502 Then Assert.Equal(302, status)
+                Assert.Equal(302, Site.PoRestarcie().Status)
                 zakonczona = Not IsDBNull(Site.Sql("SELECT DATA_ZAKONCZENIA FROM SESJE WHERE ID_SESJI='a7-reset'"))
-                If zakonczona AndAlso status = 302 Then Exit For
+                If zakonczona Then Exit For
                 Threading.Thread.Sleep(1000)
             Next
             Assert.True(zakonczona)

@@ -201,6 +201,21 @@ Public Class Site
         End Try
     End Sub
 
+    ''' <summary>
+    ''' After the page unloads the application (licence order, technical reset): a request that comes
+    ''' while the old application goes down gets the host's 502, so this asks again until the site
+    ''' answers, and returns that answer.
+    ''' </summary>
+    Public Shared Function PoRestarcie() As (Status As Integer, Przekierowanie As String, Tresc As String)
+        Dim odp = New Site().Pobierz("/default.aspx")
+        For i = 1 To 20
+            If odp.Status <> 502 Then Exit For
+            Threading.Thread.Sleep(500)
+            odp = New Site().Pobierz("/default.aspx")
+        Next
+        Return odp
+    End Function
+
     ''' <summary>Restarts the web server through the start command, as an administrator would.</summary>
     Public Shared Sub Restartuj()
         Dim p = Process.Start(New ProcessStartInfo("bash", "scripts/start.sh") With {
