@@ -13,16 +13,7 @@ if [ ! -f "$EXE" ]; then
     exit 1
 fi
 
-if [ -z "${DISPLAY:-}" ]; then
-    export DISPLAY="${XVFB_DISPLAY:-:99}"
-    if [ ! -S "/tmp/.X11-unix/X${DISPLAY#:}" ]; then
-        Xvfb "$DISPLAY" -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 &
-        XVFB_PID=$!
-        trap 'kill "$XVFB_PID" 2>/dev/null || true' EXIT
-        for _ in $(seq 50); do [ -S "/tmp/.X11-unix/X${DISPLAY#:}" ] && break; sleep 0.1; done
-    fi
-    echo "display $DISPLAY" >&2
-fi
+. scripts/display.sh
 
 export MONO_IOMAP=all
 mono "$EXE" "$@"
