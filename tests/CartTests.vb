@@ -70,6 +70,32 @@ Public Class CartTests
     End Sub
 
     <Fact>
+    Public Sub CardViewWithUnitsOfChoiceAddsInTheChosenUnit()
+        Site.UstawParametr(60, "KARTY")
+        Site.UstawParametr(49, "W")
+        Site.Restartuj()
+        Try
+            ZOferta(Sub()
+                        Dim gosc As New Site()
+                        Dim strona = gosc.Pobierz("/sklep.aspx").Tresc
+                        Dim karta = P & "dlistArtykuly$ctl04$"
+                        ' Klej do płytek: its base unit chosen, packs of 25 kg offered.
+                        Assert.Matches("<option selected=""selected"" value=""2;kg;[^""]*"">kg</option>\s*<option value=""4;opak.;25,0000;4;0"">", strona)
+                        strona = gosc.Postback("/sklep.aspx", strona, P & "dlistArtykuly$ctl00$tbIloscP", "1", P & "dlistArtykuly$ctl00$ibDodajP.x", "3", P & "dlistArtykuly$ctl00$ibDodajP.y", "3").Tresc
+                        strona = gosc.Postback("/sklep.aspx", strona, karta & "tbIloscP", "1", karta & "dlJednostkaP", "4;opak.;25,0000;4;0", karta & "ibDodajP.x", "3", karta & "ibDodajP.y", "3").Tresc
+                        Assert.Equal("2", Site.Etykieta(strona, "lTowary"))
+                        Assert.Equal("182,12", Site.Etykieta(strona, "lCena"))
+                        Assert.Equal({"Farba emulsyjna biała 10 l | 119,00 | 146,37 | szt. | 1",
+                                      "Klej do płytek | 29,00 | 35,75 | opak. | 1"}, Pozycje(gosc.Pobierz("/Koszyk/koszyk.aspx").Tresc))
+                    End Sub)
+        Finally
+            Site.UstawParametr(60, "LISTA")
+            Site.UstawParametr(49, "M")
+            Site.Restartuj()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CartPageRecalculatesKeepsNotesAndGoesWithItsLastLine()
         ZOferta(Sub()
                     Dim gosc As New Site()

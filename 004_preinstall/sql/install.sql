@@ -1715,8 +1715,8 @@ GO
 -- One page (nr_strony from 1, ilosc_wierszy rows) of TMP_ARTYKULY sorted by sortuj_po (a column
 -- of the list or an article field) in direction sort_kierunek (ASC / DESC), then by name; the
 -- number of all rows in ilosc_rekordow. The card view reads the columns by position
--- (INDEKS_KATALOGOWY 6, JEST_OPIS 9, PODZIELNA 13, DOSTEPNE 14-16, PROMOCJA_DO 21 ...
--- RODZAJ_PROMOCJI 31).
+-- (NAZWA 4, NAZWA_DLUGA 5, INDEKS_KATALOGOWY 6, JEST_OPIS 9, ID_JEDNOSTKI 10, JM 11, PODZIELNA 13,
+-- DOSTEPNE 14-16, CENA_BRUTTO 18, PROMOCJA_DO 21 ... RODZAJ_PROMOCJI 31).
 CREATE PROCEDURE RT_StronaArtykulow (
     IN nr_strony INT,
     IN ilosc_wierszy VARCHAR(30),
@@ -1735,8 +1735,8 @@ BEGIN
     SET pole = UPPER(IFNULL(NULLIF(TRIM(sortuj_po), ''), 'NAZWA'));
     SET malejaco = CASE WHEN UPPER(IFNULL(sort_kierunek, 'ASC')) = 'DESC' THEN 1 ELSE 0 END;
     SET ilosc_rekordow = (SELECT COUNT(*) FROM TMP_ARTYKULY);
-    SELECT s.ID_ARTYKULU, s.ID_MAGAZYNU, s.NAZWA, s.NAZWA_DLUGA, s.INDEKS_HANDLOWY, s.KOD_VAT, s.INDEKS_KATALOGOWY,
-           s.POLE_1, s.POLE_2, s.JEST_OPIS, s.OPIS, s.ID_JEDNOSTKI, s.JM, s.PODZIELNA, s.DOSTEPNE, s.DOSTEPNE_MASK,
+    SELECT s.ID_ARTYKULU, s.ID_MAGAZYNU, s.INDEKS_HANDLOWY, s.KOD_VAT, s.NAZWA, s.NAZWA_DLUGA, s.INDEKS_KATALOGOWY,
+           s.POLE_1, s.POLE_2, s.JEST_OPIS, s.ID_JEDNOSTKI, s.JM, s.OPIS, s.PODZIELNA, s.DOSTEPNE, s.DOSTEPNE_MASK,
            s.DOSTEPNE_TN, s.CENA_NETTO, s.CENA_BRUTTO, s.RABAT, s.PRZELICZNIK, s.PROMOCJA_DO, s.CZY_PROMOCJA,
            s.CENA_PROMOCJI_N, s.CENA_PROMOCJI_B, s.JEST_ZDJECIE, s.CZY_NOWOSC, s.CZY_ZAMIENNIKI, s.CZY_WIAZANE,
            s.PRG_ILOSC, s.PRG_LOJAL, s.RODZAJ_PROMOCJI
