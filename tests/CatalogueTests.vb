@@ -91,6 +91,25 @@ Public Class CatalogueTests
                     Assert.Equal("Nazwa|Indeks|Indeks handlowy|Jm|Cena netto|Cena brutto", wiersze(0))
                     Assert.Equal("Młotek ślusarski 500 g|MLT-500|H-1001|szt.|32.50|39.98", wiersze(1))
                     Assert.Equal(2, wiersze.Length)
+                    ' The ł of Młotek: C5 82 in UTF-8, B3 in code page 1250.
+                    Dim bajty = Function(kodowanie As String)
+                                    Using klient As New WebClient()
+                                        klient.Headers(HttpRequestHeader.Cookie) = gosc.Ciasteczka.GetCookieHeader(New Uri(Site.Adres))
+                                        Dim pola As New Specialized.NameValueCollection()
+                                        For Each pole In Site.UkrytePola(gosc.Pobierz("/sklep.aspx").Tresc)
+                                            pola(pole.Key) = pole.Value
+                                        Next
+                                        pola(P & "tbWyszukaj") = "otek ś"
+                                        pola(P & "dlSzukajPo") = "NAZWA"
+                                        pola(P & "ddlSeparator") = "|"
+                                        pola(P & "ddlStronaKodowa") = kodowanie
+                                        pola(P & "bEksport") = "Eksport"
+                                        Dim dane = klient.UploadValues(Site.Adres & "/sklep.aspx", pola)
+                                        Return dane.Skip(Array.IndexOf(dane, CByte(10)) + 2).Take(2).ToArray()
+                                    End Using
+                                End Function
+                    Assert.Equal(New Byte() {&HC5, &H82}, bajty("UTF"))
+                    Assert.Equal(New Byte() {&HB3, AscW("o")}, bajty("WINDOWS"))
                 End Sub)
     End Sub
 

@@ -268,7 +268,7 @@ Partial Public Class sklep
     End Function
 
     Private Function ConvertToWindows(ByVal input As String) As String
-        Dim bytes As Byte() = Encoding.Default.GetBytes(input)
+        Dim bytes As Byte() = Encoding.GetEncoding(1250).GetBytes(input)
         Dim utf8System = Encoding.GetEncoding(1250).GetString(bytes)
         Return utf8System
     End Function
