@@ -117,16 +117,23 @@ Public Class DefinitionsTests
         Dim s = Admin(p)
         Dim tech = Site.Sql("SELECT KOMUNIKAT_TECH FROM KOMUNIKAT_TECH"), info = Site.Sql("SELECT TEKST FROM KOMUNIKATY WHERE ID_KOMUNIKATU = 1")
         Dim opis = Site.Sql("SELECT ZAWARTOSC FROM METATAGI WHERE ID_TAGA = 1"), slowa = Site.Sql("SELECT ZAWARTOSC FROM METATAGI WHERE ID_TAGA = 2")
-        Dim filtr = Site.Sql("SELECT WARTOSC FROM KONFIGURATOR WHERE ID_ZAPISU = 13")
+        Dim filtr = Site.Sql("SELECT WARTOSC FROM KONFIGURATOR WHERE ID_ZAPISU = 13"), kategoria = Site.Sql("SELECT WARTOSC FROM KONFIGURATOR WHERE ID_ZAPISU = 4")
         Try
             Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(Wyslij(s, p, "bNaglowek", "tbTech", "Przerwa testowa", "tbInformacje", "Info testowe"), "lInfo"))
             Assert.Equal("Przerwa testowa", Site.Sql("SELECT KOMUNIKAT_TECH FROM KOMUNIKAT_TECH"))
             Assert.Contains("Info testowe", New Site().Pobierz("/Info/info.aspx?id=1").Tresc)
             Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(Wyslij(s, p, "bZapiszMeta", "tbMetaOpis", "Opis testowy", "tbMetaSlowa", "slowa"), "lInfoMeta"))
             Assert.Equal("Opis testowy", Site.Sql("SELECT ZAWARTOSC FROM METATAGI WHERE ID_TAGA = 1"))
-            Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(Wyslij(s, p, "bZapiszFiltry", "tbWyszukajPo", "mlotek"), "lStartoweFiltryInfo"))
+            ' The start category: Chemia budowlana chosen in the tree (the flat tree, KJ).
+            Dim filtry = Wyslij(s, p, "=tvKategorie|sel|0_0")
+            Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(Wyslij(s, filtry, "bZapiszFiltry", "tbWyszukajPo", "mlotek"), "lStartoweFiltryInfo"))
             Assert.Equal("mlotek", Site.Sql("SELECT WARTOSC FROM KONFIGURATOR WHERE ID_ZAPISU = 13"))
-            Assert.Contains("value=""mlotek""", New Site().Pobierz("/sklep.aspx").Tresc)
+            Site.ZOferta("A2_", Sub()
+                                    Dim sklep = New Site().Pobierz("/sklep.aspx").Tresc
+                                    Assert.Contains("value=""mlotek""", sklep)
+                                    Assert.Equal("Chemia budowlana", Site.Etykieta(sklep, "lWybKat"))
+                                End Sub)
+            Assert.Contains("selnode", Regex.Match(s.Pobierz("/Admin/definicje.aspx").Tresc, "<a [^>]*>Chemia budowlana<").Value)
             Assert.Equal("Nie ma w magazynie kartoteki o numerze 999999", Site.Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "999999"), "lUslugaKom"))
             Assert.Equal("Podłączono kartotekę kosztu wysyłki", Site.Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "1"), "lUslugaKom"))
             Assert.Equal(1, CInt(Site.Sql("SELECT ID_USLUGI FROM KART_KOSZT_WYS")))
@@ -136,6 +143,7 @@ Public Class DefinitionsTests
             Site.Sql("SH_UpdateMetatag", New SqlClient.SqlParameter("@id_taga", 1), New SqlClient.SqlParameter("@zawartosc", opis))
             Site.Sql("SH_UpdateMetatag", New SqlClient.SqlParameter("@id_taga", 2), New SqlClient.SqlParameter("@zawartosc", slowa))
             Site.Sql("SH_UpdateKonfigurator", New SqlClient.SqlParameter("@id_zapisu", 13), New SqlClient.SqlParameter("@wartosc", filtr))
+            Site.Sql("SH_UpdateKonfigurator", New SqlClient.SqlParameter("@id_zapisu", 4), New SqlClient.SqlParameter("@wartosc", kategoria))
             Site.Sql("SH_CzyscKartKosztWysMag")
         End Try
     End Sub

@@ -428,7 +428,7 @@ Partial Public Class Definicje
         ZapiszUstawieniaFiltrow(2, tn(cbPromo.Checked))
         ZapiszUstawieniaFiltrow(3, tn(cbTylkoNowosci.Checked))
         If tvKategorie.SelectedNode IsNot Nothing Then
-            ZapiszUstawieniaFiltrow(If(sTypDrzewa = "KW", 5, 4), tvKategorie.SelectedNode.Value)
+            ZapiszUstawieniaFiltrow(If(sTypDrzewa = "KW", 5, 4), tvKategorie.SelectedNode.ValuePath)
         End If
         ZapiszUstawieniaFiltrow(6, ddlWyszukajPo.SelectedValue)
         ZapiszUstawieniaFiltrow(7, tn(cbTylkoPunkty.Checked))
