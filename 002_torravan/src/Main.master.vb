@@ -296,7 +296,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Protected Function ZapiszSesje(ByVal idUzytkownika As Integer, ByVal IP As String) As String
+    Public Function ZapiszSesje(ByVal idUzytkownika As Integer, ByVal IP As String) As String
         Dim Conn As SqlConnection = GlobalMod.Conn
         Dim Cmd As New SqlCommand("SH_InsertSesja", Conn)
         Cmd.CommandType = CommandType.StoredProcedure

@@ -380,6 +380,8 @@ Public Class podgladzam
     Private Sub lbKopiuj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbKopiuj.Click
         ' A missing cart id converts to 0 and is treated as having no cart yet.
         Dim idKoszyka As Decimal = HttpContext.Current.Session("idKoszyka")
+        ' A sent order ends the shop session, so the copy opens a new one as the catalogue's add does.
+        If HttpContext.Current.Session("idSesji") = "" Then HttpContext.Current.Session.Add("idSesji", CType(Master, Main).ZapiszSesje(HttpContext.Current.Session("idUzytkownika"), HttpContext.Current.Session("IP")))
         If idKoszyka = 0 Then
             Dim id_koszyka As Decimal = SqlKopiujPozycje()
             ' Only a positive id is stored as the new cart. 0 means the procedure returned no

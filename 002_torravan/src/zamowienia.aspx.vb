@@ -216,6 +216,8 @@ Partial Public Class zamowienia
             Dim rowKlient As GridViewRow = gvZamowienia.Rows(inx)
 
             Dim myId As Integer = Convert.ToInt32(gvZamowienia.DataKeys(inx).Value)
+            ' A sent order ends the shop session, so the copy opens a new one as the catalogue's add does.
+            If HttpContext.Current.Session("idSesji") = "" Then HttpContext.Current.Session.Add("idSesji", CType(Master, Main).ZapiszSesje(HttpContext.Current.Session("idUzytkownika"), HttpContext.Current.Session("IP")))
             If idKoszyka = 0 Then
                 ' With no cart, the cart id returned by the procedure becomes the session's cart.
                 ' A result of 0 means the copy was refused.
