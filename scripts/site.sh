@@ -1,14 +1,15 @@
 #!/usr/bin/env bash
 # Lays out the built site in site/ as ASP.NET's precompiled sites are: bin/ with the assemblies,
 # a *.compiled descriptor and a marker file for every page and master page, PrecompiledApp.config,
-# web.config, Global.asax, App_Data/ustawienia.xml, App_Browsers/, css/, js/ and blank pictures.
+# web.config, the pages b2b.aspx and tech.aspx frame (b2b.html, tech.html: blank, for the shop's
+# owner to fill), Global.asax, App_Data/ustawienia.xml, App_Browsers/, css/, js/ and blank pictures.
 set -e
 cd "$(dirname "$0")/.."
 site=site
 out=003_ASP/src/bin/Debug/net48
 mkdir -p $site/bin $site/App_Data $site/App_Browsers $site/Obrazki/mini $site/css $site/js
 cp $out/*.dll 001_ASP/src/bin/Debug/net48/App_Browsers.dll $site/bin/
-cp 002_torravan/site/web.config 002_torravan/site/PrecompiledApp.config $site/
+cp 002_torravan/site/web.config 002_torravan/site/PrecompiledApp.config 002_torravan/site/b2b.html 002_torravan/site/tech.html $site/
 cp 002_torravan/site/torravan.browser $site/App_Browsers/
 cp 002_torravan/site/css/*.css $site/css/; cp 002_torravan/site/js/*.js $site/js/
 [ -f $site/App_Data/ustawienia.xml ] || cp 002_torravan/site/ustawienia.xml $site/App_Data/

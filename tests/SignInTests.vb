@@ -73,7 +73,10 @@ Public Class SignInTests
             Dim s As New Site()
             Assert.Equal("/b2b.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
             Assert.Equal("/default.aspx", Sciezka(s.Pobierz("/sklep.aspx").Przekierowanie))
-            Assert.Contains("tylko dla zarejestrowanych klientów", s.Pobierz("/b2b.aspx").Tresc)
+            Dim b2b = s.Pobierz("/b2b.aspx").Tresc
+            Assert.Contains("tylko dla zarejestrowanych klientów", b2b)
+            Assert.Contains("src=""../b2b.html""", b2b)
+            Assert.Equal(200, s.Pobierz("/b2b.html").Status)
             Assert.Contains("Nieprawidłowe dane logowania", s.Zaloguj(Klient, "zle", "/b2b.aspx").Tresc)
             Assert.Equal("/sklep.aspx?k=0", Sciezka(s.Zaloguj(Klient, HasloKlienta, "/b2b.aspx").Przekierowanie))
             s.Postback("/b2b.aspx", s.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
@@ -90,7 +93,10 @@ Public Class SignInTests
             Site.Restartuj()
             Dim s As New Site()
             Assert.Equal("/tech.aspx", Sciezka(s.Pobierz("/default.aspx").Przekierowanie))
-            Assert.Contains("Trwa przerwa techniczna", s.Pobierz("/tech.aspx").Tresc)
+            Dim tech = s.Pobierz("/tech.aspx").Tresc
+            Assert.Contains("Trwa przerwa techniczna", tech)
+            Assert.Contains("src=""tech.html""", tech)
+            Assert.Equal(200, s.Pobierz("/tech.html").Status)
             ' A customer stays on the technical page.
             Dim odp = s.Zaloguj(Klient, HasloKlienta, "/tech.aspx")
             Assert.Equal(200, odp.Status)
