@@ -10,7 +10,9 @@
 # TARGETDIR  the site's folder, as laid out before the custom action runs: the installer writes
 #            App_Data/ustawienia.xml there and reads its scripts from bin/.
 # Parameters the installer reads (Installer.vb), set from the environment:
-#   radioB   RADIOB, default 1: "1" switches the replication on after a full install, else off.
+#   radioB   RADIOB, default 1: a full install writes it to parameter 8, the B2B mode: "1" writes
+#            TAK (the shop open to signed-in clients only, guests get b2b.aspx), else NIE (open to
+#            all). So the default makes a shop closed to guests; RADIOB=0 an open one.
 #   iisv     IISV, default "#7": the IIS version tag; its second character is IIS's major version,
 #            which picks the account Commit grants App_Data and Obrazki to (cacls, Windows only:
 #            here it fails, and Commit goes on, as it does on any error there).
@@ -24,7 +26,7 @@ cd "$(dirname "$0")/.."
 ODINSTALUJ=()
 if [ "${1:-}" = "--uninstall" ]; then ODINSTALUJ=(/uninstall); shift; fi
 if [ $# -lt 1 ]; then
-    sed -n "2,24p" "$0" >&2
+    sed -n "2,22p" "$0" >&2
     exit 2
 fi
 TARGETDIR="$(cd "$1" && pwd)/"

@@ -139,13 +139,16 @@ Module InstallUtil
         Return wynik
     End Function
 
-    ''' <summary>Calls one of the protected OnBefore.../OnAfter... steps of an installer.</summary>
+    ''' <summary>
+    ''' Calls one of the protected OnBefore.../OnAfter... steps of an installer. What the step threw
+    ''' goes on as the inner exception, whose message Blad prints (Mono's InstallException drops it).
+    ''' </summary>
     Private Sub Wywolaj(ByVal instalator As Installer, ByVal metoda As String, ByVal stan As IDictionary)
         Dim m As MethodInfo = GetType(Installer).GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic)
         Try
             m.Invoke(instalator, New Object() {stan})
         Catch ex As TargetInvocationException
-            Throw New InstallException("An error occurred in " & metoda & ".", ex.InnerException)
+            Throw New InvalidOperationException("An error occurred in " & metoda & ".", ex.InnerException)
         End Try
     End Sub
 

@@ -1,7 +1,7 @@
 #!/bin/bash
 # Stand-in for SQL Server, database side: configures, starts and stops MariaDB (Debian's
-# mariadb-server) and the TDS listener stubs/TdsServer (TdsServer.exe under mono, built by the
-# coordinator's build) that speaks to SqlClient on 127.0.0.1:1433 and hands everything to MariaDB.
+# mariadb-server) and the TDS listener stubs/TdsServer (TdsServer.exe under mono, built by
+# scripts/build.sh) that speaks to SqlClient on 127.0.0.1:1433 and hands everything to MariaDB.
 #   db.sh setup   write the MariaDB configuration (lower_case_table_names=1, event scheduler on,
 #                 127.0.0.1 only); a data directory made without that setting is moved aside to
 #                 /var/lib/mysql.old-<time> and made anew with mariadb-install-db
