@@ -16,6 +16,33 @@ Public Class LicenceTechnicalTests
         Return s.Postback(strona, otwarta.Tresc, pola.Select(Function(p, i) If(i Mod 2 = 1 OrElse p.StartsWith("__"), p, Pole & p)).ToArray())
     End Function
 
+    ''' <summary>
+    ''' Klik as the admin on a button that restarts the application: the click sends the admin to the
+    ''' start page and from there to the shop; a moment later the application goes down, and its start
+    ''' on the next request ends the open sessions (here one put in SESJE before the click).
+    ''' </summary>
+    Private Shared Sub KlikZRestartem(strona As String, ParamArray pola() As String)
+        Site.Sql("INSERT INTO SESJE (ID_SESJI, NUMER_IP, DATA_SESJI) VALUES ('a7-reset', '127.0.0.1', NOW())")
+        Try
+            Dim s = Site.Administrator()
+            Dim odp = Klik(s, strona, pola)
+            Assert.Equal(302, odp.Status)
+            Assert.Equal("/default.aspx", odp.Przekierowanie)
+            Assert.Equal("/sklep.aspx", s.Pobierz("/default.aspx").Przekierowanie)
+            Assert.Equal(200, s.Pobierz("/sklep.aspx").Status)
+            Dim zakonczona As Boolean = False
+            For i = 1 To 10
+                Threading.Thread.Sleep(1000)
+                Assert.Equal("/sklep.aspx", Site.PoRestarcie().Przekierowanie)
+                zakonczona = Not IsDBNull(Site.Sql("SELECT DATA_ZAKONCZENIA FROM SESJE WHERE ID_SESJI='a7-reset'"))
+                If zakonczona Then Exit For
+            Next
+            Assert.True(zakonczona)
+        Finally
+            Site.Sql("DELETE FROM SESJE WHERE ID_SESJI='a7-reset'")
+        End Try
+    End Sub
+
     Private Shared Function PoleTekstowe(html As String, id As String) As String
         Dim znacznik = Regex.Match(html, "<input[^>]*name=""[^""]*\$" & id & """[^>]*>").Value
         Return WebUtility.HtmlDecode(Regex.Match(znacznik, "value=""([^""]*)""").Groups(1).Value)
@@ -98,9 +125,9 @@ Public Class LicenceTechnicalTests
         Dim plik = Path.Combine(Site.Katalog, "site", "App_Data", "licencja.xml")
         Dim przed = New FileInfo(Smtp).Length
         Try
-            Dim odp = Klik(Site.Administrator(), "/Admin/licencja.aspx", "tbNrLic", "L00004", "tbKodInst", "KI-2014-000004", "tbNIP", "5250001009",
+            ' The page restarts the application after the mail.
+            KlikZRestartem("/Admin/licencja.aspx", "tbNrLic", "L00004", "tbKodInst", "KI-2014-000004", "tbNIP", "5250001009",
                            "tbEmail", "biuro@firma.local", "tbKodAkt", "", "__EVENTTARGET", Pole & "lbWyslijZamowienie")
-            Assert.Equal(302, odp.Status)
             Dim xml = File.ReadAllText(plik)
             Assert.Contains("<nrlicencji>L00004</nrlicencji>", xml)
             Assert.Contains("<wersja>2014.1.1</wersja>", xml)
@@ -113,8 +140,6 @@ Public Class LicenceTechnicalTests
             Dim mail = poczta.Substring(poczta.LastIndexOf("To: licencje@producent.example"))
             Dim zalacznik = Regex.Match(mail, "filename=licencja.xml\s+([A-Za-z0-9+/=\s]+?)\s+--").Groups(1).Value
             Assert.Contains("<nrlicencji>L00004</nrlicencji>", Text.Encoding.UTF8.GetString(Convert.FromBase64String(zalacznik)))
-            ' The page restarts the application after the mail; the site answers again.
-            Assert.Equal(302, Site.PoRestarcie().Status)
         Finally
             Przywroc("LICENCJA")
             File.Delete(plik)
@@ -254,21 +279,6 @@ Public Class LicenceTechnicalTests
 
     <Fact>
     Public Sub ResetEndsEverySessionAndStartsTheApplicationAgain()
-        Site.Sql("INSERT INTO SESJE (ID_SESJI, NUMER_IP, DATA_SESJI) VALUES ('a7-reset', '127.0.0.1', NOW())")
-        Try
-            Dim odp = Klik(Site.Administrator(), "/Admin/techniczna.aspx", "bReset", "Restart")
-            Assert.Equal(302, odp.Status)
-            ' The application starts again on the next request, and its start ends the open sessions.
-            Dim zakonczona As Boolean = False
-            For i = 1 To 10
-                Assert.Equal(302, Site.PoRestarcie().Status)
-                zakonczona = Not IsDBNull(Site.Sql("SELECT DATA_ZAKONCZENIA FROM SESJE WHERE ID_SESJI='a7-reset'"))
-                If zakonczona Then Exit For
-                Threading.Thread.Sleep(1000)
-            Next
-            Assert.True(zakonczona)
-        Finally
-            Site.Sql("DELETE FROM SESJE WHERE ID_SESJI='a7-reset'")
-        End Try
+        KlikZRestartem("/Admin/techniczna.aspx", "bReset", "Restart")
     End Sub
 End Class

@@ -389,7 +389,12 @@ Public Partial Class licencja
     ' Obejście powodujące zniszczenie domeny programu (obiektów tabeli Application, Cache)
     ' i zrestartowanie go tak, jakby ponownie został włączony 
 
-    HttpRuntime.UnloadAppDomain()
+    ' Mono wyładowuje domenę od razu i przerywa żądanie, które o to prosi, więc wyładowanie
+    ' następuje chwilę później, gdy to żądanie już odpowie.
+    System.Threading.ThreadPool.QueueUserWorkItem(Sub(stan)
+                                                    System.Threading.Thread.Sleep(1000)
+                                                    HttpRuntime.UnloadAppDomain()
+                                                  End Sub)
 
     Dim client As System.Net.WebClient = Nothing
     Try

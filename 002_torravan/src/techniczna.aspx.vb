@@ -225,7 +225,12 @@ Public Class techniczna
     End Sub
     Private Sub Restart()
         ' The application is unloaded and starts again on the next request it receives.
-        HttpRuntime.UnloadAppDomain()
+        ' Mono unloads at once and aborts the request that asked for it, so the unload is asked
+        ' for a moment later, after this request has answered.
+        System.Threading.ThreadPool.QueueUserWorkItem(Sub(stan)
+                                                          System.Threading.Thread.Sleep(1000)
+                                                          HttpRuntime.UnloadAppDomain()
+                                                      End Sub)
         Dim client As WebClient = Nothing
         Try
             Dim dane As Byte()
