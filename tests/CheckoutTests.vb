@@ -105,6 +105,25 @@ Public Class CheckoutTests
     End Sub
 
     <Fact>
+    Public Sub CopyOrderRightAfterSendingOneInTheSameSignIn()
+        ZOferta(Sub()
+                    Dim s As New Site()
+                    Dim zamawiam = {P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"}
+                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", Koszyk(s, True), zamawiam).Przekierowanie)
+                    ' The order just sent (the first row) back into a cart from the list, then, after sending that cart, from the preview.
+                    Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
+                    Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/zamowienia.aspx", lista, P & "gvZamowienia$ctl02$ibKopiuj.x", "1", P & "gvZamowienia$ctl02$ibKopiuj.y", "1").Przekierowanie)
+                    Dim kopia = s.Pobierz("/Koszyk/koszyk.aspx").Tresc
+                    Assert.Contains("Farba emulsyjna biała 10 l", kopia)
+                    Assert.Contains("Klej do płytek", kopia)
+                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", kopia, zamawiam).Przekierowanie)
+                    s.Postback("/zamowienia.aspx", s.Pobierz("/zamowienia.aspx").Tresc, "__EVENTTARGET", P & "gvZamowienia$ctl02$lbNumer")
+                    Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "__EVENTTARGET", P & "lbKopiuj").Przekierowanie)
+                    Assert.Contains("Klej do płytek", s.Pobierz("/Koszyk/koszyk.aspx").Tresc)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AuthorisationMailLinksConfirmOrCancelOnce()
         Site.UstawParametr(39, "TAK")
         Site.Restartuj()

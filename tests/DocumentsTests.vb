@@ -139,35 +139,6 @@ Public Class DocumentsTests
     End Sub
 
     <Fact>
-    Public Sub CopyOrderRightAfterSendingOneInTheSameSignIn()
-        Const P As String = "ctl00$ContentDane$"
-        Site.ZOferta("S7_", Sub()
-                         Dim ostatnie = CLng(Site.Sql("SELECT IFNULL(MAX(ID_ZAMOWIENIA), 0) FROM ZAMOWIENIA"))
-                         Try
-                             Site.Sql("DELETE FROM KOSZYKI WHERE ID_UZYTKOWNIKA = 2")
-                             Dim s = Site.Klient()
-                             s.Postback("/sklep.aspx", s.Pobierz("/sklep.aspx").Tresc, P & "gvArtykuly$ctl02$tbIlosc", "2", P & "gvArtykuly$ctl06$tbIlosc", "1", "__EVENTTARGET", P & "lbDodajWypelnione")
-                             Dim zamawiam = {P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"}
-                             Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", s.Pobierz("/Koszyk/koszyk.aspx").Tresc, zamawiam).Przekierowanie)
-                             ' The order just sent (the first row) back into a cart from the list, then, after sending that cart, from the preview.
-                             Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
-                             Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/zamowienia.aspx", lista, P & "gvZamowienia$ctl02$ibKopiuj.x", "1", P & "gvZamowienia$ctl02$ibKopiuj.y", "1").Przekierowanie)
-                             Dim koszyk = s.Pobierz("/Koszyk/koszyk.aspx").Tresc
-                             Assert.Contains("Farba emulsyjna biała 10 l", koszyk)
-                             Assert.Contains("Klej do płytek", koszyk)
-                             Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", koszyk, zamawiam).Przekierowanie)
-                             s.Postback("/zamowienia.aspx", s.Pobierz("/zamowienia.aspx").Tresc, "__EVENTTARGET", P & "gvZamowienia$ctl02$lbNumer")
-                             Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "__EVENTTARGET", P & "lbKopiuj").Przekierowanie)
-                             Assert.Contains("Klej do płytek", s.Pobierz("/Koszyk/koszyk.aspx").Tresc)
-                         Finally
-                             For Each t In {"MAGAZYN.POZYCJA_ZAMOWIENIA", "MAGAZYN.ZAMOWIENIE", "MAG_POZYCJA_ZAMOWIENIA", "MAG_ZAMOWIENIE"}
-                                 Site.Sql("DELETE x FROM " & t & " x JOIN ZAMOWIENIA z ON z.ID_ZAMOWIENIA_MAG = x.ID_ZAMOWIENIA WHERE z.ID_ZAMOWIENIA > @z", New SqlParameter("@z", ostatnie))
-                             Next
-                         End Try
-                     End Sub, "KOSZYKI", "POZYCJE_KOSZYKA", "ZAMOWIENIA")
-    End Sub
-
-    <Fact>
     Public Sub InvoicesListPaymentsAndPreview()
         Dim s = Site.Klient()
         Dim lista = s.Pobierz("/faktury.aspx").Tresc
