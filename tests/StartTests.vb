@@ -75,4 +75,15 @@ Public Class StartTests
         Assert.Equal(302, powrot.Status)
         Assert.Equal("/default.aspx", New Uri(New Uri(Site.Adres), powrot.Przekierowanie).AbsolutePath)
     End Sub
+
+    <Fact>
+    Public Sub VisitorsArrivingAtOnceAllGetTheShop()
+        ' The shop's meta tags are read again on every page, into a table that all requests share.
+        For proba = 1 To 10
+            Dim wizyty = Enumerable.Range(0, 4).Select(Function(i) Threading.Tasks.Task.Run(Function() New Site().Pobierz("/sklep.aspx"))).ToArray()
+            For Each w In wizyty
+                Assert.Equal((200, CStr(Nothing)), (w.Result.Status, w.Result.Przekierowanie))
+            Next
+        Next
+    End Sub
 End Class

@@ -154,14 +154,15 @@ Public Module GlobalMod
         Dim cmd As New SqlCommand("SH_SelectMetatagi", conn)
         cmd.CommandType = CommandType.StoredProcedure
         da.SelectCommand = cmd
-        dtMeta = New DataTable
+        Dim dt As New DataTable
         Try
             conn.Open()
-            da.Fill(dtMeta)
+            da.Fill(dt)
         Finally
             da.Dispose()
             If conn.State = ConnectionState.Open Then conn.Close()
         End Try
+        dtMeta = dt
         If dtMeta.Rows.Count > 0 Then
             ' A null value gives a single space here but an empty string through the Metatag
             ' getter.
