@@ -593,7 +593,7 @@ Public Class Artykuly
         ElseIf wartosc = "Indeks handlowy" Then
             wartosc = "INDEKS_HANDLOWY"
         Else
-            wartosc = "Nazwa"
+            wartosc = "NAZWA"
         End If
         Return wartosc
     End Function
@@ -1578,7 +1578,9 @@ Public Class Artykuly
                 ' is not connected is left alone.
                 If (RowLevelCheckBox.Checked) Then
                     Dim cbNowosc As CheckBox = CType(row.FindControl("cbNowosc"), CheckBox)
-                    Dim cbDostepny As CheckBox = If(CType(row.FindControl("cbDostepny"), CheckBox), New CheckBox With {.Visible = False})
+                    ' After a postback Mono rebuilds the hidden column's cell as well, with the box visible,
+                    ' so parameter 31 decides here, as in row binding.
+                    Dim cbDostepny As CheckBox = If(czyStanyMask = 2, CType(row.FindControl("cbDostepny"), CheckBox), New CheckBox With {.Visible = False})
 
                     Dim czyNowosc As Integer
                     Dim czyDostepny As Integer
@@ -1606,19 +1608,20 @@ Public Class Artykuly
                                 If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("CZY_NOWOSC").ToString() <> czyNowosc _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("RODZAJ_PROMOCJI") <> dlPw.SelectedValue _
-                                Or gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY") <> czyDostepny Then
+                                Or IIf(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")) <> czyDostepny Then
                                     UpdateTowar(CDec(idArt), CDec(PoziomCena.SelectedValue), czyNowosc, dlPw.SelectedValue, czyDostepny)
                                 End If
                             Else
                                 If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("CZY_NOWOSC").ToString() <> czyNowosc _
-                                Or gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY") <> czyDostepny Then
+                                Or IIf(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")) <> czyDostepny Then
                                     UpdateTowar(CDec(idArt), CDec(PoziomCena.SelectedValue), czyNowosc, "", czyDostepny)
                                 End If
                             End If
                         Else
-                            czyDostepny = 0
-                            If cbDostepny.Visible Then
+                            ' The flag is not on the form here, so the stored value is sent back unchanged.
+                            czyDostepny = If(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, CInt(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")))
+                            If Not cbDostepny.Visible Then
                                 If dlPw.Visible Then
                                     If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _
                                     Or gvArtykuly.DataKeys(row.RowIndex)("CZY_NOWOSC").ToString() <> czyNowosc _
@@ -2044,6 +2047,7 @@ Public Class Artykuly
         sTypDrzewa = GlobalMod.Param(12)
         iloscRekordow = tvKategorie.CheckedNodes.Count
         iloscDodanych = 0
+        Try
 
         For Each dizNode As TreeNode In tvKategorie.CheckedNodes
             ' Here only "KJ" sends the node value as a category id. Every other tree type sends it
@@ -2054,7 +2058,9 @@ Public Class Artykuly
                 iloscDodanych += DodajArtykulyKategorii(0, dizNode.Value)
             End If
         Next
-        JobStart()
+        Finally
+            JobStart()
+        End Try
         lError.Text = ""
 
         linfoKat.CssClass = "obszKomInfo"
@@ -2076,6 +2082,7 @@ Public Class Artykuly
         sTypDrzewa = GlobalMod.Param(12)
         iloscRekordow = tvKategorie.CheckedNodes.Count
         iloscUsunietych = 0
+        Try
 
         For Each dizNode As TreeNode In tvKategorie.CheckedNodes
             If sTypDrzewa = "KJ" Then
@@ -2084,7 +2091,9 @@ Public Class Artykuly
                 iloscUsunietych += UsunArtykulyKategorii(0, dizNode.Value)
             End If
         Next
-        JobStart()
+        Finally
+            JobStart()
+        End Try
         linfoKat.CssClass = "obszKomInfo"
         linfoKat.Text = "Odłączono " & iloscUsunietych & " artykułów."
         lError.Text = ""
@@ -2105,6 +2114,7 @@ Public Class Artykuly
         sTypDrzewa = GlobalMod.Param(12)
         iloscRekordow = tvKategorie.CheckedNodes.Count
         iloscZmienionych = 0
+        Try
 
         For Each dizNode As TreeNode In tvKategorie.CheckedNodes
             If sTypDrzewa = "KJ" Then
@@ -2113,7 +2123,9 @@ Public Class Artykuly
                 iloscZmienionych += GrupowaZmianaCen(0, dizNode.Value)
             End If
         Next
-        JobStart()
+        Finally
+            JobStart()
+        End Try
         lInfoZmianaCen.CssClass = "obszKomInfo"
         lInfoZmianaCen.Text = "Zmieniono poziom cen dla " & iloscZmienionych & " artykułów."
         lError.Text = ""
@@ -2275,7 +2287,6 @@ Public Class Artykuly
         Catch ex As Exception
             ' Errors are logged and shown in lSynchro rather than thrown, so bSynch_Click goes on
             ' to refresh the list and call JobStart itself.
-            JobStart()
             Log(ex.StackTrace.ToString() + ": " + ex.Message, "artykuly.aspx [PodlaczArtykulyZMaga]")
             lSynchro.Text = "Wystąpił błąd podczas synchronizacji artykłów!"
         Finally
@@ -2302,7 +2313,7 @@ Public Class Artykuly
             ' Synchronisation connects the articles flagged in the accounting system and
             ' disconnects the previously connected ones, as the confirm text states.
             Dim iloscPodlaczonych As Integer = PodlaczArtykulyZMaga()
-            lSynchro.Text = "Podłączono " & iloscPodlaczonych & " artykułów."
+            If lSynchro.Text = "" Then lSynchro.Text = "Podłączono " & iloscPodlaczonych & " artykułów."
             OdswiezZawartosc(1, GridViewSortExpression, GridViewSortDirection)
             JobStart()
         End If
@@ -2325,8 +2336,11 @@ Public Class Artykuly
             Sw = IO.File.AppendText(Server.MapPath("~/App_Data/log.txt"))
 
             ' arguments: text to write
-            Sw.WriteLine(LogTxt)
-            Sw.Close()
+            Try
+                Sw.WriteLine(LogTxt)
+            Finally
+                Sw.Close()
+            End Try
         Catch ex As Exception
         End Try
     End Sub
@@ -2390,8 +2404,11 @@ Public Class Artykuly
             Exit Sub
         End If
         JobStop()
-        iloscDodanych = DodajArtykulyZMagazynu()
-        JobStart()
+        Try
+            iloscDodanych = DodajArtykulyZMagazynu()
+        Finally
+            JobStart()
+        End Try
         linfoKat.CssClass = "obszKomInfo"
         linfoKat.Text = "Podłączono " & iloscDodanych & " artykułów."
         lError.Text = ""
