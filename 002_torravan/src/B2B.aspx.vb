@@ -267,7 +267,7 @@ Partial Public Class b2b
         ' An empty list is the only signal of a failed login: bZaloguj_Click checks Count = 0
         ' before reading any index, so a NULL user id must keep returning here before anything is
         ' added.
-        Dim id As Integer = Convert.ToInt16(idu.Value)
+        Dim id As Integer = Convert.ToInt32(idu.Value)
         Dim idgr As Integer
         Dim cMag As String
         Dim cStan As String
@@ -292,7 +292,7 @@ Partial Public Class b2b
         Dim cExportTxt As String
 
         ' A NULL group becomes 0, which is never treated as group 1 (admin).
-        If IsDBNull(idg.Value) Then idgr = 0 Else idgr = Convert.ToInt16(idg.Value)
+        If IsDBNull(idg.Value) Then idgr = 0 Else idgr = Convert.ToInt32(idg.Value)
 
         cMag = czyMag.Value
         cStan = czyStan.Value
@@ -392,9 +392,9 @@ Partial Public Class b2b
             Dim ip As Object = Request.ServerVariables("HTTP_X_FORWARDED_FOR")
             If ip = "" Then ip = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
 
-            ' A session row is created only when the web session has none yet, so a second login
-            ' in the same browser session reuses the existing idSesji.
-            If Current.Session("idSesji") = "" Then
+            ' A session row is created when the web session has none yet or when the user's
+            ' earlier rows were removed above; otherwise the existing idSesji is reused.
+            If Current.Session("idSesji") = "" OrElse czyZal <> "" Then
                 Dim idSesji As String = ZapiszSesje(al(0), ip)
                 Current.Session.Add("IP", ip)
                 Current.Session.Add("idSesji", idSesji)
@@ -414,6 +414,7 @@ Partial Public Class b2b
             ' Session.Add overwrites a key that already exists, so a repeated login replaces the
             ' earlier rights instead of failing.
             Current.Session.Add("IdUzytkownika", al(0))
+            Current.Session.Remove("Admin")
             Current.Session.Add("CzyMagazyny", al(2))
             Current.Session.Add("CzyStany", al(3))
             Current.Session.Add("CzyZamowienia", al(4))
@@ -444,10 +445,12 @@ Partial Public Class b2b
             Dim ip As Object = Request.ServerVariables("HTTP_X_FORWARDED_FOR")
             If ip = "" Then ip = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
 
-            If Current.Session("idSesji") = "" Then
+            If Current.Session("idSesji") = "" OrElse czyZal <> "" Then
                 Dim idSesji As String = ZapiszSesje(al(0), ip)
                 Current.Session.Add("IP", ip)
                 Current.Session.Add("idSesji", idSesji)
+                ' The basket hand-over below matches by session id, so the basket moves to the new row.
+                If Current.Session("idKoszyka") > 0 Then UpdateKoszykIdSesji(Current.Session("idKoszyka"), idSesji)
             End If
             DodajZdarzenie(1) 'Logowanie usera
             ' A basket already in the session is handed over to the user and repriced; without
