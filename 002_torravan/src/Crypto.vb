@@ -18,7 +18,7 @@ Public Class Crypto
         DESalg.Key = md5hasher.ComputeHash(System.Text.Encoding.ASCII.GetBytes(sKey))
         DESalg.Mode = CipherMode.ECB
         encryptor = DESalg.CreateEncryptor()
-        bIV = Encoding.ASCII.GetBytes(sIn)
+        bIV = Encoding.UTF8.GetBytes(sIn)
         Dim bRet As Byte() = encryptor.TransformFinalBlock(bIV, 0, bIV.Length)
         Dim sOut As String = Convert.ToBase64String(bRet)
         Return sOut
@@ -38,7 +38,7 @@ Public Class Crypto
         DESWrapper.Mode = CipherMode.ECB
         decryptor = DESWrapper.CreateDecryptor()
         bResult = Convert.FromBase64String(sOut)
-        Dim sIn As String = Encoding.ASCII.GetString(decryptor.TransformFinalBlock(bResult, 0, bResult.Length))
+        Dim sIn As String = Encoding.UTF8.GetString(decryptor.TransformFinalBlock(bResult, 0, bResult.Length))
         Return sIn
     End Function
     Private Shared Function ScrambleKey(ByVal v_strKey As String) As String
