@@ -114,7 +114,7 @@ Partial Public Class Definicje
             dlGrupa.DataBind()
 
         Finally
-            If SQL_reader.IsClosed() Then
+            If SQL_reader Is Nothing OrElse SQL_reader.IsClosed() Then
             Else
                 SQL_reader.Close()
             End If
@@ -154,7 +154,7 @@ Partial Public Class Definicje
             ddlWyszukajPo.DataBind()
 
         Finally
-            If SQL_reader.IsClosed() Then
+            If SQL_reader Is Nothing OrElse SQL_reader.IsClosed() Then
             Else
                 SQL_reader.Close()
             End If
