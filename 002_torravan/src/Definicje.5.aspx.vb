@@ -11,7 +11,14 @@ Partial Public Class Definicje
         Dim cmd As New SqlCommand("SH_UpdateKartKosztWysMag", sqlConn)
         cmd.CommandType = CommandType.StoredProcedure
         Dim paramIDUsl As New SqlParameter("@id_uslugi", SqlDbType.Decimal, 12)
-        paramIDUsl.Value = CDec(tbNrUslugi.Text)
+        Try
+            paramIDUsl.Value = CDec(tbNrUslugi.Text)
+        Catch ex As InvalidCastException
+            lUslugaKom.CssClass = "obszKomWazne"
+            lUslugaKom.Text = "Nieprawidłowy numer kartoteki"
+            tbNrUslugi.Focus()
+            Return ""
+        End Try
         cmd.Parameters.Add(paramIDUsl)
         Dim paramNazwaUsl As New SqlParameter("@nazwa_uslugi", SqlDbType.VarChar, 50)
         paramNazwaUsl.Direction = ParameterDirection.Output
