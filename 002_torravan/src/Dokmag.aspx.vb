@@ -205,7 +205,7 @@ Partial Public Class dokmag
         If Not dt Is Nothing Then
             ' Single quotes are doubled so the typed number stays inside the RowFilter string
             ' literal.
-            Dim numerZam As String = tbNumerZam.Text.Replace("'", "''")
+            Dim numerZam As String = Uzytkownicy.EscapeLike(tbNumerZam.Text)
             Dim filtr As String = "(numer LIKE '%" & numerZam & "%' OR NUMER LIKE '%" & numerZam & "%')"
             Dim dataV As DataView = New DataView(dt)
             If GridViewSortExpression <> String.Empty Then
@@ -229,14 +229,14 @@ Partial Public Class dokmag
                 ' count only then. Either date alone is enough to filter in this branch.
                 If (cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim <> "" Or tbData2.Text.Trim <> "")) Then
                     dr = "1800.12.28"
-                    If tbData1.Text.Trim = "" Then
+                    If tbData1.Text.Trim = "" OrElse Not IsDate(tbData1.Text.Trim) Then
 
                         dd = "1800.12.28"
                     Else
 
                         dd = CDate(tbData1.Text.Trim)
                     End If
-                    If tbData2.Text.Trim = "" Then
+                    If tbData2.Text.Trim = "" OrElse Not IsDate(tbData2.Text.Trim) Then
                         Dim dm As Date = Date.Today
                         dk = dm
 
@@ -276,18 +276,17 @@ Partial Public Class dokmag
                 Dim ti As Integer
                 Dim tk As Integer
                 Dim tp As Integer
-                ' Without a sort column, the date filter here needs both dates filled in, not just
-                ' one.
-                If (cpeFiltrNumeru.ClientState = "false" And Not tbData1.Text.Trim = "" And Not tbData2.Text.Trim = "") Then
+                ' Without a sort column, either date alone is also enough to filter.
+                If (cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim <> "" Or tbData2.Text.Trim <> "")) Then
                     dr = "1800.12.28"
-                    If tbData1.Text.Trim = "" Then
+                    If tbData1.Text.Trim = "" OrElse Not IsDate(tbData1.Text.Trim) Then
 
                         dd = "1800.12.28"
                     Else
 
                         dd = CDate(tbData1.Text.Trim)
                     End If
-                    If tbData2.Text.Trim = "" Then
+                    If tbData2.Text.Trim = "" OrElse Not IsDate(tbData2.Text.Trim) Then
                         Dim dm As Date = Date.Today
                         dk = dm
 
@@ -357,7 +356,7 @@ Partial Public Class dokmag
     Protected Sub OdswiezZawartosc(ByVal filtrDat As Boolean)
         Dim dataV As DataView
         dataV = New DataView(OdczytDokumentow)
-        Dim numerZam As String = tbNumerZam.Text.Replace("'", "''")
+        Dim numerZam As String = Uzytkownicy.EscapeLike(tbNumerZam.Text)
         Dim filtr As String = "(numer LIKE '%" & numerZam & "%' OR NUMER LIKE '%" & numerZam & "%')"
 
 
@@ -379,7 +378,7 @@ Partial Public Class dokmag
 
                 dd = "1800.12.28"
             Else
-                ' Only the start date is checked here. An invalid start date shows the message and
+                ' Each given date is checked here. An invalid date shows the message and
                 ' leaves the grid as it was.
                 If Not IsDate(tbData1.Text.Trim) Then
                     lBladDaty.Text = "Błędny format daty. (rrrr.MM.dd)"
@@ -394,6 +393,9 @@ Partial Public Class dokmag
                 Dim dm As Date = Date.Today
                 dk = dm
 
+            ElseIf Not IsDate(tbData2.Text.Trim) Then
+                lBladDaty.Text = "Błędny format daty. (rrrr.MM.dd)"
+                Exit Sub
             Else
 
                 dk = CDate(tbData2.Text.Trim)
