@@ -264,6 +264,7 @@ Public Class Email
             ' point.
             mySqlDataAdapt.Fill(ds)
         Catch ex As Exception
+            Throw
         Finally
             mySqlDataAdapt.Dispose()
             If mySqlConn.State = ConnectionState.Open Then
@@ -310,11 +311,11 @@ Public Class Email
         End If
         For Each r In ds.Rows
             tekst &= "<tr><td>" & r.Item("NAZWA").ToString & "</td>"
-            ' Extra cells are written only for exactly one or two list rows, matching the header
-            ' built above.
+            ' Extra cells are written for one list row, or two cells for two or more rows, matching
+            ' the header built above.
             If dt.Rows.Count = 1 Then
                 tekst &= "<td>" & r.Item("POLE_1").ToString & "</td>"
-            ElseIf dt.Rows.Count = 2 Then
+            ElseIf dt.Rows.Count >= 2 Then
                 tekst &= "<td>" & r.Item("POLE_1").ToString & "</td><td>" & r.Item("POLE_2").ToString & "</td>"
             End If
             tekst &= "<td>" & r.Item("ILOSC").ToString & "</td>"
@@ -552,9 +553,7 @@ Public Class Email
             mySqlConn.Open()
             mySqlDataAdapt.Fill(ds)
         Catch ex As Exception
-            ' Return inside Catch still runs Finally, so the connection is closed. The body is ""
-            ' and wyslijDoU keeps its previous value.
-            Return ""
+            Throw
         Finally
             mySqlDataAdapt.Dispose()
             If mySqlConn.State = ConnectionState.Open Then
@@ -597,7 +596,7 @@ Public Class Email
             tekst &= "<tr><td>" & r.Item("NAZWA").ToString & "</td>"
             If dt.Rows.Count = 1 Then
                 tekst &= "<td>" & r.Item("POLE_1").ToString & "</td>"
-            ElseIf dt.Rows.Count = 2 Then
+            ElseIf dt.Rows.Count >= 2 Then
                 tekst &= "<td>" & r.Item("POLE_1").ToString & "</td><td>" & r.Item("POLE_2").ToString & "</td>"
             End If
             tekst &= "<td>" & r.Item("ILOSC").ToString & "</td>"
@@ -1030,7 +1029,7 @@ Public Class Email
     End Function
     ''' <summary>
     ''' Appends an entry to App_Data/log.txt. Every failure here is ignored, so logging never raises
-    ''' an error of its own. This includes MapPath failing when there is no current HTTP request.
+    ''' an error of its own. The path is resolved without needing a current HTTP request.
     ''' </summary>
     Private Shared Sub ErrorLog(ByVal blad As String)
         Try
@@ -1040,10 +1039,13 @@ Public Class Email
             plik = plik & "Blad: " & vbNewLine & blad & vbNewLine
             plik = plik & " -------------------------- " & vbNewLine
             Dim st As IO.StreamWriter
-            Dim s As String = HttpContext.Current.Server.MapPath("~/App_Data/log.txt")
+            Dim s As String = AppDomain.CurrentDomain.BaseDirectory & "App_Data\log.txt"
             st = IO.File.AppendText(s)
-            st.WriteLine(plik)
-            st.Close()
+            Try
+                st.WriteLine(plik)
+            Finally
+                st.Close()
+            End Try
         Catch
             'nic nie rób
         End Try
