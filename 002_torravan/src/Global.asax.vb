@@ -269,7 +269,7 @@ Public Class Global_asax
     End Sub
 
     ''' <summary>
-    ''' This returns "" when the value is NULL or the call failed, and failures are not logged. The
+    ''' This returns "" when the value is NULL or the call failed, and failures are logged. The
     ''' output size of 50 caps the returned text at 50 characters.
     ''' </summary>
     Protected Function OdczytParametru(ByVal parametr As Integer) As String
@@ -288,7 +288,7 @@ Public Class Global_asax
             polaczenie.Open()
             komenda.ExecuteNonQuery()
         Catch ex As Exception
-
+            Log(ex.Message, "global [OdczytParametru]")
         Finally
             If polaczenie.State = ConnectionState.Open Then
                 polaczenie.Close()
@@ -326,8 +326,11 @@ Public Class Global_asax
             Dim t_filePath As String = AppDomain.CurrentDomain.BaseDirectory & "App_Data\log.txt"
             Dim t_file As StreamWriter
             t_file = File.AppendText(t_filePath)
-            t_file.WriteLine(errorInfo)
-            t_file.Close()
+            Try
+                t_file.WriteLine(errorInfo)
+            Finally
+                t_file.Close()
+            End Try
 
         Catch ex As Exception
             Me.Log("Errorlog", ex.Message)
@@ -350,8 +353,11 @@ Public Class Global_asax
             Dim t_filePath As String = AppDomain.CurrentDomain.BaseDirectory & "App_Data\log.txt"
             Dim t_file As StreamWriter
             t_file = File.AppendText(t_filePath)
-            t_file.WriteLine(errorInfo)
-            t_file.Close()
+            Try
+                t_file.WriteLine(errorInfo)
+            Finally
+                t_file.Close()
+            End Try
         Catch ex As Exception
 
         End Try
@@ -515,7 +521,7 @@ Public Class Global_asax
 
     ''' <summary>
     ''' ZrodloObrazkow is called outside the Try, so its failure leaves this method unlogged. Called
-    ''' from AktualizujPoUpdate, it also skips JobStart.
+    ''' from AktualizujPoUpdate, the failure is logged there and JobStart still runs.
     ''' </summary>
     Protected Sub AktualizujTowary()
         Dim polaczenie As New SqlConnection("Initial Catalog=" & Application("baza") & ";Data Source=" & Application("serwer") & ";Integrated Security=False;User Id=" & uzytkownik & ";password=" & haslo & ";")
@@ -592,9 +598,15 @@ Public Class Global_asax
                 If Application("bazamag").Trim = "" Then
                 Else
                     JobStop()
-                    DodajCenniki()
-                    AktualizujTowary()
-                    JobStart()
+                    Try
+                        DodajCenniki()
+                        AktualizujTowary()
+                    Catch ex As Exception
+                        Log(ex.Message, "global.asax [AktualizujPoUpdate]")
+                        Return
+                    Finally
+                        JobStart()
+                    End Try
                 End If
                 CzyscUstawienieReplikacji()
             End If
