@@ -43,7 +43,7 @@ Public Module GlobalMod
 
     Public Property Params() As DataTable
         Get
-            Return IIf(dtParametry Is Nothing, OdczytParametrow(), dtParametry)
+            Return If(dtParametry Is Nothing, OdczytParametrow(), dtParametry)
         End Get
         Set(ByVal value As DataTable)
             dtParametry = value
