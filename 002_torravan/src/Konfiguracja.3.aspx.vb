@@ -140,7 +140,7 @@ Partial Public Class Konfiguracja
         System.Web.HttpRuntime.UnloadAppDomain()
         Dim wc As System.Net.WebClient = Nothing
         Try
-            Dim strPage As String = Server.MapPath("~/default.aspx")
+            Dim strPage As String = Request.Url.GetLeftPart(UriPartial.Authority) & ResolveUrl("~/default.aspx")
             wc = New System.Net.WebClient()
             Dim bPageData As Byte() = wc.DownloadData(strPage)
         Finally
