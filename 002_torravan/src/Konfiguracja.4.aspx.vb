@@ -694,6 +694,8 @@ Partial Public Class Konfiguracja
 
         Try
             If CInt(tb54.Text) < 5 Then
+                lInfo.CssClass = "obszKomWazne"
+                lInfo.Text = "Wartość pola ""Co ile minut replikować dane"" jest za mała (min. wartość to 5 minut)"
                 sprawdz = False
             Else
                 sprawdz = True
@@ -749,8 +751,6 @@ Partial Public Class Konfiguracja
         Dim RestartTrzeba As Boolean = False
 
         If SprawdzCzasReplikacji() = False Then
-            lInfo.CssClass = "obszKomWazne"
-            lInfo.Text = "Wartość pola ""Co ile minut replikować dane"" jest za mała (min. wartość to 5 minut)"
             Exit Sub
         End If
 
@@ -775,6 +775,12 @@ Partial Public Class Konfiguracja
         If SprawdzAdres().Trim.Length <= 10 Then
             lInfo.CssClass = "obszKomWazne"
             lInfo.Text = "&quot;Adres internetowy sklepu&quot; jest za krótki"
+            Exit Sub
+        End If
+
+        If Not IsNumeric(tb72a.Text) Or Not IsNumeric(tb72b.Text) Then
+            lInfo.CssClass = "obszKomWazne"
+            lInfo.Text = "Wpisano nieprawidłową godzinę replikacji. Ustawienia nie zostały zapisane!"
             Exit Sub
         End If
 
