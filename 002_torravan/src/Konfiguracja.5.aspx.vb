@@ -217,6 +217,12 @@ Partial Public Class Konfiguracja
 
     End Sub
 
+    Private Function CzyPlikWykonywalny(ByVal nazwa As String) As Boolean
+        Dim rozszerzenie As String = Path.GetExtension(nazwa.TrimEnd(" "c, "."c)).ToLowerInvariant()
+        Dim zabronione() As String = {".aspx", ".asp", ".ascx", ".ashx", ".asmx", ".asax", ".axd", ".svc", ".config", ".cshtml", ".vbhtml", ".master", ".soap", ".rem", ".exe", ".dll", ".cs", ".vb", ".php", ".shtml", ".shtm", ".stm", ".cer", ".asa", ".cdx", ".idc", ".htr", ".bat", ".cmd", ".pl", ".cgi", ".jsp"}
+        Return Array.IndexOf(zabronione, rozszerzenie) >= 0
+    End Function
+
     'uploadowanie plików
     Protected Sub UploadPliku()
         Try
@@ -228,6 +234,11 @@ Partial Public Class Konfiguracja
 
                 Dim nazwapliku As String
                 nazwapliku = CStr(fuRegulamin.FileName)
+                If CzyPlikWykonywalny(nazwapliku) Then
+                    lInfo.CssClass = "obszKomWazne"
+                    lInfo.Text = "Niedozwolony typ pliku"
+                    Exit Sub
+                End If
                 sciezka = sciezka & nazwapliku
                 fuRegulamin.SaveAs(sciezka)
                 ZapisParametrow(10, nazwapliku)
@@ -255,6 +266,11 @@ Partial Public Class Konfiguracja
 
                 Dim nazwapliku As String
                 nazwapliku = CStr(fuLogo.FileName)
+                If CzyPlikWykonywalny(nazwapliku) Then
+                    lInfo.CssClass = "obszKomWazne"
+                    lInfo.Text = "Niedozwolony typ pliku"
+                    Exit Sub
+                End If
                 sciezka = sciezka & nazwapliku
                 fuLogo.SaveAs(sciezka)
                 ZapisParametrow(29, nazwapliku)
@@ -377,7 +393,7 @@ Partial Public Class Konfiguracja
 
             'zamykamy connection
         Finally
-            If reader.IsClosed Then
+            If reader Is Nothing OrElse reader.IsClosed Then
 
             Else
                 reader.Close()
@@ -429,7 +445,7 @@ Partial Public Class Konfiguracja
 
             'zamykamy connection
         Finally
-            If reader.IsClosed Then
+            If reader Is Nothing OrElse reader.IsClosed Then
 
             Else
                 reader.Close()
@@ -500,8 +516,11 @@ Partial Public Class Konfiguracja
 
             Dim logfile As StreamWriter
             logfile = File.AppendText(sciezka)
-            logfile.WriteLine(logowanie)
-            logfile.Close()
+            Try
+                logfile.WriteLine(logowanie)
+            Finally
+                logfile.Close()
+            End Try
 
         Catch ex As Exception
             ' nie rób nic
