@@ -195,11 +195,11 @@ Partial Public Class koszyk
 
         For Each row As DataRow In dt5.Rows
             targetData += "<tr><td>" & row("NAZWA").ToString() & "</td>"
-            ' POLE_1 and POLE_2 are written only for exactly one or two dtPola rows, mirroring the
+            ' POLE_1 is written for one dtPola row, POLE_1 and POLE_2 for two or more, mirroring the
             ' header branches above.
             If dtPola.Rows.Count = 1 Then
                 targetData += "<td>" + row("POLE_1").ToString() + "</td>"
-            ElseIf dtPola.Rows.Count = 2 Then
+            ElseIf dtPola.Rows.Count >= 2 Then
                 targetData += "<td>" + row("POLE_1").ToString() + "</td><td>" + row("POLE_2").ToString() + "</td>"
             End If
             targetData += "<td>" & row("ILOSC").ToString() & "</td>"
@@ -396,7 +396,7 @@ Partial Public Class koszyk
             End While
             dlSposWysylki.DataBind()
         Finally
-            If Not reader.IsClosed Then
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
                 reader.Close()
             End If
             If conn.State = ConnectionState.Open Then
