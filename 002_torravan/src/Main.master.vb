@@ -39,13 +39,13 @@ Partial Public Class Main
                 System.Web.HttpContext.Current.Response.Redirect("~/default.aspx") 'Przekierowuje do głównej strony
             ElseIf Me.b2b = "NIE" And System.Web.HttpContext.Current.Session("idUzytkownika") = 0 Then
                 'czy nie ma wymagań do zalogowania się
-                If ltabElem(ltabElem.Length - 1) = "uzytkownikzmiana.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "faktury.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "zamowienia.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "dokmag.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "podgladfak.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "podgladwz.aspx" Or _
-                    ltabElem(ltabElem.Length - 1) = "podgladzam.aspx" Then
+                If ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "uzytkownikzmiana.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "faktury.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "zamowienia.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "dokmag.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "podgladfak.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "podgladwz.aspx" Or _
+                    ltabElem(ltabElem.Length - 1).ToLowerInvariant() = "podgladzam.aspx" Then
                     System.Web.HttpContext.Current.Response.Redirect("~/default.aspx") 'Przekierowuje do głównej strony
                 End If
             End If
