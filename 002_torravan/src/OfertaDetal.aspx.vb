@@ -302,7 +302,7 @@ Partial Class sklep
 
                             ' This takes the same path as the picture-and-description branch, but
                             ' uses its own index poz1.
-                            If wOpis <> 0 Then
+                            If wOpis <> 0 AndAlso dtOp.Rows.Count > 0 Then
 
                                 ' Column 2 of the OPIS row holds the text. With wOpis = 50 and a
                                 ' 120-character text, the label shows the first 50 characters
@@ -373,7 +373,7 @@ Partial Class sklep
                             End If
                         End If
                         Dim wOpis As Integer = GlobalMod.Param(36)
-                        If wOpis <> 0 Then
+                        If wOpis <> 0 AndAlso dtOp.Rows.Count > 0 Then
 
                             If dtOp.Rows(poz1).Item(2).ToString.Length > wOpis Then
                                 lOpis.Text = ZawinTekst(dtOp.Rows(poz1).Item(2).ToString.Substring(0, wOpis) & " ... ")
