@@ -179,7 +179,11 @@ Partial Public Class sklep
                     HttpContext.Current.Session.Add("IP", Ip)
                     HttpContext.Current.Session.Add("idSesji", idsesji)
 
-                    DodajKoszyk(idsesji, Param(16))
+                    If HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
+                        DodajKoszyk(idsesji, dlMagazyny.SelectedValue)
+                    Else
+                        DodajKoszyk(idsesji, Param(16))
+                    End If
                     idkoszyka = OdczytIdKoszyka(idsesji)
                     HttpContext.Current.Session.Add("idKoszyka", idkoszyka)
                     DodajZdarzenie(3)
@@ -194,8 +198,8 @@ Partial Public Class sklep
                         lbRealizuj2.Visible = False
                     Else
                         btn2.Visible = True
-                        lbRealizuj.Visible = False
-                        lbRealizuj2.Visible = False
+                        lbRealizuj.Visible = True
+                        lbRealizuj2.Visible = True
                     End If
 
                     For Each row As GridViewRow In gvArtykuly.Rows
@@ -402,6 +406,7 @@ Partial Public Class sklep
 
         Catch q As Exception
             Dim gg As Integer = 0
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
