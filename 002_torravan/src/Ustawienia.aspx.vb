@@ -38,7 +38,7 @@ Partial Public Class Definicje
 
         Finally
 
-            If Not reader.IsClosed Then
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
                 reader.Close()
             End If
 
@@ -253,6 +253,7 @@ Partial Public Class Definicje
 
             JobStop()
 
+            Try
             Dim czy_nie_bylo_bledu As String = UaktualnijGrupeKlientow()
 
             If czy_nie_bylo_bledu = "" Then
@@ -264,7 +265,9 @@ Partial Public Class Definicje
                 dlBlokadaSprzedazy.Enabled = False
             End If
 
+            Finally
             JobStart()
+            End Try
 
         Else : lBladGrupyKlientow.Text = "W tej chwili odbywa się replikacja bazy danych, więc nie można wykonać tej operacji. Spróbuj za chwilę."
 
@@ -533,6 +536,7 @@ Partial Public Class Definicje
                 Else : cb1.Checked = False
                 End If
 
+                If idPola <> 4 Then
                 If id_cb2 = 1 Then
                     cb2.Checked = True
                 Else : cb2.Checked = False
@@ -541,6 +545,7 @@ Partial Public Class Definicje
                 If id_cb3 = 1 Then
                     cb3.Checked = True
                 Else : cb3.Checked = False
+                End If
                 End If
 
                 If id_cb4 = 1 Then
