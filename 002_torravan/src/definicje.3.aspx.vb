@@ -88,9 +88,11 @@ Partial Public Class Definicje
                     WypelnijDrzewoWielopoziomowe()
                     ' Nodes(0) assumes at least one root row came back. WypelnijDrzewo always adds
                     ' its own "Wszystkie" root, but the multi-level tree depends on the data.
-                    tvKategorie.Nodes(0).ShowCheckBox = False
-                    ' This works only because the fill selected a root node.
-                    RozwinGalazGlowna()
+                    If tvKategorie.Nodes.Count > 0 Then
+                        tvKategorie.Nodes(0).ShowCheckBox = False
+                        ' This works only because the fill selected a root node.
+                        RozwinGalazGlowna()
+                    End If
                 Else
                     WypelnijDrzewo()
                     tvKategorie.Nodes(0).ShowCheckBox = False
