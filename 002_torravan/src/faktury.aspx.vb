@@ -306,13 +306,13 @@ Public Class faktury
                     Dim data1, data2 As Date
                     Dim dni1, dni2 As Integer
                     Dim dataStd As Date = "1800.12.28"
-                    If tbData1.Text.Trim = "" Then
+                    If tbData1.Text.Trim = "" OrElse Not IsDate(tbData1.Text.Trim) Then
                         data1 = "1800.12.28"
                     Else
                         data1 = tbData1.Text.Trim
                     End If
 
-                    If tbData2.Text.Trim = "" Then
+                    If tbData2.Text.Trim = "" OrElse Not IsDate(tbData2.Text.Trim) Then
                         Dim data3 As Date = Today()
                         data2 = data3
                     Else
@@ -337,7 +337,7 @@ Public Class faktury
                         ' The bounds are exclusive, so subtracting and adding 1 makes both chosen
                         ' days count: with dni1 = 100 and dni2 = 130, the filter is data_n > 99
                         ' AND data_n < 131, which keeps days 100 to 130.
-                        dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+                        dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
                     Else
                         dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1
                     End If
@@ -345,24 +345,24 @@ Public Class faktury
                 ElseIf cpeFiltrNumeru.ClientState = "false" And tbNumerFakt.Text.Trim <> "" Then
                     ' Doubling single quotes keeps the DataView filter expression well formed. The
                     ' '%…%' pattern matches the number anywhere in the text.
-                    dataView.RowFilter = "NUMER LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+                    dataView.RowFilter = "NUMER LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
                 End If
                 dataView.Sort = GridViewSortExpression.ToString() & " " & sortDirection
             Else
                 Dim filtr As String = ""
-                ' Without a sort column, the date filter is applied here only when both dates are
-                ' given. The sorted branch above needs just one.
-                If cpeFiltrNumeru.ClientState = "false" And tbData1.Text.Trim <> "" And tbData2.Text.Trim <> "" Then
+                ' Without a sort column, the date filter is applied here when either date is
+                ' given, as in the sorted branch above.
+                If cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim <> "" Or tbData2.Text.Trim <> "") Then
                     Dim data1, data2 As Date
                     Dim dni1, dni2 As Integer
                     Dim dataStd As Date = "1800.12.28"
-                    If tbData1.Text.Trim = "" Then
+                    If tbData1.Text.Trim = "" OrElse Not IsDate(tbData1.Text.Trim) Then
                         data1 = "1800.12.28"
                     Else
                         data1 = tbData1.Text.Trim
                     End If
 
-                    If tbData2.Text.Trim = "" Then
+                    If tbData2.Text.Trim = "" OrElse Not IsDate(tbData2.Text.Trim) Then
                         Dim data3 As Date = Today()
                         data2 = data3
                     Else
@@ -379,13 +379,13 @@ Public Class faktury
                     End If
 
                     If cpeFiltrNumeru.ClientState = "false" And tbNumerFakt.Text.Trim <> "" Then
-                        dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+                        dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
                     Else
                         dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1
                     End If
 
                 ElseIf cpeFiltrNumeru.ClientState = "false" And tbNumerFakt.Text.Trim <> "" Then
-                    dataView.RowFilter = "numer LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+                    dataView.RowFilter = "numer LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
                 End If
             End If
             lCount.Text = dataView.Count
@@ -419,11 +419,11 @@ Public Class faktury
             If Web.HttpContext.Current.Session("czyRozrachunki") = "TAK" Then
                 Dim bZaplaty As ImageButton = DirectCast(e.Row.FindControl("bZaplaty"), ImageButton)
                 bZaplaty.CommandArgument = e.Row.RowIndex
-                ' Convert.ToInt32 rounds, so an amount like 0.40 becomes 0 and also hides the
-                ' payments button. An empty cell leaves the button visible.
+                ' Only an amount of exactly 0 hides the payments button. An empty cell leaves the
+                ' button visible.
                 If e.Row.Cells(7).Text <> "" Then
-                    Dim zaplata As Integer
-                    zaplata = Convert.ToInt32(CDec(e.Row.Cells(7).Text))
+                    Dim zaplata As Decimal
+                    zaplata = CDec(e.Row.Cells(7).Text)
                     If zaplata = 0 Then
                         bZaplaty.Visible = False
                     End If
@@ -458,7 +458,7 @@ Public Class faktury
             If tbData1.Text.Trim = "" Then
                 data1 = "1800.12.28"
             Else
-                ' Only the first date is checked here. On failure, the method exits before the
+                ' Each date is checked here. On failure, the method exits before the
                 ' grid is rebound, so the grid keeps its previous rows.
                 If Not IsDate(tbData1.Text.Trim) Then
                     lBladDaty.Text = "Błędny format daty. (rrrr.MM.dd)"
@@ -470,6 +470,10 @@ Public Class faktury
                 Dim data3 As Date = Today()
                 data2 = data3
             Else
+                If Not IsDate(tbData2.Text.Trim) Then
+                    lBladDaty.Text = "Błędny format daty. (rrrr.MM.dd)"
+                    Exit Sub
+                End If
                 data2 = tbData2.Text.Trim
             End If
             dni1 = DateDiff(DateInterval.Day, dataStd, data1)
@@ -480,12 +484,12 @@ Public Class faktury
                 dni1 = templ
             End If
             If cpeFiltrNumeru.ClientState = "false" And tbNumerFakt.Text.Trim <> "" Then
-                dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+                dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1 & " AND numer LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
             Else
                 dataView.RowFilter = "data_n > " & dni1 - 1 & " AND data_n < " & dni2 + 1
             End If
         ElseIf cpeFiltrNumeru.ClientState = "false" And tbNumerFakt.Text.Trim <> "" Then
-            dataView.RowFilter = "numer LIKE '%" & tbNumerFakt.Text.Replace("'", "''") & "%'"
+            dataView.RowFilter = "numer LIKE '%" & Uzytkownicy.EscapeLike(tbNumerFakt.Text) & "%'"
         End If
 
         lCount.Text = dataView.Count
