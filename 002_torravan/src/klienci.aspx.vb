@@ -94,7 +94,7 @@ Partial Public Class klienci
         dv = SortDataTable(OdczytKlientow(), True)
         ' RowFilter literals are quoted with single quotes, so apostrophes are doubled: O'Neil
         ' becomes O''Neil.
-        Dim tekst_wyszukiwania As String = tbWyszukaj.Text.Trim.Replace("'", "''")
+        Dim tekst_wyszukiwania As String = Uzytkownicy.EscapeLike(tbWyszukaj.Text.Trim)
 
         ' The same filter is built in gvKontrahenci_PageIndexChanging, gvKontrahenci_Sorting and
         ' OdswiezZawartosc, and a change must be made in all three. With dlZlozyli "tak" and 30
@@ -171,7 +171,7 @@ Partial Public Class klienci
         Dim ktory As Integer = 0
 
         dataView = SortDataTable(OdczytKlientow(), False)
-        Dim tekst_wyszukiwania As String = tbWyszukaj.Text.Trim.Replace("'", "''")
+        Dim tekst_wyszukiwania As String = Uzytkownicy.EscapeLike(tbWyszukaj.Text.Trim)
 
         If tbIlDni.Text.Trim <> "" Then
             dataView.RowFilter = "(MIEJSCOWOSC LIKE '%" & tekst_wyszukiwania & "%' OR NAZWA LIKE '%" & _
@@ -273,14 +273,14 @@ Partial Public Class klienci
             Dim idKlienta As Integer = Convert.ToInt32(gvKlienci.DataKeys(index)("ID_KLIENTA").ToString)
 
             Dim retVal As String = UsunKlientaZTorravan(idKlienta)
+
+            gvKlienci.PageSize = Data.ilWierszyZestAdm
+            OdswiezZawartosc(False)
+
             lInfo.CssClass = "obszKomWazne"
             ' The procedure's own message is shown as returned; it is empty when the procedure
             ' returns null.
             lInfo.Text = retVal
-
-            gvKlienci.DataSource = OdczytKlientow()
-            gvKlienci.PageSize = Data.ilWierszyZestAdm
-            gvKlienci.DataBind()
         End If
     End Sub
 
@@ -457,8 +457,8 @@ Partial Public Class klienci
     Protected Sub OdswiezZawartosc(ByVal resetPageIndex As Boolean)
 
         lInfo.Text = ""
-        Dim dataView As New DataView(OdczytKlientow())
-        Dim tekst_wyszukiwania As String = tbWyszukaj.Text.Trim.Replace("'", "''")
+        Dim dataView As DataView = SortDataTable(OdczytKlientow(), True)
+        Dim tekst_wyszukiwania As String = Uzytkownicy.EscapeLike(tbWyszukaj.Text.Trim)
 
 
         If tbIlDni.Text.Trim <> "" Then
@@ -630,8 +630,11 @@ Partial Public Class klienci
 
             Dim path As String = Server.MapPath("~/App_Data/log.txt")
             Dim sw As IO.StreamWriter = IO.File.AppendText(path)
-            sw.WriteLine(message)
-            sw.Close()
+            Try
+                sw.WriteLine(message)
+            Finally
+                sw.Close()
+            End Try
 
         Catch ex As Exception
         End Try
@@ -639,9 +642,11 @@ Partial Public Class klienci
 
     Private Sub bAktualizujDane_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bAktualizujDane.Click
         AktualizacjaDanychKlientow()
-        gvKlienci.DataSource = OdczytKlientow()
+        ' The refresh keeps the filter, sort and page; it clears lInfo, so the update's message is kept.
+        Dim kom As String = lInfo.Text, styl As String = lInfo.CssClass
         gvKlienci.PageSize = Data.ilWierszyZestAdm
-        gvKlienci.DataBind()
+        OdswiezZawartosc(False)
+        lInfo.CssClass = styl : lInfo.Text = kom
     End Sub
 
 
@@ -657,8 +662,10 @@ Partial Public Class klienci
             lInfo.CssClass = "obszKomInfo"
             lInfo.Text = "Dane zostały zaktualizowane"
         Catch ex As Exception
-            ' On failure the error is only logged, and lInfo stays as cleared in Page_Load.
+            ' On failure the error is logged and a message is shown.
             ErrorLog(ex.Message, "AktualizacjaDanychKlientow")
+            lInfo.CssClass = "obszKomWazne"
+            lInfo.Text = "Nie udało się zaktualizować danych"
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
