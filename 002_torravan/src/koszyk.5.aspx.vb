@@ -118,7 +118,7 @@ Partial Public Class koszyk
         If wynik = 3 Then
             PrzetworzKoszyk = wynik
             Exit Function
-        ElseIf param > CType(lWartBrutto.Text, Decimal) Then
+        ElseIf param > SumujKoszyk(Dec(HttpContext.Current.Session("idKoszyka"))) Then
             lWartKosz.Text = "Wartość koszyka jest za mała, aby złożyć zamówienie (min. " & param & " zł)"
             wynik = 0
         Else
@@ -144,7 +144,7 @@ Partial Public Class koszyk
         Dim param As Decimal
         param = GlobalMod.Param(1)
         Dim wartKoszyka As Decimal
-        ' Unlike PrzetworzKoszyk, this sums the cart stored in the database for the session's cart
+        ' Like PrzetworzKoszyk, this sums the cart stored in the database for the session's cart
         ' id.
         wartKoszyka = SumujKoszyk(Dec(HttpContext.Current.Session("idKoszyka")))
 
@@ -618,7 +618,7 @@ Partial Public Class koszyk
                 End If
             End Try
 
-            If komunikat Is Nothing Then
+            If komunikat.Rows.Count = 0 Then
                 OdczytajInformacje = ""
             Else
                 OdczytajInformacje = komunikat.Rows(0)(0)
