@@ -77,8 +77,11 @@ Partial Public Class koszyk
             ' adds one more line break after it.
             Dim fn As String = Server.MapPath("~/App_Data/log.txt")
             sw = File.AppendText(fn)
-            sw.WriteLine(log)
-            sw.Close()
+            Try
+                sw.WriteLine(log)
+            Finally
+                sw.Close()
+            End Try
         Catch ex As Exception
 
         End Try
@@ -385,7 +388,7 @@ Partial Public Class koszyk
 
     Private Sub ZaladujKomunikat(ByVal idKomunikatu As Decimal)
         Dim l As Label = FindControlRecursive(Master, "lText")
-        l.CssClass = idKomunikatu
+        l.CssClass = Komunikaty.Styl(idKomunikatu)
         l.Text = Komunikaty.Odczytaj(idKomunikatu)
     End Sub
 
@@ -399,7 +402,7 @@ Partial Public Class koszyk
             System.Threading.Thread.Sleep(100)
         End While
 
-        Dim bytes As Int32 = s.Receive(incoming_buffer, 0, s.Available, SocketFlags.None)
+        Dim bytes As Int32 = s.Receive(incoming_buffer, 0, Math.Min(s.Available, incoming_buffer.Length), SocketFlags.None)
         Dim buffer As String = System.Text.Encoding.ASCII.GetString(incoming_buffer)
 
         ' The first three characters are the SMTP reply code; for example, "250 OK" gives 250,
