@@ -44,10 +44,12 @@ Public Class koszyki
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Page.IsPostBack = False Then
-            If (IdKoszyka Is Nothing) Then
+            If (ViewState("idKoszyka") Is Nothing) Then
                 IdKoszyka = HttpContext.Current.Session("idKoszyka")
                 HttpContext.Current.Session.Remove("idKoszyka")
             End If
+            ' A reload finds the id already taken from the session; back to the carts list.
+            If IdKoszyka = "" Then HttpContext.Current.Response.Redirect("~/Admin/zestawienia.aspx?s=6")
             WczytajDane()
 
             Dim tabPol As DataTable = OdczytPolListy()
