@@ -34,10 +34,12 @@ Partial Public Class podgladfak
         'wczytanie danych o fakturze
         If Page.IsPostBack = False Then
 
-            If IdFaktury Is Nothing Then
+            If ViewState("id") Is Nothing Then
                 IdFaktury = CStr(HttpContext.Current.Session.Item("id"))
                 HttpContext.Current.Session.Remove("id")
             End If
+            ' A reload finds the id already taken from the session; as podgladwz, to the start page.
+            If IdFaktury = "" Then HttpContext.Current.Response.Redirect("~/default.aspx")
 
             WczytajDane()
 
