@@ -102,9 +102,9 @@ Partial Public Class podgladwz
 
     Private Function getIdZam() As Integer
         If HttpContext.Current.Session.Item("id") Is Nothing Then
-            ' With False the request is not ended, so the function returns 0 and the rest of
-            ' Page_Load still runs with that id.
-            HttpContext.Current.Response.Redirect("~/default.aspx", False)
+            ' Redirect without a second argument ends the response, so the rest of Page_Load
+            ' does not run.
+            HttpContext.Current.Response.Redirect("~/default.aspx")
         Else
             ' CInt throws when the session item does not hold a number.
             getIdZam = CInt(HttpContext.Current.Session.Item("id"))
