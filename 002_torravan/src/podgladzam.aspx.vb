@@ -35,10 +35,12 @@ Public Class podgladzam
 
             ' Stores the order id in ViewState so postbacks keep it, and clears Session("id") so
             ' it is not reused later.
-            If IdZamowienia Is Nothing Then 'jak wejdę do tej podstrony otwierając nową zakładkę
+            If ViewState("id") Is Nothing Then 'jak wejdę do tej podstrony otwierając nową zakładkę
                 IdZamowienia = CStr(HttpContext.Current.Session("id"))
                 HttpContext.Current.Session.Remove("id")
             End If
+            ' A reload finds the id already taken from the session; as podgladwz, to the start page.
+            If IdZamowienia = "" Then HttpContext.Current.Response.Redirect("~/default.aspx")
             WczytajDane()
 
 
@@ -180,7 +182,7 @@ Public Class podgladzam
         ' Expects the order query to return at least one row. An empty result throws here.
         lData.Text = dt.Rows(0).Item("data")
         ' Uses the warehouse number when the shop number is empty.
-        If IsDBNull(dt.Rows(0).Item("numer")) Or dt.Rows(0).Item("numer") = "" Then
+        If IsDBNull(dt.Rows(0).Item("numer")) OrElse dt.Rows(0).Item("numer") = "" Then
             lNumer.Text = dt.Rows(0).Item("numer_mag")
         Else
             lNumer.Text = dt.Rows(0).Item("numer")
@@ -233,6 +235,7 @@ Public Class podgladzam
                             pOpis.Visible = False
 
                             ZaladujpOpis(index)
+                            Exit For
                         End If
                     End If
                 Next
