@@ -20,7 +20,8 @@ Public Class reset
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not Page.IsPostBack Then
-            Dim idUzytkownika As Integer = CInt(idU)
+            Dim idUzytkownika As Integer = 0
+            Integer.TryParse(idU, idUzytkownika)
             If idUzytkownika > 0 And klucz <> "" Then
                 lInfo.Text = ""
             Else 'nieprawidłowe lub niepełne dane
@@ -92,7 +93,7 @@ Public Class reset
                 conn.Close()
             End If
         End Try
-        If tblKomunikaty Is Nothing Then
+        If tblKomunikaty.Rows.Count = 0 Then
             Return ("")
         Else
             Return (tblKomunikaty.Rows(0).Item(0))
@@ -259,7 +260,9 @@ Public Class reset
     End Sub
 
     Private Sub bReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bReset.Click
-        Dim t As String = ResetujHaslo(CInt(idU), klucz, tbHaslo.Text)
+        Dim idUzytkownika As Integer = 0
+        Integer.TryParse(idU, idUzytkownika)
+        Dim t As String = ResetujHaslo(idUzytkownika, klucz, tbHaslo.Text)
         lInfo.Text = t
         lInfo.CssClass = Komunikaty.Styl(5)
     End Sub
