@@ -392,7 +392,7 @@ Partial Public Class sklep
                 t.Rows.Add(tr)
             End While
         Finally
-            If dr.IsClosed = False Then dr.Close()
+            If dr IsNot Nothing AndAlso dr.IsClosed = False Then dr.Close()
             If cn.State = ConnectionState.Open Then cn.Close()
         End Try
         OdczytParametrow = t
