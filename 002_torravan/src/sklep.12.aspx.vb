@@ -213,9 +213,13 @@ Partial Public Class sklep
                     HttpContext.Current.Session.Add("IP", IP)
                     HttpContext.Current.Session.Add("idSesji", idSesji)
 
-                    ' Unlike the existing-session branch, this path does not check CzyMagazyny and
-                    ' always uses Param(16).
-                    DodajKoszyk(idSesji, Param(16))
+                    ' As in the existing-session branch, the chosen warehouse is used when
+                    ' CzyMagazyny is on; otherwise Param(16).
+                    If HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
+                        DodajKoszyk(idSesji, dlMagazyny.SelectedValue)
+                    Else
+                        DodajKoszyk(idSesji, Param(16))
+                    End If
                     idKoszyka = OdczytIdKoszyka(idSesji)
                     HttpContext.Current.Session.Add("idKoszyka", idKoszyka)
 
