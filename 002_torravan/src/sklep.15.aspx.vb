@@ -248,9 +248,10 @@ Partial Public Class sklep
             ' whatever it held before.
             txtNaglowek = prmNaglowek.Value
         Catch ex As Exception
-            ' A database error is logged and swallowed, so the caller gets an empty table. The
-            ' download then holds only the header line, not the EXPORT-ERROR marker.
+            ' A database error is logged and passed on, so the caller's handler writes the
+            ' EXPORT-ERROR marker instead of the file.
             Log.Zapisz(ex.Message, Application("vbazamag"), "OdczytArtykulowExport")
+            Throw
         Finally
             daSzukaj.Dispose()
             If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -262,7 +263,7 @@ Partial Public Class sklep
 
 
     Private Function ConvertToUTF8(ByVal input As String) As String
-        Dim bytes As Byte() = Encoding.Default.GetBytes(input)
+        Dim bytes As Byte() = Encoding.UTF8.GetBytes(input)
         Dim utf8System = Encoding.UTF8.GetString(bytes)
         Return utf8System
     End Function
@@ -350,6 +351,7 @@ Partial Public Class sklep
             ' log as one string.
             If ex.InnerException IsNot Nothing Then komunikat += ex.InnerException.Message.ToString()
             Log.Zapisz(komunikat, Application("vbazamag"), "Export")
+            Response.End()
         End Try
 
     End Sub
