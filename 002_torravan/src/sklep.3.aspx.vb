@@ -35,9 +35,9 @@ Partial Class sklep
                         Continue For
                     End If
                     If DRtmp(0) = "PRG_ILOSC" Then
-                        tabelaOpis = tabelaOpis & "<tr><td>" & "<b>" & DRtmp(1) & ": </b>" & "</td><td>&nbsp;" & "<b> " & DRtmp(2) & "</b></td><tr/>"
+                        tabelaOpis = tabelaOpis & "<tr><td>" & "<b>" & DRtmp(1) & ": </b>" & "</td><td>&nbsp;" & "<b> " & DRtmp(2) & "</b></td></tr>"
                     Else
-                        tabelaOpis = tabelaOpis & "<tr><td>" & "<b>" & DRtmp(1) & ": </b>" & "</td><td>&nbsp; " & DRtmp(2) & "</td><tr/>"
+                        tabelaOpis = tabelaOpis & "<tr><td>" & "<b>" & DRtmp(1) & ": </b>" & "</td><td>&nbsp; " & DRtmp(2) & "</td></tr>"
                     End If
                 Next
                 tabelaOpis = tabelaOpis + "</table>"
@@ -417,8 +417,8 @@ Partial Class sklep
         Else
             IdMag = Param(16)
         End If
-        imgZdjecie.ImageUrl = "~/zdjeciamini.aspx?id=" & ibPrawo.CommandArgument & "&nr=" & numer & "&page=a" & "&mag=" & IdMag
-        hlink.NavigateUrl = "~/zdjecie.aspx?id=" & ibPrawo.CommandArgument & "&nr=" & numer
+        imgZdjecie.ImageUrl = "~/zdjeciamini.aspx?id=" & HttpUtility.UrlEncode(ibPrawo.CommandArgument) & "&nr=" & numer & "&page=a" & "&mag=" & IdMag
+        hlink.NavigateUrl = "~/zdjecie.aspx?id=" & HttpUtility.UrlEncode(ibPrawo.CommandArgument) & "&nr=" & numer
         lNrObrazka.Text = numer
     End Sub
 
@@ -444,8 +444,8 @@ Partial Class sklep
         Else
             IdMag = Param(16)
         End If
-        imgZdjecie.ImageUrl = "~/zdjeciamini.aspx?id=" & ibLewo.CommandArgument & "&nr=" & numer & "&page=a" & "&mag=" & IdMag
-        hlink.NavigateUrl = "~/zdjecie.aspx?id=" & ibPrawo.CommandArgument & "&nr=" & numer
+        imgZdjecie.ImageUrl = "~/zdjeciamini.aspx?id=" & HttpUtility.UrlEncode(ibLewo.CommandArgument) & "&nr=" & numer & "&page=a" & "&mag=" & IdMag
+        hlink.NavigateUrl = "~/zdjecie.aspx?id=" & HttpUtility.UrlEncode(ibPrawo.CommandArgument) & "&nr=" & numer
         lNrObrazka.Text = numer
 
     End Sub
