@@ -11,9 +11,10 @@ Partial Class sklep
     ''' </summary>
     Protected Sub bZaloguj_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bZaloguj.Click
         If HttpContext.Current.Session.IsNewSession Then
-            ' Because endResponse is False, this only queues the redirect and the rest of the
-            ' handler still runs for a new session.
+            ' Because endResponse is False, this only queues the redirect, so the handler
+            ' returns here for a new session.
             HttpContext.Current.Response.Redirect("~/Info/info.aspx?id=28", False)
+            Return
         End If
 
         Dim tblUser As ArrayList = Login(tbLogin.Text, tbHaslo.Text)
@@ -52,8 +53,8 @@ Partial Class sklep
             End If
 
             ' A missing key reads as Nothing, which VB treats as equal to "", so a fresh session
-            ' also gets a new session row here.
-            If HttpContext.Current.Session("idSesji") = "" Then
+            ' also gets a new session row here, as does a user whose earlier rows were removed above.
+            If HttpContext.Current.Session("idSesji") = "" OrElse idSesji <> "" Then
                 Dim id_sesji As String = ZapiszSesje(tblUser(0), ip)
 
                 HttpContext.Current.Session.Add("IP", ip)
@@ -117,11 +118,13 @@ Partial Class sklep
                 ip = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
             End If
 
-            If HttpContext.Current.Session("idSesji") = "" Then
+            If HttpContext.Current.Session("idSesji") = "" OrElse idSesji <> "" Then
                 Dim id_sesji As String = ZapiszSesje(tblUser(0), ip)
 
                 HttpContext.Current.Session.Add("IP", ip)
                 HttpContext.Current.Session.Add("idSesji", id_sesji)
+                ' The basket hand-over below matches by session id, so the basket moves to the new row.
+                If HttpContext.Current.Session("idKoszyka") > 0 Then UpdateKoszykIdSesji(HttpContext.Current.Session("idKoszyka"), id_sesji)
             End If
 
             'zapis zdarzenia do bazy
