@@ -156,14 +156,14 @@ Partial Public Class sklep
         If IsDBNull(ParamIdUzytkownika.Value) Then
             Return AL
         Else
-            Dim idUz As Integer = Convert.ToInt16(ParamIdUzytkownika.Value)
+            Dim idUz As Integer = Convert.ToInt32(ParamIdUzytkownika.Value)
             Dim IntIdGrupy As Integer
 
             ' A missing group id becomes 0.
             If IsDBNull(ParamIdGrupy.Value) Then
                 IntIdGrupy = 0
             Else
-                IntIdGrupy = Convert.ToInt16(ParamIdGrupy.Value)
+                IntIdGrupy = Convert.ToInt32(ParamIdGrupy.Value)
             End If
             Dim CzyMagazyny As String = ParamMagazyny.Value
             Dim CzyStany As String = ParamCzyStany.Value
@@ -471,6 +471,9 @@ Partial Public Class sklep
 
             If cbDostepne.Enabled Then
                 HttpContext.Current.Session.Add("fCBdostepne", cbDostepne.Checked)
+            End If
+            If cbTylkoPunkty.Visible And cbTylkoPunkty.Enabled Then
+                HttpContext.Current.Session.Add("fCBpunkty", cbTylkoPunkty.Checked)
             End If
             If cbRabaty.Enabled And cbRabaty.Visible Then
                 HttpContext.Current.Session.Add("fCBRabaty", cbRabaty.Checked)
