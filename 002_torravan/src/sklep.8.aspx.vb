@@ -281,7 +281,11 @@ Partial Public Class sklep
                         idSesji = ZapiszSesje(_uzytkownik, CType(_adr, String))
                         HttpContext.Current.Session.Add("IP", _adr)
                         HttpContext.Current.Session.Add("idSesji", idSesji)
-                        DodajKoszyk(idSesji, Param(16))
+                        If HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
+                            DodajKoszyk(idSesji, dlMagazyny.SelectedValue)
+                        Else
+                            DodajKoszyk(idSesji, Param(16))
+                        End If
                         idKoszyka = OdczytIdKoszyka(idSesji)
                         HttpContext.Current.Session.Add("idKoszyka", idKoszyka)
                         If _uzytkownik > 0 Then
