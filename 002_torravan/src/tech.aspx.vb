@@ -183,8 +183,9 @@ Public Class tech
 
                     End If
                     ' An unset item compares equal to "", so the session row is written once per
-                    ' ASP.NET session. A repeated login in the same session reuses the stored id.
-                    If HttpContext.Current.Session.Item("idSesji") = "" Then
+                    ' ASP.NET session, and again when the user's earlier rows were deleted above.
+                    ' Otherwise a repeated login in the same session reuses the stored id.
+                    If HttpContext.Current.Session.Item("idSesji") = "" OrElse wynik <> "" Then
                         idSesji = ZapiszSesje(tablica(0), IP)
                         HttpContext.Current.Session.Add("IP", IP)
                         HttpContext.Current.Session.Add("idSesji", idSesji)
