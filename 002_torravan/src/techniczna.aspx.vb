@@ -68,9 +68,6 @@ Public Class techniczna
 
         Dim param_gdzie_obrazki As SqlParameter
         param_gdzie_obrazki = New SqlParameter("@gdzie_obrazki", SqlDbType.Char, 1)
-        ' This runs its own open and close on a connection before this method opens one at the
-        ' Open call below.
-        param_gdzie_obrazki.Value = ZrodloObrazkow()
         comm.Parameters.Add(param_gdzie_obrazki)
 
         Dim param_obsluga_jm As SqlParameter
@@ -83,6 +80,9 @@ Public Class techniczna
         comm.CommandTimeout = 6000
 
         Try
+            ' This runs its own open and close on a connection before this method opens one at the
+            ' Open call below.
+            param_gdzie_obrazki.Value = ZrodloObrazkow()
             conn.Open()
             comm.ExecuteNonQuery()
         Catch ex As Exception
@@ -234,7 +234,7 @@ Public Class techniczna
         Dim client As WebClient = Nothing
         Try
             Dim dane As Byte()
-            Dim adres As String = Server.MapPath("~/default.aspx")
+            Dim adres As String = Request.Url.GetLeftPart(UriPartial.Authority) + ResolveUrl("~/default.aspx")
             client = New WebClient
             dane = client.DownloadData(adres)
         Finally
