@@ -76,7 +76,16 @@ Public Class Uzytkownicy
 
 
     Protected Sub gvUzytkownicy_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
-        gvUzytkownicy.DataSource = SortDataTable(OdczytUzytkownikow(), True)
+        Dim dvStrona As DataView = SortDataTable(OdczytUzytkownikow(), True)
+        If tbWyszukaj.Text.Trim() <> "" Then
+            Dim vSzukany As String = EscapeLike(tbWyszukaj.Text.Trim())
+            dvStrona.RowFilter = "NAZWISKO_U LIKE '%" & vSzukany & "%' OR" & _
+                                 " NAZWA_PELNA LIKE '%" & vSzukany & "%' OR" & _
+                                 " EMAIL_U LIKE '%" & vSzukany & "%' OR" & _
+                                 " NIP LIKE '%" & vSzukany & "%'"
+            lCount.Text = dvStrona.Count
+        End If
+        gvUzytkownicy.DataSource = dvStrona
         gvUzytkownicy.PageIndex = e.NewPageIndex
         gvUzytkownicy.DataBind()
     End Sub
@@ -180,9 +189,6 @@ Public Class Uzytkownicy
     Protected Sub gvUzytkownicy_RowCreated(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvUzytkownicy.RowCreated
         If e.Row.RowType = DataControlRowType.DataRow Then
             Dim ImgB As ImageButton = e.Row.FindControl("bUsun")
-            ' Encoding keeps quotes or line breaks in the two cell texts from breaking the confirm
-            ' string. The texts are joined without a separator.
-            ImgB.Attributes.Add("onclick", "javascript:return confirm('Czy na pewno usunąć użytkownika " & HttpUtility.JavaScriptStringEncode(e.Row.Cells(1).Text & e.Row.Cells(2).Text) & "')")
             ' Row index within the page, which matches the indices of Rows and DataKeys in
             ' RowCommand.
             ImgB.CommandArgument = e.Row.RowIndex
@@ -209,6 +215,15 @@ Public Class Uzytkownicy
                     End If
                 End If
             Next
+        End If
+    End Sub
+
+    Protected Sub gvUzytkownicy_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvUzytkownicy.RowDataBound
+        If e.Row.RowType = DataControlRowType.DataRow Then
+            Dim ImgB As ImageButton = e.Row.FindControl("bUsun")
+            ' Encoding keeps quotes or line breaks in the two cell texts from breaking the confirm
+            ' string. The texts are joined without a separator.
+            ImgB.Attributes.Add("onclick", "javascript:return confirm('Czy na pewno usunąć użytkownika " & HttpUtility.JavaScriptStringEncode(e.Row.Cells(1).Text & e.Row.Cells(2).Text) & "')")
         End If
     End Sub
 
@@ -293,7 +308,7 @@ Public Class Uzytkownicy
     ''' wrapped in brackets, and a single quote is doubled to stay inside the string literal.
     ''' Example: 50% becomes 50[%], and O'Neil becomes O''Neil.
     ''' </summary>
-    Private Shared Function EscapeLike(ByVal tekst As String) As String
+    Friend Shared Function EscapeLike(ByVal tekst As String) As String
         Dim sb As New StringBuilder()
         For Each ch As Char In tekst
             Select Case ch
