@@ -47,7 +47,9 @@ Partial Class uzytkownikedycja
 
             Dim dtUzytkownik As DataTable = PobierzDane(Convert.ToInt32(idU))
 
-            idKlienta = CDec(dtUzytkownik.Rows(0)("ID_KLIENTA"))
+            If dtUzytkownik.Rows.Count <> 0 Then
+                idKlienta = CDec(dtUzytkownik.Rows(0)("ID_KLIENTA"))
+            End If
 
             lInfo.Text = ""
 
@@ -396,7 +398,7 @@ Partial Class uzytkownikedycja
 
         Finally
 
-            If rdr.IsClosed Then
+            If rdr Is Nothing OrElse rdr.IsClosed Then
             Else
                 rdr.Close()
             End If
@@ -459,12 +461,15 @@ Partial Class uzytkownikedycja
 
                 Dim komunikat As String = UzytkownikZapiszZmiany(CDec(Request.Params("id")), tbNazwisko.Text, tbImie.Text, tbEmail.Text, tbTelefon.Text, lCzyMagazyny.Text, _
                   lCzyStany.Text, lCzyZamowienia.Text, lCzyFaktury.Text, lCzyRozrachunki.Text, lCzyZablokowany.Text, CDec(dlGrupa.SelectedValue), _
-                  czyWszystkieZam, czyZamowienia, lCzyCeny.Text)
+                  czyWszystkieZam, lCzyStanRealizacji.Text, lCzyCeny.Text)
 
                 If tbLogin.Visible Then
 
                     'zmiana loginu w bazie BAZASKLEP i w bazach klientow
-                    ZmienLogin()
+                    Dim komunikatLogin As String = ZmienLogin()
+                    If komunikatLogin <> "" Then
+                        komunikat = (komunikat & " " & komunikatLogin).Trim()
+                    End If
 
                 End If
 
@@ -523,7 +528,10 @@ Partial Class uzytkownikedycja
             End If
         End Try
 
-        Return CStr(param.Value)
+        If IsDBNull(cmdInsert.Parameters("@komunikat").Value) Then
+            Return ""
+        End If
+        Return CStr(cmdInsert.Parameters("@komunikat").Value)
 
 
     End Function
@@ -571,6 +579,7 @@ Partial Class uzytkownikedycja
         Dim valid As Byte = 1
 
         Dim tresc As String = TrescMaila(idUzytk)
+        If tresc = "" Then Return 0
 
 
         Dim mail As New MailMessage
@@ -631,6 +640,9 @@ Partial Class uzytkownikedycja
             lInfo.Text = " Nie udało się wysłać wiadomości. Najprawdopodobniej podany adres e-mail nie istnieje."
             Return 0
 
+        Finally
+            mail.Dispose()
+            smtp.Dispose()
         End Try
 
         Return valid
@@ -696,6 +708,7 @@ Partial Class uzytkownikedycja
         Catch ex As Exception
             lInfo.CssClass = "obszKomWazne"
             lInfo.Text = " Nie udało się utworzyć wiadomości e-mail. Wystąpił wewnętrzny błąd programu."
+            Return ""
 
         Finally
 
@@ -807,8 +820,8 @@ Partial Class uzytkownikedycja
             Dim Index As Integer
             Do
                 Generator.GetBytes(bajt)
-            Loop While bajt(0) >= 245
-            Index = bajt(0) Mod 35
+            Loop While bajt(0) >= 252
+            Index = bajt(0) Mod 36
             Klucz += Pula.Substring(Index, 1)
         Next
         Return Klucz
