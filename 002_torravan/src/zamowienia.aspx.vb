@@ -385,7 +385,7 @@ Partial Public Class zamowienia
             Dim filtr As String
             ' Single quotes are doubled so the typed number stays inside the quoted RowFilter
             ' literal.
-            Dim numerZam As String = tbNumerZam.Text.Replace("'", "''")
+            Dim numerZam As String = Uzytkownicy.EscapeLike(tbNumerZam.Text)
             If param48 = "TAK" Then
                 filtr = "(numer LIKE '%" + numerZam + "%' OR NUMER_MAG LIKE '%" + numerZam + "%')"
             Else
@@ -409,7 +409,7 @@ Partial Public Class zamowienia
                 Dim kryt As String = ""
                 ' Filters apply only while the filter panel's client state is "false", meaning it
                 ' is not collapsed. Text left in the boxes of a collapsed panel is ignored.
-                If cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim() <> "" Or tbData2.Text.Trim() <> "") Then
+                If cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim() <> "" Or tbData2.Text.Trim() <> "") AndAlso DatyPoprawne() Then
 
                     Dim d0 As DateTime = CDate("1800.12.28")
                     Dim d11 As DateTime
@@ -463,9 +463,9 @@ Partial Public Class zamowienia
 
                 'SZUKANIE WG DATY
                 Dim kryt As String = ""
-                ' Without a sort expression, the date range applies here only when both dates are
+                ' Without a sort expression, the date range applies here when either date is
                 ' filled in.
-                If cpeFiltrNumeru.ClientState = "false" And tbData1.Text.Trim() <> "" And tbData2.Text.Trim() <> "" Then
+                If cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim() <> "" Or tbData2.Text.Trim() <> "") AndAlso DatyPoprawne() Then
 
                     Dim d0 As DateTime = CDate("1800.12.28")
                     Dim d11 As DateTime
@@ -562,7 +562,7 @@ Partial Public Class zamowienia
         End If
 
         Dim filtr As String
-        Dim numerZam As String = tbNumerZam.Text.Replace("'", "''")
+        Dim numerZam As String = Uzytkownicy.EscapeLike(tbNumerZam.Text)
         If param48 = "TAK" Then
             filtr = "(numer LIKE '%" + numerZam + "%' OR NUMER_MAG LIKE '%" + numerZam + "%')"
         Else
@@ -731,6 +731,14 @@ Partial Public Class zamowienia
         Else
             Return 0
         End If
+    End Function
+
+    Private Function DatyPoprawne() As Boolean
+        If (tbData1.Text.Trim() <> "" AndAlso Not IsDate(tbData1.Text.Trim())) OrElse (tbData2.Text.Trim() <> "" AndAlso Not IsDate(tbData2.Text.Trim())) Then
+            lBladDaty.Text = "Błędny format daty. (rrrr.MM.dd)"
+            Return False
+        End If
+        Return True
     End Function
 
 #End Region
