@@ -138,6 +138,7 @@ Public Class zdarzenia
     End Sub
 
     Protected Sub gvZdarzenia_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
+        If Not DatyPoprawne() Then Return
         'Sortowanie 
         gvZdarzenia.DataSource = SortDataTable(OdczytajZdarzenia().Tables(0), True)
         ' The new page index must be set before DataBind so the right page of the re-filtered view
@@ -148,6 +149,7 @@ Public Class zdarzenia
     End Sub
 
     Protected Sub gvZdarzenia_Sorting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewSortEventArgs)
+        If Not DatyPoprawne() Then Return
         'Sortowanie
         If GridViewSortExpression = e.SortExpression Then
         Else
@@ -156,11 +158,22 @@ Public Class zdarzenia
 
         GridViewSortExpression = e.SortExpression
 
+        gvZdarzenia.PageIndex = 0
+
         gvZdarzenia.DataSource = SortDataTable(OdczytajZdarzenia().Tables(0), False)
         gvZdarzenia.DataBind()
-
-        gvZdarzenia.PageIndex = 0
     End Sub
+
+    Private Function DatyPoprawne() As Boolean
+        ' Dates are read only while the filter panel is open (ClientState "false").
+        If cpeFiltrNumeru.ClientState <> "false" Then Return True
+        If (tbData1.Text.Trim() <> "" AndAlso Not IsDate(tbData1.Text.Trim())) Or _
+           (tbData2.Text.Trim() <> "" AndAlso Not IsDate(tbData2.Text.Trim())) Then
+            Me.lInfoFiltr.Text = "Błędny format daty. (rrrr.MM.dd)"
+            Return False
+        End If
+        Return True
+    End Function
 
     Protected Sub RowCreatedEvent(ByVal e As GridViewRowEventArgs)
 
@@ -247,12 +260,12 @@ Public Class zdarzenia
             ' "Wszystkie zdarzenia" is the value meaning no event-type filter. Any other value
             ' also filters on NAZWA_ZDARZENIA.
             If dlStatus.SelectedValue = "Wszystkie zdarzenia" Then
-                ' Single quotes are doubled so the typed text stays inside the DataView filter
-                ' literal. The column name comes straight from dlFiltrZam. An empty search box
-                ' gives LIKE '%%', which keeps every non-null value.
-                filtr_sql = dlFiltrZam.SelectedValue & " LIKE '%" & Replace(tbNumerZam.Text, "'", "''") & "%'"
+                ' Single quotes are doubled and [ ] * % bracketed so the typed text stays a plain
+                ' DataView filter literal. The column name comes straight from dlFiltrZam. An empty
+                ' search box gives LIKE '%%', which keeps every non-null value.
+                filtr_sql = dlFiltrZam.SelectedValue & " LIKE '%" & Uzytkownicy.EscapeLike(tbNumerZam.Text) & "%'"
             Else
-                filtr_sql = dlFiltrZam.SelectedValue & " LIKE '%" & Replace(tbNumerZam.Text, "'", "''") & "%' AND " & _
+                filtr_sql = dlFiltrZam.SelectedValue & " LIKE '%" & Uzytkownicy.EscapeLike(tbNumerZam.Text) & "%' AND " & _
                      "NAZWA_ZDARZENIA = '" & Replace(dlStatus.SelectedValue, "'", "''") & "' "
 
             End If
@@ -318,9 +331,9 @@ Public Class zdarzenia
                 'Filtrowanie bez sortowania
                 Dim sep2 As String = ""
 
-                ' Without a sort expression, the date range applies only when both dates are
-                ' filled in. With one date, only the text filter applies.
-                If cpeFiltrNumeru.ClientState = "false" And tbData1.Text.Trim() <> "" And tbData2.Text.Trim() <> "" Then
+                ' Without a sort expression, the date range applies here when either date is
+                ' filled in.
+                If cpeFiltrNumeru.ClientState = "false" And (tbData1.Text.Trim() <> "" Or tbData2.Text.Trim() <> "") Then
 
                     Dim wartoscGraniczna As DateTime = CDate("1800.12.28")
                     Dim dataP As DateTime
