@@ -42,7 +42,7 @@ Public Class zdjeciamini
             If dtZdjecia.Rows(0).Item(2).ToString.ToUpper = "JPG" Then
                 Response.ContentType = "Image/JPEG"
             Else
-                Response.ContentType = "Image/BMP"
+                Response.ContentType = "Image/JPEG"
             End If
 
             If zrodloObr = "B" Then
@@ -124,6 +124,7 @@ Public Class zdjeciamini
             ' The body is always JPEG-encoded, whatever ContentType was set above.
             mapa.Save(Response.OutputStream, ImageFormat.Jpeg)
             g.Dispose()
+            mapa.Dispose()
             img.Dispose()
 
             If Response.IsClientConnected Then
