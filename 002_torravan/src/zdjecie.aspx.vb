@@ -29,8 +29,8 @@ Public Class zdjecie
     Dim zrodloObr As Char = ZrodloObrazkow()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' nr is compared as a number here. Only negative values are replaced by 1.
-        If nrZdjecia < 0 Then
+        ' nr is compared as a number here. Values below 1 are replaced by 1.
+        If nrZdjecia < 1 Then
             nrZdjecia = 1
         End If
 
@@ -63,6 +63,7 @@ Public Class zdjecie
                     If dtZdjecia.Rows(nrZdjecia - 1).Item(2).ToString.ToUpper = "JPG" Then
                         b.Save(mem, ImageFormat.Jpeg)
                     Else
+                        Response.ContentType = "Image/GIF"
                         b.Save(mem, ImageFormat.Gif)
                     End If
                     b.Dispose()
