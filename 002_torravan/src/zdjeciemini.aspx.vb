@@ -33,7 +33,7 @@ Public Class zdjeciemini
             If dtZdjecia.Rows(0).Item(2).ToString.ToUpper = "JPG" Then
                 Response.ContentType = "Image/JPEG"
             Else
-                Response.ContentType = "Image/BMP"
+                Response.ContentType = "Image/JPEG"
             End If
 
             Dim img As System.Drawing.Bitmap
@@ -90,6 +90,7 @@ Public Class zdjeciemini
                 End If
                 mapa.Save(Response.OutputStream, ImageFormat.Jpeg)
                 g.Dispose()
+                mapa.Dispose()
                 img.Dispose()
 
                 If Response.IsClientConnected Then
