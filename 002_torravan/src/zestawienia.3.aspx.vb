@@ -18,9 +18,9 @@ Partial Public Class zestawienia
                 ' Doubling each apostrophe keeps the typed text inside the quoted RowFilter
                 ' literal, so O'Neil becomes 'O''Neil'. An empty box gives LIKE '%%', which
                 ' places no limit on the text.
-                stanNaglowka = dlFiltrZam.SelectedValue + " LIKE '%" + tbNumerZam.Text.Replace("'", "''") + "%'"
+                stanNaglowka = dlFiltrZam.SelectedValue + " LIKE '%" + Uzytkownicy.EscapeLike(tbNumerZam.Text) + "%'"
             Else
-                stanNaglowka = dlFiltrZam.SelectedValue + " LIKE '%" + tbNumerZam.Text.Replace("'", "''") + "%' AND stan_realiz = '" + dlStatus.SelectedValue + "'"
+                stanNaglowka = dlFiltrZam.SelectedValue + " LIKE '%" + Uzytkownicy.EscapeLike(tbNumerZam.Text) + "%' AND stan_realiz = '" + dlStatus.SelectedValue + "'"
             End If
 
             '----- filtrowanie po dacie zlozenia zamowenia (wartosc daty zaczytana z bazy jest datatime, musimy ja porownac z napisem)
@@ -185,9 +185,9 @@ Partial Public Class zestawienia
             If dlAktywne.SelectedValue = "Wszystkie" Then
                 ' dlFiltrZamH item values are used as column names. Apostrophes in the search
                 ' text are doubled so the RowFilter literal stays closed.
-                stanNaglowka = dlFiltrZamH.SelectedValue + " LIKE '%" + tbWyszukaj.Text.Replace("'", "''") + "%'"
+                stanNaglowka = dlFiltrZamH.SelectedValue + " LIKE '%" + Uzytkownicy.EscapeLike(tbWyszukaj.Text) + "%'"
             Else
-                stanNaglowka = dlFiltrZamH.SelectedValue + " LIKE '%" + tbWyszukaj.Text.Replace("'", "''") + "%' AND AKTYWNA = '" + dlAktywne.SelectedValue + "'"
+                stanNaglowka = dlFiltrZamH.SelectedValue + " LIKE '%" + Uzytkownicy.EscapeLike(tbWyszukaj.Text) + "%' AND AKTYWNA = '" + dlAktywne.SelectedValue + "'"
             End If
 
             '----- filtrowanie po dacie sesji (wartosc daty zaczytana z bazy jest datatime, musimy ja porownac z napisem)
@@ -272,7 +272,7 @@ Partial Public Class zestawienia
 
                 poleData = ""
                 ' Without a sort column, the date range applies only when both dates are
-                ' given, and it is compared against DATA_SESJI.
+                ' given, and it is compared against the day numbers in DATA_N.
                 If cpeFiltrNumeruH.ClientState = "false" And tbData1H.Text.Trim() <> "" And tbData2H.Text.Trim() <> "" Then 'gdy true, to panel filtrujacy jest open, w dzejsonie bylo gdy zwraca cos false to jest open. Filtr chowamy przez klikniecie +/- tylko w ten sposob wiem, czy filtr widoczny czy nie.
                     'each row of dataTable will be fieltered based on data nad filtr
                     pustyDzien2 = CDate("1800.12.28")
@@ -303,9 +303,9 @@ Partial Public Class zestawienia
 
                     If cpeFiltrNumeruH.ClientState = "false" Then
                         'There are probably a lot better ways to do this in VB.NET, but here is one way
-                        dataView.RowFilter = "DATA_SESJI > " & dzien3 - 1 & " AND DATA_SESJI < " & dzien4 + 1 & " AND " & stanNaglowka
+                        dataView.RowFilter = "DATA_N > " & dzien3 - 1 & " AND DATA_N < " & dzien4 + 1 & " AND " & stanNaglowka
                     Else
-                        dataView.RowFilter = "DATA_SESJI > " & dzien3 - 1 & " AND DATA_SESJI < " & dzien4 + 1   '-1 i +1 aby pokazac wiersze pasujace do skrajnych dat podanych w filtrze
+                        dataView.RowFilter = "DATA_N > " & dzien3 - 1 & " AND DATA_N < " & dzien4 + 1   '-1 i +1 aby pokazac wiersze pasujace do skrajnych dat podanych w filtrze
                     End If
 
                 ElseIf cpeFiltrNumeruH.ClientState = "false" Then
@@ -336,9 +336,9 @@ Partial Public Class zestawienia
             ' The search always runs against KLIENT. A status other than "wszystkie" must
             ' equal STATUS exactly.
             If dlStatusKoszyki.SelectedValue = "wszystkie" Then
-                stanNaglowka = "KLIENT LIKE '%" + tbfiltrKoszyki.Text.Replace("'", "''") + "%'"
+                stanNaglowka = "KLIENT LIKE '%" + Uzytkownicy.EscapeLike(tbfiltrKoszyki.Text) + "%'"
             Else
-                stanNaglowka = "KLIENT LIKE '%" + tbfiltrKoszyki.Text.Replace("'", "''") + "%' AND STATUS = '" + dlStatusKoszyki.SelectedValue + "'"
+                stanNaglowka = "KLIENT LIKE '%" + Uzytkownicy.EscapeLike(tbfiltrKoszyki.Text) + "%' AND STATUS = '" + dlStatusKoszyki.SelectedValue + "'"
             End If
 
             '----- filtrowanie po dacie utworzenia koszyka (wartosc daty zaczytana z bazy jest datatime, musimy ja porownac z napisem)
