@@ -242,10 +242,10 @@ Partial Public Class zestawienia
                 Dim user As Integer
                 user = ObslugaZamowienia(idS)
                 ExportZam(idS)
-                DodajZdarzenie(7, idS, czyPR)
+                DodajZdarzenie(7, idS, czyPR, flaga)
                 If user = 1 Then
                     WyslijKonto(idS)
-                    DodajZdarzenie(8, idS, czyPR)
+                    DodajZdarzenie(8, idS, czyPR, flaga)
                 End If
                 Me.gvKoszyki.DataSource = StatKoszyki()
                 Me.gvKoszyki.DataBind()
@@ -414,7 +414,7 @@ Partial Public Class zestawienia
         End Try
     End Sub
 
-    Protected Sub DodajZdarzenie(ByVal idZdarzenia As Decimal, ByVal idSesji As String, ByVal czyPokazywacRabaty As String)
+    Protected Sub DodajZdarzenie(ByVal idZdarzenia As Decimal, ByVal idSesji As String, ByVal czyPokazywacRabaty As String, ByVal idKoszyka As Decimal)
 
         Dim Conn As SqlConnection = GlobalMod.Conn
         Dim comm As New SqlCommand("SH_InsertZdarzenie", Conn)
@@ -435,7 +435,7 @@ Partial Public Class zestawienia
         param4.Direction = ParameterDirection.Output
         comm.Parameters.Add(param4)
         Dim param6 As New SqlParameter("@id_koszyka", SqlDbType.Decimal, 9)
-        param6.Value = IIf(HttpContext.Current.Session("idKoszyka") Is Nothing, DBNull.Value, HttpContext.Current.Session("idKoszyka"))
+        param6.Value = idKoszyka
         comm.Parameters.Add(param6)
 
         Try
@@ -513,7 +513,8 @@ Partial Public Class zestawienia
         Catch ex As Exception
             HttpContext.Current.Response.Redirect("~/Info/info.aspx?id=29")
         Finally
-
+            mail.Dispose()
+            smtpMail.Dispose()
         End Try
     End Sub
 
