@@ -171,6 +171,9 @@ Partial Public Class zestawienia
         Catch ex As Exception
             lInfo.Text = " Nie udało się wysłać wiadomości z zamówieniem."
             Return 0
+        Finally
+            email.Dispose()
+            poczta.Dispose()
         End Try
         WyslijMail = wynik
     End Function
@@ -342,7 +345,7 @@ Partial Public Class zestawienia
             ' their captions for one or two extra fields.
             If dtPolaListy.Rows.Count = 1 Then
                 tresc = tresc & "<td>" & dr("POLE_1").ToString & "</td>"
-            ElseIf dtPolaListy.Rows.Count = 2 Then
+            ElseIf dtPolaListy.Rows.Count >= 2 Then
                 tresc = tresc & "<td>" & dr("POLE_1").ToString & "</td><td>" & dr("POLE_2").ToString & "</td>"
             End If
 
