@@ -226,7 +226,7 @@ Partial Public Class zestawienia
             ' The column name comes straight from the dropdown value, and doubling single quotes
             ' keeps an apostrophe in the search text from ending the LIKE literal. For example,
             ' O'Neil becomes LIKE '%O''Neil%'.
-            Dim filtr As String = dlFiltrKlikalnosc.SelectedValue & " LIKE '%" & tbWyszukajKlik.Text.Replace("'", "''") & "%'"
+            Dim filtr As String = dlFiltrKlikalnosc.SelectedValue & " LIKE '%" & Uzytkownicy.EscapeLike(tbWyszukajKlik.Text) & "%'"
 
             Dim widok As New DataView(dt)
             If GridViewSortExpression <> String.Empty Then
@@ -244,7 +244,7 @@ Partial Public Class zestawienia
 
                 widok.Sort = GridViewSortExpression.ToString & " " & direction
             Else
-                If cpeFiltrNumeruH.ClientState = "false" Then widok.RowFilter = filtr
+                If cpeFiltrNumeruKlik.ClientState = "false" Then widok.RowFilter = filtr
             End If
             ' The count reflects the row filter, not the whole table.
             lIlosc.Text = "Ilość wierszy: " & widok.Count
