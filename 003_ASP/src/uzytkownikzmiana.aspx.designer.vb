@@ -1140,7 +1140,7 @@ Public Class uzytkownikzmiana_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "tbHaslo2"
         ctrl.CssClass = "textBoxText"
-        ctrl.MaxLength = 20
+        ctrl.MaxLength = 50
         ctrl.TextMode = TextBoxMode.Password
         Return ctrl
     End Function
