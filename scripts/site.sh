@@ -36,8 +36,8 @@ descriptor 8 /Global.asax ASP._global_asax
 
 # The installer's database scripts (Installer.Update reads bin/install.bin and bin/update<version>.bin
 # with its Decrypt): DES-CBC with PKCS7 padding, the key the first 8 bytes of the SHA-1 of its
-# CreateKey text, the IV its Vector. Its Decrypt returns the text before the last block or two are
-# flushed, so each script ends in blank lines. install.bin creates the database it fills.
+# CreateKey text, the IV its Vector. Each script ends in blank lines. install.bin creates the
+# database it fills.
 bin() { # output script...
   { cat "${@:2}"; printf '\n%24s\n' ''; } | openssl enc -des-cbc -provider legacy -provider default \
     -K "$(printf CHANGEME | sha1sum | cut -c1-16)" -iv 124413EE8815DD41 -out "$site/bin/$1"

@@ -565,7 +565,7 @@ Imports System.Windows.Forms
         Catch ex As SqlException
             Throw New InstallException("Błąd SQL: " & ex.Message)
         Catch ex As Exception
-            Throw New InstallException("Nie można zapisać informacji do bazy! " & ex.Message & ex.InnerException.Message)
+            Throw New InstallException("Nie można zapisać informacji do bazy! " & ex.Message & If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ""))
 
         End Try
 
@@ -573,7 +573,7 @@ Imports System.Windows.Forms
 
     ''' <summary>
     ''' Decrypts a DES file (CBC mode with PKCS7 padding, the provider's defaults) using TheKey and
-    ''' Vector, and returns the text. Any error yields Nothing instead of an exception.
+    ''' Vector, and returns the text. Any error is passed on to the caller.
     ''' </summary>
     Private Function Decrypt(ByVal inName As String) As String
         Const blockSizeByte As Int32 = 4096
@@ -601,6 +601,7 @@ Imports System.Windows.Forms
                 crptoStream.Write(myData, 0, bytesRead)
                 dataLength = Convert.ToInt32(dataLength + (CType(bytesRead, Double) / CType(DES.BlockSize, Double)) * DES.BlockSize)
             End While
+            crptoStream.FlushFinalBlock()
             outStream.Seek(0, SeekOrigin.Begin)
             sr = New StreamReader(outStream)
             Dim contents As String = sr.ReadToEnd()
@@ -608,7 +609,9 @@ Imports System.Windows.Forms
 
             Return contents
         Catch ex As Exception
+            Throw
         Finally
+            If inFile IsNot Nothing Then inFile.Close()
         End Try
         Return Nothing
     End Function
