@@ -25,7 +25,13 @@ Public Class instancje
         Dim SqlCon As SqlConnection
 
         If uwierzytelnianie = "sql" Then
-            SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & ComboBox1.Text.Trim & ";Integrated Security=False;User Id=" & TextBox1.Text & ";password=" & TextBox2.Text & ";")
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.InitialCatalog = "master"
+            csb.DataSource = ComboBox1.Text.Trim
+            csb.IntegratedSecurity = False
+            csb.UserID = TextBox1.Text
+            csb.Password = TextBox2.Text
+            SqlCon = New SqlConnection(csb.ConnectionString)
         Else
             SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & ComboBox1.Text.Trim & ";Integrated Security=SSPI;")
         End If
@@ -76,7 +82,13 @@ Public Class instancje
         Dim SqlCon As SqlConnection = Nothing
 
         If uwierzytelnianie = "sql" Then
-            SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & ComboBox1.Text.Trim & ";Integrated Security=False;User Id=" & TextBox1.Text.Trim & ";password=" & TextBox2.Text.Trim & ";")
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.InitialCatalog = "master"
+            csb.DataSource = ComboBox1.Text.Trim
+            csb.IntegratedSecurity = False
+            csb.UserID = TextBox1.Text.Trim
+            csb.Password = TextBox2.Text
+            SqlCon = New SqlConnection(csb.ConnectionString)
         Else
             SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & ComboBox1.Text.Trim & ";Integrated Security=SSPI;")
         End If
@@ -87,13 +99,13 @@ Public Class instancje
         adp.SelectCommand = SqlCmd
         dt = New DataTable
 
-        ' A missing WAPRODBREG table or any other error is swallowed. dt stays empty, so the check
-        ' reports False instead of throwing.
+        ' A missing WAPRODBREG table is swallowed. dt stays empty, so the check reports False
+        ' instead of throwing. Any other error goes to the caller.
         Try
             SqlCon.Open()
             adp.Fill(dt)
 
-        Catch ex As Exception
+        Catch ex As SqlException When ex.Number = 208
 
         Finally
             adp.Dispose()
@@ -140,10 +152,15 @@ Public Class instancje
             Exit Sub
         End If
 
-        If Not BazyMaga() Then
-            MessageBox.Show("W wybranej instancji nie istnieje baza WF-Maga. Wybierz inną instancję. ")
+        Try
+            If Not BazyMaga() Then
+                MessageBox.Show("W wybranej instancji nie istnieje baza WF-Maga. Wybierz inną instancję. ")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Nie można sprawdzić instancji SQL. Błąd: " & ex.Message)
             Exit Sub
-        End If
+        End Try
 
         Instalka()
         testok = "OK"
@@ -155,7 +172,9 @@ Public Class instancje
         ' The script runs against master, because OdpalTsql fixes Initial Catalog=master.
         Dim sKwerenda As String = My.Resources.installscript
 
-        OdpalTsql(sKwerenda)
+        If Not OdpalTsql(sKwerenda) Then
+            Exit Sub
+        End If
 
         MessageBox.Show("Zakończono instalowanie struktur")
 
@@ -170,7 +189,13 @@ Public Class instancje
         Dim SqlCon As SqlConnection
 
         If uwierzytelnianie = "sql" Then
-            SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & GetSerwer & ";Integrated Security=False;User Id=" & GetLogin & ";password=" & GetPass & ";")
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.InitialCatalog = "master"
+            csb.DataSource = GetSerwer
+            csb.IntegratedSecurity = False
+            csb.UserID = GetLogin
+            csb.Password = GetPass
+            SqlCon = New SqlConnection(csb.ConnectionString)
         Else
             SqlCon = New SqlConnection("Initial Catalog=master;Data Source=" & GetSerwer & ";Integrated Security=SSPI;")
         End If
@@ -186,7 +211,7 @@ Public Class instancje
         Catch ex As SqlException
 
             MessageBox.Show("Błąd SQL: " & ex.Message)
-            Exit Try
+            Return False
         Catch ex As Exception
 
             Dim wiadomosc As String = ex.Message
