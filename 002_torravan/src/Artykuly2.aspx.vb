@@ -1083,8 +1083,11 @@ Public Class Artykuly2
 
             Dim sFile As String = Server.MapPath("~/App_Data/log.txt")
             Dim sw As IO.StreamWriter = IO.File.AppendText(sFile)
-            sw.WriteLine(tresc)
-            sw.Close()
+            Try
+                sw.WriteLine(tresc)
+            Finally
+                sw.Close()
+            End Try
 
         Catch ex As Exception
 

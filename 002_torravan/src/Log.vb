@@ -25,8 +25,11 @@ Public Class Log
             strPath = HttpContext.Current.Server.MapPath("~/App_Data/log.txt")
 
             objWriter = File.AppendText(strPath)
-            objWriter.WriteLine(sError)
-            objWriter.Close()
+            Try
+                objWriter.WriteLine(sError)
+            Finally
+                objWriter.Close()
+            End Try
 
         Catch ex As Exception
 
