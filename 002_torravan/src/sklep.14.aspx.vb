@@ -368,7 +368,11 @@ Partial Public Class sklep
                 idSesji = ZapiszSesje(id_klienta, ip)
                 HttpContext.Current.Session.Add("IP", ip)
                 HttpContext.Current.Session.Add("idSesji", idSesji)
-                DodajKoszyk(idSesji, GlobalMod.Param(16))
+                If System.Web.HttpContext.Current.Session("CzyMagazyny") = "TAK" Then
+                    DodajKoszyk(idSesji, dlMagazyny.SelectedValue)
+                Else
+                    DodajKoszyk(idSesji, GlobalMod.Param(16))
+                End If
                 idKoszyka = OdczytIdKoszyka(idSesji)
                 HttpContext.Current.Session.Add("idKoszyka", idKoszyka)
                 ' A logged-in user's cart gets the user id attached. A guest is shown message 3
