@@ -416,7 +416,8 @@ Partial Public Class potwierdzenie
             HttpContext.Current.Response.Redirect("~/Info/info.aspx?id=29")
 
         Finally
-
+            mailMsg.Dispose()
+            clientSmtp.Dispose()
         End Try
     End Sub
 
