@@ -33,14 +33,25 @@ Public Class InstallerTests
         Dim sql = CStr(Wywolaj(i, "odczytSql", Site.Katalog & "/site/", "install.bin"))
         Assert.StartsWith("CREATE DATABASE TORRAVAN" & vbLf & "GO" & vbLf & "USE TORRAVAN" & vbLf & "GO" & vbLf, sql)
         Assert.Contains(File.ReadAllText(Path.Combine(Site.Katalog, "004_preinstall", "sql", "install.sql")).TrimEnd(), sql)
-        ' A file that is not there reads as nothing.
-        Assert.Null(Wywolaj(i, "odczytSql", Site.Katalog & "/site/", "update200001.bin"))
+        ' A file that is not there stops the installer with its message, instead of an empty script.
+        Dim brak = Assert.Throws(Of TargetInvocationException)(Function() Wywolaj(i, "odczytSql", Site.Katalog & "/site/", "update200001.bin"))
+        Assert.Equal("Nie można odczytać pliku instalacyjnego!", brak.InnerException.Message)
     End Sub
 
     <Fact>
     Public Sub ScriptsRunInOrderFromTheStoredVersionToTheInstalledOne()
-        ' With no bin folder every script is empty, so Update only signs in and names its version.
-        Dim i = Instalator(Path.GetTempPath())
+        ' Every script in this bin folder holds only blank lines, in the installer's DES format, so
+        ' Update only signs in and names its version.
+        Dim katalog = Path.Combine(Path.GetTempPath(), "torravan-puste-skrypty") & "/"
+        Dim i = Instalator(katalog)
+        Wywolaj(i, "CreateKey", "CHANGEME")
+        Dim pole = Function(nazwa As String) CType(GetType(preinstall.Installer).GetField(nazwa, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(i), Byte())
+        Dim puste = Text.Encoding.ASCII.GetBytes(New String(CChar(vbLf), 8))
+        Dim skrypt = New Security.Cryptography.DESCryptoServiceProvider().CreateEncryptor(pole("TheKey"), pole("Vector")).TransformFinalBlock(puste, 0, puste.Length)
+        Directory.CreateDirectory(katalog & "bin")
+        For Each plik In Directory.GetFiles(Bin, "*.bin")
+            File.WriteAllBytes(katalog & "bin/" & Path.GetFileName(plik), skrypt)
+        Next
         Assert.Equal(1, Wywolaj(i, "PoczatkowyUpdate", ""))
         Dim numer = 1
         Dim wersja = CStr(Wywolaj(i, "Update", numer))
