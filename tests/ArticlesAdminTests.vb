@@ -68,6 +68,12 @@ Public Class ArticlesAdminTests
             Assert.Equal(1, CInt(Site.Sql("SELECT CZY_NOWOSC FROM TOWARY WHERE ID_ARTYKULU = 201 AND NOWOSC_DO > NOW()")))
             Assert.Equal(299.0, CDbl(Site.Sql("SELECT CENA_NETTO FROM TOWARY WHERE ID_ARTYKULU = 201")), 2)
             Assert.Contains("3 (podłączonych: 2)", html)
+            ' A novelty ticked on a connected row is saved, and the "always available" flag, not on
+            ' the page while parameter 31 is not 2, keeps its stored value.
+            Site.Sql("UPDATE TOWARY SET ZAWSZE_DOSTEPNY = 1 WHERE ID_ARTYKULU = 202")
+            html = Wyslij(s, "/Admin/artykuly.aspx", Magazyn3(s), P & "dlMagazyny", "3", String.Format(Wiersz, 2), "on", String.Format(Wiersz, 3), "on",
+                          P & "gvArtykuly$ctl02$cbNowosc", "on", P & "gvArtykuly$ctl03$cbNowosc", "on", P & "bZapisz", "Zapisz")
+            Assert.Equal("1|1", CStr(Site.Sql("SELECT CONCAT(CZY_NOWOSC, '|', ZAWSZE_DOSTEPNY) FROM TOWARY WHERE ID_ARTYKULU = 202")))
 
             Dim zaznaczone = Wyslij(s, "/Admin/artykuly.aspx", html, P & "dlMagazyny", "3", P & "bZaznacz", "x")
             Assert.Equal(3, Text.RegularExpressions.Regex.Matches(zaznaczone, "RowLevelCheckBox"" checked").Count)
