@@ -147,13 +147,29 @@ Public Class UsersAdminTests
     End Sub
 
     <Fact>
+    Public Sub SavingAUserKeepsItsOrderStatusRight()
+        Try
+            Dim id = Uzytkownik("olga@a4.example", 2)
+            Site.Sql("UPDATE UZYTKOWNICY SET CZY_STAN_REALIZACJI = 'NIE', CZY_ZAMOWIENIA = 'TAK' WHERE ID_UZYTKOWNIKA = @i", New SqlParameter("@i", id))
+            Dim s = Admin()
+            Dim strona = "/Admin/uzytkownikedycja.aspx?id=" & id
+            Dim html = s.Wyslij(strona, s.Pobierz(strona).Tresc, P & "bZapisz", "Zapisz zmiany")
+            Assert.Equal("Zmiany zostały zapisane", Site.Etykieta(html, "AdminContent_lInfo"))
+            Assert.Equal("NIE|TAK", CStr(Site.Sql("SELECT CONCAT(CZY_STAN_REALIZACJI, '|', CZY_ZAMOWIENIA) FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = @i", New SqlParameter("@i", id))))
+        Finally
+            Usun()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AdministratorsLoginFollowsItsEmailUnlessTaken()
         Try
             Uzytkownik("olga@a4.example", 2)
             Dim s = Admin()
             Const Strona As String = "/Admin/uzytkownikedycja.aspx?id=1"
             Dim html = s.Pobierz(Strona).Tresc
-            s.Wyslij(Strona, html, P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bZapisz", "Zapisz zmiany")
+            Dim odp = s.Wyslij(Strona, html, P & "tbEmail", "olga@a4.example", P & "tbEmail2", "olga@a4.example", P & "bZapisz", "Zapisz zmiany")
+            Assert.Equal("Login olga@a4.example jest już zajęty przez innego użytkownika.", Site.Etykieta(odp, "AdminContent_lInfo"))
             Assert.Equal("admin", CStr(Site.Sql("SELECT LOGIN FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = 1")))
             s.Wyslij(Strona, html, P & "tbEmail", "szef@a4.example", P & "tbEmail2", "szef@a4.example", P & "bZapisz", "Zapisz zmiany")
             Assert.Equal("szef@a4.example", CStr(Site.Sql("SELECT LOGIN FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA = 1")))
