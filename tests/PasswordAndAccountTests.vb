@@ -73,6 +73,9 @@ Public Class PasswordAndAccountTests
             ' A key of another user, or an empty password, sets nothing.
             Site.Sql("UPDATE UZYTKOWNICY SET KLUCZ='abc' WHERE ID_UZYTKOWNIKA=2")
             Assert.Contains("Link do zmiany hasła jest nieprawidłowy", Wyslij(s, "/reset.aspx?id=1&key=abc", "tbHaslo", "Nowe456", "tbHaslo2", "Nowe456", "bReset", "Zmień hasło"))
+            ' An id that is not a number is an invalid link, shown on the page and answered on posting.
+            Assert.Contains("nieprawidłowe lub niepełne dane", s.Pobierz("/reset.aspx?id=2x&key=abc").Tresc)
+            Assert.Contains("Link do zmiany hasła jest nieprawidłowy", Wyslij(s, "/reset.aspx?id=2x&key=abc", "tbHaslo", "Nowe456", "tbHaslo2", "Nowe456", "bReset", "Zmień hasło"))
             Assert.Contains("Hasło nie może być puste.", Wyslij(s, "/reset.aspx?id=2&key=abc", "tbHaslo", "", "tbHaslo2", "", "bReset", "Zmień hasło"))
             Assert.Equal(HasloKlienta, CStr(Site.Sql("SELECT HASLO FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA=2")))
             Assert.Equal("Admin123", CStr(Site.Sql("SELECT HASLO FROM UZYTKOWNICY WHERE ID_UZYTKOWNIKA=1")))
