@@ -108,5 +108,23 @@ Public Class ConfigurationTests
         Assert.Contains("Wpisano nieprawidłową szerokość okna. Ustawienia nie zostały zapisane!", admin.Pobierz("/Admin/konfiguracja.aspx", pola).Tresc)
         Assert.Equal("400", Parametr(38))
         Assert.Equal("Sklep Torravan", Parametr(22))
+
+        ' A replication hour that is not a number: the same, and the replication job stays on.
+        Dim godzina = Parametr(72)
+        Try
+            For Each wpis In {"", "ab"}
+                pola = Formularz(admin.Pobierz("/Admin/konfiguracja.aspx").Tresc, "bZapisz")
+                pola(P & "tb72a") = wpis
+                pola(P & "tbNazwaSklepu") = "Inna nazwa"
+                Assert.Contains("Wpisano nieprawidłową godzinę replikacji. Ustawienia nie zostały zapisane!", admin.Pobierz("/Admin/konfiguracja.aspx", pola).Tresc)
+                Assert.Equal("ENABLED", CStr(Site.Sql("SELECT STATUS FROM P_ScheduledJobs WHERE JOB_NAME = 'REPLIKACJA'")))
+                Assert.Equal("Sklep Torravan", Parametr(22))
+                Assert.Equal(godzina, Parametr(72))
+            Next
+        Finally
+            Site.UstawParametr(22, "Sklep Torravan")
+            Site.UstawParametr(72, godzina)
+            Site.Sql("SH_JobStart")
+        End Try
     End Sub
 End Class
