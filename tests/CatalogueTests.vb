@@ -120,6 +120,10 @@ Public Class CatalogueTests
             Dim wBazie = CType(Site.Sql("SELECT ZDJECIE FROM MAG_ZDJECIE_ARTYKULU WHERE ID_BLOBA=5"), Byte())
             ' The page's own markup follows the picture, after its end marker.
             Assert.Equal(wBazie, zdjecie.Take(wBazie.Length).ToArray())
+            ' Without nr, or with nr=0, the first picture is sent, as for nr=1.
+            Dim pierwsze = klient.DownloadData(Site.Adres & "/zdjecie.aspx?id=WKR-AKU-18V&nr=1")
+            Assert.Equal(pierwsze, klient.DownloadData(Site.Adres & "/zdjecie.aspx?id=WKR-AKU-18V"))
+            Assert.Equal(pierwsze, klient.DownloadData(Site.Adres & "/zdjecie.aspx?id=WKR-AKU-18V&nr=0"))
             Dim miniatura = klient.DownloadData(Site.Adres & "/zdjeciamini.aspx?id=MLT-500")
             Assert.Equal({&HFF, &HD8}, miniatura.Take(2).Select(Function(b) CInt(b)).ToArray())
             Dim brak = klient.DownloadData(Site.Adres & "/zdjeciamini.aspx?id=WKR-ZEST-6")
