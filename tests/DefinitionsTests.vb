@@ -134,6 +134,7 @@ Public Class DefinitionsTests
                                     Assert.Equal("Chemia budowlana", Site.Etykieta(sklep, "lWybKat"))
                                 End Sub)
             Assert.Contains("selnode", Regex.Match(s.Pobierz("/Admin/definicje.aspx").Tresc, "<a [^>]*>Chemia budowlana<").Value)
+            Assert.Equal("Nieprawidłowy numer kartoteki", Site.Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "abc"), "lUslugaKom"))
             Assert.Equal("Nie ma w magazynie kartoteki o numerze 999999", Site.Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "999999"), "lUslugaKom"))
             Assert.Equal("Podłączono kartotekę kosztu wysyłki", Site.Etykieta(Wyslij(s, p, "bZapiszNrUslugi", "tbNrUslugi", "1"), "lUslugaKom"))
             Assert.Equal(1, CInt(Site.Sql("SELECT ID_USLUGI FROM KART_KOSZT_WYS")))
