@@ -96,7 +96,7 @@ Partial Public Class kontrahenci
     ''' </summary>
     Private Function WybraniKontrahenci() As DataView
         Dim dataView As New DataView(OdczytKontrahentow())
-        Dim tekst_wyszukiwania As String = tbWyszukaj.Text.Trim.Replace("'", "''")
+        Dim tekst_wyszukiwania As String = Uzytkownicy.EscapeLike(tbWyszukaj.Text.Trim)
         If tekst_wyszukiwania <> "" Then
             dataView.RowFilter = "NAZWA_MAG LIKE '%" & tekst_wyszukiwania & "%' OR NAZWA_PELNA LIKE '%" & _
                tekst_wyszukiwania & "%' OR NIP_MAG LIKE '%" & tekst_wyszukiwania & "%'"
