@@ -372,6 +372,8 @@ Partial Public Class zestawienia
     End Sub
 
     Protected Sub gvKlikalnosc_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
+        ' As bFiltrujKlik, a malformed date is refused while the open filter panel has it read.
+        If cpeFiltrNumeruKlik.ClientState = "false" AndAlso ((tbData1Klik.Text.Trim <> "" AndAlso Not IsDate(tbData1Klik.Text.Trim)) OrElse (tbData2Klik.Text.Trim <> "" AndAlso Not IsDate(tbData2Klik.Text.Trim))) Then lInfoKlik.Text = "Błędny format daty. (rrrr.MM.dd)" : Exit Sub
         gvKlikalnosc.DataSource = SortDataTableKlik(StatKlikalnosc, True)
         gvKlikalnosc.PageIndex = e.NewPageIndex
         gvKlikalnosc.DataBind()
@@ -387,10 +389,10 @@ Partial Public Class zestawienia
 
         GridViewSortExpression = e.SortExpression
         Dim pageIndex As Integer = gvZamowienia.PageIndex
+        ' The page index is reset before binding, so the sorted grid starts from the first page.
+        gvZamowienia.PageIndex = 0
         gvZamowienia.DataSource = SortDataTable(StatZamowienia.Tables(0), False)
         gvZamowienia.DataBind()
-        ' The page index is reset after binding, so the next render starts from the first page.
-        gvZamowienia.PageIndex = 0
     End Sub
     Protected Sub gvAktywneSesje_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
         If GridViewSortExpression = e.SortExpression Then
@@ -448,6 +450,8 @@ Partial Public Class zestawienia
     End Sub
 
     Protected Sub gvKlikalnosc_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
+        ' As bFiltrujKlik, a malformed date is refused while the open filter panel has it read.
+        If cpeFiltrNumeruKlik.ClientState = "false" AndAlso ((tbData1Klik.Text.Trim <> "" AndAlso Not IsDate(tbData1Klik.Text.Trim)) OrElse (tbData2Klik.Text.Trim <> "" AndAlso Not IsDate(tbData2Klik.Text.Trim))) Then lInfoKlik.Text = "Błędny format daty. (rrrr.MM.dd)" : Exit Sub
         If GridViewSortExpression = e.SortExpression Then
         Else
             GridViewSortDirection = GetSortDirection()
@@ -455,9 +459,9 @@ Partial Public Class zestawienia
 
         GridViewSortExpression = e.SortExpression
         Dim pageIndex As Integer = gvKlikalnosc.PageIndex
+        gvKlikalnosc.PageIndex = 0
         gvKlikalnosc.DataSource = SortDataTableKlik(StatKlikalnosc, False)
         gvKlikalnosc.DataBind()
-        gvKlikalnosc.PageIndex = 0
     End Sub
 
     Protected Sub gvZamowienia_RowCreated(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles gvZamowienia.RowCreated
