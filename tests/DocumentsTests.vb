@@ -6,8 +6,19 @@
 <Collection("site")>
 Public Class DocumentsTests
 
-    Private Shared Function Filtruj(s As Site, strona As String, pole As String, data1 As String, Optional numer As String = "") As String
-        Return s.Postback(strona, s.Pobierz(strona).Tresc, "ctl00$ContentDane$tbData1", data1, "ctl00$ContentDane$tbData2", "", "ctl00$ContentDane$" & pole, numer, "ctl00$ContentDane$bFiltruj", "Filtruj").Tresc
+    Private Shared Function Filtruj(s As Site, strona As String, pole As String, data1 As String, Optional numer As String = "", Optional data2 As String = "") As String
+        Return s.Postback(strona, s.Pobierz(strona).Tresc, "ctl00$ContentDane$tbData1", data1, "ctl00$ContentDane$tbData2", data2, "ctl00$ContentDane$" & pole, numer, "ctl00$ContentDane$bFiltruj", "Filtruj").Tresc
+    End Function
+
+    ''' <summary>
+    ''' Posts event (Page$2, Sort$NUMER) of grid siatka back from html with data1 still in the open
+    ''' filter panel's start date box; the page must come back (200), not an error.
+    ''' </summary>
+    Private Shared Function Przegladaj(s As Site, strona As String, html As String, siatka As String, zdarzenie As String, data1 As String) As String
+        Dim odp = s.Postback(strona, html, "ctl00$ContentDane$cpeFiltrNumeru$ClientState", "false", "ctl00$ContentDane$tbData1", data1,
+                             "__EVENTTARGET", "ctl00$ContentDane$" & siatka, "__EVENTARGUMENT", zdarzenie)
+        Assert.Equal(200, odp.Status)
+        Return odp.Tresc
     End Function
 
     ''' <summary>The shop's orders: user 2 sent warehouse orders 1 and 3, the administrator order 2 (another contractor's).</summary>
@@ -43,6 +54,10 @@ Public Class DocumentsTests
             ' Line 2 has the customer's note.
             Dim opis = s.Postback("/podgladzam.aspx", podglad, "ctl00$ContentDane$gvZamowienie$ctl03$bOpis.x", "1", "ctl00$ContentDane$gvZamowienie$ctl03$bOpis.y", "1").Tresc
             Assert.Contains("Pakowane w kartonach.</textarea>", opis)
+            ' A reload finds the id already taken from the session: sent on as from the WZ preview, not an error.
+            Dim ponownie = s.Pobierz("/podgladzam.aspx")
+            Assert.Equal(302, ponownie.Status)
+            Assert.EndsWith("/default.aspx", ponownie.Przekierowanie)
         Finally
             UsunZamowienia()
         End Try
@@ -74,6 +89,14 @@ Public Class DocumentsTests
             Dim wg = s.Postback("/zamowienia.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvZamowienia", "__EVENTARGUMENT", "Sort$NUMER").Tresc
             Assert.Contains("T-8160", wg)
             Assert.DoesNotContain("SKL/3/2024", wg)
+            ' A malformed date left in the box: paging and sorting show the date message, not an error.
+            Dim zla = Filtruj(s, "/zamowienia.aspx", "tbNumerZam", "2024.13.45")
+            Assert.Contains("Błędny format daty", Przegladaj(s, "/zamowienia.aspx", zla, "gvZamowienia", "Page$2", "2024.13.45"))
+            Assert.Contains("Błędny format daty", Przegladaj(s, "/zamowienia.aspx", zla, "gvZamowienia", "Sort$NUMER", "2024.13.45"))
+            ' Only the first date: its second page still leaves out order 1 (2024-03-04).
+            Dim od = Przegladaj(s, "/zamowienia.aspx", Filtruj(s, "/zamowienia.aspx", "tbNumerZam", "2024.04.01"), "gvZamowienia", "Page$2", "2024.04.01")
+            Assert.Contains("SKL/3/2024", od)
+            Assert.DoesNotContain("SKL/1/2024", od)
 
         Finally
             UsunZamowienia()
@@ -152,6 +175,8 @@ Public Class DocumentsTests
         Dim zaplaty = s.Postback("/faktury.aspx", lista, "ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.x", "1", "ctl00$ContentDane$gvFaktury$ctl03$bZaplaty.y", "1").Tresc
         Assert.Contains("15.03.2024", zaplaty)
         Assert.Contains("Błędny format daty", Filtruj(s, "/faktury.aspx", "tbNumerFakt", "2024.13.45"))
+        Assert.Contains("Błędny format daty", Filtruj(s, "/faktury.aspx", "tbNumerFakt", "2024.01.01", "", "2024.13.45"))
+        Przegladaj(s, "/faktury.aspx", lista, "gvFaktury", "Sort$NUMER", "2024.13.45")
         Dim filtr = Filtruj(s, "/faktury.aspx", "tbNumerFakt", "", "4/")
         Assert.Contains("FV 4/2024", filtr)
         Assert.DoesNotContain("FV 1/2024", filtr)
@@ -160,6 +185,8 @@ Public Class DocumentsTests
         Assert.Contains("FV 4/2024", podglad)
         Assert.Contains("634,64", podglad)
         Assert.Contains("Pianka montażowa 750 ml", podglad)
+        ' A reload finds the id already taken from the session: sent on as from the WZ preview, not an error.
+        Assert.EndsWith("/default.aspx", s.Pobierz("/podgladfak.aspx").Przekierowanie)
     End Sub
 
     <Fact>
@@ -172,6 +199,8 @@ Public Class DocumentsTests
         Dim filtr = Filtruj(s, "/dokmag.aspx", "tbNumerZam", "2024.04.01")
         Assert.Contains("WZ 4/2024", filtr)
         Assert.DoesNotContain("WZ 1/2024", filtr)
+        Assert.Contains("Błędny format daty", Filtruj(s, "/dokmag.aspx", "tbNumerZam", "2024.01.01", "", "2024.13.45"))
+        Przegladaj(s, "/dokmag.aspx", lista, "gvDokmag", "Sort$NUMER", "2024.13.45")
         s.Postback("/dokmag.aspx", lista, "__EVENTTARGET", "ctl00$ContentDane$gvDokmag$ctl03$lbNumer")
         Dim podglad = s.Pobierz("/podgladwz.aspx").Tresc
         Assert.Contains("WZ 1/2024", podglad)

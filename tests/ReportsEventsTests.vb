@@ -133,6 +133,13 @@ Public Class ReportsEventsTests
         Assert.Equal(0, Ilosc(html, "Ilość zdarzeń"))
         html = Wyslij(s, "/Admin/zdarzenia.aspx", html, P & "cpeFiltrNumeru$ClientState", "false", P & "tbData1", "2001.13.40", P & "bFiltruj", "Filtruj")
         Assert.Contains("Błędny format daty. (rrrr.MM.dd)", html)
+        ' LIKE wildcards and brackets are searched as typed.
+        For Each tekst In {"50%", "[a"}
+            Assert.Equal(0, Ilosc(Wyslij(s, "/Admin/zdarzenia.aspx", s.Pobierz("/Admin/zdarzenia.aspx").Tresc, P & "cpeFiltrNumeru$ClientState", "false", P & "dlFiltrZam", "UZYTKOWNIK", P & "tbNumerZam", tekst, P & "dlStatus", "Wszystkie zdarzenia", P & "bFiltruj", "Filtruj"), "Ilość zdarzeń"))
+        Next
+        ' With the filter panel collapsed the date boxes are not read, so a sort is not refused.
+        Dim zwiniety = Wyslij(s, "/Admin/zdarzenia.aspx", s.Pobierz("/Admin/zdarzenia.aspx").Tresc, P & "cpeFiltrNumeru$ClientState", "true", P & "tbData1", "2001.13.40", "__EVENTTARGET", P & "gvZdarzenia", "__EVENTARGUMENT", "Sort$CZAS")
+        Assert.DoesNotContain("Błędny format daty", zwiniety)
         html = Wyslij(s, "/Admin/zdarzenia.aspx", html, P & "bResetuj", "Czyść filtry")
         Assert.Equal(CInt(Site.Sql("SELECT COUNT(*) FROM ZDARZENIA")), Ilosc(html, "Ilość zdarzeń"))
     End Sub
@@ -255,6 +262,9 @@ Public Class ReportsEventsTests
             Assert.StartsWith("05.05.2001", komorki(3))
             Assert.StartsWith("06.05.2001", komorki(4))
             Assert.Equal("2", komorki(5))
+            ' A malformed date left in the open panel: sorting shows the date message, not an error.
+            Assert.Contains("Błędny format daty. (rrrr.MM.dd)", Wyslij(s, "/Admin/zestawienia.aspx", html, P & "cpeFiltrNumeruKlik$ClientState", "false", P & "tbData1Klik", "2001.13.40",
+                                                                     "__EVENTTARGET", P & "gvKlikalnosc", "__EVENTARGUMENT", "Sort$KLIKNIECIA"))
         Finally
             UsunKoszyki(oferta)
         End Try
