@@ -403,9 +403,9 @@ Partial Public Class zestawienia
         GridViewSortExpression = e.SortExpression
 
         Dim pageIndex As Integer = gvAktywneSesje.PageIndex
+        gvAktywneSesje.PageIndex = 0
         gvAktywneSesje.DataSource = SortDataTable(StatSesja, False)
         gvAktywneSesje.DataBind()
-        gvAktywneSesje.PageIndex = 0
     End Sub
     Protected Sub gvHistoriaSesji_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
         If GridViewSortExpression = e.SortExpression Then
@@ -416,9 +416,9 @@ Partial Public Class zestawienia
         GridViewSortExpression = e.SortExpression
 
         Dim pageIndex As Integer = gvHistoriaSesji.PageIndex
+        gvHistoriaSesji.PageIndex = 0
         gvHistoriaSesji.DataSource = SortDataTableH(StatHistoriaSesji, False)
         gvHistoriaSesji.DataBind()
-        gvHistoriaSesji.PageIndex = 0
     End Sub
 
     Protected Sub gvKoszyki_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
@@ -430,9 +430,9 @@ Partial Public Class zestawienia
         GridViewSortExpression = e.SortExpression
 
         Dim pageIndex As Integer = gvKoszyki.PageIndex
+        gvKoszyki.PageIndex = 0
         gvKoszyki.DataSource = SortDataTableK(StatKoszyki, False)
         gvKoszyki.DataBind()
-        gvKoszyki.PageIndex = 0
     End Sub
 
     Protected Sub gvAktywnoscUzytkownikow_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
@@ -444,9 +444,9 @@ Partial Public Class zestawienia
         GridViewSortExpression = e.SortExpression
 
         Dim pageIndex As Integer = gvAktywnoscUzytkownikow.PageIndex
+        gvAktywnoscUzytkownikow.PageIndex = 0
         gvAktywnoscUzytkownikow.DataSource = SortDataTableU(StatAktywnoscUzytkownikow, False)
         gvAktywnoscUzytkownikow.DataBind()
-        gvAktywnoscUzytkownikow.PageIndex = 0
     End Sub
 
     Protected Sub gvKlikalnosc_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
