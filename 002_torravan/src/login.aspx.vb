@@ -380,10 +380,10 @@ Partial Class login
             End If
 
             ' An unset session key compares equal to "" in VB, so a database session row is
-            ' created only on the first login within this ASP.NET session. A later login in the
-            ' same session reuses the stored idSesji. The local IdSesji receives the new id
-            ' because VB names are case-insensitive.
-            If System.Web.HttpContext.Current.Session("idSesji") = "" Then
+            ' created on the first login within this ASP.NET session, and again when the user's
+            ' earlier rows were removed above. The local IdSesji receives the new id because VB
+            ' names are case-insensitive.
+            If System.Web.HttpContext.Current.Session("idSesji") = "" OrElse IdSesji <> "" Then
                 'zapamiętanie sesji w bazie
                 IdSesji = ZapiszSesje(arrwyniki(0), IP)
                 System.Web.HttpContext.Current.Session.Add("IP", IP)
@@ -418,6 +418,7 @@ Partial Class login
             ' Session.Add replaces an existing key, so values left from an earlier login in this
             ' session are overwritten.
             System.Web.HttpContext.Current.Session.Add("IdUzytkownika", arrwyniki(0))            'id_uzytkownika
+            System.Web.HttpContext.Current.Session.Remove("Admin")
             System.Web.HttpContext.Current.Session.Add("CzyMagazyny", arrwyniki(2))              'czy_magazyny
             System.Web.HttpContext.Current.Session.Add("CzyStany", arrwyniki(3))                 'czy_stany
             System.Web.HttpContext.Current.Session.Add("CzyZamowienia", arrwyniki(4))            'czy_zamowienia
@@ -450,11 +451,13 @@ Partial Class login
                 IP = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
             End If
 
-            If System.Web.HttpContext.Current.Session("idSesji") = "" Then
+            If System.Web.HttpContext.Current.Session("idSesji") = "" OrElse IdSesji <> "" Then
                 'zapamiętanie sesji w bazie
                 IdSesji = ZapiszSesje(arrwyniki(0), IP)
                 System.Web.HttpContext.Current.Session.Add("IP", IP)
                 System.Web.HttpContext.Current.Session.Add("idSesji", idSesji)
+                ' The basket hand-over below matches by session id, so the basket moves to the new row.
+                If System.Web.HttpContext.Current.Session("idKoszyka") > 0 Then UpdateKoszykIdSesji(System.Web.HttpContext.Current.Session("idKoszyka"), IdSesji)
 
             End If
 
