@@ -45,9 +45,9 @@ Partial Public Class koszyk
             If sIpAdres = "" Then
                 sIpAdres = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
             End If
-            ' A missing key also reads as "", so a session record is written only on the first
-            ' login within this ASP.NET session.
-            If HttpContext.Current.Session("idSesji") = "" Then
+            ' A missing key also reads as "", so a session record is written on the first login
+            ' within this ASP.NET session, and again when the user's earlier records were removed above.
+            If HttpContext.Current.Session("idSesji") = "" OrElse czyZalogowanyUzytkownik <> "" Then
                 Dim sIdSesja As String = ZapiszSesje(ListaWynikow(0), sIpAdres)
                 HttpContext.Current.Session.Add("IP", sIpAdres)
                 HttpContext.Current.Session.Add("idSesji", sIdSesja)
@@ -105,10 +105,12 @@ Partial Public Class koszyk
             If sIpAdres = "" Then
                 sIpAdres = Request.ServerVariables("REMOTE_ADDR").Replace(":", "")
             End If
-            If HttpContext.Current.Session("idSesji") = "" Then
+            If HttpContext.Current.Session("idSesji") = "" OrElse czyZalogowanyUzytkownik <> "" Then
                 Dim sIdSesja As String = ZapiszSesje(ListaWynikow(0), sIpAdres)
                 HttpContext.Current.Session.Add("IP", sIpAdres)
                 HttpContext.Current.Session.Add("idSesji", sIdSesja)
+                ' The basket hand-over below matches by session id, so the basket moves to the new row.
+                If HttpContext.Current.Session("idKoszyka") > 0 Then UpdateKoszykIdSesji(HttpContext.Current.Session("idKoszyka"), sIdSesja)
             End If
             DodajZdarzenie(1, "")
             'odczytanie id niepotwierdzonego koszyka aktualnego usera - ktory z usera nie zostal potwierdzony - jest na stronie
@@ -294,10 +296,10 @@ Partial Public Class koszyk
             Dim readiGrupy As Integer
             If IsDBNull(paramo2.Value) Then
                 ' Nothing makes this 0, so a user with no group takes the customer path in the
-                ' handler. A group id above 32767 overflows Convert.ToInt16.
+                ' handler.
                 readiGrupy = Nothing
             Else
-                readiGrupy = Convert.ToInt16(paramo2.Value)
+                readiGrupy = Convert.ToInt32(paramo2.Value)
             End If
             ' These outputs are assigned without a DBNull check, and converting DBNull to String
             ' throws. The procedure must therefore set all of them whenever it returns a user id.
