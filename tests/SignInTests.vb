@@ -66,6 +66,32 @@ Public Class SignInTests
     End Sub
 
     <Fact>
+    Public Sub SecondSignInInSameBrowserKeepsOneSessionAndNoAdminRights()
+        ' Signing in again ends the user's open session, so a new session row must be written.
+        For Each strona In {"/b2b.aspx", "/login.aspx"}
+            Dim s As New Site()
+            s.Zaloguj(Klient, HasloKlienta, strona)
+            s.Zaloguj(Klient, HasloKlienta, strona)
+            Assert.Equal(200, s.Pobierz("/b2b.aspx").Status)
+            Assert.Equal(1L, OtwarteSesje(2))
+            s.Postback("/b2b.aspx", s.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
+        Next
+        ' The shop hides its form once signed in, so the second sign-in comes from a tab opened before.
+        Dim t As New Site()
+        Dim sklep = t.Pobierz("/sklep.aspx").Tresc
+        t.Zaloguj(Klient, HasloKlienta)
+        t.Postback("/sklep.aspx", sklep, "ctl00$ContentDane$tbLogin", Klient, "ctl00$ContentDane$tbHaslo", HasloKlienta, "ctl00$ContentDane$bZaloguj", "Zaloguj")
+        Assert.Equal(200, t.Pobierz("/b2b.aspx").Status)
+        Assert.Equal(1L, OtwarteSesje(2))
+        t.Postback("/b2b.aspx", t.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
+        ' A customer signing in after the admin in the same browser gets no admin page.
+        Dim a = Site.Administrator()
+        a.Zaloguj(Klient, HasloKlienta)
+        Assert.Equal("/sklep.aspx", Sciezka(a.Pobierz("/Admin/defaulta.aspx").Przekierowanie))
+        a.Postback("/b2b.aspx", a.Pobierz("/b2b.aspx").Tresc, "__EVENTTARGET", "ctl00$ContentLogin$lbZaloguj")
+    End Sub
+
+    <Fact>
     Public Sub ShopForSignedInUsersOnlySendsGuestToB2BPage()
         Try
             Site.UstawParametr(8, "TAK")
