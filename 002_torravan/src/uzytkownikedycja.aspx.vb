@@ -456,8 +456,6 @@ Partial Class uzytkownikedycja
 
                 Dim czyWszystkieZam As String = lCzyWszystkieZam.Text
 
-                Dim czyZamowienia As String = lCzyZamowienia.Text
-
 
                 Dim komunikat As String = UzytkownikZapiszZmiany(CDec(Request.Params("id")), tbNazwisko.Text, tbImie.Text, tbEmail.Text, tbTelefon.Text, lCzyMagazyny.Text, _
                   lCzyStany.Text, lCzyZamowienia.Text, lCzyFaktury.Text, lCzyRozrachunki.Text, lCzyZablokowany.Text, CDec(dlGrupa.SelectedValue), _
