@@ -1,5 +1,5 @@
 ''' <summary>
-''' J20: the articles admin (Admin/artykuly.aspx, Admin/artykuly2.aspx) for a signed-in admin,
+''' The articles admin (Admin/artykuly.aspx, Admin/artykuly2.aspx) for a signed-in admin,
 ''' against the site the start command runs. Each test puts back the offer (TOWARY, its tree links)
 ''' and the price parameters it changes.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J8: the cart (sklep.aspx's cart handlers and box, Main.Master's cart link and unconfirmed carts,
+''' The cart (sklep.aspx's cart handlers and box, Main.Master's cart link and unconfirmed carts,
 ''' Koszyk/koszyk.aspx) against the site the start command runs. Each test offers every article of
 ''' the warehouse stand-in (TOWARY) and puts back the offer and the carts as they were.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J4-J7: the catalogue (sklep.aspx) and the picture pages, against the site the start command runs,
+''' The catalogue (sklep.aspx) and the picture pages, against the site the start command runs,
 ''' as a visitor who is not signed in. Each test offers every article of the warehouse stand-in
 ''' (TOWARY) and puts the offer back as it was.
 ''' </summary>

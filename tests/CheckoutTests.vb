@@ -1,5 +1,5 @@
 ''' <summary>
-''' J9: checkout (Koszyk/koszyk.aspx: delivery method, another address, guest data, sending), the
+''' Checkout (Koszyk/koszyk.aspx: delivery method, another address, guest data, sending), the
 ''' order's mails (the SMTP stand-in's log), potwierdzenie.aspx and anuluj.aspx, against the site the
 ''' start command runs. Each test offers every article of the warehouse stand-in and puts back the
 ''' offer, the carts, the orders (the shop's and the warehouse's), the users, clients and events.

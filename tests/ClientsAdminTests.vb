@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J22-J24: the clients admin (Admin/klienci.aspx), the contractors' import
+''' The clients admin (Admin/klienci.aspx), the contractors' import
 ''' (Admin/kontrahenci.aspx) and a cart's lines (Admin/koszyki.aspx) for a signed-in admin, against
 ''' the site the start command runs. Each test deletes the clients, contractors and carts it adds and
 ''' puts back what it changes.

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J17 and J18: the connection settings page and the configuration page, for the signed-in
+''' The connection settings page and the configuration page, for the signed-in
 ''' administrator, against the site the start command runs. Each test restores the settings file
 ''' and the parameters it changes.
 ''' </summary>

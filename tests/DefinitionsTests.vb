@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>
-''' J19: the admin's definitions page (Admin/definicje.aspx) over HTTP, signed in as the admin.
+''' The admin's definitions page (Admin/definicje.aspx) over HTTP, signed in as the admin.
 ''' Each test puts back what it changed.
 ''' </summary>
 <Collection("site")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10, J11 and J12: the signed-in customer's orders, invoices and WZ, from the warehouse stand-in's
+''' The signed-in customer's orders, invoices and WZ, from the warehouse stand-in's
 ''' documents of contractor 2 (client 1, the default customer). The shop's orders (ZAMOWIENIA) and
 ''' any warehouse rows added here are removed again.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Configuration.Install
 Imports System.Reflection
 
 ''' <summary>
-''' J30: the installer's rules that need no dialog, through its own members: the order of its
+''' The installer's rules that need no dialog, through its own members: the order of its
 ''' database scripts and the versions they lead to, and reading the scripts the build writes into
 ''' the site's bin folder (scripts/site.sh).
 ''' </summary>

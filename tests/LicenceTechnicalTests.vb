@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J27 and J28: the licence page and the technical page, as a signed-in admin uses them. Each test
+''' The licence page and the technical page, as a signed-in admin uses them. Each test
 ''' that changes data, settings or files restores them.
 ''' </summary>
 <Collection("site")>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J13 and J14: the forgotten password (reminder mail with its link, then reset.aspx) and the
+''' The forgotten password (reminder mail with its link, then reset.aspx) and the
 ''' signed-in customer's own account page, with the default customer of the shop database script.
 ''' The customer's login, password, e-mail address and key are restored after each test.
 ''' </summary>

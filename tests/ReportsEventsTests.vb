@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J25 and J26: the reports (Admin/zestawienia.aspx) and the events (Admin/zdarzenia.aspx) for a
+''' The reports (Admin/zestawienia.aspx) and the events (Admin/zdarzenia.aspx) for a
 ''' signed-in admin, against the site the start command runs. The tests add their own old sessions
 ''' (ids starting a6-) and delete them again, and put the event addresses back.
 ''' </summary>

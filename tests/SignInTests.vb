@@ -1,5 +1,5 @@
 ''' <summary>
-''' J2, J3 and J16: customers, the B2B page, the technical page and the admin sign in and out, with
+''' Customers, the B2B page, the technical page and the admin sign in and out, with
 ''' the default accounts of the shop database script. Settings changed here are restored.
 ''' </summary>
 <Collection("site")>

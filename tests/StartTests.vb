@@ -1,5 +1,5 @@
 ''' <summary>
-''' J1 and J15: the start path and the information pages, against the site the start command runs.
+''' The start path and the information pages, against the site the start command runs.
 ''' Each test that changes settings or the database restores them and restarts the server.
 ''' </summary>
 <Collection("site")>

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' J21: the users admin (Admin/uzytkownicy.aspx, uzytkownikdodaj.aspx, uzytkownikedycja.aspx) for a
+''' The users admin (Admin/uzytkownicy.aspx, uzytkownikdodaj.aspx, uzytkownikedycja.aspx) for a
 ''' signed-in admin, against the site the start command runs. Each test deletes the users and the
 ''' client it adds and puts back the administrator's login and e-mail.
 ''' </summary>
