@@ -41,6 +41,11 @@ Public Class UsersAdminTests
             Assert.Contains("A4Zz22", strona2)
             html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "A4Zz1", P & "bWyszukaj", "Szukaj")
             Assert.Contains("lCount"">10<", html)
+            ' Paging a search keeps to its matches.
+            html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "A4Zz", P & "bWyszukaj", "Szukaj")
+            strona2 = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "A4Zz", "__EVENTTARGET", P & "gvUzytkownicy", "__EVENTARGUMENT", "Page$2")
+            Assert.Equal(2, Regex.Matches(strona2, "\$bUsun""").Count)
+            Assert.Contains("lCount"">22<", strona2)
             html = s.Wyslij("/Admin/uzytkownicy.aspx", html, P & "tbWyszukaj", "nie ma takiego", P & "bWyszukaj", "Szukaj")
             Assert.Contains("Brak użytkowników spełniających wybrane kryteria", WebUtility.HtmlDecode(html))
         Finally

@@ -1589,6 +1589,8 @@ Public Class Artykuly
                     ' ID_ARTYKULU_SKLEP equals ID_ARTYKULU only when the article already has a
                     ' shop record. For an unconnected article it is empty.
                     If idArtSklep = idArt Then
+                        ' The stored flag, with NULL read as 0 as in row binding.
+                        Dim zapisanyDostepny As Integer = If(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, CInt(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")))
                         If cbNowosc.Checked Then
                             czyNowosc = 1
                         Else
@@ -1608,19 +1610,19 @@ Public Class Artykuly
                                 If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("CZY_NOWOSC").ToString() <> czyNowosc _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("RODZAJ_PROMOCJI") <> dlPw.SelectedValue _
-                                Or IIf(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")) <> czyDostepny Then
+                                Or zapisanyDostepny <> czyDostepny Then
                                     UpdateTowar(CDec(idArt), CDec(PoziomCena.SelectedValue), czyNowosc, dlPw.SelectedValue, czyDostepny)
                                 End If
                             Else
                                 If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _
                                 Or gvArtykuly.DataKeys(row.RowIndex)("CZY_NOWOSC").ToString() <> czyNowosc _
-                                Or IIf(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")) <> czyDostepny Then
+                                Or zapisanyDostepny <> czyDostepny Then
                                     UpdateTowar(CDec(idArt), CDec(PoziomCena.SelectedValue), czyNowosc, "", czyDostepny)
                                 End If
                             End If
                         Else
                             ' The flag is not on the form here, so the stored value is sent back unchanged.
-                            czyDostepny = If(IsDBNull(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")), 0, CInt(gvArtykuly.DataKeys(row.RowIndex)("ZAWSZE_DOSTEPNY")))
+                            czyDostepny = zapisanyDostepny
                             If Not cbDostepny.Visible Then
                                 If dlPw.Visible Then
                                     If gvArtykuly.DataKeys(row.RowIndex)("ID_CENY_SKLEP").ToString() <> PoziomCena.SelectedValue _

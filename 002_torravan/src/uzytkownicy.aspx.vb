@@ -78,11 +78,7 @@ Public Class Uzytkownicy
     Protected Sub gvUzytkownicy_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
         Dim dvStrona As DataView = SortDataTable(OdczytUzytkownikow(), True)
         If tbWyszukaj.Text.Trim() <> "" Then
-            Dim vSzukany As String = EscapeLike(tbWyszukaj.Text.Trim())
-            dvStrona.RowFilter = "NAZWISKO_U LIKE '%" & vSzukany & "%' OR" & _
-                                 " NAZWA_PELNA LIKE '%" & vSzukany & "%' OR" & _
-                                 " EMAIL_U LIKE '%" & vSzukany & "%' OR" & _
-                                 " NIP LIKE '%" & vSzukany & "%'"
+            dvStrona.RowFilter = FiltrWyszukiwania()
             lCount.Text = dvStrona.Count
         End If
         gvUzytkownicy.DataSource = dvStrona
@@ -285,12 +281,7 @@ Public Class Uzytkownicy
 
         ' The search filters the full list in memory and applies no sort.
         Dim dvUzytkownicy As New DataView(OdczytUzytkownikow())
-        Dim vSzukany As String = EscapeLike(tbWyszukaj.Text.Trim())
-
-        dvUzytkownicy.RowFilter = "NAZWISKO_U LIKE '%" & vSzukany & "%' OR" & _
-                                  " NAZWA_PELNA LIKE '%" & vSzukany & "%' OR" & _
-                                  " EMAIL_U LIKE '%" & vSzukany & "%' OR" & _
-                                  " NIP LIKE '%" & vSzukany & "%'"
+        dvUzytkownicy.RowFilter = FiltrWyszukiwania()
 
         lCount.Text = dvUzytkownicy.Count()
         gvUzytkownicy.DataSource = dvUzytkownicy
@@ -302,6 +293,17 @@ Public Class Uzytkownicy
             lInfo.Text = "Brak użytkowników spełniających wybrane kryteria"
         End If
     End Sub
+
+    ''' <summary>
+    ''' The search box as a RowFilter over surname, full name, e-mail and NIP.
+    ''' </summary>
+    Private Function FiltrWyszukiwania() As String
+        Dim vSzukany As String = EscapeLike(tbWyszukaj.Text.Trim())
+        Return "NAZWISKO_U LIKE '%" & vSzukany & "%' OR" & _
+               " NAZWA_PELNA LIKE '%" & vSzukany & "%' OR" & _
+               " EMAIL_U LIKE '%" & vSzukany & "%' OR" & _
+               " NIP LIKE '%" & vSzukany & "%'"
+    End Function
 
     ''' <summary>
     ''' Makes user text literal inside a DataView LIKE pattern. Wildcard and bracket characters are

@@ -371,9 +371,21 @@ Partial Public Class zestawienia
         gvAktywnoscUzytkownikow.DataBind()
     End Sub
 
+    ''' <summary>
+    ''' As bFiltrujKlik, a malformed date is refused with its message, but only while the open
+    ''' filter panel has the dates read.
+    ''' </summary>
+    Private Function DatyKlikPoprawne() As Boolean
+        If cpeFiltrNumeruKlik.ClientState <> "false" Then Return True
+        If (tbData1Klik.Text.Trim <> "" AndAlso Not IsDate(tbData1Klik.Text.Trim)) OrElse (tbData2Klik.Text.Trim <> "" AndAlso Not IsDate(tbData2Klik.Text.Trim)) Then
+            lInfoKlik.Text = "Błędny format daty. (rrrr.MM.dd)"
+            Return False
+        End If
+        Return True
+    End Function
+
     Protected Sub gvKlikalnosc_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
-        ' As bFiltrujKlik, a malformed date is refused while the open filter panel has it read.
-        If cpeFiltrNumeruKlik.ClientState = "false" AndAlso ((tbData1Klik.Text.Trim <> "" AndAlso Not IsDate(tbData1Klik.Text.Trim)) OrElse (tbData2Klik.Text.Trim <> "" AndAlso Not IsDate(tbData2Klik.Text.Trim))) Then lInfoKlik.Text = "Błędny format daty. (rrrr.MM.dd)" : Exit Sub
+        If Not DatyKlikPoprawne() Then Exit Sub
         gvKlikalnosc.DataSource = SortDataTableKlik(StatKlikalnosc, True)
         gvKlikalnosc.PageIndex = e.NewPageIndex
         gvKlikalnosc.DataBind()
@@ -450,8 +462,7 @@ Partial Public Class zestawienia
     End Sub
 
     Protected Sub gvKlikalnosc_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs)
-        ' As bFiltrujKlik, a malformed date is refused while the open filter panel has it read.
-        If cpeFiltrNumeruKlik.ClientState = "false" AndAlso ((tbData1Klik.Text.Trim <> "" AndAlso Not IsDate(tbData1Klik.Text.Trim)) OrElse (tbData2Klik.Text.Trim <> "" AndAlso Not IsDate(tbData2Klik.Text.Trim))) Then lInfoKlik.Text = "Błędny format daty. (rrrr.MM.dd)" : Exit Sub
+        If Not DatyKlikPoprawne() Then Exit Sub
         If GridViewSortExpression = e.SortExpression Then
         Else
             GridViewSortDirection = GetSortDirection()
