@@ -105,6 +105,26 @@ Public Class CheckoutTests
     End Sub
 
     <Fact>
+    Public Sub GuestOrdersSentAtOnceEachMailTheirOwnOrder()
+        ZOferta(Sub()
+                    Dim Zdarzenia = "zdarzenia-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@s6.example"
+                    Site.Sql("UPDATE DEFINICJE_ZDARZEN SET ADRES_EMAIL = @a WHERE ID_DEFINICJI_ZDARZENIA = 7", New SqlParameter("@a", Zdarzenia))
+                    Dim goscie = Enumerable.Range(0, 8).Select(Function(i) New Site()).ToList()
+                    Dim strony = goscie.Select(Function(s)
+                                                   Dim email = "gosc-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@s6.example"
+                                                   Return s.Postback("/Koszyk/koszyk.aspx", Koszyk(s), P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
+                                                                     P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej").Tresc
+                                               End Function).ToList()
+                    Threading.Tasks.Parallel.For(0, goscie.Count, Sub(i) goscie(i).Postback("/Koszyk/koszyk.aspx", strony(i), P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"))
+                    Dim numery = Site.Sql("SELECT GROUP_CONCAT(z.NUMER) FROM ZAMOWIENIA z WHERE NOT EXISTS (SELECT 1 FROM S6_ZAMOWIENIA s WHERE s.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA)").ToString().Split(","c)
+                    Assert.Equal(goscie.Count, numery.Length)
+                    For Each numer In numery
+                        Assert.Single(Site.Maile(Zdarzenia, "Numer zamówienia: " & numer & "<"))
+                    Next
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CopyOrderRightAfterSendingOneInTheSameSignIn()
         ZOferta(Sub()
                     Dim s As New Site()

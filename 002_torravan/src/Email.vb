@@ -7,9 +7,9 @@ Imports System.Web
 Imports System.Text
 
 ''' <summary>
-''' Builds and sends notification mails. All state is Shared: the constructor overwrites the
-''' class-wide fields, and Send, SendTo and the body builders read whatever values were set last,
-''' not the values of a particular instance.
+''' Builds and sends notification mails. The mail's fields are Shared per thread: the constructor
+''' overwrites the calling thread's fields, and Send, SendTo and the body builders read whatever
+''' values were set last on their thread, not the values of a particular instance.
 ''' </summary>
 Public Class Email
     ''' <summary>
@@ -24,14 +24,14 @@ Public Class Email
     ''' <summary>
     ''' The constructor fills these; wyslijDoU is set only by ZawartoscKoszyka2.
     ''' </summary>
-    Private Shared idSesjiU As String = ""
-    Private Shared idZdarzeniaU As Decimal = 0
-    Private Shared userU As String = ""
-    Private Shared czasU As String = ""
-    Private Shared sessionCzyCenyU As String = "NIE"
-    Private Shared czyPokazywacRabatU As String = "NIE"
-    Private Shared nrZamU As String = ""
-    Private Shared wyslijDoU As String = ""
+    <ThreadStatic()> Private Shared idSesjiU As String = ""
+    <ThreadStatic()> Private Shared idZdarzeniaU As Decimal = 0
+    <ThreadStatic()> Private Shared userU As String = ""
+    <ThreadStatic()> Private Shared czasU As String = ""
+    <ThreadStatic()> Private Shared sessionCzyCenyU As String = "NIE"
+    <ThreadStatic()> Private Shared czyPokazywacRabatU As String = "NIE"
+    <ThreadStatic()> Private Shared nrZamU As String = ""
+    <ThreadStatic()> Private Shared wyslijDoU As String = ""
     ''' <summary>
     ''' nrZam defaults to "", which hides the order number line in the event 7 body. The event 99
     ''' body prints it regardless.
@@ -839,12 +839,17 @@ Public Class Email
         Return result
     End Function
     ''' <summary>
-    ''' Starts Send on a new lowest-priority thread and returns at once. Send reads the shared
-    ''' fields when it runs, not when this is called. Errors only go to ErrorLog and are never
-    ''' thrown to the caller.
+    ''' Starts Send on a new lowest-priority thread and returns at once. The new thread gets the
+    ''' calling thread's values as they are now. Errors only go to ErrorLog and are never thrown to
+    ''' the caller.
     ''' </summary>
     Public Shared Sub WyslijMaila()
-        Dim start As ThreadStart = New ThreadStart(AddressOf Send)
+        Dim idSesji As String = idSesjiU, idZdarzenia As Decimal = idZdarzeniaU, user As String = userU, czas As String = czasU
+        Dim sessionCzyCeny As String = sessionCzyCenyU, czyPokazywacRabat As String = czyPokazywacRabatU, nrZam As String = nrZamU
+        Dim start As ThreadStart = New ThreadStart(Sub()
+                                                       Dim mail As New Email(idSesji, idZdarzenia, user, czas, sessionCzyCeny, czyPokazywacRabat, nrZam)
+                                                       Send()
+                                                   End Sub)
         Dim thread As System.Threading.Thread = New System.Threading.Thread(start)
         thread.Priority = ThreadPriority.Lowest
         thread.Start()
