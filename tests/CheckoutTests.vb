@@ -24,6 +24,15 @@ Public Class CheckoutTests
                      End Sub, Tabele)
     End Sub
 
+    ''' <summary>The cart page's fields that send the order: delivery method 1, the terms accepted.</summary>
+    Private Shared ReadOnly Zamawiam As String() = {P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"}
+
+    ''' <summary>The guest data form filled in for email, with Dalej.</summary>
+    Private Shared Function DaneGoscia(email As String) As String()
+        Return {P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
+                P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej"}
+    End Function
+
     ''' <summary>A cart of Farba emulsyjna (2) and Klej do płytek (1); returns the cart page.</summary>
     Private Shared Function Koszyk(s As Site, Optional zaloguj As Boolean = False) As String
         Dim strona = s.Pobierz("/sklep.aspx").Tresc
@@ -72,8 +81,7 @@ Public Class CheckoutTests
                     Dim gosc As New Site()
                     Dim email = "gosc-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@s6.example"
                     Dim strona = Koszyk(gosc)
-                    Dim dane = {P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
-                                P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej"}
+                    Dim dane = DaneGoscia(email)
                     ' A missing first name keeps the guest data form and stores nothing.
                     Dim odp = gosc.Postback("/Koszyk/koszyk.aspx", strona, dane.Skip(2).ToArray()).Tresc
                     Assert.Matches("id=""ctl00_ContentDane_rfv1""[^>]*>Brak!", odp)
@@ -87,7 +95,7 @@ Public Class CheckoutTests
                     Assert.Equal(0L, CLng(Site.Sql("SELECT COUNT(*) FROM KLIENCI_TYMCZ t WHERE NOT EXISTS (SELECT 1 FROM S6_KLIENCI_TYMCZ s WHERE s.ID_KLIENTA_TYMCZ = t.ID_KLIENTA_TYMCZ)")))
                     odp = gosc.Postback("/Koszyk/koszyk.aspx", odp, dane).Tresc
                     Assert.Contains(P & "bWyslij", odp)
-                    Dim wynik = gosc.Postback("/Koszyk/koszyk.aspx", odp, P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam")
+                    Dim wynik = gosc.Postback("/Koszyk/koszyk.aspx", odp, Zamawiam)
                     Assert.EndsWith("/Info/info.aspx?id=5", wynik.Przekierowanie)
                     ' The guest is now a user (login the e-mail) of a client without a contractor; the
                     ' order went to the retail contractor (parameter 4).
@@ -112,10 +120,9 @@ Public Class CheckoutTests
                     Dim goscie = Enumerable.Range(0, 8).Select(Function(i) New Site()).ToList()
                     Dim strony = goscie.Select(Function(s)
                                                    Dim email = "gosc-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@s6.example"
-                                                   Return s.Postback("/Koszyk/koszyk.aspx", Koszyk(s), P & "tbImie", "Adam", P & "tbNazwisko", "Gościński", P & "tbKod", "30-001", P & "tbMiejscowosc", "Kraków",
-                                                                     P & "tbUlica", "ul. Długa 1", P & "tbEmail", email, P & "tbEmail2", email, P & "tbTelefon", "500 600 700", P & "tbNIP", "", P & "bDalej", "Dalej").Tresc
+                                                   Return s.Postback("/Koszyk/koszyk.aspx", Koszyk(s), DaneGoscia(email)).Tresc
                                                End Function).ToList()
-                    Threading.Tasks.Parallel.For(0, goscie.Count, Sub(i) goscie(i).Postback("/Koszyk/koszyk.aspx", strony(i), P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"))
+                    Threading.Tasks.Parallel.For(0, goscie.Count, Sub(i) goscie(i).Postback("/Koszyk/koszyk.aspx", strony(i), Zamawiam))
                     Dim numery = Site.Sql("SELECT GROUP_CONCAT(z.NUMER) FROM ZAMOWIENIA z WHERE NOT EXISTS (SELECT 1 FROM S6_ZAMOWIENIA s WHERE s.ID_ZAMOWIENIA = z.ID_ZAMOWIENIA)").ToString().Split(","c)
                     Assert.Equal(goscie.Count, numery.Length)
                     For Each numer In numery
@@ -128,15 +135,14 @@ Public Class CheckoutTests
     Public Sub CopyOrderRightAfterSendingOneInTheSameSignIn()
         ZOferta(Sub()
                     Dim s As New Site()
-                    Dim zamawiam = {P & "dlSposWysylki", "1", P & "cbInnyAdres", "on", P & "cbAkceptujReg", "on", P & "bWyslij", "Zamawiam"}
-                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", Koszyk(s, True), zamawiam).Przekierowanie)
+                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", Koszyk(s, True), Zamawiam).Przekierowanie)
                     ' The order just sent (the first row) back into a cart from the list, then, after sending that cart, from the preview.
                     Dim lista = s.Pobierz("/zamowienia.aspx").Tresc
                     Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/zamowienia.aspx", lista, P & "gvZamowienia$ctl02$ibKopiuj.x", "1", P & "gvZamowienia$ctl02$ibKopiuj.y", "1").Przekierowanie)
                     Dim kopia = s.Pobierz("/Koszyk/koszyk.aspx").Tresc
                     Assert.Contains("Farba emulsyjna biała 10 l", kopia)
                     Assert.Contains("Klej do płytek", kopia)
-                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", kopia, zamawiam).Przekierowanie)
+                    Assert.EndsWith("/Info/info.aspx?id=6", s.Postback("/Koszyk/koszyk.aspx", kopia, Zamawiam).Przekierowanie)
                     s.Postback("/zamowienia.aspx", s.Pobierz("/zamowienia.aspx").Tresc, "__EVENTTARGET", P & "gvZamowienia$ctl02$lbNumer")
                     Assert.EndsWith("/Koszyk/koszyk.aspx", s.Postback("/podgladzam.aspx", s.Pobierz("/podgladzam.aspx").Tresc, "__EVENTTARGET", P & "lbKopiuj").Przekierowanie)
                     Assert.Contains("Klej do płytek", s.Pobierz("/Koszyk/koszyk.aspx").Tresc)
